@@ -1,0 +1,20 @@
+Namespace Empresas
+Public Class clsEmpresas
+
+    Public Shared Sub AbreEmpresas(ByRef vID As Int64, ByRef vAplicacion As String)
+        Dim vQue As New frmEmpresas
+        vQue.Text = "Empresas"
+        If vID <> 0 Then vQue.lblIDIntercambio.Text = fsqEntero(CStr(vID))
+        vQue.Show()
+    End Sub
+    Public Shared Sub AbreCampanas(ByRef vNombre$, ByRef vAplicacion As String)
+        Dim vQue As New frmCampanas
+        If vNombre <> "" Then
+            vQue.txtNombreC.Text = vNombre
+            vQue.btnBuscarC.PerformClick()
+        End If
+        vQue.Show()
+    End Sub
+
+End Class
+End Namespace

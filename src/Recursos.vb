@@ -1,0 +1,12 @@
+Imports System
+
+Public Class Recursos
+    Public Property Id As Integer
+    Public Property Codigo As String
+    Public Property Descripcion As String
+    ''' <summary>
+    ''' Orden is a string, so ordering is textual: "10" sorts before "2".
+    ''' </summary>
+    Public Property Orden As String
+
+End Class

@@ -1,0 +1,4 @@
+Partial Class frmAccionesDetalle
+    Inherits System.Windows.Forms.Form
+
+End Class

@@ -1,0 +1,55 @@
+Partial Class frmCampanas
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents btnVerA As System.Windows.Forms.Button
+    Friend WithEvents btnGrabaA As System.Windows.Forms.Button
+    Friend WithEvents btnAcciones As System.Windows.Forms.Button
+    Friend WithEvents cboAcciones As System.Windows.Forms.ComboBox
+    Friend WithEvents GridA As System.Windows.Forms.DataGridView
+    Friend WithEvents btnBorrarR As System.Windows.Forms.Button
+    Friend WithEvents btnVerR As System.Windows.Forms.Button
+    Friend WithEvents btnResultados As System.Windows.Forms.Button
+    Friend WithEvents cboResultados As System.Windows.Forms.ComboBox
+    Friend WithEvents GridR As System.Windows.Forms.DataGridView
+    Friend WithEvents btnBorrarArt As System.Windows.Forms.Button
+    Friend WithEvents btnVerArt As System.Windows.Forms.Button
+    Friend WithEvents btnGrabarArt As System.Windows.Forms.Button
+    Friend WithEvents btnOportunidades As System.Windows.Forms.Button
+    Friend WithEvents cboArticulo As System.Windows.Forms.ComboBox
+    Friend WithEvents GridO As System.Windows.Forms.DataGridView
+    Friend WithEvents btnBorrarOpe As System.Windows.Forms.Button
+    Friend WithEvents btnVerOpe As System.Windows.Forms.Button
+    Friend WithEvents btnGrabarOpe As System.Windows.Forms.Button
+    Friend WithEvents btnOpe As System.Windows.Forms.Button
+    Friend WithEvents cboOpe As System.Windows.Forms.ComboBox
+    Friend WithEvents GridOpe As System.Windows.Forms.DataGridView
+    Friend WithEvents btnWeb As System.Windows.Forms.Button
+    Friend WithEvents txtWeb As System.Windows.Forms.TextBox
+    Friend WithEvents lblTipoVia As System.Windows.Forms.Label
+    Friend WithEvents lblTipoClte As System.Windows.Forms.Label
+    Friend WithEvents Button5 As Button
+    Friend WithEvents Button6 As Button
+    Friend WithEvents btnPresupuesto As Button
+    Friend WithEvents btnSalir As Button
+    Friend WithEvents btnAyuda As Button
+    Friend WithEvents btnImprimirP As Button
+    Friend WithEvents NrPresupuesto As Label
+    Friend WithEvents SrPresupuesto As Label
+    Friend WithEvents btnYouTubeP As Button
+    Friend WithEvents btnBorrarCue As Button
+    Friend WithEvents btnVerC As Button
+    Friend WithEvents btnOtroCue As Button
+    Friend WithEvents Label38 As Label
+    Friend WithEvents FePresupuesto As MaskedTextBox
+    Friend WithEvents txtEmpresa As TextBox
+    Friend WithEvents Label1 As Label
+    Friend WithEvents GroupBox2 As GroupBox
+    Friend WithEvents btnFP As Button
+    Friend WithEvents lblIBANno As Label
+    Friend WithEvents lblIBANsi As Label
+    Friend WithEvents lblCtaNO As Label
+    Friend WithEvents txtCCCO As TextBox
+    Friend WithEvents lblEntidad As Label
+    Friend WithEvents txtCCCE As TextBox
+    Friend WithEvents lblCtaSI As Label
+End Class

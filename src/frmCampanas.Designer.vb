@@ -1,0 +1,53 @@
+Partial Class frmCampanas
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents frame2 As System.Windows.Forms.GroupBox
+    Friend WithEvents btnEnviarEmail As System.Windows.Forms.Button
+    Friend WithEvents lblTipoID As System.Windows.Forms.Label
+    Friend WithEvents numPosiciones As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents numHorasDia As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents InicioC As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents FinalC As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents numDias As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents chkLOPD As System.Windows.Forms.CheckBox
+    Friend WithEvents txtFax As System.Windows.Forms.TextBox
+    Friend WithEvents btnEmpresa As System.Windows.Forms.Button
+    Friend WithEvents txt_Direccion1 As System.Windows.Forms.TextBox
+    Friend WithEvents txt_CIF As System.Windows.Forms.TextBox
+    Friend WithEvents txt_Telefono1 As System.Windows.Forms.TextBox
+    Friend WithEvents txt_Telefono As System.Windows.Forms.TextBox
+    Friend WithEvents txt_Nombre As System.Windows.Forms.TextBox
+    Friend WithEvents txt_Email As System.Windows.Forms.TextBox
+    Friend WithEvents txt_Poblacion As System.Windows.Forms.TextBox
+    Friend WithEvents txt_Provincia As System.Windows.Forms.TextBox
+    Friend WithEvents txt_CPostal As System.Windows.Forms.TextBox
+    Friend WithEvents txt_Direccion As System.Windows.Forms.TextBox
+    Friend WithEvents Pestanas As System.Windows.Forms.TabControl
+    Friend WithEvents Planificacion As System.Windows.Forms.TabPage
+    Friend WithEvents Listas As System.Windows.Forms.TabPage
+    Friend WithEvents Acciones As System.Windows.Forms.TabPage
+    Friend WithEvents Resultados As System.Windows.Forms.TabPage
+    Friend WithEvents Oportunidades As System.Windows.Forms.TabPage
+    Friend WithEvents Operadores As System.Windows.Forms.TabPage
+    Friend WithEvents Duplicar As System.Windows.Forms.TabPage
+    Friend WithEvents Empresa As System.Windows.Forms.TabPage
+    Friend WithEvents TableLayoutPanel1 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents Label20 As System.Windows.Forms.Label
+    Friend WithEvents Label21 As System.Windows.Forms.Label
+    Friend WithEvents lblSabado As System.Windows.Forms.Label
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents LI1 As Windows.Forms.MaskedTextBox
+    Friend WithEvents MI1 As Windows.Forms.MaskedTextBox
+    Friend WithEvents LF1 As Windows.Forms.MaskedTextBox
+    Friend WithEvents MF1 As Windows.Forms.MaskedTextBox
+    Friend WithEvents XI1 As Windows.Forms.MaskedTextBox
+    Friend WithEvents JI1 As Windows.Forms.MaskedTextBox
+    Friend WithEvents VI1 As Windows.Forms.MaskedTextBox
+    Friend WithEvents SI1 As Windows.Forms.MaskedTextBox
+    Friend WithEvents XF1 As Windows.Forms.MaskedTextBox
+    Friend WithEvents JF1 As Windows.Forms.MaskedTextBox
+End Class

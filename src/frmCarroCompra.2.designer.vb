@@ -1,0 +1,53 @@
+Partial Class frmCarroCompra
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents MySplit As System.Windows.Forms.SplitContainer
+    Friend WithEvents btnUnSelT As System.Windows.Forms.Button
+    Friend WithEvents btnComprobarStock As System.Windows.Forms.Button
+    Friend WithEvents btnNuevoCarrito As System.Windows.Forms.Button
+    Friend WithEvents btnBorrarCarrito As System.Windows.Forms.Button
+    Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
+    Friend WithEvents txtCampoB As System.Windows.Forms.TextBox
+    Friend WithEvents btnSalir As System.Windows.Forms.Button
+    Friend WithEvents btnBorrarCant As System.Windows.Forms.Button
+    Friend WithEvents btnLimpiar As System.Windows.Forms.Button
+    Friend WithEvents btnPedido As System.Windows.Forms.Button
+    Friend WithEvents MySplitV As System.Windows.Forms.SplitContainer
+    Friend WithEvents PanelCarro As System.Windows.Forms.Panel
+    Friend WithEvents PanelGestion As System.Windows.Forms.Panel
+    Friend WithEvents PanelDerecho As System.Windows.Forms.Panel
+    Friend WithEvents grid As System.Windows.Forms.DataGridView
+    Friend WithEvents lblCantP As System.Windows.Forms.Label
+    Friend WithEvents lblDesPie As System.Windows.Forms.Label
+    Friend WithEvents lblImporteP As System.Windows.Forms.Label
+    Friend WithEvents lblCTotalP As System.Windows.Forms.Label
+    Friend WithEvents lblBonfT As System.Windows.Forms.Label
+    Friend WithEvents GV As System.Windows.Forms.DataGridView
+    Friend WithEvents GroupBox5 As GroupBox
+    Friend WithEvents GV1 As DataGridView
+    Friend WithEvents Ayuda As System.Windows.Forms.StatusStrip
+    Friend WithEvents lblAyuda As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents pgrPie As System.Windows.Forms.ToolStripProgressBar
+    Friend WithEvents tbl As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents txtDescripcion As TextBox
+    Friend WithEvents txtCodigo As TextBox
+    Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
+    Friend WithEvents btnRefrescar As System.Windows.Forms.Button
+    Friend WithEvents btnVPModulo As System.Windows.Forms.Button
+    Friend WithEvents btnVPArticulos As System.Windows.Forms.Button
+    Friend WithEvents btnComprarCU As System.Windows.Forms.Button
+    Friend WithEvents lblCBonif As System.Windows.Forms.Label
+    Friend WithEvents opcSTA As CheckBox
+    Friend WithEvents btnVerTodoHist As Button
+    Friend WithEvents PanelMod As Panel
+    Friend WithEvents numModulos As NumericUpDown
+    Friend WithEvents lbl As Label
+    Friend WithEvents btnVerHistorico As Button
+    Friend WithEvents btnCompStock As Button
+    Friend WithEvents btnPedidos2 As Button
+    Friend WithEvents Panel3 As Panel
+    Friend WithEvents lblPortes As Label
+    Friend WithEvents txtPortes As TextBox
+    Friend WithEvents Label19 As Label
+    Friend WithEvents Label2 As Label
+End Class

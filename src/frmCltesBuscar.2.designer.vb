@@ -1,0 +1,50 @@
+Partial Class frmCltesBuscar
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents GridS As System.Windows.Forms.DataGridView
+    Friend WithEvents txtContacto As System.Windows.Forms.TextBox
+    Friend WithEvents txt_Direccion As System.Windows.Forms.TextBox
+    Friend WithEvents txt_CPostal As System.Windows.Forms.TextBox
+    Friend WithEvents txt_Provincia As System.Windows.Forms.TextBox
+    Friend WithEvents txt_Poblacion As System.Windows.Forms.TextBox
+    Friend WithEvents txt_Email As System.Windows.Forms.TextBox
+    Friend WithEvents txt_Nombre As System.Windows.Forms.TextBox
+    Friend WithEvents txt_Telefono As System.Windows.Forms.TextBox
+    Friend WithEvents cboTipo1 As System.Windows.Forms.ComboBox
+    Friend WithEvents cboTclte As System.Windows.Forms.ComboBox
+    Friend WithEvents cboZona As System.Windows.Forms.ComboBox
+    Friend WithEvents cboColaborador As System.Windows.Forms.ComboBox
+    Friend WithEvents txt_CIF As System.Windows.Forms.TextBox
+    Friend WithEvents cboRelacion As System.Windows.Forms.ComboBox
+    Friend WithEvents cboActividad As System.Windows.Forms.ComboBox
+    Friend WithEvents ToolStrip1 As System.Windows.Forms.ToolStrip
+    Friend WithEvents btnSalir As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btnSeleccionar As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btnImprimir As System.Windows.Forms.ToolStripButton
+    Friend WithEvents frame2 As System.Windows.Forms.GroupBox
+    Friend WithEvents btnNuevo As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator4 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator5 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator7 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator10 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents btnAyuda As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btnYouTube As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator8 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents cboMas As System.Windows.Forms.ComboBox
+    Friend WithEvents cboTelefono As System.Windows.Forms.ComboBox
+    Friend WithEvents btnAvanzado As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator9 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents TableLayoutPanel1 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents cboCampo As System.Windows.Forms.ComboBox
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents cboCondicion As System.Windows.Forms.ComboBox
+    Friend WithEvents lblV1 As System.Windows.Forms.Label
+    Friend WithEvents txtValor1 As System.Windows.Forms.TextBox
+    Friend WithEvents lblV2 As System.Windows.Forms.Label
+    Friend WithEvents txtValor2 As System.Windows.Forms.TextBox
+    Friend WithEvents btnNuevaCondicion As System.Windows.Forms.Button
+    Friend WithEvents frameAvanzado As System.Windows.Forms.GroupBox
+    Friend WithEvents Lista As System.Windows.Forms.ListBox
+End Class

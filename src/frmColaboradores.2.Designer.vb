@@ -1,0 +1,50 @@
+Partial Class frmColaboradores
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents MenuSuperior As System.Windows.Forms.ToolStrip
+    Friend WithEvents btnSalir As System.Windows.Forms.ToolStripButton
+    Friend WithEvents frame2 As System.Windows.Forms.GroupBox
+    Friend WithEvents txtDireccion1 As System.Windows.Forms.TextBox
+    Friend WithEvents txtCIF As System.Windows.Forms.TextBox
+    Friend WithEvents cboTratamiento As System.Windows.Forms.ComboBox
+    Friend WithEvents txtTelefono1 As System.Windows.Forms.TextBox
+    Friend WithEvents txtTelefono As System.Windows.Forms.TextBox
+    Friend WithEvents txtNombre As System.Windows.Forms.TextBox
+    Friend WithEvents txtEmail As System.Windows.Forms.TextBox
+    Friend WithEvents txtPoblacion As System.Windows.Forms.TextBox
+    Friend WithEvents txtProvincia As System.Windows.Forms.TextBox
+    Friend WithEvents txtCPostal As System.Windows.Forms.TextBox
+    Friend WithEvents txtDireccion As System.Windows.Forms.TextBox
+    Friend WithEvents lblID As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents btnPrimero As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btnAnterior As System.Windows.Forms.ToolStripButton
+    Friend WithEvents lblNumCltes As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents btnSiguiente As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btnUltimo As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btnBuscar As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btnBorrar As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btnGrabar As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btnImprimir As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btnNuevo As System.Windows.Forms.ToolStripButton
+    Friend WithEvents lblRegistro As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents btnCPostal As System.Windows.Forms.Button
+    Friend WithEvents Tip As System.Windows.Forms.ToolTip
+    Friend WithEvents lblOrigen As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents lblIDIntercambio As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents lblAyuda As System.Windows.Forms.StatusStrip
+    Friend WithEvents Ayuda As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents btnAyuda As System.Windows.Forms.ToolStripButton
+    Friend WithEvents txtFax As System.Windows.Forms.TextBox
+    Friend WithEvents lblTipoID As System.Windows.Forms.Label
+    Friend WithEvents CboCia As System.Windows.Forms.DataGridViewComboBoxColumn
+    Friend WithEvents Ventas As System.Windows.Forms.TabPage
+    Friend WithEvents GridV As System.Windows.Forms.DataGridView
+    Friend WithEvents Notas As System.Windows.Forms.TabPage
+    Friend WithEvents txtNota As System.Windows.Forms.TextBox
+    Friend WithEvents Pestanas As System.Windows.Forms.TabControl
+    Friend WithEvents CboTipoVia As System.Windows.Forms.ComboBox
+    Friend WithEvents OpenFileDialog1 As System.Windows.Forms.OpenFileDialog
+    Friend WithEvents Articulos As System.Windows.Forms.TabPage
+    Friend WithEvents cboPerfil As System.Windows.Forms.ComboBox
+    Friend WithEvents txtCodigo As System.Windows.Forms.TextBox
+End Class

@@ -1,0 +1,56 @@
+Partial Class frmColaboradores
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Button6 As System.Windows.Forms.Button
+    Friend WithEvents Label33 As System.Windows.Forms.Label
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents GridO As System.Windows.Forms.DataGridView
+    Friend WithEvents chkCerradas As System.Windows.Forms.CheckBox
+    Friend WithEvents btnCampana As System.Windows.Forms.Button
+    Friend WithEvents cboCampana As System.Windows.Forms.ComboBox
+    Friend WithEvents Productividad As System.Windows.Forms.TabPage
+    Friend WithEvents GridP As System.Windows.Forms.DataGridView
+    Friend WithEvents Agenda As System.Windows.Forms.TabPage
+    Friend WithEvents GroupBox11 As System.Windows.Forms.GroupBox
+    Friend WithEvents EmailCalendario As System.Windows.Forms.TextBox
+    Friend WithEvents btnGmail As System.Windows.Forms.Button
+    Friend WithEvents EmailSSL As System.Windows.Forms.CheckBox
+    Friend WithEvents Label42 As System.Windows.Forms.Label
+    Friend WithEvents EmailPuerto As System.Windows.Forms.TextBox
+    Friend WithEvents EmailServidor As System.Windows.Forms.TextBox
+    Friend WithEvents EmailPwd As System.Windows.Forms.TextBox
+    Friend WithEvents Label41 As System.Windows.Forms.Label
+    Friend WithEvents EmailCta As System.Windows.Forms.TextBox
+    Friend WithEvents EmailDireccion As System.Windows.Forms.TextBox
+    Friend WithEvents Label40 As System.Windows.Forms.Label
+    Friend WithEvents Label38 As System.Windows.Forms.Label
+    Friend WithEvents Label37 As System.Windows.Forms.Label
+    Friend WithEvents btnTalk As System.Windows.Forms.Button
+    Friend WithEvents btnImprimirVentas As System.Windows.Forms.Button
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents txtPIN As System.Windows.Forms.TextBox
+    Friend WithEvents txtPWD As System.Windows.Forms.TextBox
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents FP As System.Windows.Forms.TabPage
+    Friend WithEvents opCal As System.Windows.Forms.CheckBox
+    Friend WithEvents btCalendarioColor As System.Windows.Forms.Button
+    Friend WithEvents txtNuevoCColor As System.Windows.Forms.TextBox
+    Friend WithEvents dlColor As System.Windows.Forms.ColorDialog
+    Friend WithEvents chkAgendaE As System.Windows.Forms.CheckBox
+    Friend WithEvents ImageList2 As System.Windows.Forms.ImageList
+    Friend WithEvents ImageList1 As System.Windows.Forms.ImageList
+    Friend WithEvents btnLiquidar As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btnIRPF As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btnCta As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator11 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator12 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents cboZonas As System.Windows.Forms.ComboBox
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents lblBIC As System.Windows.Forms.Label
+    Friend WithEvents txtIBAN6 As System.Windows.Forms.TextBox
+    Friend WithEvents txtIBAN1 As System.Windows.Forms.TextBox
+    Friend WithEvents txtIBAN2 As System.Windows.Forms.TextBox
+End Class

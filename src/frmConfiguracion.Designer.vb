@@ -1,0 +1,52 @@
+Partial Class frmConfiguracion
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents SplitContainer1 As System.Windows.Forms.SplitContainer
+    Friend WithEvents MenuSuperior As System.Windows.Forms.ToolStrip
+    Friend WithEvents btnSalir As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btnNuevo As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btnGrabar As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btnAyuda As System.Windows.Forms.ToolStripButton
+    Friend WithEvents Tab As System.Windows.Forms.TabControl
+    Friend WithEvents TabPage1 As System.Windows.Forms.TabPage
+    Friend WithEvents TabPage2 As System.Windows.Forms.TabPage
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents usNombreCial As System.Windows.Forms.TextBox
+    Friend WithEvents usCPostal As System.Windows.Forms.TextBox
+    Friend WithEvents usPoblacion As System.Windows.Forms.TextBox
+    Friend WithEvents usProvincia As System.Windows.Forms.TextBox
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents usRazonSocial As System.Windows.Forms.TextBox
+    Friend WithEvents usDireccion1 As System.Windows.Forms.TextBox
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents usMail As System.Windows.Forms.TextBox
+    Friend WithEvents usWeb As System.Windows.Forms.TextBox
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents usFax As System.Windows.Forms.TextBox
+    Friend WithEvents usTelefono1 As System.Windows.Forms.TextBox
+    Friend WithEvents usTelefono2 As System.Windows.Forms.TextBox
+    Friend WithEvents usCIF As System.Windows.Forms.TextBox
+    Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
+    Friend WithEvents OpenD As System.Windows.Forms.OpenFileDialog
+    Friend WithEvents GroupBox6 As System.Windows.Forms.GroupBox
+    Friend WithEvents Button2 As System.Windows.Forms.Button
+    Friend WithEvents btnDNI As System.Windows.Forms.Button
+    Friend WithEvents bdRutaDNI As System.Windows.Forms.TextBox
+    Friend WithEvents GroupBox5 As GroupBox
+    Friend WithEvents bdRutaInformes As TextBox
+    Friend WithEvents bdRutaLOPD As TextBox
+    Friend WithEvents GroupBox7 As GroupBox
+    Friend WithEvents btnInformes As Button
+    Friend WithEvents usLicencia As TextBox
+    Friend WithEvents Label30 As Label
+    Friend WithEvents Label29 As Label
+    Friend WithEvents usFecValidacionL As TextBox
+    Friend WithEvents usFecValido As TextBox
+    Friend WithEvents Label27 As Label
+End Class

@@ -1,0 +1,49 @@
+Partial Class frmContactos3
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents cboCargoRL As System.Windows.Forms.ComboBox
+    Friend WithEvents TableLayoutPanel2 As TableLayoutPanel
+    Friend WithEvents Button14 As Button
+    Friend WithEvents cboCargo As System.Windows.Forms.ComboBox
+    Friend WithEvents txtNombre As System.Windows.Forms.TextBox
+    Friend WithEvents btnTratamiento As System.Windows.Forms.Button
+    Friend WithEvents txtMovil As System.Windows.Forms.TextBox
+    Friend WithEvents btnMovil As System.Windows.Forms.Button
+    Friend WithEvents txtSaldo As TextBox
+    Friend WithEvents txtContacto As System.Windows.Forms.TextBox
+    Friend WithEvents btnTel1 As System.Windows.Forms.Button
+    Friend WithEvents lblTipoID As System.Windows.Forms.Label
+    Friend WithEvents txtCIF As System.Windows.Forms.TextBox
+    Friend WithEvents btnEnviarEmail As System.Windows.Forms.Button
+    Friend WithEvents lblCL As System.Windows.Forms.Label
+    Friend WithEvents txtPoblacion As System.Windows.Forms.TextBox
+    Friend WithEvents txtDomicilio As System.Windows.Forms.TextBox
+    Friend WithEvents txtRL As System.Windows.Forms.TextBox
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents Panel5 As System.Windows.Forms.Panel
+    Friend WithEvents txtTelefono2 As System.Windows.Forms.TextBox
+    Friend WithEvents txtTelefono1 As System.Windows.Forms.TextBox
+    Friend WithEvents panCnae As System.Windows.Forms.Panel
+    Friend WithEvents txtEmpleados As System.Windows.Forms.TextBox
+    Friend WithEvents txtCnae As System.Windows.Forms.TextBox
+    Friend WithEvents txtCtaCotSS As System.Windows.Forms.TextBox
+    Friend WithEvents panProvincia As System.Windows.Forms.Panel
+    Friend WithEvents txtProvincia As System.Windows.Forms.TextBox
+    Friend WithEvents txtCP As System.Windows.Forms.TextBox
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents txtEmail As System.Windows.Forms.TextBox
+    Friend WithEvents txtAlias As System.Windows.Forms.TextBox
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents txtCampoLibre As System.Windows.Forms.TextBox
+    Friend WithEvents GroupBox3 As System.Windows.Forms.GroupBox
+    Friend WithEvents TableLayoutPanel1 As TableLayoutPanel
+    Friend WithEvents txtNifRL As TextBox
+    Friend WithEvents Label10 As Label
+    Friend WithEvents GroupBox4 As GroupBox
+    Friend WithEvents GroupBox1 As GroupBox
+    Friend WithEvents TableLayoutPanel4 As TableLayoutPanel
+    Friend WithEvents Panel4 As Panel
+    Friend WithEvents txtEmailBanco As TextBox
+    Friend WithEvents txtTelBanco As TextBox
+End Class

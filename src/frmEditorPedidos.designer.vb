@@ -1,0 +1,56 @@
+Partial Class frmEditorPedidos
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents SplitContainer1 As SplitContainer
+    Friend WithEvents txtBuscarArt As TextBox
+    Friend WithEvents btnBuscarArt As Button
+    Friend WithEvents Label19 As Label
+    Friend WithEvents numImporte As MaskedTextBox
+    Friend WithEvents lblCantP As Label
+    Friend WithEvents lblDesPie As Label
+    Friend WithEvents lblImporteP As Label
+    Friend WithEvents lblCTotalP As Label
+    Friend WithEvents lblBonfT As Label
+    Friend WithEvents grid As DataGridView
+    Friend WithEvents GroupBox4 As GroupBox
+    Friend WithEvents txtNotaPedido As TextBox
+    Friend WithEvents txtRefVenta As TextBox
+    Friend WithEvents GroupBox3 As GroupBox
+    Friend WithEvents GroupBox2 As GroupBox
+    Friend WithEvents PanelCta As Panel
+    Friend WithEvents lblCtaSI As Label
+    Friend WithEvents lblCtaNO As Label
+    Friend WithEvents txtIBAN6 As TextBox
+    Friend WithEvents txtIBAN5 As TextBox
+    Friend WithEvents txtIBAN1 As TextBox
+    Friend WithEvents txtIBAN4 As TextBox
+    Friend WithEvents Label16 As Label
+    Friend WithEvents txtIBAN3 As TextBox
+    Friend WithEvents txtIBAN2 As TextBox
+    Friend WithEvents PanelMayor As Panel
+    Friend WithEvents cboMayor As ComboBox
+    Friend WithEvents txtMayor As TextBox
+    Friend WithEvents Label17 As Label
+    Friend WithEvents txtfiltroMayor As TextBox
+    Friend WithEvents cboFP As ComboBox
+    Friend WithEvents PanelTarjeta As Panel
+    Friend WithEvents lblNOT As Label
+    Friend WithEvents lblOKT As Label
+    Friend WithEvents txtCCV As TextBox
+    Friend WithEvents Label18 As Label
+    Friend WithEvents txtTarjeta As TextBox
+    Friend WithEvents txtValidez As MaskedTextBox
+    Friend WithEvents Label3 As Label
+    Friend WithEvents GroupBox1 As GroupBox
+    Friend WithEvents BaseIVA As DataGridViewTextBoxColumn
+    Friend WithEvents pREC As DataGridViewTextBoxColumn
+    Friend WithEvents TotalconIVA As DataGridViewTextBoxColumn
+    Friend WithEvents TabControl1 As TabControl
+    Friend WithEvents TabPage1 As TabPage
+    Friend WithEvents TabPage2 As TabPage
+    Friend WithEvents btnMasArt As Button
+    Friend WithEvents gridIVA As DataGridView
+    Friend WithEvents gridP As DataGridView
+    Friend WithEvents txtBuscarPed As TextBox
+    Friend WithEvents btnBuscarPed As Button
+End Class

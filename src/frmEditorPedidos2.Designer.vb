@@ -1,0 +1,51 @@
+Partial Class frmEditorPedidos2
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents SplitContainer1 As System.Windows.Forms.SplitContainer
+    Friend WithEvents numImporte As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents grid As System.Windows.Forms.DataGridView
+    Friend WithEvents GroupBox4 As System.Windows.Forms.GroupBox
+    Friend WithEvents txtNotaPedido As System.Windows.Forms.TextBox
+    Friend WithEvents txtRefVenta As System.Windows.Forms.TextBox
+    Friend WithEvents GroupBox3 As System.Windows.Forms.GroupBox
+    Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
+    Friend WithEvents lblCtaSI As System.Windows.Forms.Label
+    Friend WithEvents lblCtaNO As System.Windows.Forms.Label
+    Friend WithEvents txtIBAN6 As System.Windows.Forms.TextBox
+    Friend WithEvents txtIBAN5 As System.Windows.Forms.TextBox
+    Friend WithEvents txtIBAN1 As System.Windows.Forms.TextBox
+    Friend WithEvents txtIBAN4 As System.Windows.Forms.TextBox
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents txtIBAN3 As System.Windows.Forms.TextBox
+    Friend WithEvents txtIBAN2 As System.Windows.Forms.TextBox
+    Friend WithEvents cboMayor As System.Windows.Forms.ComboBox
+    Friend WithEvents txtMayor As System.Windows.Forms.TextBox
+    Friend WithEvents Label17 As System.Windows.Forms.Label
+    Friend WithEvents txtfiltroMayor As System.Windows.Forms.TextBox
+    Friend WithEvents cboFP As System.Windows.Forms.ComboBox
+    Friend WithEvents lblNOT As System.Windows.Forms.Label
+    Friend WithEvents lblOKT As System.Windows.Forms.Label
+    Friend WithEvents txtCCV As System.Windows.Forms.TextBox
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Friend WithEvents txtTarjeta As System.Windows.Forms.TextBox
+    Friend WithEvents txtValidez As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents BaseIVA As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents pREC As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents TotalconIVA As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents gridIVA As System.Windows.Forms.DataGridView
+    Friend WithEvents gridP As System.Windows.Forms.DataGridView
+    Friend WithEvents txtBuscarPed As System.Windows.Forms.TextBox
+    Friend WithEvents btnBuscarPed As System.Windows.Forms.Button
+    Friend WithEvents txtNumero As System.Windows.Forms.TextBox
+    Friend WithEvents btnGrabar As System.Windows.Forms.Button
+    Friend WithEvents txtSr As System.Windows.Forms.TextBox
+    Friend WithEvents Fecha As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents btnBorrarPedido As System.Windows.Forms.Button
+    Friend WithEvents FechaB As System.Windows.Forms.DateTimePicker
+    Friend WithEvents Ayuda As System.Windows.Forms.StatusStrip
+    Friend WithEvents lblAyuda As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents pgrPie As System.Windows.Forms.ToolStripProgressBar
+    Friend WithEvents btnEmail As System.Windows.Forms.Button
+End Class

@@ -1,0 +1,5 @@
+Partial Public Class frmEmpresas
+
+    Inherits System.Windows.Forms.Form
+
+End Class

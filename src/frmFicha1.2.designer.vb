@@ -1,0 +1,52 @@
+Partial Class frmFicha1
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents lblAyuda As StatusStrip
+    Friend WithEvents Ayuda As ToolStripStatusLabel
+    Friend WithEvents btnEntidad As Button
+    Friend WithEvents lblCtaSI As Label
+    Friend WithEvents lblCtaNO As Label
+    Friend WithEvents btnAyuda As ToolStripButton
+    Friend WithEvents txtFax As TextBox
+    Friend WithEvents chkLOPD As CheckBox
+    Friend WithEvents lblTipoID As Label
+    Friend WithEvents CboCia As DataGridViewComboBoxColumn
+    Friend WithEvents FPago As TabPage
+    Friend WithEvents Notas As TabPage
+    Friend WithEvents Pestanas As TabControl
+    Friend WithEvents txtIBAN3 As TextBox
+    Friend WithEvents txtIBAN5 As TextBox
+    Friend WithEvents txtIBAN4 As TextBox
+    Friend WithEvents txtIBAN1 As TextBox
+    Friend WithEvents chkPC As CheckBox
+    Friend WithEvents GridC As DataGridView
+    Friend WithEvents lblEntidadC As Label
+    Friend WithEvents txtIBAN2 As TextBox
+    Friend WithEvents CboTipoVia As ComboBox
+    Friend WithEvents btnEnviarEmail As Button
+    Friend WithEvents btnWeb As Button
+    Friend WithEvents txtWeb As TextBox
+    Friend WithEvents Button6 As Button
+    Friend WithEvents btnTel1 As Button
+    Friend WithEvents btnTalk As Button
+    Friend WithEvents btnSkype As Button
+    Friend WithEvents btnTwitter As Button
+    Friend WithEvents btnFacebook As Button
+    Friend WithEvents TableLayoutPanel1 As TableLayoutPanel
+    Friend WithEvents txtTalk As TextBox
+    Friend WithEvents txtSkype As TextBox
+    Friend WithEvents txttwitter As TextBox
+    Friend WithEvents txtFacebook As TextBox
+    Friend WithEvents btnTel2 As Button
+    Friend WithEvents btnBuevaC As Button
+    Friend WithEvents btnGrabarC As Button
+    Friend WithEvents btnBorrarC As Button
+    Friend WithEvents btnActualizarC As Button
+    Friend WithEvents lblIDCta As Label
+    Friend WithEvents btnYouTube As ToolStripButton
+    Friend WithEvents chkEmails As CheckBox
+    Friend WithEvents chkSMS As CheckBox
+    Friend WithEvents chkCorreo As CheckBox
+    Friend WithEvents txtMovil As TextBox
+    Friend WithEvents btnMovil As Button
+End Class

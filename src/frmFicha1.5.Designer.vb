@@ -1,0 +1,57 @@
+Partial Class frmFicha1
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents btnPDF3 As Button
+    Friend WithEvents btnNuevo3 As Button
+    Friend WithEvents PestanaO4 As TabPage
+    Friend WithEvents btnBorrar1 As Button
+    Friend WithEvents btnRefresca1 As Button
+    Friend WithEvents btnPDF1 As Button
+    Friend WithEvents btnNuevo1 As Button
+    Friend WithEvents btnBorrar2 As Button
+    Friend WithEvents btnRefresca2 As Button
+    Friend WithEvents btnPDF2 As Button
+    Friend WithEvents btnNuevo2 As Button
+    Friend WithEvents btnBorrar4 As Button
+    Friend WithEvents btnRefresca4 As Button
+    Friend WithEvents btnPDF4 As Button
+    Friend WithEvents btnNuevo4 As Button
+    Friend WithEvents txtLocalizador4 As TextBox
+    Friend WithEvents NumFotoOp4 As NumericUpDown
+    Friend WithEvents FotoOp4 As PictureBox
+    Friend WithEvents GridR4 As DataGridView
+    Friend WithEvents GridOp4 As DataGridView
+    Friend WithEvents fecOp1Sit As MaskedTextBox
+    Friend WithEvents cboOp1Stit As ComboBox
+    Friend WithEvents btnOpc1FS As Button
+    Friend WithEvents btnBorrarCuest As Button
+    Friend WithEvents btnVerC As Button
+    Friend WithEvents btnPDFC As Button
+    Friend WithEvents btnNuevoC As Button
+    Friend WithEvents txtLocalizadorC As TextBox
+    Friend WithEvents btnEditar As Button
+    Friend WithEvents btnVerC1 As Button
+    Friend WithEvents btnVerC2 As Button
+    Friend WithEvents btnFotoOp2 As Button
+    Friend WithEvents btnOpc2FS As Button
+    Friend WithEvents fecOp2Sit As MaskedTextBox
+    Friend WithEvents cboOp2Stit As ComboBox
+    Friend WithEvents btnOpc3FS As Button
+    Friend WithEvents fecOp3Sit As MaskedTextBox
+    Friend WithEvents cboOp3Stit As ComboBox
+    Friend WithEvents btnVerC3 As Button
+    Friend WithEvents btnFotoOp3 As Button
+    Friend WithEvents btnVerC4 As Button
+    Friend WithEvents btnFotoOp4 As Button
+    Friend WithEvents btnOpc4FS As Button
+    Friend WithEvents fecOp4Sit As MaskedTextBox
+    Friend WithEvents cboOp4Stit As ComboBox
+    Friend WithEvents chkPDF1 As CheckBox
+    Friend WithEvents chkPDF4 As CheckBox
+    Friend WithEvents lblBandera As Label
+    Friend WithEvents GroupBox4 As GroupBox
+    Friend WithEvents Button1 As Button
+    Friend WithEvents Alta As MaskedTextBox
+    Friend WithEvents Button2 As Button
+    Friend WithEvents GroupBox7 As GroupBox
+End Class

@@ -1,0 +1,55 @@
+Partial Class frmFicha1
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents txtAbreviado As System.Windows.Forms.TextBox
+    Friend WithEvents GroupBox6 As System.Windows.Forms.GroupBox
+    Friend WithEvents txtNemonico As System.Windows.Forms.TextBox
+    Friend WithEvents Saldo As System.Windows.Forms.TextBox
+    Friend WithEvents MenuC As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents MenuCEditar As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuCBorrar As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Button3 As System.Windows.Forms.Button
+    Friend WithEvents MenuCExpediente As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuCAdjunto As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents OpcionesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator12 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator9 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents Grabaciones As System.Windows.Forms.TabPage
+    Friend WithEvents btnM As System.Windows.Forms.Button
+    Friend WithEvents btnT2 As System.Windows.Forms.Button
+    Friend WithEvents btnT1 As System.Windows.Forms.Button
+    Friend WithEvents lblT As System.Windows.Forms.Label
+    Friend WithEvents ListaT As System.Windows.Forms.ListBox
+    Friend WithEvents Button8 As System.Windows.Forms.Button
+    Friend WithEvents GroupBox9 As System.Windows.Forms.GroupBox
+    Friend WithEvents ValorA As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents Patrimonio As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents Resultado As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents Ebitda As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents Capital As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents Empleados As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents Facturacion As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents DatosAno As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents cboSIC As System.Windows.Forms.ComboBox
+    Friend WithEvents Button5 As System.Windows.Forms.Button
+    Friend WithEvents Button4 As System.Windows.Forms.Button
+    Friend WithEvents cboCNAE As System.Windows.Forms.ComboBox
+    Friend WithEvents Nota As System.Windows.Forms.RichTextBox
+    Friend WithEvents NotaHistorico As System.Windows.Forms.RichTextBox
+    Friend WithEvents ToolStripSeparator13 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents btnMover As System.Windows.Forms.ToolStripButton
+    Friend WithEvents txtIBAN6 As System.Windows.Forms.TextBox
+    Friend WithEvents IBAN1 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents IBAN2 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents IDCta As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents IDCLTE As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents NEntidad As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents IBAN3 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents IBAN4 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents IBAN5 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents IBAN6 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Activa As System.Windows.Forms.DataGridViewCheckBoxColumn
+    Friend WithEvents chkFax As System.Windows.Forms.CheckBox
+    Friend WithEvents Contactos As System.Windows.Forms.TabPage
+    Friend WithEvents cboCargo As System.Windows.Forms.ComboBox
+End Class

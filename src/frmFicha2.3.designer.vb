@@ -1,0 +1,54 @@
+Partial Class frmFicha2
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents GridH As System.Windows.Forms.DataGridView
+    Friend WithEvents frameTarjeta As System.Windows.Forms.GroupBox
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents txtValidez As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents txtTarjeta As System.Windows.Forms.TextBox
+    Friend WithEvents cboColaboradores As System.Windows.Forms.ComboBox
+    Friend WithEvents btnColaborador As System.Windows.Forms.Button
+    Friend WithEvents frameCta As System.Windows.Forms.GroupBox
+    Friend WithEvents btnConvertirClte As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator4 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator5 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator6 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator7 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents barraAyuda As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator10 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents btnAlternar As System.Windows.Forms.ToolStripDropDownButton
+    Friend WithEvents btnClientes As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnPotenciales As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnContactos As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator11 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents Nacimiento As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents btnSMS As System.Windows.Forms.Button
+    Friend WithEvents Edad As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents btnAccion As System.Windows.Forms.ToolStripButton
+    Friend WithEvents Ventas As System.Windows.Forms.TabPage
+    Friend WithEvents GridV As System.Windows.Forms.DataGridView
+    Friend WithEvents btnVerVenta As System.Windows.Forms.Button
+    Friend WithEvents chkRobinson As System.Windows.Forms.CheckBox
+    Friend WithEvents Hasta As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents Cuestionarios As System.Windows.Forms.TabPage
+    Friend WithEvents GridCueR As System.Windows.Forms.DataGridView
+    Friend WithEvents GridCue As System.Windows.Forms.DataGridView
+    Friend WithEvents cboPais As System.Windows.Forms.ComboBox
+    Friend WithEvents btnPais As System.Windows.Forms.Button
+    Friend WithEvents txtAlias As System.Windows.Forms.TextBox
+    Friend WithEvents PestanaFechas As System.Windows.Forms.TabPage
+    Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
+    Friend WithEvents cboTipoCM As System.Windows.Forms.ComboBox
+    Friend WithEvents FechaC As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents cboTipoCC As System.Windows.Forms.ComboBox
+    Friend WithEvents FechaM As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents EdadA As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents cboEC As System.Windows.Forms.ComboBox
+    Friend WithEvents lblSexo As System.Windows.Forms.Label
+    Friend WithEvents btnDNIR As System.Windows.Forms.Button
+End Class

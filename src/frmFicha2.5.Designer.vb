@@ -1,0 +1,54 @@
+Partial Class frmFicha2
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents PestanaO4 As System.Windows.Forms.TabPage
+    Friend WithEvents btnBorrar1 As System.Windows.Forms.Button
+    Friend WithEvents btnRefresca1 As System.Windows.Forms.Button
+    Friend WithEvents btnPDF1 As System.Windows.Forms.Button
+    Friend WithEvents btnNuevo1 As System.Windows.Forms.Button
+    Friend WithEvents btnBorrar2 As System.Windows.Forms.Button
+    Friend WithEvents btnRefresca2 As System.Windows.Forms.Button
+    Friend WithEvents btnPDF2 As System.Windows.Forms.Button
+    Friend WithEvents btnNuevo2 As System.Windows.Forms.Button
+    Friend WithEvents btnBorrar4 As System.Windows.Forms.Button
+    Friend WithEvents btnRefresca4 As System.Windows.Forms.Button
+    Friend WithEvents btnPDF4 As System.Windows.Forms.Button
+    Friend WithEvents btnNuevo4 As System.Windows.Forms.Button
+    Friend WithEvents txtLocalizador4 As System.Windows.Forms.TextBox
+    Friend WithEvents NumFotoOp4 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents FotoOp4 As System.Windows.Forms.PictureBox
+    Friend WithEvents GridR4 As System.Windows.Forms.DataGridView
+    Friend WithEvents GridOp4 As System.Windows.Forms.DataGridView
+    Friend WithEvents fecOp1Sit As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents cboOp1Stit As System.Windows.Forms.ComboBox
+    Friend WithEvents btnOpc1FS As System.Windows.Forms.Button
+    Friend WithEvents btnBorrarCuest As System.Windows.Forms.Button
+    Friend WithEvents btnVerC As System.Windows.Forms.Button
+    Friend WithEvents btnPDFC As System.Windows.Forms.Button
+    Friend WithEvents btnNuevoC As System.Windows.Forms.Button
+    Friend WithEvents txtLocalizadorC As System.Windows.Forms.TextBox
+    Friend WithEvents btnEditar As System.Windows.Forms.Button
+    Friend WithEvents btnVerC1 As System.Windows.Forms.Button
+    Friend WithEvents btnVerC2 As System.Windows.Forms.Button
+    Friend WithEvents btnFotoOp2 As System.Windows.Forms.Button
+    Friend WithEvents btnOpc2FS As System.Windows.Forms.Button
+    Friend WithEvents fecOp2Sit As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents cboOp2Stit As System.Windows.Forms.ComboBox
+    Friend WithEvents btnOpc3FS As System.Windows.Forms.Button
+    Friend WithEvents fecOp3Sit As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents cboOp3Stit As System.Windows.Forms.ComboBox
+    Friend WithEvents btnVerC3 As System.Windows.Forms.Button
+    Friend WithEvents btnFotoOp3 As System.Windows.Forms.Button
+    Friend WithEvents btnVerC4 As System.Windows.Forms.Button
+    Friend WithEvents btnFotoOp4 As System.Windows.Forms.Button
+    Friend WithEvents btnOpc4FS As System.Windows.Forms.Button
+    Friend WithEvents fecOp4Sit As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents cboOp4Stit As System.Windows.Forms.ComboBox
+    Friend WithEvents chkPDF1 As System.Windows.Forms.CheckBox
+    Friend WithEvents chkPDF4 As System.Windows.Forms.CheckBox
+    Friend WithEvents lblBandera As System.Windows.Forms.Label
+    Friend WithEvents btnSituacion As System.Windows.Forms.Button
+    Friend WithEvents GroupBox7 As System.Windows.Forms.GroupBox
+    Friend WithEvents txtAbreviado As System.Windows.Forms.TextBox
+    Friend WithEvents Saldo As System.Windows.Forms.TextBox
+End Class

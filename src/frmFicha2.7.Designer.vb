@@ -1,0 +1,56 @@
+Partial Class frmFicha2
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents GridR As System.Windows.Forms.DataGridView
+    Friend WithEvents btnFirmaMandato As System.Windows.Forms.Button
+    Friend WithEvents txtFirmaMandato As System.Windows.Forms.TextBox
+    Friend WithEvents cboMandato As System.Windows.Forms.ComboBox
+    Friend WithEvents txtDeudor As System.Windows.Forms.TextBox
+    Friend WithEvents FechaMandato As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents btnAbrirMandato As System.Windows.Forms.Button
+    Friend WithEvents CMDLG As System.Windows.Forms.OpenFileDialog
+    Friend WithEvents lblExtras As System.Windows.Forms.Label
+    Friend WithEvents lblRecuRente As System.Windows.Forms.Label
+    Friend WithEvents lblTotalR As System.Windows.Forms.Label
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents btnNuevoCargo As System.Windows.Forms.Button
+    Friend WithEvents Button7 As System.Windows.Forms.Button
+    Friend WithEvents btnVerMail As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Direcciones As System.Windows.Forms.TabPage
+    Friend WithEvents SplitContainer1 As System.Windows.Forms.SplitContainer
+    Friend WithEvents TreeDir As System.Windows.Forms.TreeView
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents TableLayoutPanel4 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents txtEmailD As System.Windows.Forms.TextBox
+    Friend WithEvents txtFD As System.Windows.Forms.TextBox
+    Friend WithEvents cboTipoD As System.Windows.Forms.ComboBox
+    Friend WithEvents btnFD As System.Windows.Forms.Button
+    Friend WithEvents txtTipoD As System.Windows.Forms.TextBox
+    Friend WithEvents btnTMD As System.Windows.Forms.Button
+    Friend WithEvents txtTMD As System.Windows.Forms.TextBox
+    Friend WithEvents btnT1D As System.Windows.Forms.Button
+    Friend WithEvents txtT1D As System.Windows.Forms.TextBox
+    Friend WithEvents btnT2D As System.Windows.Forms.Button
+    Friend WithEvents txtT2D As System.Windows.Forms.TextBox
+    Friend WithEvents btnEmailD As System.Windows.Forms.Button
+    Friend WithEvents TableLayoutPanel2 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents btnVerD As System.Windows.Forms.Button
+    Friend WithEvents btnBorrarD As System.Windows.Forms.Button
+    Friend WithEvents btnNuevaDireccion As System.Windows.Forms.Button
+    Friend WithEvents btnGrabarD As System.Windows.Forms.Button
+    Friend WithEvents GrupoAutorizaciones As System.Windows.Forms.GroupBox
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents GrupoProhibiciones As System.Windows.Forms.GroupBox
+    Friend WithEvents Label20 As System.Windows.Forms.Label
+    Friend WithEvents btnTiPoD As System.Windows.Forms.Button
+    Friend WithEvents chkDPN As System.Windows.Forms.CheckBox
+    Friend WithEvents chkCPF As System.Windows.Forms.CheckBox
+    Friend WithEvents chkEND As System.Windows.Forms.CheckBox
+    Friend WithEvents chkEFD As System.Windows.Forms.CheckBox
+    Friend WithEvents ImageList2 As System.Windows.Forms.ImageList
+    Friend WithEvents chkFac As System.Windows.Forms.CheckBox
+    Friend WithEvents Personas As System.Windows.Forms.TabPage
+    Friend WithEvents SplitContainer2 As System.Windows.Forms.SplitContainer
+    Friend WithEvents TreeCon As System.Windows.Forms.TreeView
+    Friend WithEvents Panel3 As System.Windows.Forms.Panel
+End Class

@@ -1,0 +1,55 @@
+Partial Class frmFicha2
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Label42 As Label
+    Friend WithEvents Label44 As Label
+    Friend WithEvents Label43 As Label
+    Friend WithEvents Label45 As Label
+    Friend WithEvents txtODom As TextBox
+    Friend WithEvents txtOSab As TextBox
+    Friend WithEvents txtOVie As TextBox
+    Friend WithEvents txtOJue As TextBox
+    Friend WithEvents txtOMie As TextBox
+    Friend WithEvents txtOMar As TextBox
+    Friend WithEvents chkTLun As CheckBox
+    Friend WithEvents chkTMar As CheckBox
+    Friend WithEvents chkTMie As CheckBox
+    Friend WithEvents chkTJue As CheckBox
+    Friend WithEvents chkTVie As CheckBox
+    Friend WithEvents chkTSab As CheckBox
+    Friend WithEvents chkTDom As CheckBox
+    Friend WithEvents chkEMar As CheckBox
+    Friend WithEvents chkEMie As CheckBox
+    Friend WithEvents chkEJue As CheckBox
+    Friend WithEvents chkEVie As CheckBox
+    Friend WithEvents chkESab As CheckBox
+    Friend WithEvents chkEDom As CheckBox
+    Friend WithEvents chkELun As CheckBox
+    Friend WithEvents txtOLun As TextBox
+    Friend WithEvents cboOperadorU As ComboBox
+    Friend WithEvents Label46 As Label
+    Friend WithEvents cboListaU As ComboBox
+    Friend WithEvents cboCampanaU As ComboBox
+    Friend WithEvents btnRuta As Button
+    Friend WithEvents cboRutas As ComboBox
+    Friend WithEvents chkPendientes As CheckBox
+    Friend WithEvents GroupBox6 As GroupBox
+    Friend WithEvents FecVacHasta As MaskedTextBox
+    Friend WithEvents FecVacDesde As MaskedTextBox
+    Friend WithEvents PanelCuerpo As Panel
+    Friend WithEvents Panel2 As Panel
+    Friend WithEvents btnCaracteristicas As Button
+    Friend WithEvents Desde As MaskedTextBox
+    Friend WithEvents TableLayoutPanel6 As TableLayoutPanel
+    Friend WithEvents PanelCodigo As Panel
+    Friend WithEvents PanelSaldo As Panel
+    Friend WithEvents cboOficinas As ComboBox
+    Friend WithEvents lblTienda As Label
+    Friend WithEvents GroupBox8 As GroupBox
+    Friend WithEvents btnRutaDescarga As Button
+    Friend WithEvents btnDescargar As Button
+    Friend WithEvents txtRutaDescarga As TextBox
+    Friend WithEvents FolderBrowserDialog1 As FolderBrowserDialog
+    Friend WithEvents lblGrabacion As Label
+    Friend WithEvents btnT3 As Button
+End Class

@@ -1,0 +1,53 @@
+Partial Class frmLista
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents cboTodos As System.Windows.Forms.ToolStripComboBox
+    Friend WithEvents btnVerVenta As System.Windows.Forms.Button
+    Friend WithEvents btnImprimirPedido As System.Windows.Forms.Button
+    Friend WithEvents btnEnviar As System.Windows.Forms.Button
+    Friend WithEvents btnFichaCllte As System.Windows.Forms.Button
+    Friend WithEvents ImageList1 As System.Windows.Forms.ImageList
+    Friend WithEvents MenuC As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents MenuCEditar As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuCBorrar As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnGrabaNota As System.Windows.Forms.Button
+    Friend WithEvents MenuL As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents btnBloquearS As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnBloquearT As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnDesbloquearS As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnDesbloquearT As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cboPagina As System.Windows.Forms.ComboBox
+    Friend WithEvents btnS As System.Windows.Forms.Button
+    Friend WithEvents btnR As System.Windows.Forms.Button
+    Friend WithEvents PanelCampana As System.Windows.Forms.Panel
+    Friend WithEvents GroupBox4 As System.Windows.Forms.GroupBox
+    Friend WithEvents cboLista As System.Windows.Forms.ComboBox
+    Friend WithEvents GroupBox5 As System.Windows.Forms.GroupBox
+    Friend WithEvents cboCampana As System.Windows.Forms.ComboBox
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents cboOperador As System.Windows.Forms.ComboBox
+    Friend WithEvents btnSalir As System.Windows.Forms.Button
+    Friend WithEvents btnActivar As System.Windows.Forms.Button
+    Friend WithEvents ToolStripSeparator5 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator9 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents btnVencidas As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btnBuscar As System.Windows.Forms.ToolStripButton
+    Friend WithEvents Timer1 As System.Windows.Forms.Timer
+    Friend WithEvents Timer2 As System.Windows.Forms.Timer
+    Friend WithEvents TL As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents cboZona As System.Windows.Forms.ComboBox
+    Friend WithEvents cboActividad As System.Windows.Forms.ComboBox
+    Friend WithEvents cboOrigen As System.Windows.Forms.ComboBox
+    Friend WithEvents cboTipoClte As System.Windows.Forms.ComboBox
+    Friend WithEvents cboPrioridad As System.Windows.Forms.ComboBox
+    Friend WithEvents cboCategoria As System.Windows.Forms.ComboBox
+    Friend WithEvents cboSituacion As System.Windows.Forms.ComboBox
+    Friend WithEvents cboTienda As System.Windows.Forms.ComboBox
+    Friend WithEvents btnLimpiarCombos As System.Windows.Forms.Button
+    Friend WithEvents btnBuscarCombos As System.Windows.Forms.Button
+    Friend WithEvents ToolStrip1 As ToolStrip
+    Friend WithEvents btnMSG As ToolStripButton
+    Friend WithEvents ToolStripSeparator10 As ToolStripSeparator
+    Friend WithEvents ToolStripLabel6 As ToolStripLabel
+End Class

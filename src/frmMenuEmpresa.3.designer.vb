@@ -1,0 +1,53 @@
+Partial Class frmMenuEmpresa
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Tratamientos As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents C1Actividades As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents LocalizaciónToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TiposDeVias As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CodigosPostales As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Provincias As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Paises As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TiposIVAToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ActividadToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ListasDeTrabajo As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AccionesTipos As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MotivosArtículos As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Resultados As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ExpedientesCuestionarios As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents C2Origenes As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents C3Tipos As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents C4Zonas As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Cargos As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Relaciones As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Situaciones As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TiposC As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TiposGD As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SituacionContacto As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Departamentos As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents GeneralToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents FormasDePago As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Perfiles As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator26 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents SistemaadminToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Manuales As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Videos As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ConfigurarSMS As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Centralitas As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TiposComision As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents sysCaptions As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SysMSG As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SysTab As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnAbrir As System.Windows.Forms.Button
+    Friend WithEvents btnAgenda As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btnAccion As System.Windows.Forms.Button
+    Friend WithEvents btnListaT As System.Windows.Forms.ToolStripSplitButton
+    Friend WithEvents btnLista As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnAdmin As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSplitButton1 As System.Windows.Forms.ToolStripSplitButton
+    Friend WithEvents btnBorrarDuplicados As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents lblR As System.Windows.Forms.Label
+    Friend WithEvents btnPanel As ToolStripMenuItem
+    Friend WithEvents btnGrabaciones As ToolStripMenuItem
+    Friend WithEvents btnCuestionarios As Button
+End Class

@@ -1,0 +1,54 @@
+Partial Class frmMenuEmpresa
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents PruebaWSBRGToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnPruebasWSBGR As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnImportaciones As System.Windows.Forms.ToolStripSplitButton
+    Friend WithEvents btnImportar As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnImportarArt As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnCategorias As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnPrioridades As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnEtiquetas As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnRutas As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnModificarRutas As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnPlanificador As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PanelVentas As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PbtnPanelConcertaciones As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnPipe As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnCiTiSAT As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnConfInbound As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cboEntidad As System.Windows.Forms.ComboBox
+    Friend WithEvents cboREsultados As System.Windows.Forms.ComboBox
+    Friend WithEvents btnAddtoLW As System.Windows.Forms.Button
+    Friend WithEvents StatusStrip2 As System.Windows.Forms.StatusStrip
+    Friend WithEvents lblUsuario As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents lblLicencia As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents lblAyuda As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents btnRutasexcepciones As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnLotes As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnEscalados As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnPanelVentasTotales As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnLlamadasRecibidas As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnConocimiento As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnCaracteristicas As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnDefinicionCamposCuestionarios As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents OficinasTiendas As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnImportarVentas As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnParametrica As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnListaRobinson As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnCiTiFAC As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents WB As System.Windows.Forms.WebBrowser
+    Friend WithEvents btnMensatekSMSConfig As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnPredictiva As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnPredictivaAgente As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnLeadsReacibidos As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents lblPerfil As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents lblUsu As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents lblUsuNombre As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents btnCiTiqualify As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnSesiones As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnMensajes As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnComboAyuda As System.Windows.Forms.ToolStripSplitButton
+    Friend WithEvents btnDocWiki As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnVideos As System.Windows.Forms.ToolStripMenuItem
+End Class
