@@ -1,3 +1,4 @@
+Namespace Model
 Public Class AUXILIAR
     Public Property AUX_ID As Integer
     Public Property CONTACTO_TIPO As String
@@ -23,3 +24,4 @@ Public Class AUXILIAR
     Public Property APELLIDO2 As String
     Public Property EMPRESA As Boolean?
 End Class
+End Namespace

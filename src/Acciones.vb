@@ -1,3 +1,4 @@
+Namespace Model
 Public Partial Class Acciones
     ''' <summary>
     ''' Partial class, so other declarations of Acciones may add members to this type; a new
@@ -65,3 +66,4 @@ Public Partial Class Acciones
     Public Property CUOTA As String
 
 End Class
+End Namespace

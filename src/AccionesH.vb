@@ -1,3 +1,4 @@
+Namespace Model
 ''' <summary>
 ''' One history entry. Every field except Id is nullable or a String, so a missing value stays
 ''' Nothing rather than becoming 0, False or DateTime.MinValue.
@@ -75,3 +76,4 @@ Public Class AccionesTipo
     ''' </summary>
     Public Property Minutos As Nullable(Of Short)
 End Class
+End Namespace

@@ -1,3 +1,4 @@
+Namespace Model
 Public Class Actividades
     Public Property Id As Integer
     Public Property Codigo As String
@@ -7,3 +8,4 @@ Public Class Actividades
     ''' </summary>
     Public Property Orden As String
 End Class
+End Namespace

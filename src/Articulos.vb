@@ -1,3 +1,4 @@
+Namespace Model
 ''' <summary>
 ''' Plain catalogue record with no logic. Nullable numbers stay Nothing when unset, which callers
 ''' must tell apart from zero; Porcien likewise has three states.
@@ -28,3 +29,4 @@ Public Class Articulos
     Public Property stock As Single?
     Public Property DtoMax As String
 End Class
+End Namespace

@@ -1,3 +1,4 @@
+Namespace Model
 ''' <summary>
 ''' Repeats every Articulos field with the same types, plus Fecha and Usuario; change both classes
 ''' together so the field lists keep matching.
@@ -33,3 +34,4 @@ Public Class Articulos_H
     Public Property Usuario As String
     Public Property DtoMax As String
 End Class
+End Namespace

@@ -1,3 +1,4 @@
+Namespace Model
 Public Class Asuntos
 
     ''' <summary>
@@ -6,3 +7,4 @@ Public Class Asuntos
     Public Property Asunto As String
 
 End Class
+End Namespace

@@ -1,3 +1,4 @@
+Namespace Model
 Public Class CARACTERISTICAS_CONTACTOS
     ''' <summary>
     ''' Ids are Long here, unlike the Integer ids of the campaign records.
@@ -7,3 +8,4 @@ Public Class CARACTERISTICAS_CONTACTOS
     Property CONTACTO_ID As Long
     Property CARACTERISTICA_CODIGO As String
 End Class
+End Namespace

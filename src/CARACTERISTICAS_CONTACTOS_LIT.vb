@@ -1,3 +1,4 @@
+Namespace Model
 Public Class CARACTERISTICAS_CONTACTOS_LIT
     Property CARACTERISTICAS_CONTACTOS_LIT_ID As Long
     Property CONTACTO_TIPO As String
@@ -9,3 +10,4 @@ Public Class CARACTERISTICAS_CONTACTOS_LIT
     Property CARACTERISTICAS_CODIGOS As String
     Property CARACTERISTICAS_NOMBRES As String
 End Class
+End Namespace

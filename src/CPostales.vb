@@ -1,3 +1,4 @@
+Namespace Model
 ''' <summary>
 ''' Codigo is text, so leading zeros in postal codes are kept.
 ''' </summary>
@@ -12,3 +13,4 @@ Public Class CPostales
     Public Property CProvincia As String
 
 End Class
+End Namespace

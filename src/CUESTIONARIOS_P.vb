@@ -1,3 +1,4 @@
+Namespace Model
 Public Class CUESTIONARIOS_P
     Public Property CUESTIONARIO_P_ID As Integer
     Public Property CODIGO As String
@@ -7,3 +8,4 @@ Public Class CUESTIONARIOS_P
     ''' </summary>
     Public Property ORDEN As String
 End Class
+End Namespace

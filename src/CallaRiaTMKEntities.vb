@@ -1,6 +1,7 @@
 Imports System.Data.Entity
 Imports System.Data.Entity.Infrastructure
 
+Namespace Model
 ''' <summary>
 ''' One instance tracks every entity it loads or attaches and holds the database connection, so each
 ''' unit of work should use its own instance and dispose it afterwards. An instance must not be
@@ -209,3 +210,4 @@ Public Class CallaRiaTMKEntities
     ''' </summary>
     Public Overridable Property MENSAJES As DbSet(Of MENSAJE)
 End Class
+End Namespace

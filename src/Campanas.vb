@@ -1,3 +1,4 @@
+Namespace Model
 ''' <summary>
 ''' Entity Framework entity. Under its default conventions Id is the key and each property maps to a
 ''' column of the same name, so renaming a property changes the mapping.
@@ -114,3 +115,4 @@ Public Class Campanas
     Public Property AutoClickEscalados As Boolean?
     Public Property Sector As String
 End Class
+End Namespace

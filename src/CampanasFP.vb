@@ -1,3 +1,4 @@
+Namespace Model
 ''' <summary>
 ''' Campana and FP are strings, so either may be Nothing or empty.
 ''' </summary>
@@ -6,3 +7,4 @@ Public Class CampanasFP
     Property Campana As String
     Property FP As String
 End Class
+End Namespace

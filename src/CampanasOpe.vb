@@ -1,3 +1,4 @@
+Namespace Model
 Public Class CampanasOpe
     Property Id As Integer
     Property Campana As String
@@ -7,3 +8,4 @@ Public Class CampanasOpe
     ''' </summary>
     Property TDA As Integer?
 End Class
+End Namespace

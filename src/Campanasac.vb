@@ -1,3 +1,4 @@
+Namespace Model
 ''' <summary>
 ''' Campana is stored as text here, not as a numeric id.
 ''' </summary>
@@ -6,3 +7,4 @@ Public Class CampanasAC
     Property Campana As String
     Property AccionT As String
 End Class
+End Namespace

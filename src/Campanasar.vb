@@ -1,3 +1,4 @@
+Namespace Model
 Public Class CampanasAr
     Property Id As Integer
     Property Campana As String
@@ -19,3 +20,4 @@ Public Class CampanasAr
     Property Promo As String
     Property DtoMax As String
 End Class
+End Namespace

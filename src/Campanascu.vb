@@ -1,3 +1,4 @@
+Namespace Model
 ''' <summary>
 ''' Campana is kept as a string, so it may be Nothing or empty.
 ''' </summary>
@@ -6,3 +7,4 @@ Public Class CampanasCu
     Property Campana As String
     Property Cuestionario As String
 End Class
+End Namespace

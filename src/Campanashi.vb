@@ -1,3 +1,4 @@
+Namespace Model
 Public Class CampanasHI
     Property Id As Integer
     Property Campana As String
@@ -12,3 +13,4 @@ Public Class CampanasHI
     Property IDCampana As Integer?
     Property IDCliente As Integer?
 End Class
+End Namespace

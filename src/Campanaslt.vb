@@ -1,3 +1,4 @@
+Namespace Model
 Public Class CampanasLT
     Property Id As Integer
     Property Campana As String
@@ -9,3 +10,4 @@ Public Class CampanasLT
     Property Ronda As Integer?
     Property Filtro As String
 End Class
+End Namespace

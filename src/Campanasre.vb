@@ -1,3 +1,4 @@
+Namespace Model
 Public Class CampanasRE
     Property Id As Integer
     Property Campana As String
@@ -9,3 +10,4 @@ Public Class CampanasRE
     Property CSup As Integer?
 
 End Class
+End Namespace

@@ -1,3 +1,4 @@
+Namespace Model
 Public Class Caracteristicas
     Property CARACTERISTICA_ID As Integer
     Property Codigo As String
@@ -7,3 +8,4 @@ Public Class Caracteristicas
     ''' </summary>
     Property Orden As String
 End Class
+End Namespace

@@ -1,3 +1,4 @@
+Namespace Model
 Public Class Cargos
     Property Id As Integer
     Property Codigo As String
@@ -7,3 +8,4 @@ Public Class Cargos
     ''' </summary>
     Property Orden As String
 End Class
+End Namespace

@@ -1,3 +1,4 @@
+Namespace Model
 Public Class Categorias
     Property ID As Integer
     Property Codigo As String
@@ -8,3 +9,4 @@ Public Class Categorias
     ''' </summary>
     Property Color As Integer?
 End Class
+End Namespace

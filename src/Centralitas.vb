@@ -1,3 +1,4 @@
+Namespace Model
 ''' <summary>
 ''' Holds settings only, with no validation, so string properties stay Nothing until assigned.
 ''' </summary>
@@ -22,3 +23,4 @@ Public Class Centralitas
     Public Property Activa As Boolean?
     Public Property Codigo As String
 End Class
+End Namespace

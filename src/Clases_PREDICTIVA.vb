@@ -1,3 +1,4 @@
+Namespace Model
 ''' <summary>
 ''' One calling list. Every column except the key can be Nothing, so readers must treat Nothing as
 ''' unset, not as zero.
@@ -86,3 +87,4 @@ Public Class PREDICTIVA_QUEUES
     Public Property CHANNEL As String
     Public Property UNIQUEID As String
 End Class
+End Namespace

@@ -1,3 +1,4 @@
+Namespace Model
 ''' <summary>
 ''' Plain property bag with no validation or logic, so every value is kept exactly as assigned.
 ''' Range and format checks belong wherever instances are filled or saved.
@@ -221,3 +222,4 @@ Public Class Clientes
     Public Property Contacto_ID As Integer
 
 End Class
+End Namespace

@@ -1,3 +1,4 @@
+Namespace Model
 ''' <summary>
 ''' Strings start as Nothing and ID as 0 until set.
 ''' </summary>
@@ -12,3 +13,4 @@ Public Class Clientes2R
     Public Property Provincia As String
 
 End Class
+End Namespace

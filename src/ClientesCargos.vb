@@ -1,3 +1,4 @@
+Namespace Model
 Public Class ClientesCargos
 
     Public Property ID As Integer
@@ -39,3 +40,4 @@ Public Class ClientesCargos
     End Sub
 
 End Class
+End Namespace

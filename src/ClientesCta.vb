@@ -1,3 +1,4 @@
+Namespace Model
 Public Class ClientesCta
 
     ''' <summary>
@@ -26,3 +27,4 @@ Public Class ClientesCta
 
 
 End Class
+End Namespace

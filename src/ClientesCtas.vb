@@ -1,3 +1,4 @@
+Namespace Model
 Public Class ClientesCtas
 
     Public Property Cliente As Integer
@@ -26,3 +27,4 @@ Public Class ClientesCtas
     End Sub
 
 End Class
+End Namespace

@@ -1,3 +1,4 @@
+Namespace Model
 ''' <summary>
 ''' No ID property, and nothing here stops two entries sharing one Telefono.
 ''' </summary>
@@ -11,3 +12,4 @@ Public Class ClientesOportunidades
     End Sub
 
 End Class
+End Namespace

@@ -1,3 +1,4 @@
+Namespace Model
 ''' <summary>
 ''' Same address fields as Clientes2R plus Empresa and CIF, without a shared base class.
 ''' </summary>
@@ -14,3 +15,4 @@ Public Class ClientesT
     Public Property CIF As String
 
 End Class
+End Namespace

@@ -1,3 +1,4 @@
+Namespace Model
 ''' <summary>
 ''' Plain data holder for one customer record. It has no validation, so any value, including
 ''' Nothing, is accepted as given.
@@ -152,3 +153,4 @@ Public Class Clientes_H
     Public Property fecvacdesde As Date?
     Public Property fecvachasta As Date?
 End Class
+End Namespace

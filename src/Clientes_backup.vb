@@ -1,3 +1,4 @@
+Namespace Model
 ''' <summary>
 ''' One backed-up customer row. Every property is public read/write with no checks, so whatever is
 ''' assigned, including Nothing, is kept and restored as is.
@@ -148,3 +149,4 @@ Public Class Clientes_backup
     Public Property FECVACDESDE As System.Nullable(Of Date)
     Public Property FECVACHASTA As System.Nullable(Of Date)
 End Class
+End Namespace

@@ -1,3 +1,4 @@
+Namespace Model
 ''' <summary>
 ''' Nullable fields hold Nothing until set, which is not zero; PU starts as False.
 ''' </summary>
@@ -97,3 +98,4 @@ Public Class ColaboradoresLqCab
     Public Property Situacion As String
 
 End Class
+End Namespace

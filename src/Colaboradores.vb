@@ -1,3 +1,4 @@
+Namespace Model
 ''' <summary>
 ''' Every String property may hold Nothing; check before calling members on it.
 ''' </summary>
@@ -88,3 +89,4 @@ Public Class Colaboradores
     Public Property AVISOS As Boolean?
     Public Property EmailUsu As String
 End Class
+End Namespace

@@ -1,3 +1,4 @@
+Namespace Model
 ''' <summary>
 ''' One settings record. Entity Framework maps each public property by name, so renaming a property
 ''' also renames the column it is read from and written to, unless a mapping elsewhere overrides it.
@@ -188,3 +189,4 @@ Public Class Configuracion
     Public Property UMB2 As String
 
 End Class
+End Namespace

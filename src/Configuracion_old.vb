@@ -1,3 +1,4 @@
+Namespace Model
 ''' <summary>
 ''' Every member is a plain auto-property, so values stay exactly as assigned and no property checks
 ''' or adjusts another. An unset String reads Nothing.
@@ -177,3 +178,4 @@ Public Class Configuracion_old
     Public Property HoraDefectiva As String
     Public Property TipoIvaPortes As String
 End Class
+End Namespace

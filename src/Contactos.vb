@@ -1,3 +1,4 @@
+Namespace Model
 ''' <summary>
 ''' Plain property bag with no constructor and no checks. Every member is public and writable, so
 ''' any mix of values can be stored, including none. String members start as Nothing, not as an
@@ -144,3 +145,4 @@ Public Class Contactos
     Public Property Contacto_ID As Integer
     Public Property CCC As String
 End Class
+End Namespace

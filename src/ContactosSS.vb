@@ -1,3 +1,4 @@
+Namespace Model
 ''' <summary>
 ''' Every contact field here is optional text except the key; ContactoId is nullable, so a row can
 ''' exist without a linked contact.
@@ -59,3 +60,4 @@ Public Class ContactosSS
     Public Property Notas As String
 
 End Class
+End Namespace

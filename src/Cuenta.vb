@@ -1,3 +1,4 @@
+Namespace Model
 Public Class Cuenta
 
     Public Property Id As Integer
@@ -31,3 +32,4 @@ Public Class Cuenta
     Public Property Saldo As Decimal?
 
 End Class
+End Namespace

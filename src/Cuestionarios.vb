@@ -1,3 +1,4 @@
+Namespace Model
 Public Class Cuestionarios
 
     Public Property Id As Integer
@@ -18,3 +19,4 @@ Public Class Cuestionarios
     Public Property Numero As Integer?
 
 End Class
+End Namespace

@@ -1,3 +1,4 @@
+Namespace Model
 Public Class CuestionariosC
 
     Public Property Id As Integer
@@ -48,3 +49,4 @@ Public Class CuestionariosC
 
 
 End Class
+End Namespace

@@ -1,3 +1,4 @@
+Namespace Model
 Public Class CuestionariosLineas
     Public Property Codigo As String
     Public Property Id As Integer
@@ -9,3 +10,4 @@ Public Class CuestionariosLineas
     ''' </summary>
     Public Property Orden As String
 End Class
+End Namespace

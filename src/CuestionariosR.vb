@@ -1,3 +1,4 @@
+Namespace Model
 Public Class CuestionariosR
     Public Property Id As Integer
     Public Property IDCabecera As Integer
@@ -14,3 +15,4 @@ Public Class CuestionariosR
     ''' </summary>
     Public Property Respuesta As String
 End Class
+End Namespace

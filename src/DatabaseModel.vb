@@ -1,3 +1,4 @@
+Namespace Model
 Public Class VentasLineas
     ''' <summary>
     ''' Every field except Id may be Nothing, so readers must check HasValue first; PVP.Value throws
@@ -110,3 +111,4 @@ Public Class Zonas
     Public Property Orden As String
 
 End Class
+End Namespace

@@ -1,3 +1,4 @@
+Namespace Model
 Public Class Direcciones
     Public Property ID As Integer
     Public Property ContactoID As Integer
@@ -34,3 +35,4 @@ Public Class Direcciones
     Public Property NUMERO As String
     Public Property PISO As String
 End Class
+End Namespace

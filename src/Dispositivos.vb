@@ -1,3 +1,4 @@
+Namespace Model
 Public Class Dispositivos
     Public Property Id As Integer
     Public Property Destino As String
@@ -25,3 +26,4 @@ Public Class Dispositivos
     Public Property GrabarOff As String
     Public Property Activo As Boolean
 End Class
+End Namespace

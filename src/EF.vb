@@ -1,3 +1,4 @@
+Namespace Model
 Public Class Llamadas
   ''' <summary>
   ''' Entity Framework takes the property named ID as the key by convention.
@@ -69,3 +70,4 @@ Public Class Lotes
   Public Property Orden As String
   Public Property Color As Integer?
 End Class
+End Namespace

@@ -1,3 +1,4 @@
+Namespace Model
 Public Class Emailings
    Public Property Id As Integer
    ''' <summary>
@@ -76,3 +77,4 @@ Public Class Emailings
    Public Property FHPlanificador As Date?
    Public Property Limite As Integer?
 End Class
+End Namespace

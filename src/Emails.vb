@@ -1,3 +1,4 @@
+Namespace Model
 ''' <summary>
 ''' Plain data record with no logic. Fecha, IdAccion and the Boolean flags are nullable, so Nothing
 ''' is distinct from False or zero.
@@ -24,3 +25,4 @@ Public Class Emails
     Public Property UUIDMSG As String
 
 End Class
+End Namespace

@@ -1,3 +1,4 @@
+Namespace Model
 Public Class EmailsCtas
 
     Public Property ID As Integer
@@ -22,3 +23,4 @@ Public Class EmailsCtas
     Public Property Limite As Integer?
 
 End Class
+End Namespace

@@ -1,3 +1,4 @@
+Namespace Model
 ''' <summary>
 ''' Plain record; every field except ID is an unvalidated String.
 ''' </summary>
@@ -10,3 +11,4 @@ Public Class EmailsTipos
     Public Property Carpeta As String
 
 End Class
+End Namespace

@@ -1,3 +1,4 @@
+Namespace Model
 Public Class EmpContactos
 
     Public Property Cia As String
@@ -17,3 +18,4 @@ Public Class EmpContactos
 
 
 End Class
+End Namespace

@@ -1,3 +1,4 @@
+Namespace Model
 Public Class EmpCta
 
     Public Property Id As Integer
@@ -19,3 +20,4 @@ Public Class EmpCta
     Public Property Saldo As Decimal?
 
 End Class
+End Namespace

@@ -1,3 +1,4 @@
+Namespace Model
 Public Class Empresas
     Public Property ID As Integer
     Public Property Codigo As String
@@ -61,3 +62,4 @@ Public Class Entidades
     ''' </summary>
     Public Property Orden As String
 End Class
+End Namespace

@@ -1,3 +1,4 @@
+Namespace Model
 Partial Public Class Errores
     Public Property ID As Integer
     Public Property Fecha As Date?
@@ -11,3 +12,4 @@ Partial Public Class Errores
     Public Property errLine As String
     Public Property errMessage As String
 End Class
+End Namespace

@@ -1,3 +1,4 @@
+Namespace Model
 Partial Public Class Escalados
     Public Property ID As Long
     Public Property Campana As String
@@ -12,3 +13,4 @@ Partial Public Class Escalados
     Public Property HastaUd As Single?
     Public Property Dto As Single?
 End Class
+End Namespace

@@ -1,3 +1,4 @@
+Namespace Model
 Partial Public Class Etiquetas
     Public Property ID As Integer
     Public Property Codigo As String
@@ -8,3 +9,4 @@ Partial Public Class Etiquetas
     Public Property Orden As String
     Public Property Color As Integer?
 End Class
+End Namespace

@@ -1,3 +1,4 @@
+Namespace Model
 Partial Public Class Extensiones
     Public Property Id As Integer
     Public Property Codigo As String
@@ -10,3 +11,4 @@ Partial Public Class Extensiones
     ''' </summary>
     Public Property Grabar As Boolean
 End Class
+End Namespace

@@ -1,3 +1,4 @@
+Namespace Model
 Partial Public Class Facturas
     Public Property Id As Integer
     Public Property Empresa As String
@@ -17,3 +18,4 @@ Partial Public Class Facturas
     Public Property Pagada As Boolean
     Public Property Nota As String
 End Class
+End Namespace

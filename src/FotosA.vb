@@ -1,3 +1,4 @@
+Namespace Model
 Partial Public Class FotosA
     Public Property ID As Integer
     Public Property Numero As String
@@ -6,3 +7,4 @@ Partial Public Class FotosA
     ''' </summary>
     Public Property Foto As Byte()
 End Class
+End Namespace

@@ -1,3 +1,4 @@
+Namespace Model
 Partial Public Class FotosC
     Public Property ID As Integer
     ''' <summary>
@@ -5,3 +6,4 @@ Partial Public Class FotosC
     ''' </summary>
     Public Property FOTO As Byte()
 End Class
+End Namespace

@@ -1,3 +1,4 @@
+Namespace Model
 Partial Public Class GDEnlaces
     Public Property ContactoID As Integer
     Public Property Id As Integer
@@ -12,3 +13,4 @@ Partial Public Class GDEnlaces
     Public Property Archivo As String
     Public Property ContactoTipo As String
 End Class
+End Namespace

@@ -1,3 +1,4 @@
+Namespace Model
 Partial Public Class Importaciones
     Public Property Id As Integer
     Public Property Plantilla As String
@@ -18,3 +19,4 @@ Partial Public Class Importaciones
     Public Property Valor2Origen As String
     Public Property Valor2Destino As String
 End Class
+End Namespace

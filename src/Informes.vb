@@ -1,3 +1,4 @@
+Namespace Model
 ''' <summary>
 ''' Hora holds the time as text, so comparing or sorting values goes by characters, not by clock
 ''' time.
@@ -20,3 +21,4 @@ Public Class Informes
     Public Property Hasta As Date?
     Public Property Copias As Short?
 End Class
+End Namespace

@@ -1,3 +1,4 @@
+Namespace Model
 Public Class Inhabiles
     Public Property ID As Integer
     Public Property Fecha As Date?
@@ -6,3 +7,4 @@ Public Class Inhabiles
     ''' </summary>
     Public Property CP As String
 End Class
+End Namespace

@@ -1,3 +1,4 @@
+Namespace Model
 Public Class Intervenciones
     Public Property IDCaso As String
     Public Property IDtarea As String
@@ -44,3 +45,4 @@ Public Class Intervenciones
     ''' </summary>
     Public Property DELETED As Boolean?
 End Class
+End Namespace

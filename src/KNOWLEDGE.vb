@@ -1,3 +1,4 @@
+Namespace Model
 Public Class KNOWLEDGE
     ''' <summary>
     ''' This Long key is what KNOWLEDGE_ATTACHEDS.KNOWLEDGE_ID refers to, as a Long?.
@@ -13,3 +14,4 @@ Public Class KNOWLEDGE
     Public Property INSERT_DATE As Date?
     Public Property INSERT_USER As String
 End Class
+End Namespace

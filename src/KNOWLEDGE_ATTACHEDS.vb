@@ -1,3 +1,4 @@
+Namespace Model
 Public Class KNOWLEDGE_ATTACHEDS
     Public Property KNOWLEDGE_ATTACHEDS_ID As Long
     ''' <summary>
@@ -6,3 +7,4 @@ Public Class KNOWLEDGE_ATTACHEDS
     Public Property KNOWLEDGE_ID As Long?
     Public Property ATTACHED_LINK As String
 End Class
+End Namespace

@@ -1,3 +1,4 @@
+Namespace Model
 Public Class LibroIva
 
     Public Property Id As Integer
@@ -20,3 +21,4 @@ Public Class LibroIva
     Public Property Total As Nullable(Of Double)
 
 End Class
+End Namespace

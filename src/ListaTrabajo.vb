@@ -1,3 +1,4 @@
+Namespace Model
 ''' <summary>
 ''' Plain data holder with auto-properties only: no validation, defaults or rules between fields, so
 ''' every value is kept exactly as set.
@@ -82,3 +83,4 @@ Public Class ListaTrabajoPlus
     Public Property Inspector As String
     Public Property Contactar As String
 End Class
+End Namespace

@@ -1,3 +1,4 @@
+Namespace Model
 Public Class ListasT
     Public Property Id As Integer
     Public Property Codigo As String
@@ -9,3 +10,4 @@ Public Class ListasT
     Public Property Nota As String
 
 End Class
+End Namespace

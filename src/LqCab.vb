@@ -1,3 +1,4 @@
+Namespace Model
 ''' <summary>
 ''' Every amount is Nullable, so totals must handle Nothing. Id is not nullable and reads 0 until it
 ''' is set.
@@ -39,3 +40,4 @@ Public Class LqCab
     Public Property TotalP As Nullable(Of Single)
     Public Property Situacion As String
 End Class
+End Namespace

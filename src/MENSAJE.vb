@@ -1,3 +1,4 @@
+Namespace Model
 Public Class MENSAJE
 
     Public Property MENSAJES_ID As Long
@@ -12,3 +13,4 @@ Public Class MENSAJE
     Public Property CATEGORIA As String
 
 End Class
+End Namespace

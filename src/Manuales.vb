@@ -1,3 +1,4 @@
+Namespace Model
 ''' <summary>
 ''' Id is a non-nullable Integer, so an unset record reads 0.
 ''' </summary>
@@ -9,3 +10,4 @@ Public Class Manuales
     Public Property Titulo As String
 
 End Class
+End Namespace

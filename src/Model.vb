@@ -1,3 +1,4 @@
+Namespace Model
 Public Class SMS
     Public Property ID As Integer
     Public Property IdAccion As Integer?
@@ -99,3 +100,4 @@ Public Class sysTab
     Public Property Descripcion As String
     Public Property Orden As String
 End Class
+End Namespace

@@ -1,3 +1,4 @@
+Namespace Model
 Public Class Motivos
 
     Public Property ID As Integer
@@ -10,3 +11,4 @@ Public Class Motivos
     Public Property Tipo As String
 
 End Class
+End Namespace

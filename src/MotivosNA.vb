@@ -1,3 +1,4 @@
+Namespace Model
 Public Class MotivosNA
 
     Public Property Id As Integer
@@ -9,3 +10,4 @@ Public Class MotivosNA
     Public Property Orden As String
 
 End Class
+End Namespace

@@ -1,3 +1,4 @@
+Namespace Model
 ''' <summary>
 ''' This class has the same property names and types as Ofertas. Edit both classes together to keep
 ''' them matching.
@@ -17,3 +18,4 @@ Public Class OFERTAS_BCK
     Public Property TIPO As String
 
 End Class
+End Namespace

@@ -1,3 +1,4 @@
+Namespace Model
 Public Class Ofertas
 
     Public Property ID As Long
@@ -17,3 +18,4 @@ Public Class Ofertas
     Public Property TIPO As String
 
 End Class
+End Namespace

@@ -1,3 +1,4 @@
+Namespace Model
 Public Class Oficinas
     Public Property ID As Integer
     Public Property Codigo As String
@@ -22,3 +23,4 @@ Public Class Oficinas
     Public Property Orden As String
 
 End Class
+End Namespace

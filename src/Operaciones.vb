@@ -1,3 +1,4 @@
+Namespace Model
 Public Class Operaciones
     Public Property Id As Integer
     Public Property Codigo As String
@@ -9,3 +10,4 @@ Public Class Operaciones
     Public Property Numero As Integer?
 
 End Class
+End Namespace

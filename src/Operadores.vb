@@ -1,3 +1,4 @@
+Namespace Model
 Public Class Operadores
     Public Property Id As Integer
     Public Property Codigo As String
@@ -14,3 +15,4 @@ Public Class Operadores
     Public Property Orden As String
 
 End Class
+End Namespace

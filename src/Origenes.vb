@@ -1,3 +1,4 @@
+Namespace Model
 Public Class Origenes
     Public Property Id As Integer
     Public Property Codigo As String
@@ -8,3 +9,4 @@ Public Class Origenes
     Public Property Orden As String
 
 End Class
+End Namespace

@@ -1,3 +1,4 @@
+Namespace Model
 ''' <summary>
 ''' One record per outbound call. Every field except the key is a String or Nullable, so any of them
 ''' may be Nothing; check HasValue before using a time or a count.
@@ -39,3 +40,4 @@ Public Class PREDICTIVA_CALLS
     Public Property AgentBegin As Nullable(Of Date)
     Public Property AgentEnd As Nullable(Of Date)
 End Class
+End Namespace

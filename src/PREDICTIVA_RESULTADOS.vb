@@ -1,5 +1,6 @@
 Imports System
 
+Namespace Model
 Public Class PREDICTIVA_RESULTADOS
     ''' <summary>
     ''' ID_LISTA is Long while QUALIFY_CALLS.IDLISTA is Integer; comparing them needs conversion.
@@ -9,3 +10,4 @@ Public Class PREDICTIVA_RESULTADOS
     Public Property RESULTADOS As String
 
 End Class
+End Namespace

@@ -1,3 +1,4 @@
+Namespace Model
 Public Class Parametrica
     Public Property Id As Integer
     Public Property Clave As String
@@ -9,3 +10,4 @@ Public Class Parametrica
     Public Property VALORNUM As Double?
     Public Property Descripcion As String
 End Class
+End Namespace

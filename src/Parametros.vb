@@ -1,3 +1,4 @@
+Namespace Model
 Public Class Parametros
     ''' <summary>
     ''' Entity Framework takes a property named Id as the primary key by convention.
@@ -8,3 +9,4 @@ Public Class Parametros
     Public Property Oportunidad As String
     Public Property Campana As String
 End Class
+End Namespace

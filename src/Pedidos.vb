@@ -1,3 +1,4 @@
+Namespace Model
 Public Class Pedidos
 
     Public Property PEDIDOS_ID As Long
@@ -42,3 +43,4 @@ Public Class Pedidos
     Public Property CAMPO_LIBRE As String
 
 End Class
+End Namespace

@@ -1,3 +1,4 @@
+Namespace Model
 Public Class Perfiles
 
     Public Property Id As Integer
@@ -42,3 +43,4 @@ Public Class Perfiles
     Public Property DirectorComercial As System.Nullable(Of Boolean)
 
 End Class
+End Namespace

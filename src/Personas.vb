@@ -1,3 +1,4 @@
+Namespace Model
 Public Class Personas
 
     Public Property ID As Integer
@@ -75,3 +76,4 @@ Public Class Personas
     Public Property DELETED_USER As String
 
 End Class
+End Namespace

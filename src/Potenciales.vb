@@ -1,3 +1,4 @@
+Namespace Model
 ''' <summary>
 ''' Entity Framework entity with one property per column. Value-type properties wrapped in
 ''' Nullable(Of ...) can hold Nothing, so rows with empty values in those fields still load.
@@ -149,3 +150,4 @@ Public Class Potenciales
     Public Property CCC As String
 
 End Class
+End Namespace

@@ -1,5 +1,6 @@
 Imports System
 
+Namespace Model
 Public Class Prioridades
     Public Property ID As Integer
     Public Property Codigo As String
@@ -11,3 +12,4 @@ Public Class Prioridades
     Public Property Color As Nullable(Of Integer)
 
 End Class
+End Namespace

@@ -1,5 +1,6 @@
 Imports System
 
+Namespace Model
 Public Class Promociones
     Public Property ID As Long
     Public Property Campana As String
@@ -22,3 +23,4 @@ Public Class Promociones
     Public Property Activa As String
 
 End Class
+End Namespace

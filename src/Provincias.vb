@@ -1,5 +1,6 @@
 Imports System
 
+Namespace Model
 Public Class Provincias
     Public Property ID As Integer
     ''' <summary>
@@ -9,3 +10,4 @@ Public Class Provincias
     Public Property DESCRIPCION As String
 
 End Class
+End Namespace

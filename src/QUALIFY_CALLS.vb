@@ -1,5 +1,6 @@
 Imports System
 
+Namespace Model
 Public Class QUALIFY_CALLS
     Public Property QUALIFY_ID As Integer
     Public Property IDLISTA As Integer
@@ -26,3 +27,4 @@ Public Class QUALIFY_CALLS
     Public Property RESULTADOS As String
 
 End Class
+End Namespace

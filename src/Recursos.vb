@@ -1,5 +1,6 @@
 Imports System
 
+Namespace Model
 Public Class Recursos
     Public Property Id As Integer
     Public Property Codigo As String
@@ -10,3 +11,4 @@ Public Class Recursos
     Public Property Orden As String
 
 End Class
+End Namespace

@@ -1,5 +1,6 @@
 Imports System
 
+Namespace Model
 Public Class Relaciones
     Public Property Id As Integer
     Public Property Codigo As String
@@ -11,3 +12,4 @@ Public Class Relaciones
     Public Property Orden As String
 
 End Class
+End Namespace

@@ -1,3 +1,4 @@
+Namespace Model
 ''' <summary>
 ''' No validation here; numeric and date properties are nullable, so Nothing means not supplied and
 ''' callers must check HasValue before arithmetic.
@@ -56,3 +57,4 @@ Public Class Reservas
     Public Property TipoLinea As String
 
 End Class
+End Namespace

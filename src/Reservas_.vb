@@ -1,5 +1,6 @@
 Imports System.Math
 
+Namespace Model
 ''' <summary>
 ''' Data holder with no logic. Nullable members stay Nothing until set, and VB arithmetic on a
 ''' Nothing operand yields Nothing, so totals silently vanish unless values are checked first.
@@ -56,3 +57,4 @@ Public Class Reservas_
     Public Property Stock As Single?
 
 End Class
+End Namespace

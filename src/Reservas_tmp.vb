@@ -1,3 +1,4 @@
+Namespace Model
 ''' <summary>
 ''' Entity Framework takes Id as the key by convention. Nearly every other column is nullable, so
 ''' Nothing means no stored value, not zero.
@@ -58,3 +59,4 @@ Public Class Reservas_tmp
     Public Property Stock As Single?
     Public Property TipoLinea As String
 End Class
+End Namespace

@@ -1,3 +1,4 @@
+Namespace Model
 Public Class Resultados
     Public Property ID As Integer
     Public Property Codigo As String
@@ -31,3 +32,4 @@ Public Class Resultados
     Public Property CONFIRMACION As String
     Public Property CONFIRMARACCION1 As String
 End Class
+End Namespace

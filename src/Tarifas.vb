@@ -1,3 +1,4 @@
+Namespace Model
 Public Class Tarifas
     Public Property ID As Long
     Public Property Campana As String
@@ -14,3 +15,4 @@ Public Class Tarifas
     Public Property Activa As String
     Public Property TIPO As String
 End Class
+End Namespace

@@ -1,3 +1,4 @@
+Namespace Model
 Public Class Robinson
     Public Property ROBINSON_ID As Long
     Public Property TELEFONO1 As String
@@ -100,3 +101,4 @@ Public Class Situaciones
     Public Property Grupo As String
     Public Property Orden As String
 End Class
+End Namespace

@@ -1,3 +1,4 @@
+Namespace Model
 Public Class TiposBloqueos
     ''' <summary>
     ''' Named Id, so Entity Framework's convention takes it as the key.
@@ -7,3 +8,4 @@ Public Class TiposBloqueos
     Public Property Descripcion As String
     Public Property Orden As String
 End Class
+End Namespace

@@ -1,3 +1,4 @@
+Namespace Model
 Public Class TiposC
 
     Public Property Id As Integer
@@ -8,3 +9,4 @@ Public Class TiposC
     ''' </summary>
     Public Property Orden As String
 End Class
+End Namespace

@@ -1,3 +1,4 @@
+Namespace Model
 Public Class TiposCargo
     Public Property ID As Integer
     Public Property Codigo As String
@@ -10,3 +11,4 @@ Public Class TiposCargo
     Public Property Norma As String
     Public Property Recurrente As Nullable(Of Boolean)
 End Class
+End Namespace

@@ -1,3 +1,4 @@
+Namespace Model
 Public Class TiposCarne
     Public Property Id As Integer
     Public Property Codigo As String
@@ -9,3 +10,4 @@ Public Class TiposCarne
     Public Property Coche As Nullable(Of Boolean)
     Public Property Moto As Nullable(Of Boolean)
 End Class
+End Namespace

@@ -1,3 +1,4 @@
+Namespace Model
 Public Class TiposD
     Public Property ID As Integer
     Public Property Codigo As String
@@ -7,3 +8,4 @@ Public Class TiposD
     ''' </summary>
     Public Property Orden As String
 End Class
+End Namespace

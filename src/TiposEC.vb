@@ -1,3 +1,4 @@
+Namespace Model
 Public Class TiposEC
     Public Property Id As Integer
     Public Property Codigo As String
@@ -8,3 +9,4 @@ Public Class TiposEC
     ''' </summary>
     Public Property Color As Nullable(Of Integer)
 End Class
+End Namespace

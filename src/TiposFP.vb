@@ -1,3 +1,4 @@
+Namespace Model
 Public Class TiposFP
     Public Property ID As Integer
     Public Property Codigo As String
@@ -12,3 +13,4 @@ Public Class TiposFP
     Public Property Orden As String
     Public Property POS As Nullable(Of Boolean)
 End Class
+End Namespace

@@ -1,3 +1,4 @@
+Namespace Model
 Public Class TiposGD
     ''' <summary>
     ''' Named ID, so Entity Framework's convention takes it as the key.
@@ -9,3 +10,4 @@ Public Class TiposGD
     Public Property Subcarpeta As String
     Public Property Orden As String
 End Class
+End Namespace

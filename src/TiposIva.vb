@@ -1,3 +1,4 @@
+Namespace Model
 Public Class TiposIva
     Public Property Id As Integer
     Public Property Codigo As String
@@ -12,3 +13,4 @@ Public Class TiposIva
     Public Property Incluido As Boolean
     Public Property Index As Byte?
 End Class
+End Namespace

@@ -1,3 +1,4 @@
+Namespace Model
 Public Class Trazas
     Public Property ID As Long
     ''' <summary>
@@ -9,3 +10,4 @@ Public Class Trazas
     Public Property Resultado As String
     Public Property Detalle As String
 End Class
+End Namespace

@@ -1,3 +1,4 @@
+Namespace Model
 ''' <summary>
 ''' Plain data holder with no validation. Every numeric, date and flag property is nullable, so an
 ''' unset value stays Nothing rather than 0 or False, and VB arithmetic with a Nothing operand
@@ -93,3 +94,4 @@ Public Class Ventas
     Public Property PedidoERP As String
 
 End Class
+End Namespace

@@ -1,3 +1,4 @@
+Namespace Model
 ''' <summary>
 ''' Id is the only member that is not Nullable or String, so an unset Id reads 0, not Nothing.
 ''' </summary>
@@ -61,3 +62,4 @@ Public Class VentasCabeceras
 
 #End Region
 End Class
+End Namespace

@@ -1,3 +1,4 @@
+Namespace Model
 ''' <summary>
 ''' Apart from Id, every member is Nullable or String, so Nothing marks an unset value, while Id
 ''' defaults to 0.
@@ -21,3 +22,4 @@ Public Class VentasIva
 
 #End Region
 End Class
+End Namespace

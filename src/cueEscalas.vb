@@ -1,3 +1,4 @@
+Namespace Model
 Public Class cueEscalas
     Public Property Id As Integer
 
@@ -11,3 +12,4 @@ Public Class cueEscalas
     Public Property Descripcion As String
 
 End Class
+End Namespace

@@ -1,3 +1,4 @@
+Namespace Model
 Public Class cueTiposRpta
     Public Property Id As Integer
     Public Property Codigo As String
@@ -14,3 +15,4 @@ Public Class cueTiposRpta
     ''' </summary>
     Public Property [Decimal] As Boolean
 End Class
+End Namespace

@@ -8,8 +8,6 @@ Imports NorviNor.CRM.DTO
 Partial Public Class frmFicha2
     Inherits System.Windows.Forms.Form
 
-    Public Property ContactoID As Long
-    Public Property ContactoTipo As String
 
     ''' <summary>
     ''' Writes every field on the screen to the row in vTabla with this ID, then the social-security

@@ -15,7 +15,7 @@ Partial Class frmMenuEmpresa
     Friend WithEvents PanelVentas As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents PbtnPanelConcertaciones As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents btnPipe As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents btnCiTiSAT As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnCallaRiaSAT As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents btnConfInbound As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents cboEntidad As System.Windows.Forms.ComboBox
     Friend WithEvents cboREsultados As System.Windows.Forms.ComboBox
@@ -36,7 +36,7 @@ Partial Class frmMenuEmpresa
     Friend WithEvents btnImportarVentas As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents btnParametrica As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents btnListaRobinson As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents btnCiTiFAC As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnCallaRiaFAC As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents WB As System.Windows.Forms.WebBrowser
     Friend WithEvents btnMensatekSMSConfig As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents btnPredictiva As System.Windows.Forms.ToolStripMenuItem

@@ -1,6 +1,6 @@
 Imports NorviNor.CRM.DAO
 Imports NorviNor.CRM.BC
-Imports PREDICTIVA_LISTAS = CallaRiaModel.PREDICTIVA_LISTAS
+Imports PREDICTIVA_LISTAS = Model.PREDICTIVA_LISTAS
 Imports NorviNor.CRM.Contactos
 
 ''' <summary>
@@ -638,7 +638,7 @@ Public Class frmQualify
         GetCountContactos()
     End Sub
 
-    Private Sub Nueva(ByRef vPredictiva_listas As CallaRiaModel.PREDICTIVA_LISTAS)
+    Private Sub Nueva(ByRef vPredictiva_listas As Model.PREDICTIVA_LISTAS)
         BCPredictivasListas.SetNew(vPredictiva_listas, vCampana, vLista, vContactos, vContactados)
     End Sub
 

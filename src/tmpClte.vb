@@ -1,3 +1,4 @@
+Namespace Model
 Public Class tmpClte
     Public Property ID As Integer
     ''' <summary>
@@ -49,3 +50,4 @@ Public Class tmpClte
     Public Property Colaborador As Integer?
     Public Property Oficina As String
 End Class
+End Namespace

@@ -1,3 +1,4 @@
+Namespace Model
 ''' <summary>
 ''' Numeric fields are nullable so an unset value stays Nothing instead of 0. In VB, arithmetic with
 ''' a Nothing operand yields Nothing, so totals should check HasValue first.
@@ -38,3 +39,4 @@ Public Class tmpPedido
     Public Property Descuento As String
     Public Property Total As Double?
 End Class
+End Namespace

@@ -4,7 +4,7 @@ Public Class DAOAccionesTipo
     ''' <summary>
     ''' Always returns Nothing, so callers must handle a missing result.
     ''' </summary>
-    Public Shared Function GetByCodigo(ByVal codigo) As NorviNor.CRM.BC.AccionesTipo
+    Public Shared Function GetByCodigo(ByVal codigo) As Model.AccionesTipo
         Return Nothing
 
     End Function

@@ -10,7 +10,7 @@ Public Class DaoAsterisk
     ''' </summary>
     Public Shared Function GetConfig() As AsteriskConfig
         Dim ac As New AsteriskConfig
-        Dim resultado As DTO.Parametrica
+        Dim resultado As Model.Parametrica
         resultado = DAOParametrica.GetValueByKeyReturnParametrica("AsteriskConfig", "S")
 
         ' An IdParametrica of 0 tells callers there are no saved settings. This happens when the
@@ -64,7 +64,7 @@ Public Class DaoAsterisk
     ''' </summary>
     Public Shared Function GetConfigCampana() As AsteriskCampana
         Dim ac As New AsteriskCampana
-        Dim resultado As DTO.Parametrica
+        Dim resultado As Model.Parametrica
         resultado = DAOParametrica.GetValueByKeyReturnParametrica("AsteriskCampana", "S")
 
         ' Only a missing Id is treated as no saved settings. An empty value still splits into one

@@ -1,5 +1,6 @@
 Imports System.IO.Ports
 
+Namespace Model
 Namespace MailSMS
 Public Class SMS
     Private compPuertoSerie As New SerialPort
@@ -37,4 +38,5 @@ Public Class SMS
         frm.ShowDialog()
     End Sub
 End Class
+End Namespace
 End Namespace
