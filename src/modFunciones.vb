@@ -223,8 +223,8 @@ Partial Module modFunciones
     Public vvvAAutomatica As Boolean = False
     Public vvvShowOpcP As Boolean = False
     Public vvvIDLLamada As Integer = 0
-    Public SqC As New OleDbCommand
-    Public bdMibase As New OleDbConnection
+    Public SqC As OleDbCommand
+    Public bdMibase As OleDbConnection
     Public Structure Mi
         Dim Entorno As String
         Dim Servidor As String
@@ -1278,7 +1278,7 @@ Partial Module modFunciones
     End Function
 
     Public Sub ConexionBD()
-        bdMibase.ConnectionString = strConexion
+        bdMibase = New OleDbConnection(strConexion)
         bdMibase.Open()
     End Sub
     Public Function CompruebaIBAN(ByVal IBAN As String) As Boolean

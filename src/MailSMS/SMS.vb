@@ -1,6 +1,5 @@
 Imports System.IO.Ports
 
-Namespace Model
 Namespace MailSMS
 Public Class SMS
     Private compPuertoSerie As New SerialPort
@@ -38,5 +37,4 @@ Public Class SMS
         frm.ShowDialog()
     End Sub
 End Class
-End Namespace
 End Namespace
