@@ -1,6 +1,6 @@
 Imports NorviNor.CRM.DAO
 Imports NorviNor.CRM.BC
-Imports PREDICTIVA_LISTAS = Model.PREDICTIVA_LISTAS
+Imports PREDICTIVA_LISTAS = NorviNor.CRM.Model.PREDICTIVA_LISTAS
 Imports NorviNor.CRM.Contactos
 
 ''' <summary>
