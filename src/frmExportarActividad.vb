@@ -907,23 +907,23 @@ Public Class frmExportarActividad
         Select Case sender.name
             Case lbl1m.Name
                 If IsDate(Desde.Text) Then
-                    Hasta.Text = DateAdd(DateInterval.Month, 1, Desde.Text)
+                    Hasta.Text = DateAdd(DateInterval.Month, 1, CDate(Desde.Text))
                 End If
             Case lbl2m.Name
                 If IsDate(Desde.Text) Then
-                    Hasta.Text = DateAdd(DateInterval.Month, 2, Desde.Text)
+                    Hasta.Text = DateAdd(DateInterval.Month, 2, CDate(Desde.Text))
                 End If
             Case lbl3m.Name
                 If IsDate(Desde.Text) Then
-                    Hasta.Text = DateAdd(DateInterval.Month, 3, Desde.Text)
+                    Hasta.Text = DateAdd(DateInterval.Month, 3, CDate(Desde.Text))
                 End If
             Case lbl4m.Name
                 If IsDate(Desde.Text) Then
-                    Hasta.Text = DateAdd(DateInterval.Month, 4, Desde.Text)
+                    Hasta.Text = DateAdd(DateInterval.Month, 4, CDate(Desde.Text))
                 End If
             Case lbl6m.Name
                 If IsDate(Desde.Text) Then
-                    Hasta.Text = DateAdd(DateInterval.Month, 6, Desde.Text)
+                    Hasta.Text = DateAdd(DateInterval.Month, 6, CDate(Desde.Text))
                 End If
         End Select
     End Sub

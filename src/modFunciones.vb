@@ -2076,7 +2076,7 @@ Partial Module modFunciones
                     End If
 
                     If vFechaF = vFechaI Then vBandera = 0
-                    vFechaI = DateAdd(DateInterval.Day, 1, vFechaI)
+                    vFechaI = DateAdd(DateInterval.Day, 1, CDate(vFechaI))
                 Loop
             End If
 
