@@ -1,6 +1,7 @@
 Imports System.IO
 
 Public Class Base
+    Inherits BC.Base
 
     Public Property Aplicacion As String
 
