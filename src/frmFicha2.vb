@@ -130,7 +130,7 @@ Partial Public Class frmFicha2
     Dim MyManager As CurrencyManager
     Dim SWCargando As Boolean
 
-    Dim nc As UserCheckCombo
+    Dim nc As New UserCheckCombo
     Dim rcCltes As DataTable
 
     Dim Ancho_WebBrowser As Long
