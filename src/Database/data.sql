@@ -1,0 +1,26 @@
+-- Rows the program needs to start: company settings (demo mode, no licence key), profiles, one office, one VAT type and the administrator (user admin, password admin).
+INSERT INTO dbo.Configuracion (usCIF, usNombreCial, usRazonSocial, usDireccion1, usCPostal, usPoblacion, usProvincia, usTelefono1, usMail, usNSerie, usIDSerie, usEmpresas, usSupervisores, usUsuarios, usEmpresasA, usSupervisoresA, usUsuariosA, bdRutaAplicacion, bdRutaBD, bdRutaInformes, bdRutaFotos, bdRutaDNI, bdRutaLOPD, bdRutaContratosRH, bdRutaCuestionarios, bdRutaFacturas, bdRutaGD, bdRutaGrabaciones, bdExtDNI, bdExtCuestionarios, bdExtFotos, bdDNIAmbasCaras, cfIRPF, EmailSSL, MinutosSR, DecPrecio, decCant, Categoria1, Categoria2, Categoria3, Categoria4, AgendarSR, AgendarLEAD, NuevaAccion, AdminLlamadas, MostrarVencidas, MostrarHVencidas, Avisos, AgenteEditor, TipoIvaPortes)
+VALUES ('B00000000', 'Empresa', 'Empresa S.L.', 'Calle Mayor 1', '28001', 'Madrid', 'Madrid', '910000000', 'info@example.com', '', '', 1, 1, 1, 0, 0, 0, '/tmp/', '/tmp/', '/tmp/', '/tmp/', '/tmp/', '/tmp/', '/tmp/', '/tmp/', '/tmp/', '/tmp/', '/tmp/', '.jpg', '.pdf', '.jpg', 0, 0, 0, 5, 2, 2, 'Actividad', 'Origen', 'Tipo Clte', 'Zona', 0, 0, 0, 0, 0, 0, 0, 0, 'G')
+GO
+INSERT INTO dbo.Perfiles (Codigo, Descripcion, Orden, Empresa, Supervisor, Operador, Comercial, Cliente, Potencial, Contacto, Centralita) VALUES ('E', 'Empresa (administrador)', '1', 1, 0, 0, 0, 0, 0, 0, 0)
+GO
+INSERT INTO dbo.Perfiles (Codigo, Descripcion, Orden, Empresa, Supervisor, Operador, Comercial, Cliente, Potencial, Contacto, Centralita) VALUES ('S', 'Supervisor', '2', 0, 1, 0, 0, 0, 0, 0, 0)
+GO
+INSERT INTO dbo.Perfiles (Codigo, Descripcion, Orden, Empresa, Supervisor, Operador, Comercial, Cliente, Potencial, Contacto, Centralita) VALUES ('O', 'Operador', '3', 0, 0, 1, 0, 0, 0, 0, 0)
+GO
+INSERT INTO dbo.Perfiles (Codigo, Descripcion, Orden, Empresa, Supervisor, Operador, Comercial, Cliente, Potencial, Contacto, Centralita) VALUES ('M', 'Comercial', '4', 0, 0, 0, 1, 0, 0, 0, 0)
+GO
+INSERT INTO dbo.Perfiles (Codigo, Descripcion, Orden, Empresa, Supervisor, Operador, Comercial, Cliente, Potencial, Contacto, Centralita) VALUES ('R', 'Centralita', '5', 0, 0, 0, 0, 0, 0, 0, 1)
+GO
+INSERT INTO dbo.Perfiles (Codigo, Descripcion, Orden, Empresa, Supervisor, Operador, Comercial, Cliente, Potencial, Contacto, Centralita) VALUES ('C', 'Cliente', '6', 0, 0, 0, 0, 1, 0, 0, 0)
+GO
+INSERT INTO dbo.Perfiles (Codigo, Descripcion, Orden, Empresa, Supervisor, Operador, Comercial, Cliente, Potencial, Contacto, Centralita) VALUES ('P', 'Potencial', '7', 0, 0, 0, 0, 0, 1, 0, 0)
+GO
+INSERT INTO dbo.Perfiles (Codigo, Descripcion, Orden, Empresa, Supervisor, Operador, Comercial, Cliente, Potencial, Contacto, Centralita) VALUES ('T', 'Contacto', '8', 0, 0, 0, 0, 0, 0, 1, 0)
+GO
+INSERT INTO dbo.Oficinas (Codigo, Nombre, Orden) VALUES ('01', 'Central', '1')
+GO
+INSERT INTO dbo.TiposIva (Codigo, Descripcion, Iva, Recargo, Incluido) VALUES ('G', 'General', 21, 5.2, 0)
+GO
+INSERT INTO dbo.Colaboradores (Codigo, PWD, PIN, Oficina, Perfil, Nombre, Alta, Activo, EmailSSL, AgendaExterna, FindAllContacts, Recordar, ALLOW_ADDING_CONTACTS, AVISOS) VALUES ('admin', 'admin', '', '01', 'E', 'Administrador', GETDATE(), 1, 0, 0, 1, 0, 1, 0)
+GO
