@@ -125,6 +125,7 @@ CREATE TABLE dbo.Argumentarios (
 )
 GO
 CREATE TABLE dbo.Articulos (
+[Id] INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
 [Codigo] NVARCHAR(255) NULL,
 [Descripcion] NVARCHAR(255) NULL,
 [Coste] FLOAT NULL,
@@ -381,7 +382,7 @@ CREATE TABLE dbo.Centralitas (
 )
 GO
 CREATE TABLE dbo.Clientes (
-[ID] INT NOT NULL PRIMARY KEY,
+[ID] INT NOT NULL,
 [Tipo] NVARCHAR(255) NULL,
 [TipoID] NVARCHAR(255) NULL,
 [CIF] NVARCHAR(255) NULL,
@@ -500,7 +501,7 @@ CREATE TABLE dbo.Clientes (
 [ruta] NVARCHAR(255) NULL,
 [fecvacdesde] DATETIME NULL,
 [fecvachasta] DATETIME NULL,
-[Contacto_ID] INT NOT NULL DEFAULT 0,
+[Contacto_ID] INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
 [Alias] NVARCHAR(255) NULL
 )
 GO
@@ -599,7 +600,7 @@ CREATE TABLE dbo.CNAE (
 )
 GO
 CREATE TABLE dbo.Colaboradores (
-[ID] INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
+[ID] INT NOT NULL PRIMARY KEY,
 [Codigo] NVARCHAR(255) NULL,
 [PWD] NVARCHAR(255) NULL,
 [PIN] NVARCHAR(255) NULL,
@@ -908,7 +909,7 @@ CREATE TABLE dbo.Configuracion (
 )
 GO
 CREATE TABLE dbo.Contactos (
-[ID] INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
+[ID] INT NOT NULL,
 [Tipo] NVARCHAR(255) NULL,
 [TipoID] NVARCHAR(255) NULL,
 [CIF] NVARCHAR(255) NULL,
@@ -1026,7 +1027,7 @@ CREATE TABLE dbo.Contactos (
 [ruta] NVARCHAR(255) NULL,
 [FECVACDESDE] DATETIME NULL,
 [FECVACHASTA] DATETIME NULL,
-[Contacto_ID] INT NOT NULL DEFAULT 0,
+[Contacto_ID] INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
 [CCC] NVARCHAR(255) NULL,
 [Alias] NVARCHAR(255) NULL
 )
@@ -1418,7 +1419,7 @@ CREATE TABLE dbo.FotosA (
 )
 GO
 CREATE TABLE dbo.FotosC (
-[ID] INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
+[ID] INT NOT NULL PRIMARY KEY,
 [FOTO] VARBINARY(MAX) NULL
 )
 GO
@@ -1830,7 +1831,7 @@ CREATE TABLE dbo.Personas (
 )
 GO
 CREATE TABLE dbo.Potenciales (
-[ID] INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
+[ID] INT NOT NULL,
 [Tipo] NVARCHAR(255) NULL,
 [TipoID] NVARCHAR(255) NULL,
 [CIF] NVARCHAR(255) NULL,
@@ -1948,7 +1949,7 @@ CREATE TABLE dbo.Potenciales (
 [ruta] NVARCHAR(255) NULL,
 [FECVACDESDE] DATETIME NULL,
 [FECVACHASTA] DATETIME NULL,
-[Contacto_ID] INT NOT NULL DEFAULT 0,
+[Contacto_ID] INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
 [CCC] NVARCHAR(255) NULL,
 [Alias] NVARCHAR(255) NULL
 )
@@ -2625,7 +2626,7 @@ CREATE TABLE dbo.Articulos_H (
 )
 GO
 CREATE TABLE dbo.Clientes_H (
-[ID] INT IDENTITY(1,1) NOT NULL PRIMARY KEY,
+[ID] INT NOT NULL,
 [Tipo] NVARCHAR(255) NULL,
 [TipoID] NVARCHAR(255) NULL,
 [CIF] NVARCHAR(255) NULL,
@@ -3978,14 +3979,14 @@ IF @ID IS NULL AND @Codigo IS NOT NULL
 SELECT @ID = ID FROM Clientes WHERE Codigo = @Codigo
 IF @ID IS NOT NULL AND EXISTS (SELECT ID FROM Clientes WHERE ID = @ID)
 BEGIN
-UPDATE Clientes SET [Tipo] = ISNULL(@Tipo, [Tipo]), [TipoID] = ISNULL(@TipoID, [TipoID]), [CIF] = ISNULL(@CIF, [CIF]), [Nombre] = ISNULL(@Nombre, [Nombre]), [Contacto] = ISNULL(@Contacto, [Contacto]), [Telefono1] = ISNULL(@Telefono1, [Telefono1]), [Telefono2] = ISNULL(@Telefono2, [Telefono2]), [Movil] = ISNULL(@Movil, [Movil]), [Fax] = ISNULL(@Fax, [Fax]), [TipoVia] = ISNULL(@TipoVia, [TipoVia]), [Direccion] = ISNULL(@Direccion, [Direccion]), [DireccionL1] = ISNULL(@DireccionL1, [DireccionL1]), [Poblacion] = ISNULL(@Poblacion, [Poblacion]), [CP] = ISNULL(@CP, [CP]), [Provincia] = ISNULL(@Provincia, [Provincia]), [Actividad] = ISNULL(@Actividad, [Actividad]), [Origen] = ISNULL(@Origen, [Origen]), [TipoClte] = ISNULL(@TipoClte, [TipoClte]), [Zona] = ISNULL(@Zona, [Zona]), [Email] = ISNULL(@Email, [Email]), [Web] = ISNULL(@Web, [Web]), [Facebook] = ISNULL(@Facebook, [Facebook]), [Twitter] = ISNULL(@Twitter, [Twitter]), [Skype] = ISNULL(@Skype, [Skype]), [Talk] = ISNULL(@Talk, [Talk]), [LOPD] = ISNULL(@LOPD, [LOPD]), [Correspondencia] = ISNULL(@Correspondencia, [Correspondencia]), [SMS] = ISNULL(@SMS, [SMS]), [Emails] = ISNULL(@Emails, [Emails]), [FP] = ISNULL(@FP, [FP]), [Nota] = ISNULL(@Nota, [Nota]), [Alta] = ISNULL(@Alta, [Alta]), [Oficina] = ISNULL(@Oficina, [Oficina]), [Tarjeta] = ISNULL(@Tarjeta, [Tarjeta]), [Validez] = ISNULL(@Validez, [Validez]), [ENIF] = ISNULL(@ENIF, [ENIF]), [Colaborador] = ISNULL(@Colaborador, [Colaborador]), [Nacimiento] = ISNULL(@Nacimiento, [Nacimiento]), [Edad] = ISNULL(@Edad, [Edad]), [Robinson] = ISNULL(@Robinson, [Robinson]), [Desde] = ISNULL(@Desde, [Desde]), [Hasta] = ISNULL(@Hasta, [Hasta]), [ContactoCargo] = ISNULL(@ContactoCargo, [ContactoCargo]), [ContactoTel1] = ISNULL(@ContactoTel1, [ContactoTel1]), [ContactoTel2] = ISNULL(@ContactoTel2, [ContactoTel2]), [ContactoMovil] = ISNULL(@ContactoMovil, [ContactoMovil]), [ContactoExt] = ISNULL(@ContactoExt, [ContactoExt]), [ContactoEmail] = ISNULL(@ContactoEmail, [ContactoEmail]), [CarneC] = ISNULL(@CarneC, [CarneC]), [CarneM] = ISNULL(@CarneM, [CarneM]), [FechaC] = ISNULL(@FechaC, [FechaC]), [FechaM] = ISNULL(@FechaM, [FechaM]), [Sexo] = ISNULL(@Sexo, [Sexo]), [ECivil] = ISNULL(@ECivil, [ECivil]), [Pais] = ISNULL(@Pais, [Pais]), [EdadA] = ISNULL(@EdadA, [EdadA]), [Codigo] = ISNULL(@Codigo, [Codigo]), [Descripcion] = ISNULL(@Descripcion, [Descripcion]), [Orden] = ISNULL(@Orden, [Orden]), [Saldo] = ISNULL(@Saldo, [Saldo]), [DatosAno] = ISNULL(@DatosAno, [DatosAno]), [Facturacion] = ISNULL(@Facturacion, [Facturacion]), [Empleados] = ISNULL(@Empleados, [Empleados]), [Capital] = ISNULL(@Capital, [Capital]), [Ebitda] = ISNULL(@Ebitda, [Ebitda]), [Resultado] = ISNULL(@Resultado, [Resultado]), [PatrimonioNeto] = ISNULL(@PatrimonioNeto, [PatrimonioNeto]), [VA] = ISNULL(@VA, [VA]), [SPS] = ISNULL(@SPS, [SPS]), [CNAE] = ISNULL(@CNAE, [CNAE]), [IBAN1] = ISNULL(@IBAN1, [IBAN1]), [IBAN2] = ISNULL(@IBAN2, [IBAN2]), [IBAN3] = ISNULL(@IBAN3, [IBAN3]), [IBAN4] = ISNULL(@IBAN4, [IBAN4]), [IBAN5] = ISNULL(@IBAN5, [IBAN5]), [IBAN6] = ISNULL(@IBAN6, [IBAN6]), [AceptaFax] = ISNULL(@AceptaFax, [AceptaFax]), [Tratamiento] = ISNULL(@Tratamiento, [Tratamiento]), [NombrePropio] = ISNULL(@NombrePropio, [NombrePropio]), [FecUFra] = ISNULL(@FecUFra, [FecUFra]), [Adeudo] = ISNULL(@Adeudo, [Adeudo]), [FecMandato] = ISNULL(@FecMandato, [FecMandato]), [Deudor] = ISNULL(@Deudor, [Deudor]), [FMandato] = ISNULL(@FMandato, [FMandato]), [DiaP] = ISNULL(@DiaP, [DiaP]), [UltimaA] = ISNULL(@UltimaA, [UltimaA]), [UltimoR] = ISNULL(@UltimoR, [UltimoR]), [UltimaC] = ISNULL(@UltimaC, [UltimaC]), [UltimaL] = ISNULL(@UltimaL, [UltimaL]), [UltimaF] = ISNULL(@UltimaF, [UltimaF]), [UltimaN] = ISNULL(@UltimaN, [UltimaN]), [Bloqueo] = ISNULL(@Bloqueo, [Bloqueo]), [BloqueoM] = ISNULL(@BloqueoM, [BloqueoM]), [BloqueoF] = ISNULL(@BloqueoF, [BloqueoF]), [Latitud] = ISNULL(@Latitud, [Latitud]), [Longitud] = ISNULL(@Longitud, [Longitud]), [UltimaFR] = ISNULL(@UltimaFR, [UltimaFR]), [Desde2] = ISNULL(@Desde2, [Desde2]), [Hasta2] = ISNULL(@Hasta2, [Hasta2]), [BloqueoU] = ISNULL(@BloqueoU, [BloqueoU]), [IDRelacion] = ISNULL(@IDRelacion, [IDRelacion]), [TipoRelacion] = ISNULL(@TipoRelacion, [TipoRelacion]), [TipoRE] = ISNULL(@TipoRE, [TipoRE]), [pDto1] = ISNULL(@pDto1, [pDto1]), [pDto2] = ISNULL(@pDto2, [pDto2]), [Portes] = ISNULL(@Portes, [Portes]), [ccc] = ISNULL(@ccc, [ccc]), [Categoria] = ISNULL(@Categoria, [Categoria]), [Prioridad] = ISNULL(@Prioridad, [Prioridad]), [CampoLibre] = ISNULL(@CampoLibre, [CampoLibre]), [Periodicidad] = ISNULL(@Periodicidad, [Periodicidad]), [ContactoDia] = ISNULL(@ContactoDia, [ContactoDia]), [ContactoOrden] = ISNULL(@ContactoOrden, [ContactoOrden]), [EnvioDia] = ISNULL(@EnvioDia, [EnvioDia]), [UltimoO] = ISNULL(@UltimoO, [UltimoO]), [ruta] = ISNULL(@ruta, [ruta]), [fecvacdesde] = ISNULL(@fecvacdesde, [fecvacdesde]), [fecvachasta] = ISNULL(@fecvachasta, [fecvachasta]), [Contacto_ID] = ISNULL(@Contacto_ID, [Contacto_ID]), [Alias] = ISNULL(@Alias, [Alias]) WHERE ID = @ID
+UPDATE Clientes SET [Tipo] = ISNULL(@Tipo, [Tipo]), [TipoID] = ISNULL(@TipoID, [TipoID]), [CIF] = ISNULL(@CIF, [CIF]), [Nombre] = ISNULL(@Nombre, [Nombre]), [Contacto] = ISNULL(@Contacto, [Contacto]), [Telefono1] = ISNULL(@Telefono1, [Telefono1]), [Telefono2] = ISNULL(@Telefono2, [Telefono2]), [Movil] = ISNULL(@Movil, [Movil]), [Fax] = ISNULL(@Fax, [Fax]), [TipoVia] = ISNULL(@TipoVia, [TipoVia]), [Direccion] = ISNULL(@Direccion, [Direccion]), [DireccionL1] = ISNULL(@DireccionL1, [DireccionL1]), [Poblacion] = ISNULL(@Poblacion, [Poblacion]), [CP] = ISNULL(@CP, [CP]), [Provincia] = ISNULL(@Provincia, [Provincia]), [Actividad] = ISNULL(@Actividad, [Actividad]), [Origen] = ISNULL(@Origen, [Origen]), [TipoClte] = ISNULL(@TipoClte, [TipoClte]), [Zona] = ISNULL(@Zona, [Zona]), [Email] = ISNULL(@Email, [Email]), [Web] = ISNULL(@Web, [Web]), [Facebook] = ISNULL(@Facebook, [Facebook]), [Twitter] = ISNULL(@Twitter, [Twitter]), [Skype] = ISNULL(@Skype, [Skype]), [Talk] = ISNULL(@Talk, [Talk]), [LOPD] = ISNULL(@LOPD, [LOPD]), [Correspondencia] = ISNULL(@Correspondencia, [Correspondencia]), [SMS] = ISNULL(@SMS, [SMS]), [Emails] = ISNULL(@Emails, [Emails]), [FP] = ISNULL(@FP, [FP]), [Nota] = ISNULL(@Nota, [Nota]), [Alta] = ISNULL(@Alta, [Alta]), [Oficina] = ISNULL(@Oficina, [Oficina]), [Tarjeta] = ISNULL(@Tarjeta, [Tarjeta]), [Validez] = ISNULL(@Validez, [Validez]), [ENIF] = ISNULL(@ENIF, [ENIF]), [Colaborador] = ISNULL(@Colaborador, [Colaborador]), [Nacimiento] = ISNULL(@Nacimiento, [Nacimiento]), [Edad] = ISNULL(@Edad, [Edad]), [Robinson] = ISNULL(@Robinson, [Robinson]), [Desde] = ISNULL(@Desde, [Desde]), [Hasta] = ISNULL(@Hasta, [Hasta]), [ContactoCargo] = ISNULL(@ContactoCargo, [ContactoCargo]), [ContactoTel1] = ISNULL(@ContactoTel1, [ContactoTel1]), [ContactoTel2] = ISNULL(@ContactoTel2, [ContactoTel2]), [ContactoMovil] = ISNULL(@ContactoMovil, [ContactoMovil]), [ContactoExt] = ISNULL(@ContactoExt, [ContactoExt]), [ContactoEmail] = ISNULL(@ContactoEmail, [ContactoEmail]), [CarneC] = ISNULL(@CarneC, [CarneC]), [CarneM] = ISNULL(@CarneM, [CarneM]), [FechaC] = ISNULL(@FechaC, [FechaC]), [FechaM] = ISNULL(@FechaM, [FechaM]), [Sexo] = ISNULL(@Sexo, [Sexo]), [ECivil] = ISNULL(@ECivil, [ECivil]), [Pais] = ISNULL(@Pais, [Pais]), [EdadA] = ISNULL(@EdadA, [EdadA]), [Codigo] = ISNULL(@Codigo, [Codigo]), [Descripcion] = ISNULL(@Descripcion, [Descripcion]), [Orden] = ISNULL(@Orden, [Orden]), [Saldo] = ISNULL(@Saldo, [Saldo]), [DatosAno] = ISNULL(@DatosAno, [DatosAno]), [Facturacion] = ISNULL(@Facturacion, [Facturacion]), [Empleados] = ISNULL(@Empleados, [Empleados]), [Capital] = ISNULL(@Capital, [Capital]), [Ebitda] = ISNULL(@Ebitda, [Ebitda]), [Resultado] = ISNULL(@Resultado, [Resultado]), [PatrimonioNeto] = ISNULL(@PatrimonioNeto, [PatrimonioNeto]), [VA] = ISNULL(@VA, [VA]), [SPS] = ISNULL(@SPS, [SPS]), [CNAE] = ISNULL(@CNAE, [CNAE]), [IBAN1] = ISNULL(@IBAN1, [IBAN1]), [IBAN2] = ISNULL(@IBAN2, [IBAN2]), [IBAN3] = ISNULL(@IBAN3, [IBAN3]), [IBAN4] = ISNULL(@IBAN4, [IBAN4]), [IBAN5] = ISNULL(@IBAN5, [IBAN5]), [IBAN6] = ISNULL(@IBAN6, [IBAN6]), [AceptaFax] = ISNULL(@AceptaFax, [AceptaFax]), [Tratamiento] = ISNULL(@Tratamiento, [Tratamiento]), [NombrePropio] = ISNULL(@NombrePropio, [NombrePropio]), [FecUFra] = ISNULL(@FecUFra, [FecUFra]), [Adeudo] = ISNULL(@Adeudo, [Adeudo]), [FecMandato] = ISNULL(@FecMandato, [FecMandato]), [Deudor] = ISNULL(@Deudor, [Deudor]), [FMandato] = ISNULL(@FMandato, [FMandato]), [DiaP] = ISNULL(@DiaP, [DiaP]), [UltimaA] = ISNULL(@UltimaA, [UltimaA]), [UltimoR] = ISNULL(@UltimoR, [UltimoR]), [UltimaC] = ISNULL(@UltimaC, [UltimaC]), [UltimaL] = ISNULL(@UltimaL, [UltimaL]), [UltimaF] = ISNULL(@UltimaF, [UltimaF]), [UltimaN] = ISNULL(@UltimaN, [UltimaN]), [Bloqueo] = ISNULL(@Bloqueo, [Bloqueo]), [BloqueoM] = ISNULL(@BloqueoM, [BloqueoM]), [BloqueoF] = ISNULL(@BloqueoF, [BloqueoF]), [Latitud] = ISNULL(@Latitud, [Latitud]), [Longitud] = ISNULL(@Longitud, [Longitud]), [UltimaFR] = ISNULL(@UltimaFR, [UltimaFR]), [Desde2] = ISNULL(@Desde2, [Desde2]), [Hasta2] = ISNULL(@Hasta2, [Hasta2]), [BloqueoU] = ISNULL(@BloqueoU, [BloqueoU]), [IDRelacion] = ISNULL(@IDRelacion, [IDRelacion]), [TipoRelacion] = ISNULL(@TipoRelacion, [TipoRelacion]), [TipoRE] = ISNULL(@TipoRE, [TipoRE]), [pDto1] = ISNULL(@pDto1, [pDto1]), [pDto2] = ISNULL(@pDto2, [pDto2]), [Portes] = ISNULL(@Portes, [Portes]), [ccc] = ISNULL(@ccc, [ccc]), [Categoria] = ISNULL(@Categoria, [Categoria]), [Prioridad] = ISNULL(@Prioridad, [Prioridad]), [CampoLibre] = ISNULL(@CampoLibre, [CampoLibre]), [Periodicidad] = ISNULL(@Periodicidad, [Periodicidad]), [ContactoDia] = ISNULL(@ContactoDia, [ContactoDia]), [ContactoOrden] = ISNULL(@ContactoOrden, [ContactoOrden]), [EnvioDia] = ISNULL(@EnvioDia, [EnvioDia]), [UltimoO] = ISNULL(@UltimoO, [UltimoO]), [ruta] = ISNULL(@ruta, [ruta]), [fecvacdesde] = ISNULL(@fecvacdesde, [fecvacdesde]), [fecvachasta] = ISNULL(@fecvachasta, [fecvachasta]), [Alias] = ISNULL(@Alias, [Alias]) WHERE ID = @ID
 SET @Result = 'OK|' + CONVERT(NVARCHAR(20), @ID)
 RETURN 0
 END
 SET @NuevoID = @ID
 IF @NuevoID IS NULL
 SELECT @NuevoID = ISNULL(MAX(ID), 0) + 1 FROM Clientes
-INSERT INTO Clientes ([ID], [Tipo], [TipoID], [CIF], [Nombre], [Contacto], [Telefono1], [Telefono2], [Movil], [Fax], [TipoVia], [Direccion], [DireccionL1], [Poblacion], [CP], [Provincia], [Actividad], [Origen], [TipoClte], [Zona], [Email], [Web], [Facebook], [Twitter], [Skype], [Talk], [LOPD], [Correspondencia], [SMS], [Emails], [FP], [Nota], [Alta], [Oficina], [Tarjeta], [Validez], [ENIF], [Colaborador], [Nacimiento], [Edad], [Robinson], [Desde], [Hasta], [ContactoCargo], [ContactoTel1], [ContactoTel2], [ContactoMovil], [ContactoExt], [ContactoEmail], [CarneC], [CarneM], [FechaC], [FechaM], [Sexo], [ECivil], [Pais], [EdadA], [Codigo], [Descripcion], [Orden], [Saldo], [DatosAno], [Facturacion], [Empleados], [Capital], [Ebitda], [Resultado], [PatrimonioNeto], [VA], [SPS], [CNAE], [IBAN1], [IBAN2], [IBAN3], [IBAN4], [IBAN5], [IBAN6], [AceptaFax], [Tratamiento], [NombrePropio], [FecUFra], [Adeudo], [FecMandato], [Deudor], [FMandato], [DiaP], [UltimaA], [UltimoR], [UltimaC], [UltimaL], [UltimaF], [UltimaN], [Bloqueo], [BloqueoM], [BloqueoF], [Latitud], [Longitud], [UltimaFR], [Desde2], [Hasta2], [BloqueoU], [IDRelacion], [TipoRelacion], [TipoRE], [pDto1], [pDto2], [Portes], [ccc], [Categoria], [Prioridad], [CampoLibre], [Periodicidad], [ContactoDia], [ContactoOrden], [EnvioDia], [UltimoO], [ruta], [fecvacdesde], [fecvachasta], [Contacto_ID], [Alias]) VALUES (@NuevoID, @Tipo, @TipoID, @CIF, @Nombre, @Contacto, @Telefono1, @Telefono2, @Movil, @Fax, @TipoVia, @Direccion, @DireccionL1, @Poblacion, @CP, @Provincia, @Actividad, @Origen, @TipoClte, @Zona, @Email, @Web, @Facebook, @Twitter, @Skype, @Talk, @LOPD, @Correspondencia, @SMS, @Emails, @FP, @Nota, @Alta, @Oficina, @Tarjeta, @Validez, @ENIF, @Colaborador, @Nacimiento, @Edad, @Robinson, @Desde, @Hasta, @ContactoCargo, @ContactoTel1, @ContactoTel2, @ContactoMovil, @ContactoExt, @ContactoEmail, @CarneC, @CarneM, @FechaC, @FechaM, @Sexo, @ECivil, @Pais, @EdadA, @Codigo, @Descripcion, @Orden, @Saldo, @DatosAno, @Facturacion, @Empleados, @Capital, @Ebitda, @Resultado, @PatrimonioNeto, @VA, @SPS, @CNAE, @IBAN1, @IBAN2, @IBAN3, @IBAN4, @IBAN5, @IBAN6, @AceptaFax, @Tratamiento, @NombrePropio, @FecUFra, @Adeudo, @FecMandato, @Deudor, @FMandato, @DiaP, @UltimaA, @UltimoR, @UltimaC, @UltimaL, @UltimaF, @UltimaN, @Bloqueo, @BloqueoM, @BloqueoF, @Latitud, @Longitud, @UltimaFR, @Desde2, @Hasta2, @BloqueoU, @IDRelacion, @TipoRelacion, @TipoRE, @pDto1, @pDto2, @Portes, @ccc, @Categoria, @Prioridad, @CampoLibre, @Periodicidad, @ContactoDia, @ContactoOrden, @EnvioDia, @UltimoO, @ruta, @fecvacdesde, @fecvachasta, ISNULL(@Contacto_ID, 0), @Alias)
+INSERT INTO Clientes ([ID], [Tipo], [TipoID], [CIF], [Nombre], [Contacto], [Telefono1], [Telefono2], [Movil], [Fax], [TipoVia], [Direccion], [DireccionL1], [Poblacion], [CP], [Provincia], [Actividad], [Origen], [TipoClte], [Zona], [Email], [Web], [Facebook], [Twitter], [Skype], [Talk], [LOPD], [Correspondencia], [SMS], [Emails], [FP], [Nota], [Alta], [Oficina], [Tarjeta], [Validez], [ENIF], [Colaborador], [Nacimiento], [Edad], [Robinson], [Desde], [Hasta], [ContactoCargo], [ContactoTel1], [ContactoTel2], [ContactoMovil], [ContactoExt], [ContactoEmail], [CarneC], [CarneM], [FechaC], [FechaM], [Sexo], [ECivil], [Pais], [EdadA], [Codigo], [Descripcion], [Orden], [Saldo], [DatosAno], [Facturacion], [Empleados], [Capital], [Ebitda], [Resultado], [PatrimonioNeto], [VA], [SPS], [CNAE], [IBAN1], [IBAN2], [IBAN3], [IBAN4], [IBAN5], [IBAN6], [AceptaFax], [Tratamiento], [NombrePropio], [FecUFra], [Adeudo], [FecMandato], [Deudor], [FMandato], [DiaP], [UltimaA], [UltimoR], [UltimaC], [UltimaL], [UltimaF], [UltimaN], [Bloqueo], [BloqueoM], [BloqueoF], [Latitud], [Longitud], [UltimaFR], [Desde2], [Hasta2], [BloqueoU], [IDRelacion], [TipoRelacion], [TipoRE], [pDto1], [pDto2], [Portes], [ccc], [Categoria], [Prioridad], [CampoLibre], [Periodicidad], [ContactoDia], [ContactoOrden], [EnvioDia], [UltimoO], [ruta], [fecvacdesde], [fecvachasta], [Alias]) VALUES (@NuevoID, @Tipo, @TipoID, @CIF, @Nombre, @Contacto, @Telefono1, @Telefono2, @Movil, @Fax, @TipoVia, @Direccion, @DireccionL1, @Poblacion, @CP, @Provincia, @Actividad, @Origen, @TipoClte, @Zona, @Email, @Web, @Facebook, @Twitter, @Skype, @Talk, @LOPD, @Correspondencia, @SMS, @Emails, @FP, @Nota, @Alta, @Oficina, @Tarjeta, @Validez, @ENIF, @Colaborador, @Nacimiento, @Edad, @Robinson, @Desde, @Hasta, @ContactoCargo, @ContactoTel1, @ContactoTel2, @ContactoMovil, @ContactoExt, @ContactoEmail, @CarneC, @CarneM, @FechaC, @FechaM, @Sexo, @ECivil, @Pais, @EdadA, @Codigo, @Descripcion, @Orden, @Saldo, @DatosAno, @Facturacion, @Empleados, @Capital, @Ebitda, @Resultado, @PatrimonioNeto, @VA, @SPS, @CNAE, @IBAN1, @IBAN2, @IBAN3, @IBAN4, @IBAN5, @IBAN6, @AceptaFax, @Tratamiento, @NombrePropio, @FecUFra, @Adeudo, @FecMandato, @Deudor, @FMandato, @DiaP, @UltimaA, @UltimoR, @UltimaC, @UltimaL, @UltimaF, @UltimaN, @Bloqueo, @BloqueoM, @BloqueoF, @Latitud, @Longitud, @UltimaFR, @Desde2, @Hasta2, @BloqueoU, @IDRelacion, @TipoRelacion, @TipoRE, @pDto1, @pDto2, @Portes, @ccc, @Categoria, @Prioridad, @CampoLibre, @Periodicidad, @ContactoDia, @ContactoOrden, @EnvioDia, @UltimoO, @ruta, @fecvacdesde, @fecvachasta, @Alias)
 SET @Result = 'OK|' + CONVERT(NVARCHAR(20), @NuevoID)
 RETURN 0
 END
@@ -4215,17 +4216,17 @@ BEGIN
 IF @TipoID = 'C'
 BEGIN
 SELECT @N = ISNULL(MAX(ID), 0) + 1 FROM Clientes
-INSERT INTO Clientes (ID, Codigo, Telefono1, Alta, Contacto_ID) VALUES (@N, ISNULL(@Codigo, CONVERT(NVARCHAR(20), @N)), @Telefono1, GETDATE(), 0)
+INSERT INTO Clientes (ID, Codigo, Telefono1, Alta) VALUES (@N, ISNULL(@Codigo, CONVERT(NVARCHAR(20), @N)), @Telefono1, GETDATE())
 END
 ELSE IF @TipoID = 'P'
 BEGIN
-INSERT INTO Potenciales (Codigo, Telefono1, Alta, Contacto_ID) VALUES (@Codigo, @Telefono1, GETDATE(), 0)
-SET @N = SCOPE_IDENTITY()
+SELECT @N = ISNULL(MAX(ID), 0) + 1 FROM Potenciales
+INSERT INTO Potenciales (ID, Codigo, Telefono1, Alta) VALUES (@N, @Codigo, @Telefono1, GETDATE())
 END
 ELSE
 BEGIN
-INSERT INTO Contactos (Codigo, Telefono1, Alta, Contacto_ID) VALUES (@Codigo, @Telefono1, GETDATE(), 0)
-SET @N = SCOPE_IDENTITY()
+SELECT @N = ISNULL(MAX(ID), 0) + 1 FROM Contactos
+INSERT INTO Contactos (ID, Codigo, Telefono1, Alta) VALUES (@N, @Codigo, @Telefono1, GETDATE())
 END
 SET @Result = 'OK|' + CONVERT(NVARCHAR(20), @N)
 RETURN 0
