@@ -4114,7 +4114,7 @@ DECLARE @FD DATETIME = '19000101'
 DECLARE @FH DATETIME = '29991231'
 DECLARE @N INT = 0
 IF ISNULL(@Desde, '') <> '' SET @FD = CONVERT(DATETIME, @Desde, 103)
-IF ISNULL(@Hasta, '') <> '' SET @FH = CONVERT(DATETIME, @Hasta, 103) + 1
+IF ISNULL(@Hasta, '') <> '' SET @FH = DATEADD(DAY, 1, CONVERT(DATETIME, @Hasta, 103))
 SELECT @N = COUNT(Id) FROM Acciones WHERE ISNULL(Campana, '') = CASE WHEN ISNULL(@CampanaO, '') IN ('', '*') THEN ISNULL(Campana, '') ELSE @CampanaO END AND ISNULL(Lista, '') = CASE WHEN ISNULL(@ListaO, '') IN ('', '*') THEN ISNULL(Lista, '') ELSE @ListaO END AND ISNULL(Operador, '') = CASE WHEN ISNULL(@OperadorO, '') IN ('', '*') THEN ISNULL(Operador, '') ELSE @OperadorO END AND Fecha >= @FD AND Fecha < @FH AND (@Vencidas = 'T' OR (ISNULL(Resultado, '') = '' AND (@Vencidas = 'A' OR (@Vencidas = 'S' AND Fecha < GETDATE()) OR (@Vencidas = 'P' AND Fecha >= GETDATE()))))
 IF @CreaLista = 'S'
 INSERT INTO ListaTrabajo (Campana, Lista, Operador, Fecha, ContactoID, ContactoTipo, Cerrado, Intentos, Alta) SELECT @CampanaD, @ListaD, @OperadorD, Fecha, ContactoID, ContactoTipo, 0, 0, GETDATE() FROM Acciones WHERE ISNULL(Campana, '') = CASE WHEN ISNULL(@CampanaO, '') IN ('', '*') THEN ISNULL(Campana, '') ELSE @CampanaO END AND ISNULL(Lista, '') = CASE WHEN ISNULL(@ListaO, '') IN ('', '*') THEN ISNULL(Lista, '') ELSE @ListaO END AND ISNULL(Operador, '') = CASE WHEN ISNULL(@OperadorO, '') IN ('', '*') THEN ISNULL(Operador, '') ELSE @OperadorO END AND Fecha >= @FD AND Fecha < @FH AND (@Vencidas = 'T' OR (ISNULL(Resultado, '') = '' AND (@Vencidas = 'A' OR (@Vencidas = 'S' AND Fecha < GETDATE()) OR (@Vencidas = 'P' AND Fecha >= GETDATE()))))
