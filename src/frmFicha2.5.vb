@@ -103,7 +103,7 @@ Partial Public Class frmFicha2
         sender.selectall()
 
     End Sub
-    Private Sub txtNota_gotfocus(sender As Object, e As EventArgs)
+    Private Sub txtNota_gotfocus(sender As Object, e As EventArgs) Handles Nota.GotFocus
 
         If Len(sender.text) > 0 Then
             sender.SelectionStart = Len(sender.text) + 1
@@ -474,7 +474,7 @@ Partial Public Class frmFicha2
     Private Sub btnBuscar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBuscar.Click
         PanelCuerpo.Enabled = True
         Dim _tipo As New IDTipoContacto
-        Dim _IDC As New Contactos
+        Dim _IDC As New Contactos.Contactos
 
         Dim vv As String
         Select Case ContactoTipo

@@ -785,7 +785,10 @@ Partial Class frmFicha2
         Me.GridHV.Dock = DockStyle.Fill : Me.TabPage2.Controls.Add(Me.GridHV)
         Me.GridHV.ReadOnly = True : Me.GridHV.AllowUserToAddRows = False : Me.GridHV.SelectionMode = DataGridViewSelectionMode.FullRowSelect
         modFichaDiseno.Poner(Me.TabPage2, 60, Me.tblHV)
-        modFichaDiseno.Poner(Me.tblHV, -1, "Código", Me.txtfiltroCodHV, "Texto", Me.txtFiltroHV, "Serie", Me.cboSrHV, "Número", Me.cboNRHV, "Fecha", Me.cboFecHV, Me.btnBuscarHVentas, Me.btnLimpiarHV)
+        Me.tblHV.ColumnCount = 7 : Me.tblHV.RowCount = 1 : Me.tblHV.Size = New Size(900, 30)
+        For Each c As Control In New Control() {Me.cboFecHV, Me.cboSrHV, Me.cboNRHV, Me.txtfiltroCodHV, Me.txtFiltroHV, Me.btnBuscarHVentas, Me.btnLimpiarHV}
+            Me.tblHV.ColumnStyles.Add(New ColumnStyle(SizeType.Absolute, 120)) : c.Dock = DockStyle.Fill : Me.tblHV.Controls.Add(c)
+        Next
         modFichaDiseno.Poner(Me.Cuestionarios, 0, "Localizador", Me.txtLocalizadorC, Me.btnNuevoC, Me.btnVerC, Me.btnPDFC, Me.btnEditar, Me.btnBorrarCuest, "|", Me.GridCue, "|", Me.GridCueR)
         modFichaDiseno.Poner(Me.PestanaFechas, 0, Me.GroupBox1, Me.GroupBox2, "|", "Horario", Me.Desde, Me.Hasta, Me.Label39, Me.Desde2, Me.Hasta2, "|", Me.GroupBox6, "Día pago", Me.DiaP, "|", Me.PanelPlanif)
         modFichaDiseno.Poner(Me.GroupBox1, -1, "Nacimiento", Me.Nacimiento, "Edad", Me.Edad, Me.EdadA, Me.lblSexo, "|", "Estado civil", Me.cboEC, Me.btnSituacion)

@@ -1171,7 +1171,7 @@ Public Class frmQualify
     Private Sub btnFicha_Click(sender As Object, e As EventArgs) Handles btnFicha.Click
         If vContactoId = 0 Then Exit Sub
         If vContactoTipo = "" Then Exit Sub
-        Dim f As New Contactos
+        Dim f As New Contactos.Contactos
         f.AbrirNoModal(vContactoId, vContactoTipo, Application.ProductName, "")
     End Sub
 
