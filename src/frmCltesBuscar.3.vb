@@ -3,7 +3,7 @@ Imports NorviNor.CRM.BC
 Partial Public Class frmCltesBuscar
     Inherits System.Windows.Forms.Form
 
-    Private Sub btnWeb_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnWeb_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnWeb.Click
 
         If IsNothing(GridS) Then Exit Sub
         If IsNothing(GridS.CurrentRow) Then Exit Sub
@@ -103,7 +103,7 @@ Partial Public Class frmCltesBuscar
         End If
     End Sub
 
-    Private Sub cboResultado_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cboResultado_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboResultado.SelectedIndexChanged
         If cboResultado.SelectedValue <> "" Then
             lblResultado.Text = "Resultados entre"
         Else
@@ -111,7 +111,7 @@ Partial Public Class frmCltesBuscar
         End If
     End Sub
 
-    Private Sub btnLimpiaFecha_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnLimpiaFecha_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnLimpiaFecha.Click
         Desde.Clear()
         Hasta.Clear()
     End Sub
@@ -119,7 +119,7 @@ Partial Public Class frmCltesBuscar
     Private Sub Label4_Click(ByVal sender As Object, ByVal e As EventArgs)
     End Sub
 
-    Private Sub Desde_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Desde_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Desde.GotFocus, Hasta.GotFocus
         sender.backcolor = vvvColorF
         sender.selectall()
     End Sub
@@ -128,7 +128,7 @@ Partial Public Class frmCltesBuscar
     ''' Shared by Desde and Hasta and told apart by the sender's name. Enter and Tab switch between
     ''' the two boxes, and Up moves back one field.
     ''' </summary>
-    Private Sub Desde_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub Desde_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Desde.KeyDown, Hasta.KeyDown
         Select Case e.KeyCode
             Case Keys.Enter, Keys.Tab
                 Select Case sender.name
@@ -147,19 +147,19 @@ Partial Public Class frmCltesBuscar
         End Select
     End Sub
 
-    Private Sub Desde_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Desde_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Desde.LostFocus, Hasta.LostFocus
         sender.backcolor = vvvColorE
     End Sub
 
-    Private Sub calD_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub calD_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles calD.ValueChanged
         Desde.Text = calD.Value.ToString("dd/MM/yyyy")
     End Sub
 
-    Private Sub calH_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub calH_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles calH.ValueChanged
         Hasta.Text = calH.Value.ToString("dd/MM/yyyy")
     End Sub
 
-    Private Sub btnAcciones_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btnAcciones_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnAcciones.Click
         Dim oAccion As New NorviNor.CRM.Acciones.clsAccion
 
         ' When campaign default actions are configured, the new action uses them.
@@ -171,7 +171,7 @@ Partial Public Class frmCltesBuscar
         oAccion = Nothing
     End Sub
 
-    Private Sub btnMovimientos_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btnMovimientos_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnMovimientos.Click
         ' The history needs both an ID and a contact type, and nothing opens without them.
         If ContactoID = 0 Then Exit Sub
         If ContactoTipo = "" Then Exit Sub
@@ -183,7 +183,7 @@ Partial Public Class frmCltesBuscar
 
     End Sub
 
-    Private Sub btnBuscar_ButtonClick(sender As Object, e As EventArgs)
+    Private Sub btnBuscar_ButtonClick(sender As Object, e As EventArgs) Handles btnBuscar.ButtonClick
 
         If NoNulos(Me.Tag) = "" Then Me.Tag = "Todo"
 
@@ -298,7 +298,7 @@ Partial Public Class frmCltesBuscar
 
     End Sub
 
-    Private Sub btnCopiar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnCopiar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCopiar.Click
         ' Selects every row so the whole result is copied, and the selection is cleared
         ' afterwards.
         GridS.SelectAll()
@@ -306,13 +306,13 @@ Partial Public Class frmCltesBuscar
         GridS.ClearSelection()
     End Sub
 
-    Private Sub btnTodo_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub btnTodo_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnTodo.Click
         Me.Tag = "Todo"
         EjecutarBusqueda()
     End Sub
 
 
-    Private Sub chkBloqueados_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub chkBloqueados_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkBloqueados.CheckedChanged
         If chkBloqueados.Checked Then
             lblResultado.Text = "Bloqueos entre"
         Else
@@ -320,7 +320,7 @@ Partial Public Class frmCltesBuscar
         End If
     End Sub
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         Desde.Text = Now.ToString("dd/MM/yyy")
         Hasta.Text = Now.ToString("dd/MM/yyy")
     End Sub

@@ -535,7 +535,6 @@ Partial Class frmFicha1
         Me.Pestanas.Dock = DockStyle.Fill
         Me.FrameCuerpo.Controls.Add(Me.Pestanas)
         Me.Pestanas.TabPages.AddRange(New TabPage() {Me.Notas, Me.FPago, Me.Historico, Me.Ventas, Me.Cuestionarios, Me.Contactos, Me.PestanaFechas, Me.PestanaGD, Me.PestanaO1, Me.PestanaO2, Me.PestanaO3, Me.PestanaO4, Me.Recurrente, Me.Grabaciones})
-        Me.TabControl1.TabPages.AddRange(New TabPage() {Me.TabPage1, Me.TabPage2})
         modFichaDiseno.Poner(Me.GroupBox7, -1)
         modFichaDiseno.Poner(Me.GroupBox11, -1, "Campaña", "Lista")
         modFichaDiseno.Poner(Me.Notas, 0, Me.Nota, "|", Me.FotoTomador, Me.btnFotoTomador, Me.chkENIF1, Me.Button3, "|", Me.TableLayoutPanel1)

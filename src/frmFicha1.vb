@@ -71,7 +71,7 @@ Partial Public Class frmFicha1
     ''' These tables start as Nothing, so any use before they are assigned throws
     ''' NullReferenceException.
     ''' </summary>
-    Private rcCol, rcPuntero As DataTable
+    Private rcCol As DataTable, rcPuntero As New DataTable
     ''' <summary>
     ''' A VB Long is 64-bit, while row indexes and positions in the Windows Forms and DataTable APIs
     ''' are Integer. A value passed between the two needs a conversion, and that conversion

@@ -310,21 +310,14 @@ Partial Public Class frmFicha2
 #End Region
 
 #Region "Cuestionarios y opciones"
-    ' Questionnaire headers (CuestionariosC) of this contact, of one questionnaire ("" any), whose locator starts with the text given.
-    Private Function TablaCuestionariosC(cuestionario As String, localizador As String) As DataTable
-        Return TablaP("SELECT c.ID, c.Localizador, c.Cuestionario AS [Código], q.Descripcion AS [Cuestionario], c.Creacion, c.Situacion, c.FecSituacion AS [F Situación], c.Importe, c.Archivo " &
-            "FROM CuestionariosC c LEFT JOIN Cuestionarios q ON q.Codigo=c.Cuestionario WHERE c.ContactoID=@p0 AND c.ContactoTipo=@p1 AND (@p2='' OR c.Cuestionario=@p2) AND ISNULL(c.Localizador,'') LIKE @p3 ORDER BY c.ID DESC",
-            vContactoID, vContactoTipo, NoNulos(cuestionario), NoNulos(localizador) & "%")
-    End Function
-
     Private Sub CargarCuestionarios()
-        GridCue.DataSource = TablaCuestionariosC("", txtLocalizadorC.Text)
+        GridCue.DataSource = CuestionariosC(vContactoID, vContactoTipo, "", txtLocalizadorC.Text)
         If GridCue.Columns.Contains("ID") Then GridCue.Columns("ID").Visible = False
     End Sub
 
     Private Sub CargarOpcion(grid As DataGridView, cbo As ComboBox, cuestionario As String, localizador As TextBox)
         If cbo.DataSource Is Nothing Then Lista(cbo, "select distinct Codigo, Descripcion from Situaciones where Tipo=" & preTexto(cuestionario), "Descripcion")
-        grid.DataSource = TablaCuestionariosC(cuestionario, localizador.Text)
+        grid.DataSource = CuestionariosC(vContactoID, vContactoTipo, cuestionario, localizador.Text)
         If grid.Columns.Contains("ID") Then grid.Columns("ID").Visible = False
     End Sub
     Private Sub CargarOp1()
@@ -358,7 +351,7 @@ Partial Public Class frmFicha2
 
 #Region "Gestión documental"
     Private Sub MuestraGD()
-        GridGD.DataSource = TablaP("SELECT ID, Fecha, Tipo, Contenido, Version, Archivo FROM GDEnlaces WHERE ContactoID=@p0 AND ContactoTipo=@p1 ORDER BY Fecha DESC", vContactoID, vContactoTipo)
+        GridGD.DataSource = EnlacesGD(vContactoID, vContactoTipo)
         If GridGD.Columns.Contains("ID") Then GridGD.Columns("ID").Visible = False
         If GridGD.Rows.Count = 0 Then LimpiarGD()
     End Sub

@@ -16,6 +16,18 @@ Friend Module modFichaDatos
         End Using
     End Function
 
+    ' Questionnaire headers (CuestionariosC) of a contact, of one questionnaire ("" any), whose locator starts with the text given.
+    Friend Function CuestionariosC(id As Long, tipo As String, cuestionario As String, localizador As String) As DataTable
+        Return TablaP("SELECT c.ID, c.Localizador, c.Cuestionario AS [Código], q.Descripcion AS [Cuestionario], c.Creacion, c.Situacion, c.FecSituacion AS [F Situación], c.Importe, c.Archivo " &
+            "FROM CuestionariosC c LEFT JOIN Cuestionarios q ON q.Codigo=c.Cuestionario WHERE c.ContactoID=@p0 AND c.ContactoTipo=@p1 AND (@p2='' OR c.Cuestionario=@p2) AND ISNULL(c.Localizador,'') LIKE @p3 ORDER BY c.ID DESC",
+            id, tipo, NoNulos(cuestionario), NoNulos(localizador) & "%")
+    End Function
+
+    ' Documents linked to a contact (GDEnlaces), newest first.
+    Friend Function EnlacesGD(id As Long, tipo As String) As DataTable
+        Return TablaP("SELECT ID, Fecha, Tipo, Contenido, Version, Archivo FROM GDEnlaces WHERE ContactoID=@p0 AND ContactoTipo=@p1 ORDER BY Fecha DESC", id, tipo)
+    End Function
+
     Private Function ComandoP(cn As SqlConnection, sql As String, valores() As Object) As SqlCommand
         Dim cmd As New SqlCommand(sql, cn)
         For i As Integer = 0 To valores.Length - 1
