@@ -195,6 +195,7 @@ Class Engine
         While j < e
             If TSql.IsO(t, j, "(") Then d += 1
             If TSql.IsO(t, j, ")") Then d -= 1
+            If d < 0 Then Exit While
             If d = 0 AndAlso (TSql.IsO(t, j, ",") OrElse (t(j).K = "i"c AndAlso stops.Contains(t(j).U))) Then Exit While
             j += 1
         End While
@@ -290,7 +291,19 @@ Class Engine
                 Dim c2 = TSql.Match(t, j)
                 ty &= "(" & TSql.Raw(t, j + 1, c2).Replace("MAX", "-1") & ")" : j = c2 + 1
             End If
-            L.Add(col & " " & ty & If(ty.Contains("CHAR") OrElse ty.Contains("TEXT"), " COLLATE NOCASE ", " ") & tr.Tr(t, j, d(1)))
+            Dim rest = ""
+            While j < d(1)
+                Dim q = j + 1
+                If t(j).U = "DEFAULT" AndAlso j + 2 < d(1) AndAlso t(j + 1).K = "i"c AndAlso TSql.IsO(t, j + 2, "(") Then
+                    q = TSql.Match(t, j + 2) + 1 : rest &= " DEFAULT (" & tr.Tr(t, j + 1, q) & ")"
+                Else
+                    If TSql.IsO(t, j, "(") Then q = TSql.Match(t, j) + 1
+                    If t(j).K = "i"c AndAlso TSql.IsO(t, q, "(") Then q = TSql.Match(t, q) + 1
+                    rest &= " " & tr.Tr(t, j, q)
+                End If
+                j = q
+            End While
+            L.Add(col & " " & ty & If(ty.Contains("CHAR") OrElse ty.Contains("TEXT"), " COLLATE NOCASE", "") & rest)
         Next
         Return "CREATE TABLE " & name & " (" & String.Join(", ", L) & ")"
     End Function

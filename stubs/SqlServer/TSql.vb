@@ -141,6 +141,8 @@ Class TSql
                 Dim lim = "-1"
                 If i < b AndAlso t(i).U = "FETCH" Then lim = t(i + 2).Txt() : i += 5
                 pc.X = "LIMIT " & lim & " OFFSET " & off
+            ElseIf k.K = "i"c AndAlso (k.U = "DELETE" OrElse k.U = "INSERT") AndAlso i + 1 < b AndAlso (i = 0 OrElse t(i - 1).U <> "ON") AndAlso (t(i + 1).K = "q"c OrElse (t(i + 1).K = "i"c AndAlso t(i + 1).U <> "FROM" AndAlso t(i + 1).U <> "INTO")) Then
+                pc.X = k.S & If(k.U = "DELETE", " FROM", " INTO") : i += 1
             ElseIf k.K = "i"c AndAlso k.U = "COLLATE" Then
                 i += 2 : Continue While
             ElseIf k.K = "i"c AndAlso (k.U = "CLUSTERED" OrElse k.U = "NONCLUSTERED") Then
@@ -285,6 +287,9 @@ Class TSql
                 Return CastX(Tr(t, x(0), j), ty)
             Case "SCOPE_IDENTITY", "IDENT_CURRENT" : Return "last_insert_rowid()"
             Case "NEWID" : Return "lower(hex(randomblob(16)))"
+            Case "SERVERPROPERTY" : Return "(CASE WHEN upper(" & A(0) & ")='ENGINEEDITION' THEN 3 END)"
+            Case "DB_ID" : Return "1"
+            Case "OBJECT_ID" : Return "(SELECT rowid FROM sqlite_master WHERE lower(name)=lower(replace(replace(replace(" & A(0) & ",'dbo.',''),'[',''),']','')))"
             Case "UPPER", "LOWER", "LTRIM", "RTRIM", "REPLACE", "STR", "TRIM" : isStr = True
         End Select
         Return k.Txt() & "(" & String.Join(",", A) & ")"
