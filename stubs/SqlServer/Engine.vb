@@ -362,7 +362,7 @@ Class Engine
             End If
             Dim pos = decl.Count, sup = ps.FirstOrDefault(Function(p) p.Name.Equals(pn, StringComparison.OrdinalIgnoreCase))
             If sup Is Nothing AndAlso pos < ps.Count AndAlso ps(pos).Name = "" Then sup = ps(pos)
-            If sup IsNot Nothing Then v = sup.Value
+            If sup IsNot Nothing AndAlso (sup.Status And 2) = 0 Then v = sup.Value
             cx.V(pn) = v : decl.Add(pn) : j = k
         End While
         j += 1

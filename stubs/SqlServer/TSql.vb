@@ -287,6 +287,11 @@ Class TSql
                 Return CastX(Tr(t, x(0), j), ty)
             Case "SCOPE_IDENTITY", "IDENT_CURRENT" : Return "last_insert_rowid()"
             Case "NEWID" : Return "lower(hex(randomblob(16)))"
+            Case "FORMAT"
+                isStr = True
+                Dim pt = If(ar.Count > 1 AndAlso t(ar(1)(0)).K = "s"c, t(ar(1)(0)).S, "")
+                If Regex.IsMatch(pt, "[yMdHhms]") Then Return "strftime('" & pt.Replace("yyyy", "%Y").Replace("MM", "%m").Replace("dd", "%d").Replace("HH", "%H").Replace("mm", "%M").Replace("ss", "%S") & "'," & A(0) & ")"
+                Return If(pt.Contains("."), "CAST(" & A(0) & " AS TEXT)", "CAST(CAST(round(" & A(0) & ") AS INTEGER) AS TEXT)")
             Case "SERVERPROPERTY" : Return "(CASE WHEN upper(" & A(0) & ")='ENGINEEDITION' THEN 3 END)"
             Case "DB_ID" : Return "1"
             Case "OBJECT_ID" : Return "(SELECT rowid FROM sqlite_master WHERE lower(name)=lower(replace(replace(replace(" & A(0) & ",'dbo.',''),'[',''),']','')))"
