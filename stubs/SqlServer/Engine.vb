@@ -44,10 +44,19 @@ Class Engine
     Sub New()
         Cn = New SqliteConnection("Data Source=" & DbPath & ";Default Timeout=30;Pooling=False")
         Cn.Open()
+        ' SQL Server's default collation is case-insensitive beyond ASCII
+        Cn.CreateCollation("NOCASE", Function(x As String, y As String) String.Compare(x, y, StringComparison.OrdinalIgnoreCase))
+        Cn.CreateFunction("upper", Function(x As String) x?.ToUpperInvariant())
+        Cn.CreateFunction("lower", Function(x As String) x?.ToLowerInvariant())
+        Cn.CreateFunction("like", Function(p As String, x As String) If(p Is Nothing OrElse x Is Nothing, CType(Nothing, Object), If(LikeRx(p).IsMatch(x), 1L, 0L)))
         Raw("PRAGMA busy_timeout=20000")
         Raw("ATTACH ':memory:' AS information_schema")
         Raw("CREATE TABLE information_schema.columns(TABLE_CATALOG TEXT, TABLE_SCHEMA TEXT, TABLE_NAME TEXT COLLATE NOCASE, COLUMN_NAME TEXT COLLATE NOCASE, ORDINAL_POSITION INT, DATA_TYPE TEXT, CHARACTER_MAXIMUM_LENGTH INT, IS_NULLABLE TEXT)")
     End Sub
+    Shared Likes As New Concurrent.ConcurrentDictionary(Of String, Regex)
+    Shared Function LikeRx(p As String) As Regex
+        Return Likes.GetOrAdd(p, Function(k) New Regex("^" & Regex.Replace(k, "\[[^\]]*\]|%|_|[^%_\[]+", Function(m) If(m.Value = "%", ".*", If(m.Value = "_", ".", If(m.Value.StartsWith("["), m.Value, Regex.Escape(m.Value))))) & "$", RegexOptions.IgnoreCase Or RegexOptions.Singleline))
+    End Function
     Sub Close()
         Cn.Dispose()
     End Sub

@@ -132,7 +132,7 @@ Class TSql
                 If k.U = "WITH" AndAlso i + 2 < t.Count AndAlso t(i + 2).U = "NOLOCK" Then i = j + 1 : Continue While
                 pc.X = Fn(k, t, Args(t, i + 2, j), pc.Str) : i = j + 1
             ElseIf k.K = "i"c AndAlso k.U = "TOP" AndAlso i + 1 < b Then
-                If IsO(t, i + 1, "(") Then top = t(i + 2).S : i += 4 Else top = t(i + 1).S : i += 2
+                If IsO(t, i + 1, "(") Then top = t(i + 2).Txt() : i += 4 Else top = t(i + 1).Txt() : i += 2
                 If i < b AndAlso t(i).U = "PERCENT" Then i += 1
                 Continue While
             ElseIf k.K = "i"c AndAlso k.U = "OFFSET" AndAlso i + 1 < b Then
