@@ -369,7 +369,7 @@ Class Session
             eng.RunBatch(sql, cx)
             w.Outs(cx.Outs, &HFD) : w.Done(0, 0, 0)
         Catch ex As Exception
-            w.Outs(cx.Outs, &HFD) : w.Err(ex.Message) : w.Done(2, 0, 0)
+            Console.Error.WriteLine("error: " & ex.Message) : w.Outs(cx.Outs, &HFD) : w.Err(ex.Message) : w.Done(2, 0, 0)
         End Try
     End Sub
     Sub Rpc(w As TW, m As Byte())
@@ -404,7 +404,7 @@ Class Session
             Next
             w.Done(0, &HE0, 0, &HFE)
         Catch ex As Exception
-            Console.Error.WriteLine(ex.ToString()) : w.Outs(cx.Outs, &HFF) : w.Err(ex.Message) : w.Done(2, &HE0, 0, &HFE)
+            Console.Error.WriteLine("error: " & ex.Message) : w.Outs(cx.Outs, &HFF) : w.Err(ex.Message) : w.Done(2, &HE0, 0, &HFE)
         End Try
     End Sub
     Shared Tid As Long = 1
