@@ -472,6 +472,7 @@ Partial Class frmFicha1
         Me.btnOpc4FS.Text = "Grabar"
         Me.GroupBox4.Text = "Portes"
         Me.Button1.Text = "Ahora"
+        Me.Alta.Width = 120
         Me.GroupBox6.Text = "Vacaciones"
         Me.MenuCEditar.Text = "Editar"
         Me.MenuCBorrar.Text = "Borrar"
@@ -526,7 +527,7 @@ Partial Class frmFicha1
         Me.btnNuevoCargo.Text = "Nuevo cargo"
         Me.Button7.Text = "Actualizar"
         Me.btnVerMail.Text = "Ver mail"
-        Me.MenuSuperior.Items.AddRange(New ToolStripItem() {Me.btnAyuda, Me.btnYouTube, Me.btnConvertirClte, Me.ToolStripSeparator2, Me.ToolStripSeparator3, Me.ToolStripSeparator4, Me.ToolStripSeparator1, Me.ToolStripSeparator5, Me.ToolStripSeparator6, Me.ToolStripSeparator7, Me.ToolStripSeparator8, Me.ToolStripSeparator10, Me.btnAlternar, Me.ToolStripSeparator11, Me.btnAccion, Me.lblID, Me.ToolStripSeparator13, Me.btnMover, Me.btnSalir, Me.lblIDClte, Me.btnPrimero, Me.btnAnterior, Me.lblNumCltes, Me.btnSiguiente, Me.btnUltimo, Me.btnBuscar, Me.btnBorrar, Me.btnGrabar, Me.btnImprimir, Me.btnNuevo, Me.lblRegistro, Me.lblIDIntercambio})
+        Me.MenuSuperior.Items.AddRange(New ToolStripItem() {Me.btnSalir, Me.ToolStripSeparator1, Me.btnNuevo, Me.btnGrabar, Me.btnBorrar, Me.btnImprimir, Me.ToolStripSeparator2, Me.btnPrimero, Me.btnAnterior, Me.lblRegistro, Me.lblNumCltes, Me.btnSiguiente, Me.btnUltimo, Me.ToolStripSeparator3, Me.btnBuscar, Me.btnAlternar, Me.ToolStripSeparator4, Me.btnAccion, Me.btnConvertirClte, Me.btnMover, Me.ToolStripSeparator8, Me.lblIDClte, Me.lblID, Me.lblIDIntercambio, Me.btnAyuda, Me.btnYouTube, Me.ToolStripSeparator5, Me.ToolStripSeparator6, Me.ToolStripSeparator7, Me.ToolStripSeparator10, Me.ToolStripSeparator11, Me.ToolStripSeparator13})
         Me.btnAlternar.DropDownItems.AddRange(New ToolStripItem() {Me.btnClientes, Me.btnPotenciales, Me.btnContactos})
         Me.MenuC.Items.AddRange(New ToolStripItem() {Me.MenuCEditar, Me.MenuCBorrar, Me.ToolStripSeparator9, Me.MenuCExpediente, Me.MenuCAdjunto, Me.btnVerMail, Me.ToolStripSeparator12, Me.OpcionesToolStripMenuItem})
         Me.GridH.ContextMenuStrip = Me.MenuC
@@ -570,12 +571,12 @@ Partial Class frmFicha1
         modFichaDiseno.Poner(Me.GroupBox10, -1, "Teléfono 1", Me.txtTel1C, Me.btnTelC1, "Teléfono 2", Me.txtTel2C, Me.btnTelC2, "Ext.", Me.txtExtC)
         modFichaDiseno.Poner(Me.GroupBox12, -1, "Móvil", Me.txtMovilC, Me.btnMovilC)
         modFichaDiseno.Poner(Me.GroupBox13, -1, "Email", Me.txtMailC, Me.btnMailC, Me.Button2, Me.Button8)
-        modFichaDiseno.Poner(Me.FrameCuerpo, 240, Me.lblTipoID, Me.txt_CIF, Me.btnDNIR, "Tratam.", Me.txtTratamiento, Me.btnTratamiento, Me.cboTipo1, "Nombre", Me.txtNombrePropio, "Razón social", Me.txt_Nombre, "Abreviado", Me.txtAbreviado, "Alias", Me.txtAlias, "|", Me.CboTipoVia, "Dirección", Me.txt_Direccion, Me.txt_Direccion1, "C.P.", Me.txt_CPostal, Me.btnCPostal, "Población", Me.txt_Poblacion, "Provincia", Me.txt_Provincia, "País", Me.cboPais, Me.btnPais, Me.lblBandera, "|", "Teléfonos", Me.txt_Telefono, Me.btnTel1, Me.txt_Telefono1, Me.btnTel2, Me.Button6, "Móvil", Me.txtMovil, Me.btnMovil, "Fax", Me.txtFax, Me.chkFax, "Email", Me.txt_Email, Me.btnEnviarEmail, Me.chkEmails, Me.chkSMS, Me.btnSMS, Me.chkCorreo, "|", "Tipo", Me.cboTclte, Me.btnTipoClte, "Zona", Me.cboZona, Me.btnZona, "Actividad", Me.cboActividad, Me.btnActividad, "Origen", Me.cboRelacion, Me.btnRelacion, "Colaborador", Me.cboColaboradores, Me.btnColaborador, "|", "Prioridad", "Categoría", "Ruta", Me.Alta, Me.Button1, "|", "Contacto", Me.txtContacto, Me.cboCargo, Me.chkLOPD, Me.btnImprimeLOPD, Me.chkRobinson, Me.GroupBox7, "|", Me.GroupBox11, Me.txtNemonico, Me.Saldo)
+        modFichaDiseno.Poner(Me.FrameCuerpo, 300, Me.lblTipoID, Me.txt_CIF, Me.btnDNIR, "Alias", Me.txtAlias, "Abreviado", Me.txtAbreviado, Me.Alta, Me.Button1, "|", "Tratam.", Me.txtTratamiento, Me.btnTratamiento, Me.cboTipo1, "Nombre", Me.txtNombrePropio, "Razón social", Me.txt_Nombre, "|", Me.CboTipoVia, "Dirección", Me.txt_Direccion, Me.txt_Direccion1, "C.P.", Me.txt_CPostal, Me.btnCPostal, "|", "Población", Me.txt_Poblacion, "Provincia", Me.txt_Provincia, "País", Me.cboPais, Me.btnPais, Me.lblBandera, "|", "Teléfonos", Me.txt_Telefono, Me.btnTel1, Me.txt_Telefono1, Me.btnTel2, Me.Button6, "Móvil", Me.txtMovil, Me.btnMovil, "Fax", Me.txtFax, Me.chkFax, "|", "Email", Me.txt_Email, Me.btnEnviarEmail, Me.chkEmails, Me.chkSMS, Me.btnSMS, Me.chkCorreo, Me.chkLOPD, Me.btnImprimeLOPD, Me.chkRobinson, "|", "Tipo", Me.cboTclte, Me.btnTipoClte, "Zona", Me.cboZona, Me.btnZona, "Actividad", Me.cboActividad, Me.btnActividad, "Origen", Me.cboRelacion, Me.btnRelacion, "|", "Colaborador", Me.cboColaboradores, Me.btnColaborador, "Prioridad", "Categoría", "|", "Ruta", "Contacto", Me.txtContacto, Me.cboCargo, Me.GroupBox7, "|", Me.GroupBox11, Me.txtNemonico, Me.Saldo)
         modFichaDiseno.Poner(Me.Notas, 0, Me.GroupBox9, Me.cboSIC, Me.Button5, Me.Button4, Me.cboCNAE)
         Me.Controls.Add(Me.FrameCuerpo)
         Me.MenuSuperior.Dock = DockStyle.Top : Me.Controls.Add(Me.MenuSuperior)
         Me.lblAyuda.Dock = DockStyle.Bottom : Me.Controls.Add(Me.lblAyuda)
-        Me.ClientSize = New Size(1150, 780)
+        Me.ClientSize = New Size(1150, 820)
         Me.KeyPreview = True
         Me.Name = "frmFicha1"
         Me.StartPosition = FormStartPosition.CenterScreen

@@ -731,10 +731,12 @@ Partial Class frmFicha2
         Me.lblLitSaldo.Text = "Saldo"
         Me.btnBuscarHVentas.Text = "Buscar"
         Me.btnLimpiarHV.Text = "Limpiar"
+        Me.Label27.Text = "Código"
         Me.btnGrabarC1.Text = "Grabar"
         Me.btnBorrarC1.Text = "Borrar"
         Me.btnActualizarC1.Text = "Actualizar"
         Me.lblAlta.Text = "Alta"
+        Me.Alta.Width = 120
         Me.Button1.Text = "Ahora"
         Me.btnWS.Text = "ERP"
         Me.btnCHWS.Text = "Histórico ERP"
@@ -745,7 +747,7 @@ Partial Class frmFicha2
         Me.GroupBox5.Text = "Recargo"
         Me.btnOir2.Text = "Oír 2"
         Me.btnContactos3.Text = "Contratos"
-        Me.MenuSuperior.Items.AddRange(New ToolStripItem() {Me.lblIDIntercambio, Me.btnAyuda, Me.btnYouTube, Me.btnConvertirClte, Me.ToolStripSeparator2, Me.ToolStripSeparator3, Me.ToolStripSeparator4, Me.ToolStripSeparator1, Me.ToolStripSeparator5, Me.ToolStripSeparator6, Me.ToolStripSeparator7, Me.barraAyuda, Me.ToolStripSeparator10, Me.btnAlternar, Me.ToolStripSeparator11, Me.btnAccion, Me.lblID, Me.ToolStripSeparator13, Me.btnMover, Me.btnSalir, Me.lblIDClte, Me.btnPrimero, Me.btnAnterior, Me.lblNumCltes, Me.btnSiguiente, Me.btnUltimo, Me.btnBuscar, Me.btnBorrar, Me.btnGrabar, Me.btnImprimir, Me.btnNuevo, Me.lblRegistro, Me.barraConvertir, Me.btnWS, Me.ToolStripSeparator15, Me.btnCHWS, Me.ToolStripSeparator16, Me.btnContactos3, Me.ToolStripSeparator8, Me.ToolStripSeparator14})
+        Me.MenuSuperior.Items.AddRange(New ToolStripItem() {Me.btnSalir, Me.ToolStripSeparator1, Me.btnNuevo, Me.btnGrabar, Me.btnBorrar, Me.btnImprimir, Me.ToolStripSeparator2, Me.btnPrimero, Me.btnAnterior, Me.lblRegistro, Me.lblNumCltes, Me.btnSiguiente, Me.btnUltimo, Me.ToolStripSeparator3, Me.btnBuscar, Me.btnAlternar, Me.ToolStripSeparator4, Me.btnAccion, Me.btnConvertirClte, Me.barraConvertir, Me.btnMover, Me.btnContactos3, Me.ToolStripSeparator8, Me.btnWS, Me.btnCHWS, Me.lblIDClte, Me.lblID, Me.lblIDIntercambio, Me.btnAyuda, Me.btnYouTube, Me.ToolStripSeparator5, Me.ToolStripSeparator6, Me.ToolStripSeparator7, Me.barraAyuda, Me.ToolStripSeparator10, Me.ToolStripSeparator11, Me.ToolStripSeparator13, Me.ToolStripSeparator15, Me.ToolStripSeparator16, Me.ToolStripSeparator14})
         Me.btnAlternar.DropDownItems.AddRange(New ToolStripItem() {Me.btnClientes, Me.btnPotenciales, Me.btnContactos})
         Me.MenuC.Items.AddRange(New ToolStripItem() {Me.MenuCEditar, Me.MenuCBorrar, Me.ToolStripSeparator9, Me.MenuCExpediente, Me.MenuCAdjunto, Me.btnVerMail, Me.ToolStripSeparator12, Me.OpcionesToolStripMenuItem})
         Me.GridH.ContextMenuStrip = Me.MenuC
@@ -755,6 +757,10 @@ Partial Class frmFicha2
         Me.PanelCuerpo.Controls.Add(Me.Pestanas)
         Me.Pestanas.TabPages.AddRange(New TabPage() {Me.Notas, Me.FPago, Me.Historico, Me.Ventas, Me.Cuestionarios, Me.Personas, Me.Direcciones, Me.PestanaFechas, Me.Social, Me.PestanaGD, Me.PestanaO1, Me.PestanaO2, Me.PestanaO3, Me.PestanaO4, Me.Recurrente, Me.Grabaciones})
         Me.TabControl1.TabPages.AddRange(New TabPage() {Me.TabPage1, Me.TabPage2})
+        Me.tblHV.ColumnCount = 7 : Me.tblHV.RowCount = 1 : Me.tblHV.Size = New Size(900, 30)
+        For Each c As Control In New Control() {Me.cboFecHV, Me.cboSrHV, Me.cboNRHV, Me.txtfiltroCodHV, Me.txtFiltroHV, Me.btnBuscarHVentas, Me.btnLimpiarHV}
+            Me.tblHV.ColumnStyles.Add(New ColumnStyle(SizeType.Absolute, 120)) : c.Dock = DockStyle.Fill : Me.tblHV.Controls.Add(c)
+        Next
         Me.SplitContainer1.Dock = DockStyle.Fill : Me.SplitContainer1.SplitterDistance = 250
         Me.TreeDir.Dock = DockStyle.Fill : Me.Panel1.Dock = DockStyle.Fill
         Me.SplitContainer1.Panel1.Controls.Add(Me.TreeDir) : Me.SplitContainer1.Panel2.Controls.Add(Me.Panel1)
@@ -785,10 +791,6 @@ Partial Class frmFicha2
         Me.GridHV.Dock = DockStyle.Fill : Me.TabPage2.Controls.Add(Me.GridHV)
         Me.GridHV.ReadOnly = True : Me.GridHV.AllowUserToAddRows = False : Me.GridHV.SelectionMode = DataGridViewSelectionMode.FullRowSelect
         modFichaDiseno.Poner(Me.TabPage2, 60, Me.tblHV)
-        Me.tblHV.ColumnCount = 7 : Me.tblHV.RowCount = 1 : Me.tblHV.Size = New Size(900, 30)
-        For Each c As Control In New Control() {Me.cboFecHV, Me.cboSrHV, Me.cboNRHV, Me.txtfiltroCodHV, Me.txtFiltroHV, Me.btnBuscarHVentas, Me.btnLimpiarHV}
-            Me.tblHV.ColumnStyles.Add(New ColumnStyle(SizeType.Absolute, 120)) : c.Dock = DockStyle.Fill : Me.tblHV.Controls.Add(c)
-        Next
         modFichaDiseno.Poner(Me.Cuestionarios, 0, "Localizador", Me.txtLocalizadorC, Me.btnNuevoC, Me.btnVerC, Me.btnPDFC, Me.btnEditar, Me.btnBorrarCuest, "|", Me.GridCue, "|", Me.GridCueR)
         modFichaDiseno.Poner(Me.PestanaFechas, 0, Me.GroupBox1, Me.GroupBox2, "|", "Horario", Me.Desde, Me.Hasta, Me.Label39, Me.Desde2, Me.Hasta2, "|", Me.GroupBox6, "Día pago", Me.DiaP, "|", Me.PanelPlanif)
         modFichaDiseno.Poner(Me.GroupBox1, -1, "Nacimiento", Me.Nacimiento, "Edad", Me.Edad, Me.EdadA, Me.lblSexo, "|", "Estado civil", Me.cboEC, Me.btnSituacion)
@@ -817,11 +819,11 @@ Partial Class frmFicha2
         modFichaDiseno.Poner(Me.TableLayoutPanel5, -1, "Rep.legal", Me.txtRepLegal, "NIF RL", Me.txtNifRL, "Cta.cotización SS", Me.txtCtaCotizacionSS, "|", "Gestoría", Me.txtGestoria, "Titular cta.", Me.txtCtaTitular, "Campo libre", Me.txtCampoLibrePlus, "|", "Afiliación", Me.txtAfiliacion, "Grupo cotiz.", Me.txtGrupoCotizacion, "Campo libre pers.", Me.txtPerCampoLibre)
         modFichaDiseno.Poner(Me.GroupBox9, -1, "Año", Me.DatosAno, "Empleados", Me.Empleados, "Facturación", Me.Facturacion, "Capital", Me.Capital, "|", "Ebitda", Me.Ebitda, "Resultado", Me.Resultado, "Patrimonio", Me.Patrimonio, "Valor añadido", Me.ValorA)
         modFichaDiseno.Poner(Me.Panel2, -1)
-        modFichaDiseno.Poner(Me.PanelCuerpo, 240, Me.PanelCodigo, Me.lblTipoID, Me.txt_CIF, Me.btnDNIR, "Tratam.", Me.txtTratamiento, Me.btnTratamiento, Me.cboTipo1, "Nombre", Me.txtNombrePropio, "Razón social", Me.txt_Nombre, "Abreviado", Me.txtAbreviado, "Alias", Me.txtAlias, "|", Me.CboTipoVia, "Dirección", Me.txt_Direccion, Me.txt_Direccion1, "C.P.", Me.txt_CPostal, Me.btnCPostal, "Población", Me.txt_Poblacion, "Provincia", Me.txt_Provincia, "País", Me.cboPais, Me.btnPais, Me.lblBandera, "|", "Teléfonos", Me.txt_Telefono, Me.btnTel1, Me.txt_Telefono1, Me.btnTel2, Me.Button6, "Móvil", Me.txtMovil, Me.btnMovil, "Fax", Me.txtFax, Me.chkFax, "Email", Me.txt_Email, Me.btnEnviarEmail, Me.chkEmails, Me.chkSMS, Me.btnSMS, Me.chkCorreo, "|", "Tipo", Me.cboTclte, Me.btnTipoClte, "Zona", Me.cboZona, Me.btnZona, "Actividad", Me.cboActividad, Me.btnActividad, "Origen", Me.cboRelacion, Me.btnRelacion, "Colaborador", Me.cboColaboradores, Me.btnColaborador, "|", "Prioridad", Me.cboPrioridad, Me.btnPrioridad, "Categoría", Me.cboCategoria, Me.btnCategoria, "Ruta", Me.cboRutas, Me.btnRuta, Me.lblTienda, Me.cboOficinas, Me.lblAlta, Me.Alta, Me.Button1, Me.PanelSaldo, Me.lblCL, Me.txtCampoLibre, "|", "Contacto", Me.txtContacto, Me.cboCargo, Me.Button14, Me.chkLOPD, Me.btnImprimeLOPD, Me.chkRobinson, Me.btnCaracteristicas, Me.GroupBox7, "|", Me.GrupoBloqueo, Me.GroupBox11, Me.PanelUltimaA)
+        modFichaDiseno.Poner(Me.PanelCuerpo, 300, Me.PanelCodigo, Me.lblTipoID, Me.txt_CIF, Me.btnDNIR, "Alias", Me.txtAlias, "Abreviado", Me.txtAbreviado, Me.PanelSaldo, Me.lblAlta, Me.Alta, Me.Button1, "|", "Tratam.", Me.txtTratamiento, Me.btnTratamiento, Me.cboTipo1, "Nombre", Me.txtNombrePropio, "Razón social", Me.txt_Nombre, "|", Me.CboTipoVia, "Dirección", Me.txt_Direccion, Me.txt_Direccion1, "C.P.", Me.txt_CPostal, Me.btnCPostal, "|", "Población", Me.txt_Poblacion, "Provincia", Me.txt_Provincia, "País", Me.cboPais, Me.btnPais, Me.lblBandera, "|", "Teléfonos", Me.txt_Telefono, Me.btnTel1, Me.txt_Telefono1, Me.btnTel2, Me.Button6, "Móvil", Me.txtMovil, Me.btnMovil, "Fax", Me.txtFax, Me.chkFax, "|", "Email", Me.txt_Email, Me.btnEnviarEmail, Me.chkEmails, Me.chkSMS, Me.btnSMS, Me.chkCorreo, Me.chkLOPD, Me.btnImprimeLOPD, Me.chkRobinson, Me.btnCaracteristicas, "|", "Tipo", Me.cboTclte, Me.btnTipoClte, "Zona", Me.cboZona, Me.btnZona, "Actividad", Me.cboActividad, Me.btnActividad, "Origen", Me.cboRelacion, Me.btnRelacion, "|", "Colaborador", Me.cboColaboradores, Me.btnColaborador, "Prioridad", Me.cboPrioridad, Me.btnPrioridad, "Categoría", Me.cboCategoria, Me.btnCategoria, "|", "Ruta", Me.cboRutas, Me.btnRuta, Me.lblTienda, Me.cboOficinas, Me.lblCL, Me.txtCampoLibre, "Contacto", Me.txtContacto, Me.cboCargo, Me.Button14, Me.GroupBox7, "|", Me.GrupoBloqueo, Me.GroupBox11, Me.PanelUltimaA)
         Me.Controls.Add(Me.PanelCuerpo)
         Me.MenuSuperior.Dock = DockStyle.Top : Me.Controls.Add(Me.MenuSuperior)
         Me.lblAyuda.Dock = DockStyle.Bottom : Me.Controls.Add(Me.lblAyuda)
-        Me.ClientSize = New Size(1150, 780)
+        Me.ClientSize = New Size(1150, 820)
         Me.KeyPreview = True
         Me.Name = "frmFicha2"
         Me.StartPosition = FormStartPosition.CenterScreen

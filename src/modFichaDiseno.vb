@@ -15,7 +15,7 @@ Friend Module modFichaDiseno
     Friend Sub Poner(padre As Control, alto As Integer, ParamArray items() As Object)
         Dim f As New FlowLayoutPanel With {.AutoScroll = alto >= 0}
         If alto < 0 Then
-            f.AutoSize = True : f.Location = New Point(3, 16) : padre.AutoSize = True
+            f.AutoSize = True : f.Location = New Point(3, If(TypeOf padre Is GroupBox, 16, 0))
         ElseIf alto = 0 Then
             f.Dock = DockStyle.Fill
         Else
@@ -32,6 +32,7 @@ Friend Module modFichaDiseno
             f.Controls.Add(c) : ultimo = c
         Next
         padre.Controls.Add(f)
+        If alto < 0 Then padre.Size = f.PreferredSize + New Size(8, f.Top + 4)
     End Sub
 
     Private Sub Formato(c As Control)
