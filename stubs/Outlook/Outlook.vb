@@ -1,5 +1,6 @@
 ' Stand-in for Microsoft.Office.Interop.Outlook (the Outlook host program): Outlook is not to
-' be had here, so the application has no open window (ActiveExplorer is Nothing).
+' be had here, so what it would send or file is written as text files under %TEMP%/Outlook
+' (Outbox for mails, Calendar for appointments).
 Imports System.Runtime.InteropServices
 
 Namespace Global.Microsoft.Office.Interop.Outlook
@@ -7,6 +8,7 @@ Namespace Global.Microsoft.Office.Interop.Outlook
         olFolderCalendar = 9
     End Enum
     Public Enum OlItemType
+        olMailItem = 0
         olAppointmentItem = 1
     End Enum
     Public Enum OlBusyStatus
@@ -19,16 +21,46 @@ Namespace Global.Microsoft.Office.Interop.Outlook
     <ProgId("Outlook.Application")>
     Public Class Application
         Public Function ActiveExplorer() As Explorer
-            Return Nothing
+            Return New Explorer
         End Function
+        Public Function CreateItem(type As OlItemType) As Object
+            If type = OlItemType.olMailItem Then Return New MailItem
+            Return New AppointmentItem
+        End Function
+        Friend Shared Sub Archivar(carpeta As String, texto As String)
+            Dim d As String = IO.Path.Combine(IO.Path.GetTempPath(), "Outlook", carpeta)
+            IO.Directory.CreateDirectory(d)
+            IO.File.WriteAllText(IO.Path.Combine(d, Guid.NewGuid().ToString() & ".txt"), texto)
+        End Sub
     End Class
     Public Class Explorer
-        Public ReadOnly Property Session As [NameSpace]
+        Public ReadOnly Property Session As New [NameSpace]
     End Class
     Public Class [NameSpace]
+        Private Shared ReadOnly Calendario As New MAPIFolder With {.Name = "Calendar"}
         Public Function GetDefaultFolder(folderType As OlDefaultFolders) As MAPIFolder
-            Return Nothing
+            Return Calendario
         End Function
+    End Class
+    Public Enum OlImportance
+        olImportanceLow = 0
+        olImportanceNormal = 1
+        olImportanceHigh = 2
+    End Enum
+    Public Class MailItem
+        Public Property [To] As String
+        Public Property CC As String
+        Public Property BCC As String
+        Public Property Subject As String
+        Public Property Body As String
+        Public Property HTMLBody As String
+        Public Property Importance As OlImportance = OlImportance.olImportanceNormal
+        Public Property ReadReceiptRequested As Boolean
+        Public ReadOnly Property Attachments As New List(Of String)
+        Public Sub Send()
+            Application.Archivar("Outbox", "To: " & [To] & vbCrLf & "CC: " & CC & vbCrLf & "BCC: " & BCC & vbCrLf & "Subject: " & Subject & vbCrLf &
+                                 "Importance: " & Importance.ToString() & vbCrLf & "Attachments: " & String.Join(";", Attachments) & vbCrLf & vbCrLf & If(HTMLBody, Body))
+        End Sub
     End Class
     Public Class MAPIFolder
         Public Property Name As String
@@ -71,10 +103,11 @@ Namespace Global.Microsoft.Office.Interop.Outlook
         Public Property ForceUpdateToAllAttendees As Boolean
         Public ReadOnly Property Recipients As New Recipients
         Public Sub Send()
-            Throw New NotSupportedException("Outlook is not available here.")
+            Save()
         End Sub
         Public Sub Save()
-            Throw New NotSupportedException("Outlook is not available here.")
+            Application.Archivar("Calendar", "Subject: " & Subject & vbCrLf & "Start: " & Start.ToString("s") & vbCrLf & "End: " & [End].ToString("s") & vbCrLf &
+                                 "Location: " & Location & vbCrLf & "Recipients: " & String.Join(";", Recipients) & vbCrLf & vbCrLf & Body)
         End Sub
     End Class
 End Namespace
