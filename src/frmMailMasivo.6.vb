@@ -9,7 +9,7 @@ Imports NorviNor.CRM.DTO
 Partial Public Class frmMailMasivo
     Inherits System.Windows.Forms.Form
 
-    Private Sub btnVer_Click(sender As Object, e As EventArgs)
+    Private Sub btnVer_Click(sender As Object, e As EventArgs) Handles btnDescargar.Click
         If PuertoIMAP.Text = "" Then
             MsgBox("Por favor, indique Puerto IMAP", , "Falta Puerto IMAP")
             TabControl1.SelectTab("tabEnvio")
@@ -566,7 +566,7 @@ Partial Public Class frmMailMasivo
     ''' <summary>
     ''' Both the contact id and its type are needed to open the record.
     ''' </summary>
-    Private Sub btnFicha_Click(sender As Object, e As EventArgs)
+    Private Sub btnFicha_Click(sender As Object, e As EventArgs) Handles btnFicha.Click
         If vContactoID = 0 Then Exit Sub
         If vContactoTipo = "" Then Exit Sub
 
@@ -590,7 +590,7 @@ Partial Public Class frmMailMasivo
     End Sub
 
 
-    Private Sub btnExtraeWeb_Click(sender As Object, e As EventArgs)
+    Private Sub btnExtraeWeb_Click(sender As Object, e As EventArgs) Handles btnExtraeWeb.Click
         If Grid.RowCount = 0 Then Exit Sub
         Dim Fila As Long = Grid.CurrentRow.Index
 
@@ -613,7 +613,7 @@ Partial Public Class frmMailMasivo
     ''' <summary>
     ''' This sends to the form-level vMail and vNombre with the selected campaign, list and reason.
     ''' </summary>
-    Private Sub btnEmail_Click(sender As Object, e As EventArgs)
+    Private Sub btnEmail_Click(sender As Object, e As EventArgs) Handles btnEmail.Click
         If vMail = "" Then Exit Sub
 
         If CompruebaEmail(vMail) = False Then Exit Sub

@@ -168,9 +168,12 @@ Partial Public Class frmMailMasivo
 
     End Sub
 
-    Private Sub btnActualizaRecibidos_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnActualizaRecibidos_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnActualizaRecibidos.Click
 
         If Me.GridR.RowCount > 0 Then
+            For Each r As DataGridViewRow In Me.GridR.SelectedRows
+                UpdateMsg(r.Index)
+            Next
 
         End If
     End Sub
@@ -179,7 +182,7 @@ Partial Public Class frmMailMasivo
 
     End Sub
 
-    Private Sub GridR_SelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub GridR_SelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles GridR.SelectionChanged
         Me.btnEmail.Visible = False
 
         ' Selection can change while the grid is empty or being filled, when there is no current
@@ -275,7 +278,7 @@ Partial Public Class frmMailMasivo
 
     End Sub
 
-    Private Sub btnEnviarSelec_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnEnviarSelec_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEnviarSelec.Click, btnEnviar.Click
 
         'el chequeo general
         If Not ControlPrevio() Then Exit Sub
@@ -284,7 +287,7 @@ Partial Public Class frmMailMasivo
 
     End Sub
 
-    Private Sub btnMovimientos_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnMovimientos_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnMovimientos.Click
         If IsNothing(Me.Grid.CurrentRow) Then Exit Sub
         ContactoID = Me.Grid.CurrentRow.Cells("ID").Value
         ContactoTipo = Me.Grid.CurrentRow.Cells("ContactoTipo").Value

@@ -73,7 +73,7 @@ Partial Public Class frmMailMasivo
     ''' Declared without WithEvents, so no Handles clause can attach to its events. It is Nothing
     ''' until a connection is made, and one client is shared by every handler on this form instance.
     ''' </summary>
-    Dim imap As Imap4Client
+    Dim imap As New Imap4Client
     ''' <summary>
     ''' These arrays are declared with empty parentheses, so each one is Nothing until it is
     ''' assigned or sized with ReDim. Reading Length or indexing before that throws
