@@ -1,0 +1,82 @@
+Imports System.IO
+Imports NorviNor.CRM.MailSMS
+
+' E-mail and SMS through the program's own code. The SMTP server is the one .ci/run starts on 127.0.0.1
+' (NORVINOR_SMTP_PORT, default 2525) keeping every message in the Maildir NORVINOR_MAILDIR.
+Public Class MailTests
+    Private ReadOnly Maildir As String = If(Environment.GetEnvironmentVariable("NORVINOR_MAILDIR"), "/tmp/norvinor-mail")
+
+    Public Sub New()
+        Db.Conectar()
+        MiEmailServidor = "127.0.0.1" : MiEmailPuerto = If(Environment.GetEnvironmentVariable("NORVINOR_SMTP_PORT"), "2525")
+        MiEmailCta = "" : MiEmailSSL = False : MiEmailDireccion = "crm@test.local" : MiEmailUsu = "CRM"
+        vvvUsu = "T1" : vvvTipoCliente = "C"
+        MiRutaAplicacion = Path.Combine(Path.GetTempPath(), "norvinor-app") & Path.DirectorySeparatorChar
+        Directory.CreateDirectory(MiRutaAplicacion & "PlantillasEmails")
+    End Sub
+
+    Private Function Recibido(asunto As String) As String
+        For Each f As String In Directory.GetFiles(Maildir, "*", SearchOption.AllDirectories)
+            Dim t As String = File.ReadAllText(f)
+            If t.Contains("Subject: " & asunto) Then Return System.Text.Encoding.UTF8.GetString(Convert.FromBase64String(t.Substring(t.IndexOf(vbLf & vbLf)).Trim()))
+        Next
+        Return Nothing
+    End Function
+
+    <Fact>
+    Public Sub EnviarEmail_MergesTheTemplate_SendsAndRecordsTheAction()
+        Dim id As Long = EjecutaBDEscalar("INSERT INTO Clientes (Nombre,Email) VALUES ('Ana Ruiz','ana@test.local'); SELECT SCOPE_IDENTITY()")
+        File.WriteAllText(MiRutaAplicacion & "PlantillasEmails" & Path.DirectorySeparatorChar & "Cita.txt", "Hola <Nombre>")
+        Dim asunto As String = "Cita " & Guid.NewGuid().ToString("N")
+        Dim r As String = EMAIL.EnviarEmail("t", "CAMP", "L1", "", "100", id, "C", "Ana Ruiz", "ana@test.local", "", "", asunto, "Cita.txt", False, "", False)
+        Assert.Equal("", r)
+        Dim mail As String = Recibido(asunto)
+        Assert.StartsWith("Hola Ana Ruiz", mail)
+        Dim dt As DataTable = ObtenerDatos("select a.Resultado, a.Campana, e.Destinatario from Acciones a join Emails e on e.ID=a.IDMail where a.ContactoID=" & id & " and e.IdAccion=a.Id")
+        Assert.Equal(1, dt.Rows.Count)
+        Assert.Equal("EC", dt.Rows(0)("Resultado"))
+        Assert.Equal("ana@test.local", dt.Rows(0)("Destinatario"))
+    End Sub
+
+    <Fact>
+    Public Sub EnviarEmail_ServerRefuses_ReturnsTheErrorAndRecordsNothing()
+        Dim antes As Long = EjecutaBDEscalar("select count(*) from Emails")
+        Dim puerto As String = MiEmailPuerto
+        MiEmailPuerto = "1"
+        Try
+            Assert.NotEqual("", EMAIL.EnviarEmail("t", "CAMP", "L1", "", "100", 0, "", "X", "x@test.local", "", "", "Fallo", "", False, "", False))
+        Finally
+            MiEmailPuerto = puerto
+        End Try
+        Assert.Equal(antes, EjecutaBDEscalar("select count(*) from Emails"))
+    End Sub
+
+    <Fact>
+    Public Sub SmsMensatek_TemplateMergedPerContact_ReachesTheGatewayAndIsKept()
+        Dim url As String = "http://127.0.0.1:18081/"
+        Using gw As New Net.HttpListener
+            gw.Prefixes.Add(url) : gw.Start()
+            EjecutaBD("UPDATE SMSConfigWS SET Activo=0")
+            EjecutaBD("INSERT INTO SMSConfigWS (Codigo,Activo,Proveedor,Servidor,Enviar,Usuario,PWD,Licencia,Remitente) VALUES ('T',1,'MENSATEK','" & url & "','enviar','u','" &
+                      Utils.CriptoUtil.Encriptar("p") & "','" & Utils.CriptoUtil.Encriptar("l") & "','CRM')")
+            Dim id As Long = EjecutaBDEscalar("INSERT INTO Clientes (Nombre) VALUES ('Eva Gil'); SELECT SCOPE_IDENTITY()")
+            Directory.CreateDirectory(MiRutaAplicacion & "PlantillasSMS")
+            File.WriteAllText(MiRutaAplicacion & "PlantillasSMS" & Path.DirectorySeparatorChar & "Aviso.txt", "Hola <Nombre>")
+            Dim consulta As String = Nothing
+            Dim t = Threading.Tasks.Task.Run(Sub()
+                                                 Dim c = gw.GetContext() : consulta = Uri.UnescapeDataString(c.Request.Url.Query.Replace("+", " "))
+                                                 Dim b() As Byte = Text.Encoding.UTF8.GetBytes("{""Res"":1}")
+                                                 c.Response.OutputStream.Write(b, 0, b.Length) : c.Response.Close()
+                                             End Sub)
+            Dim frm As New frmSMS
+            ComponerGrid(frm.Grid)
+            frm.Grid.Rows.Add(id, "C", "Eva Gil", "600111222")
+            frm.cboPlantilla.Text = "Aviso"
+            GetType(Button).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(frm.btnEnviar, {EventArgs.Empty})
+            Assert.True(t.Wait(5000))
+            Assert.Contains("Destinatarios=600111222", consulta)
+            Assert.Contains("Mensaje=Hola Eva Gil", consulta)
+            Assert.Equal(1, EjecutaBDEscalar("select count(*) from SMS where Telefono='600111222' and Texto='Hola Eva Gil' and DestinatarioID=" & id))
+        End Using
+    End Sub
+End Class
