@@ -21,6 +21,11 @@ Public Class frmSMS
     End Sub
 
     Private Sub btnEnviar_Click(sender As Object, e As EventArgs) Handles btnEnviar.Click
+        Enviar()
+        Close()
+    End Sub
+
+    Public Sub Enviar()
         If IsNothing(vvvSMSConfigWS) Then
             MsgBox("No hay ningún proveedor de SMS activo", MsgBoxStyle.OkOnly, Text)
             Exit Sub
@@ -46,7 +51,6 @@ Public Class frmSMS
                     idAccion, vvvUsuCampana, vvvUsuLista, vvvUsu, NoNulos(r.Cells("Nombre").Value), tel, t, id, tipo)
             End If
         Next
-        Close()
     End Sub
 
     Private Sub btnSalir_Click(sender As Object, e As EventArgs) Handles btnSalir.Click

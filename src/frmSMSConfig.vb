@@ -21,7 +21,7 @@ Public Class frmSMSConfig
     Private Sub btnGrabar_Click(sender As Object, e As EventArgs) Handles btnGrabar.Click
         Dim v() As Object = {Proveedor.Text, Servidor.Text, Enviar.Text, EnviarVerbo.Text, Usuario.Text, Utils.CriptoUtil.Encriptar(PWD.Text), Utils.CriptoUtil.Encriptar(Licencia.Text), Remitente.Text, ID}
         If ID = 0 Then
-            MailSMS.EMAIL.Insertar("INSERT INTO SMSConfigWS (Codigo,Activo,Proveedor,Servidor,Enviar,EnviarVerbo,Usuario,PWD,Licencia,Remitente) VALUES (@p0,1,@p0,@p1,@p2,@p3,@p4,@p5,@p6,@p7)", v)
+            MailSMS.EMAIL.Insertar("INSERT INTO SMSConfigWS (Codigo,Activo,LimiteCaracteres,Proveedor,Servidor,Enviar,EnviarVerbo,Usuario,PWD,Licencia,Remitente) VALUES (@p0,1,160,@p0,@p1,@p2,@p3,@p4,@p5,@p6,@p7)", v)
         Else
             MailSMS.EMAIL.Insertar("UPDATE SMSConfigWS SET Proveedor=@p0,Servidor=@p1,Enviar=@p2,EnviarVerbo=@p3,Usuario=@p4,PWD=@p5,Licencia=@p6,Remitente=@p7 WHERE ID=@p8", v)
         End If

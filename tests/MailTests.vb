@@ -2,7 +2,8 @@ Imports System.IO
 Imports NorviNor.CRM.MailSMS
 
 ' E-mail and SMS through the program's own code. The SMTP server is the one .ci/run starts on 127.0.0.1
-' (NORVINOR_SMTP_PORT, default 2525) keeping every message in the Maildir NORVINOR_MAILDIR.
+' (NORVINOR_SMTP_PORT, default 2525) keeping every message in the Maildir NORVINOR_MAILDIR; Esendex goes to
+' the SMS gateway stand-in (NORVINOR_SMS_GATEWAY); the Mensatek test answers its GET itself.
 Public Class MailTests
     Private ReadOnly Maildir As String = If(Environment.GetEnvironmentVariable("NORVINOR_MAILDIR"), "/tmp/norvinor-mail")
 
@@ -57,7 +58,7 @@ Public Class MailTests
         Using gw As New Net.HttpListener
             gw.Prefixes.Add(url) : gw.Start()
             EjecutaBD("UPDATE SMSConfigWS SET Activo=0")
-            EjecutaBD("INSERT INTO SMSConfigWS (Codigo,Activo,Proveedor,Servidor,Enviar,Usuario,PWD,Licencia,Remitente) VALUES ('T',1,'MENSATEK','" & url & "','enviar','u','" &
+            EjecutaBD("INSERT INTO SMSConfigWS (Codigo,LimiteCaracteres,Activo,Proveedor,Servidor,Enviar,Usuario,PWD,Licencia,Remitente) VALUES ('T',160,1,'MENSATEK','" & url & "','enviar','u','" &
                       Utils.CriptoUtil.Encriptar("p") & "','" & Utils.CriptoUtil.Encriptar("l") & "','CRM')")
             Dim id As Long = EjecutaBDEscalar("INSERT INTO Clientes (Nombre) VALUES ('Eva Gil'); SELECT SCOPE_IDENTITY()")
             Directory.CreateDirectory(MiRutaAplicacion & "PlantillasSMS")
@@ -68,15 +69,23 @@ Public Class MailTests
                                                  Dim b() As Byte = Text.Encoding.UTF8.GetBytes("{""Res"":1}")
                                                  c.Response.OutputStream.Write(b, 0, b.Length) : c.Response.Close()
                                              End Sub)
-            Dim frm As New frmSMS
-            ComponerGrid(frm.Grid)
-            frm.Grid.Rows.Add(id, "C", "Eva Gil", "600111222")
-            frm.cboPlantilla.Text = "Aviso"
-            GetType(Button).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(frm.btnEnviar, {EventArgs.Empty})
+            Assert.True(SMS.EnviarSMS("t", "Eva Gil", id, "C", "600111222", "Aviso", True, False))
             Assert.True(t.Wait(5000))
             Assert.Contains("Destinatarios=600111222", consulta)
             Assert.Contains("Mensaje=Hola Eva Gil", consulta)
             Assert.Equal(1, EjecutaBDEscalar("select count(*) from SMS where Telefono='600111222' and Texto='Hola Eva Gil' and DestinatarioID=" & id))
         End Using
+    End Sub
+    <Fact>
+    Public Sub SmsEsendex_SentThroughTheGateway_IsInTheSentList()
+        EjecutaBD("UPDATE SMSConfigWS SET Activo=0")
+        EjecutaBD("INSERT INTO SMSConfigWS (Codigo,LimiteCaracteres,Activo,Proveedor,Usuario,PWD,Licencia,Remitente) VALUES ('E',160,1,'ESENDEX','u','" &
+                  Utils.CriptoUtil.Encriptar("p") & "','" & Utils.CriptoUtil.Encriptar("EX01") & "','CRM')")
+        Dim texto As String = "Prueba " & Guid.NewGuid().ToString("N")
+        SMS.EnviarSMS("t", "Eva Gil", 0, "C", "600999888", texto, False, False)
+        Dim ts As Long
+        DAO.DAOSms.GetSmsEsendexConfig()
+        Dim dt As DataTable = BC.BCEsendex.GetSmsEnviadosAll(100, 1, ts, "", "")
+        Assert.Single(dt.Select("Texto='" & texto & "' and [Teléfono]='600999888'"))
     End Sub
 End Class

@@ -5,10 +5,10 @@ Public Class SMS
     Private compPuertoSerie As New SerialPort
     ''' <summary>
     ''' Adds one recipient row only when a phone is given. vPlantilla decides whether vCuerpo fills
-    ''' the template box or the message text. Without the form, sending is triggered by clicking the
-    ''' send button in code. Always returns True, whatever happened.
+    ''' the template box or the message text. Without the form, the send runs at once. Always returns
+    ''' True, whatever happened.
     ''' </summary>
-    Public Shared Function EnviarSMS(ByRef vAplicacion As String, ByRef vNombre As String, ByRef vContactoID As Long, ByRef vContactoTipo As String, ByRef vTelefono As String, ByRef vCuerpo As String, ByVal vPlantilla As Boolean, ByRef vAbrirFormulario As Boolean) As Boolean
+    Public Shared Function EnviarSMS(ByRef vAplicacion As String, ByRef vNombre As String, ByRef vContactoID As Long, ByRef vContactoTipo As String, ByRef vTelefono As String, Optional ByRef vCuerpo As String = "", Optional ByVal vPlantilla As Boolean = False, Optional ByRef vAbrirFormulario As Boolean = True) As Boolean
         Dim frmS As New frmSMS
         ' The columns must exist before cells 0 to 3 of the first row are written.
         ComponerGrid(frmS.Grid)
@@ -27,7 +27,7 @@ Public Class SMS
         If vAbrirFormulario Then
             frmS.ShowDialog()
         Else
-            frmS.btnEnviar.PerformClick()
+            frmS.Enviar()
         End If
         frmS.Dispose()
         Return True

@@ -49,8 +49,8 @@ Class Engine
         Cn.Open()
         ' SQL Server's default collation is case-insensitive beyond ASCII
         Cn.CreateCollation("NOCASE", Function(x As String, y As String) String.Compare(x, y, StringComparison.OrdinalIgnoreCase))
-        Cn.CreateFunction("upper", Function(x As String) x?.ToUpperInvariant())
-        Cn.CreateFunction("lower", Function(x As String) x?.ToLowerInvariant())
+        Cn.CreateFunction("upper", Function(x As Object) If(TypeOf x Is String, CStr(x).ToUpperInvariant(), x))
+        Cn.CreateFunction("lower", Function(x As Object) If(TypeOf x Is String, CStr(x).ToLowerInvariant(), x))
         Cn.CreateFunction("like", Function(p As String, x As String) If(p Is Nothing OrElse x Is Nothing, CType(Nothing, Object), If(LikeRx(p).IsMatch(x), 1L, 0L)))
         Raw("PRAGMA busy_timeout=20000")
         Raw("ATTACH ':memory:' AS information_schema")

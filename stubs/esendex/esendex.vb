@@ -1,5 +1,16 @@
-' Stand-in for com.esendex.sdk (Esendex SMS service): the remote service is not to be had here,
-' so the sent list comes back empty and sending throws "not available here".
+' Stand-in for com.esendex.sdk (Esendex SMS service): the remote service is not to be had here, so
+' messages go to the SMS gateway stand-in (stubs/SmsGateway) at NORVINOR_SMS_GATEWAY
+' (default http://127.0.0.1:18090/), which keeps them and lists them back.
+Imports Newtonsoft.Json.Linq
+
+Namespace Global.com.esendex.sdk
+    Friend Module Gateway
+        Friend Function Url(path As String) As String
+            Return If(Environment.GetEnvironmentVariable("NORVINOR_SMS_GATEWAY"), "http://127.0.0.1:18090/").TrimEnd("/"c) & path
+        End Function
+    End Module
+End Namespace
+
 Namespace Global.com.esendex.sdk.messaging
     Public Class SmsMessage
         Public Property Recipients As String
@@ -14,10 +25,17 @@ Namespace Global.com.esendex.sdk.messaging
         Public Property BatchId As Guid
     End Class
     Public Class MessagingService
+        Private ReadOnly Usuario As String, Pwd As String
         Public Sub New(username As String, password As String)
+            Usuario = username : Pwd = password
         End Sub
         Public Function SendMessage(message As SmsMessage) As MessageResult
-            Throw New NotSupportedException("Esendex is not available here.")
+            Dim datos As New JObject From {{"to", message.Recipients}, {"body", message.Body}, {"from", If(message.Originator, "")}, {"account", message.AccountReference}}
+            Using w As New Net.WebClient With {.Encoding = Text.Encoding.UTF8}
+                w.Credentials = New Net.NetworkCredential(Usuario, Pwd)
+                w.Headers(Net.HttpRequestHeader.ContentType) = "application/json"
+                Return New MessageResult With {.BatchId = Guid.Parse(JObject.Parse(w.UploadString(Gateway.Url("/esendex/messages"), datos.ToString()))("batchid").ToString())}
+            End Using
         End Function
     End Class
 End Namespace
@@ -38,10 +56,21 @@ Namespace Global.com.esendex.sdk.sent
         Public Property Messages As New List(Of SentMessage)
     End Class
     Public Class SentService
+        Private ReadOnly Usuario As String, Pwd As String
         Public Sub New(username As String, password As String)
+            Usuario = username : Pwd = password
         End Sub
         Public Function GetMessages(pageNumber As Integer, pageSize As Integer) As SentMessageCollection
-            Return New SentMessageCollection()
+            Using w As New Net.WebClient With {.Encoding = Text.Encoding.UTF8}
+                w.Credentials = New Net.NetworkCredential(Usuario, Pwd)
+                Dim j As JObject = JObject.Parse(w.DownloadString(Gateway.Url("/esendex/messages?page=" & pageNumber & "&count=" & pageSize)))
+                Dim r As New SentMessageCollection With {.TotalItems = j("total")}
+                For Each m As JObject In j("messages")
+                    r.Messages.Add(New SentMessage With {.Id = Guid.Parse(m("id").ToString()), .DeliveredAt = DateTime.Parse(m("sentAt").ToString()), .Summary = m("body").ToString(),
+                                                         .Recipient = New Contact With {.PhoneNumber = m("to").ToString()}, .Status = m("status").ToString()})
+                Next
+                Return r
+            End Using
         End Function
     End Class
 End Namespace
