@@ -6,6 +6,7 @@ Public Class MenuTests
 
     Private Shared Function AbrirMenu() As frmMenuEmpresa
         Db.Conectar()
+        vvvPerfilComercial = "M"
         vvvUsu = "admin" : vvvUsuNombre = "Administrador" : vvvUsuPerfil = "E"
         Dim F As New frmMenuEmpresa
         F.Show()
