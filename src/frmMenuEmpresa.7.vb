@@ -166,7 +166,7 @@ Partial Public Class frmMenuEmpresa
         Return n
     End Function
 
-    ''' <summary>Row i of the panel: caption from its Tag, bar over the actions, count beside it.</summary>
+    ''' <summary>Row i of the panel: caption from its Tag (the list column shares the campaign's), bar over the actions, count beside it.</summary>
     Private Sub Pintar(n() As Long, rotulos() As Label, barras() As ProgressBar, valores() As Label)
         For i As Integer = 0 To 8
             If Not IsNothing(rotulos(i)) Then rotulos(i).Text = rotulos(i).Tag
@@ -187,8 +187,8 @@ Partial Public Class frmMenuEmpresa
     Private Sub MuestraDatosLista()
         If IsNothing(cboCampana.SelectedValue) OrElse IsNothing(cboLista.SelectedValue) Then Exit Sub
         Dim n() As Long = Indicadores("Lista", cboLista.SelectedValue)
-        Pintar(n, {Nothing, lblL2, lblL3, lblL4, lblL5, lblL6, lblL7, lblL8, lblL9}, {Nothing, pbL2, pbL3, pbL4, pbL5, pbL6, pbL7, pbL8, pbL9}, {Nothing, lblL22, lblL33, lblL44, lblL55, lblL66, lblL77, lblL88, lblL99})
-        lblL1.Text = cboLista.Text & " (" & n(1).ToString & ")"
+        Pintar(n, New Label(8) {}, {Nothing, pbL2, pbL3, pbL4, pbL5, pbL6, pbL7, pbL8, pbL9}, {Nothing, lblL22, lblL33, lblL44, lblL55, lblL66, lblL77, lblL88, lblL99})
+        lblL1.Text = "(" & n(1).ToString & ")"
         pbLista.Maximum = Math.Max(n(0), 1)
         pbLista.Value = n(1)
     End Sub
