@@ -84,9 +84,9 @@ Namespace DAO
         Public Shared Function Lista_GetRowsCountByCampana(vCa As String, vO As String, vL As String, Optional soloRobinson As Boolean = False) As Long
             Return NoNulosN(SqlEscalar("SELECT COUNT(*)" & DeLista & If(soloRobinson, " AND t.Robinson=1", ""), Prms(vCa, vO, vL)))
         End Function
-        Private Shared Function Pagina(campos As String, filtro As String, pgNo As Long, rows As Long, prm As SqlParameter()) As DataTable
+        Private Shared Function Pagina(campos As String, filtro As String, pgNo As Long, rows As Long, ps As SqlParameter()) As DataTable
             Return SqlTabla("SELECT " & campos & DeLista & filtro & " ORDER BY t.Id OFFSET @desde ROWS FETCH NEXT @filas ROWS ONLY",
-                            Mas(prm, Prm("@desde", (pgNo - 1) * rows), Prm("@filas", rows)))
+                            Mas(ps, Prm("@desde", (pgNo - 1) * rows), Prm("@filas", rows)))
         End Function
         Public Shared Function Lista_GetByCampanaPager(vCa As String, vO As String, vL As String, pgNo As Long, RowsPage As Long, soloRobinson As Boolean) As DataTable
             Return Pagina("t.Id AS ID,t.ContactoTipo,t.ContactoID,t.Nombre,t.CIF,t.Telefono1,t.Telefono2,t.Movil,t.Fax,t.Email,t.Robinson,t.LRDate,t.LRFirma,t.Resultado",
@@ -159,8 +159,8 @@ Namespace DAO
             Return SqlEjecuta("UPDATE ListaTrabajo SET LRDate=GETDATE(),LRFirma=@f" & If(si, ",Robinson=1", "") & " WHERE Id=@id", Prm("@f", firma), Prm("@id", idlista))
         End Function
 
-        Private Shared Function Coger(sql As String, prm As SqlParameter()) As Long
-            Dim dt = SqlTabla(sql, prm)
+        Private Shared Function Coger(sql As String, ps As SqlParameter()) As Long
+            Dim dt = SqlTabla(sql, ps)
             If dt.Rows.Count = 0 Then Return 0
             Dim id As Long = NoNulosN(dt.Rows(0)("ID"))
             SqlEjecuta("UPDATE ListaTrabajo SET Contactado=1,SinRespuesta=0 WHERE Id=@id", Prm("@id", id))
