@@ -54,11 +54,12 @@ Namespace DAO
                                     String.Join(",", campos.Select(Function(x) "[" & x.Name & "]")), String.Join(",", campos.Select(Function(x) "@" & x.Name)))
             Return NoNulosN(SqlEscalar(sql, campos.Select(Function(x) Prm("@" & x.Name, x.GetValue(e))).ToArray()))
         End Function
-        ''' <summary>UPDATE of every property but the key, by the key; returns the rows touched.</summary>
-        Friend Function SqlUpdate(tabla As String, e As Object, clave As String) As Long
+        ''' <summary>UPDATE of every property but the key, by the key or by the columns in donde ("A,B"); returns the rows touched.</summary>
+        Friend Function SqlUpdate(tabla As String, e As Object, clave As String, Optional donde As String = Nothing) As Long
             Dim props = e.GetType().GetProperties()
-            Dim sql = String.Format("UPDATE {0} SET {1} WHERE [{2}]=@{2}", tabla,
-                                    String.Join(",", props.Where(Function(x) x.Name <> clave).Select(Function(x) "[" & x.Name & "]=@" & x.Name)), clave)
+            Dim sql = String.Format("UPDATE {0} SET {1} WHERE {2}", tabla,
+                                    String.Join(",", props.Where(Function(x) x.Name <> clave).Select(Function(x) "[" & x.Name & "]=@" & x.Name)),
+                                    String.Join(" AND ", If(donde, clave).Split(","c).Select(Function(c) "[" & c & "]=@" & c)))
             Return SqlEjecuta(sql, props.Select(Function(x) Prm("@" & x.Name, x.GetValue(e))).ToArray())
         End Function
     End Module
