@@ -112,7 +112,7 @@ Partial Public Class frmMenuEmpresa
     End Sub
 
     Private Sub EnviarEmail(vAplicacion As String, vCampana As String, vLista As String, vMotivo As String, vExt As String, vID As Long, vTipo As String, vNombre As String, vEmail As String, Optional vAsunto As String = "")
-        NorviNor.CRM.MailSMS.EMAIL.EnviarEmail(vAplicacion, vCampana, vLista, vMotivo, vExt, vID, vTipo, vNombre, vEmail, "", "", vAsunto, "", False, "", True, "N", False, False)
+        NorviNor.CRM.MailSMS.EMAIL.EnviarEmail(vAplicacion, vCampana, vLista, vMotivo, vExt, vID, vTipo, vNombre, vEmail, vAsunto, "", "", "", False, "", True, "N", False, False)
     End Sub
 
     Private Sub EnviarSMS(vAplicacion As String, vNombre As String, vID As Long, vTipo As String, vTelefono As String)
