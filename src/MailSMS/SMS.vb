@@ -8,7 +8,7 @@ Public Class SMS
     ''' the template box or the message text. Without the form, the send runs at once. Always returns
     ''' True, whatever happened.
     ''' </summary>
-    Public Shared Function EnviarSMS(ByRef vAplicacion As String, ByRef vNombre As String, ByRef vContactoID As Long, ByRef vContactoTipo As String, ByRef vTelefono As String, Optional ByRef vCuerpo As String = "", Optional ByVal vPlantilla As Boolean = False, Optional ByRef vAbrirFormulario As Boolean = True) As Boolean
+    Public Shared Function EnviarSMS(ByRef vAplicacion As String, ByRef vNombre As String, ByRef vContactoID As Long, ByRef vContactoTipo As String, ByRef vTelefono As String, ByRef vCuerpo As String, ByVal vPlantilla As Boolean, ByRef vAbrirFormulario As Boolean) As Boolean
         Dim frmS As New frmSMS
         ' The columns must exist before cells 0 to 3 of the first row are written.
         ComponerGrid(frmS.Grid)
