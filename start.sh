@@ -7,6 +7,8 @@ export MONO_IOMAP=all
 if ! command -v mono >/dev/null || ! command -v xvfb-run >/dev/null; then
   apt-get update -qq && DEBIAN_FRONTEND=noninteractive apt-get install -y -qq mono-complete xvfb >/dev/null
 fi
+command -v dovecot >/dev/null && /usr/bin/python3 -c 'import aiosmtpd' 2>/dev/null ||
+  DEBIAN_FRONTEND=noninteractive apt-get install -y -qq python3-aiosmtpd dovecot-imapd >/dev/null
 dotnet build src/NorviNorCRM.vbproj -c Release -v q -nologo
 dotnet build stubs/SqlServer/SqlServerStandIn.vbproj -c Release -v q -nologo
 PORT=${NORVINOR_SQL_PORT:-14330}
@@ -14,7 +16,50 @@ mkdir -p ~/.norvinor
 dotnet stubs/SqlServer/bin/Release/net10.0/SqlServerStandIn.dll --port "$PORT" --db ~/.norvinor/crm.db \
   --init src/Database/schema.sql --init src/Database/data.sql > ~/.norvinor/sql.log 2>&1 &
 SQLPID=$!
-trap 'kill $SQLPID 2>/dev/null' EXIT
+# Mail and SMS on this machine: SMTP (aiosmtpd) on 2525 and IMAP (dovecot, any user, password x) on 1143
+# share one Maildir; the SMS gateway stand-in on 18090 keeps ~/.norvinor/sms.jsonl. Under root the mail
+# side runs as user dovecot (dovecot serves no mail as root).
+M=~/.norvinor; mkdir -p $M/imap
+if [ "$(id -u)" = 0 ]; then U=dovecot; L=dovenull; MD=/var/tmp/norvinor-mail; RUN="runuser -u dovecot --"; else U=$(id -un); L=$U; MD=$M/mail; RUN=; fi
+mkdir -p $MD/new $MD/cur $MD/tmp && chown -R $U $MD
+$RUN /usr/bin/python3 -m aiosmtpd -n -l 127.0.0.1:2525 -c aiosmtpd.handlers.Mailbox $MD > $M/smtp.log 2>&1 &
+SMTPPID=$!
+dotnet build stubs/SmsGateway/SmsGatewayStandIn.vbproj -c Release -v q -nologo
+dotnet stubs/SmsGateway/bin/Release/net10.0/SmsGatewayStandIn.dll --port 18090 --store $M/sms.jsonl > $M/sms.log 2>&1 &
+SMSPID=$!
+cat > $M/imap/dovecot.conf <<EOF2
+protocols = imap
+listen = 127.0.0.1
+base_dir = $M/imap/run
+state_dir = $M/imap/state
+log_path = $M/imap/dovecot.log
+ssl = no
+disable_plaintext_auth = no
+mail_location = maildir:$MD
+default_internal_user = $U
+default_login_user = $L
+first_valid_uid = 0
+passdb {
+  driver = static
+  args = password=x
+}
+userdb {
+  driver = static
+  args = uid=$(id -u $U) gid=$(id -g $U) home=$MD
+}
+service imap-login {
+  inet_listener imap {
+    address = 127.0.0.1
+    port = 1143
+  }
+  inet_listener imaps {
+    port = 0
+  }
+}
+EOF2
+dovecot -c $M/imap/dovecot.conf
+export NORVINOR_IMAP=127.0.0.1:1143
+trap 'kill $SQLPID $SMTPPID $SMSPID 2>/dev/null; dovecot -c $M/imap/dovecot.conf stop 2>/dev/null' EXIT
 for i in $(seq 60); do grep -q listening ~/.norvinor/sql.log && break; sleep 1; done
 cd src/bin/Release/net48
 if [ -n "${DISPLAY:-}" ]; then mono NorviNorCRM.exe; else xvfb-run -a mono NorviNorCRM.exe; fi

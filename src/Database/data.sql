@@ -24,3 +24,12 @@ INSERT INTO dbo.TiposIva (Codigo, Descripcion, Iva, Recargo, Incluido) VALUES ('
 GO
 INSERT INTO dbo.Colaboradores (ID, Codigo, PWD, PIN, Oficina, Perfil, Nombre, Alta, Activo, EmailSSL, AgendaExterna, FindAllContacts, Recordar, ALLOW_ADDING_CONTACTS, AVISOS) VALUES (1, 'admin', 'admin', '', '01', 'E', 'Administrador', GETDATE(), 1, 0, 0, 1, 0, 1, 0)
 GO
+-- E-mail and SMS for runs on this machine: the SMTP server and the SMS gateway stand-in that start.sh starts
+UPDATE dbo.Configuracion SET EmailServidor = '127.0.0.1', EmailPuerto = '2525', EmailDireccion = 'crm@norvinor.local', EmailUsu = 'NorviNor CRM', EmailsCC = ''
+GO
+INSERT INTO dbo.SMSConfigWS (Codigo, Activo, Proveedor, Servidor, Enviar, Usuario, Remitente, LimiteCaracteres) VALUES ('MENSATEK', 1, 'MENSATEK', 'http://127.0.0.1:18090/', 'mensatek/enviar', 'crm', 'NorviNor', 160)
+GO
+INSERT INTO dbo.AccionesTipo (Codigo, Descripcion, Orden, Email, Sms) VALUES ('EMAIL', 'Email', '90', 1, 0)
+GO
+INSERT INTO dbo.AccionesTipo (Codigo, Descripcion, Orden, Email, Sms) VALUES ('SMS', 'SMS', '91', 0, 1)
+GO

@@ -15,10 +15,15 @@ Namespace Global.ActiveUp.Net.Mail
                 Return Client.IsConnected
             End Get
         End Property
+        ' For runs, NORVINOR_IMAP ("host:port") points every connection at a plain IMAP server on this
+        ' machine instead of the host the code names.
+        Private Shared ReadOnly Local As String = Environment.GetEnvironmentVariable("NORVINOR_IMAP")
         Public Sub Connect(host As String, port As Integer)
+            If Local <> "" Then ConnectSsl(host, port) : Return
             Client.Connect(host, port, MailKit.Security.SecureSocketOptions.None)
         End Sub
         Public Sub ConnectSsl(host As String, port As Integer)
+            If Local <> "" Then Client.Connect(Local.Split(":"c)(0), CInt(Local.Split(":"c)(1)), MailKit.Security.SecureSocketOptions.None) : Return
             Client.Connect(host, port, MailKit.Security.SecureSocketOptions.SslOnConnect)
         End Sub
         Public Sub Login(user As String, password As String)
@@ -46,9 +51,10 @@ Namespace Global.ActiveUp.Net.Mail
             selected.Open(FolderAccess.ReadWrite)
             Return New Mailbox(Me, selected)
         End Function
+        ' The program names folders with a trailing "/" (e.g. "Lote1/Devueltos/").
         Friend Function FindFolder(name As String) As IMailFolder
             If String.Equals(name, "INBOX", StringComparison.OrdinalIgnoreCase) Then Return Client.Inbox
-            Return Client.GetFolder(name.Replace("/"c, Client.PersonalNamespaces(0).DirectorySeparator))
+            Return Client.GetFolder(name.TrimEnd("/"c).Replace("/"c, Client.PersonalNamespaces(0).DirectorySeparator))
         End Function
         ' Closes the selected mailbox.
         Public Sub Close()
