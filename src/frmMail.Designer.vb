@@ -12,10 +12,12 @@ Partial Class frmMail
         Me.Cabecera.Dock = DockStyle.Top
         Me.Cabecera.Height = 170
         Me.Cabecera.ColumnCount = 2
+        Me.Cabecera.RowCount = 6
         Me.Cabecera.ColumnStyles.Add(New ColumnStyle(SizeType.Absolute, 100))
         Me.Cabecera.ColumnStyles.Add(New ColumnStyle(SizeType.Percent, 100))
         Dim i As Integer = 0
         For Each t As String In {"Destinatario", "Email", "CC", "CCO", "Asunto", "Adjuntos"}
+            Me.Cabecera.RowStyles.Add(New RowStyle(SizeType.Absolute, 28))
             Me.Cabecera.Controls.Add(New Label With {.Text = t, .Dock = DockStyle.Fill, .TextAlign = ContentAlignment.MiddleRight}, 0, i)
             i += 1
         Next

@@ -3,7 +3,7 @@ Partial Class frmSMSConfig
     Inherits System.Windows.Forms.Form
 
     Private Sub InitializeComponent()
-        Me.Campos = New TableLayoutPanel With {.Dock = DockStyle.Fill, .ColumnCount = 2}
+        Me.Campos = New TableLayoutPanel With {.Dock = DockStyle.Top, .Height = 230, .ColumnCount = 2, .RowCount = 8}
         Me.Proveedor = New ComboBox : Me.Servidor = New TextBox : Me.Enviar = New TextBox : Me.EnviarVerbo = New TextBox
         Me.Usuario = New TextBox : Me.PWD = New TextBox With {.UseSystemPasswordChar = True}
         Me.Licencia = New TextBox With {.UseSystemPasswordChar = True} : Me.Remitente = New TextBox
@@ -15,10 +15,11 @@ Partial Class frmSMSConfig
         For Each c As Control In {Proveedor, Servidor, Enviar, EnviarVerbo, Usuario, PWD, Licencia, Remitente}
             Me.Campos.Controls.Add(New Label With {.Text = {"Proveedor", "Servidor", "Enviar", "EnviarVerbo", "Usuario", "Contraseña", "Licencia", "Remitente"}(i), .Dock = DockStyle.Fill, .TextAlign = ContentAlignment.MiddleRight}, 0, i)
             c.Dock = DockStyle.Fill
+            Me.Campos.RowStyles.Add(New RowStyle(SizeType.Absolute, 28))
             Me.Campos.Controls.Add(c, 1, i)
             i += 1
         Next
-        Me.ClientSize = New Size(480, 290)
+        Me.ClientSize = New Size(480, 270)
         Me.Controls.Add(Me.Campos)
         Me.Controls.Add(Me.btnGrabar)
         Me.Name = "frmSMSConfig"
