@@ -16,6 +16,12 @@ Public Class MailTests
         Directory.CreateDirectory(MiRutaAplicacion & "PlantillasEmails")
     End Sub
 
+    Private Function NuevoCliente(nombre As String) As Long
+        Dim id As Long = EjecutaBDEscalar("select isnull(max(ID),0)+1 from Clientes")
+        EjecutaBD("INSERT INTO Clientes (ID,Nombre) VALUES (" & id & ",'" & nombre & "')")
+        Return id
+    End Function
+
     Private Function Recibido(asunto As String) As String
         For Each f As String In Directory.GetFiles(Maildir, "*", SearchOption.AllDirectories)
             Dim t As String = File.ReadAllText(f)
@@ -26,7 +32,7 @@ Public Class MailTests
 
     <Fact>
     Public Sub EnviarEmail_MergesTheTemplate_SendsAndRecordsTheAction()
-        Dim id As Long = EjecutaBDEscalar("INSERT INTO Clientes (Nombre,Email) VALUES ('Ana Ruiz','ana@test.local'); SELECT SCOPE_IDENTITY()")
+        Dim id As Long = NuevoCliente("Ana Ruiz")
         File.WriteAllText(MiRutaAplicacion & "PlantillasEmails" & Path.DirectorySeparatorChar & "Cita.txt", "Hola <Nombre>")
         Dim asunto As String = "Cita " & Guid.NewGuid().ToString("N")
         Dim r As String = EMAIL.EnviarEmail("t", "CAMP", "L1", "", "100", id, "C", "Ana Ruiz", "ana@test.local", "", "", asunto, "Cita.txt", False, "", False)
@@ -60,7 +66,7 @@ Public Class MailTests
             EjecutaBD("UPDATE SMSConfigWS SET Activo=0")
             EjecutaBD("INSERT INTO SMSConfigWS (Codigo,LimiteCaracteres,Activo,Proveedor,Servidor,Enviar,Usuario,PWD,Licencia,Remitente) VALUES ('T',160,1,'MENSATEK','" & url & "','enviar','u','" &
                       Utils.CriptoUtil.Encriptar("p") & "','" & Utils.CriptoUtil.Encriptar("l") & "','CRM')")
-            Dim id As Long = EjecutaBDEscalar("INSERT INTO Clientes (Nombre) VALUES ('Eva Gil'); SELECT SCOPE_IDENTITY()")
+            Dim id As Long = NuevoCliente("Eva Gil")
             Directory.CreateDirectory(MiRutaAplicacion & "PlantillasSMS")
             File.WriteAllText(MiRutaAplicacion & "PlantillasSMS" & Path.DirectorySeparatorChar & "Aviso.txt", "Hola <Nombre>")
             Dim consulta As String = Nothing
