@@ -230,7 +230,7 @@ Partial Public Class frmColaboradores
         Else
             If vID = "ID" Then
                 LimpiarControles()
-                GridP.DataSource = ""
+                GridP.DataSource = Nothing
             End If
         End If
 

@@ -29,7 +29,7 @@ Public Class frmColaboradoresBuscador
         Grid.Tag = "."
 
         ' Clearing and repainting first shows an empty grid while the query runs.
-        Grid.DataSource = ""
+        Grid.DataSource = Nothing
         Me.Refresh()
 
         Grid.DataSource = ObtenerDatos(vSql)
