@@ -7,7 +7,7 @@ Public Class frmColaboradoresBuscarLq
     Sub CargarColaboradores()
         Dim sQuery As String
         Dim dt As DataTable
-        sQuery = "select Colaboradores.Codigo, Colaboradores.Codigo & ' ' & Colaboradores.Nombre as NNombre from Colaboradores order by Codigo"
+        sQuery = "select Colaboradores.Codigo, Colaboradores.Codigo + ' ' + Colaboradores.Nombre as NNombre from Colaboradores order by Codigo"
         dt = ObtenerDatos(sQuery)
         With cboColaborador
             .DataSource = dt
