@@ -17,7 +17,7 @@ Partial Class frmColaboradoresCta
         Label2 = New Label With {.Text = "Saldo", .Location = New Point(420, 13), .AutoSize = True}
         lblSaldo = New Label With {.Location = New Point(470, 10), .Size = New Size(120, 23), .BorderStyle = BorderStyle.FixedSingle, .TextAlign = ContentAlignment.MiddleRight}
         btnSalir = New Button With {.Text = "Salir", .Location = New Point(610, 9), .Size = New Size(80, 26)}
-        Grid = New DataGridView With {.Dock = DockStyle.Fill, .ReadOnly = True, .AllowUserToAddRows = False, .AllowUserToDeleteRows = False, .SelectionMode = DataGridViewSelectionMode.FullRowSelect}
+        Grid = New DataGridView With {.Dock = DockStyle.Fill, .ReadOnly = True, .AllowUserToAddRows = False, .AllowUserToDeleteRows = False, .SelectionMode = DataGridViewSelectionMode.FullRowSelect, .AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.Fill}
         Panel1.Controls.AddRange(New Control() {Label1, cboColaborador, Label2, lblSaldo, btnSalir})
         Controls.Add(Grid)
         Controls.Add(Panel1)

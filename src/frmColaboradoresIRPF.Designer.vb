@@ -25,7 +25,7 @@ Partial Class frmColaboradoresIRPF
         lblIRPF = New Label With {.Location = New Point(230, 45), .Size = New Size(120, 23), .BorderStyle = BorderStyle.FixedSingle, .TextAlign = ContentAlignment.MiddleRight}
         btnImprimir = New Button With {.Text = "Imprimir", .Location = New Point(610, 9), .Size = New Size(80, 26)}
         btnSalir = New Button With {.Text = "Salir", .Location = New Point(700, 9), .Size = New Size(80, 26)}
-        Grid = New DataGridView With {.Dock = DockStyle.Fill, .ReadOnly = True, .AllowUserToAddRows = False, .AllowUserToDeleteRows = False, .SelectionMode = DataGridViewSelectionMode.FullRowSelect}
+        Grid = New DataGridView With {.Dock = DockStyle.Fill, .ReadOnly = True, .AllowUserToAddRows = False, .AllowUserToDeleteRows = False, .SelectionMode = DataGridViewSelectionMode.FullRowSelect, .AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.Fill}
         Panel1.Controls.AddRange(New Control() {Label1, cboAno, Label2, cboColaborador, Label3, lblBase, lblIRPF, btnImprimir, btnSalir})
         Controls.Add(Grid)
         Controls.Add(Panel1)
