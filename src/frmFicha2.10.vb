@@ -587,7 +587,7 @@ Partial Public Class frmFicha2
         FecVacDesde.LostFocus, FecVacHasta.LostFocus, FechaC.LostFocus, FechaM.LostFocus, FechaMandato.LostFocus, Hasta.LostFocus, Hasta2.LostFocus, Nacimiento.LostFocus, Patrimonio.LostFocus,
         Resultado.LostFocus, ValorA.LostFocus, Saldo.LostFocus, numDTOESP.LostFocus, numDTOPP.LostFocus, numPortes.LostFocus, txtCampoLibrePlus.LostFocus, txtCtaCotizacionSS.LostFocus, txtCtaTitular.LostFocus,
         txtDeudor.LostFocus, txtEmailD.LostFocus, txtFD.LostFocus, txtFirmaMandato.LostFocus, txtGestoria.LostFocus, txtLat.LostFocus, txtLong.LostFocus, txtNifRL.LostFocus, txtRepLegal.LostFocus,
-        txtODom.LostFocus, txtOJue.LostFocus, txtOLun.LostFocus, txtOMar.LostFocus, txtOMie.LostFocus, txtOSab.LostFocus, txtOVie.LostFocus, txtT1D.LostFocus, txtT2D.LostFocus, txtTMD.LostFocus, txtTipoD.LostFocus, txtValidez.LostFocus
+        txtODom.LostFocus, txtOJue.LostFocus, txtOLun.LostFocus, txtOMar.LostFocus, txtOMie.LostFocus, txtOSab.LostFocus, txtOVie.LostFocus, txtT1D.LostFocus, txtT2D.LostFocus, txtTMD.LostFocus, txtTipoD.LostFocus, txtValidez.LostFocus, txtAlias.LostFocus
         sender.backcolor = vvvColorE
         If Me.Visible And vvvAAutomatica Then GrabarRegistro()
     End Sub
