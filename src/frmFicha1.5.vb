@@ -9,7 +9,7 @@ Partial Public Class frmFicha1
     ''' <summary>
     ''' Shortcuts call PerformClick so they run the same handlers as the toolbar buttons.
     ''' </summary>
-    Private Sub frmCltesFicha_KeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub frmCltesFicha_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
         Select Case e.KeyCode
             Case Keys.Escape : btnSalir.PerformClick()
             Case Keys.F4 : btnBuscar.PerformClick()
@@ -25,7 +25,7 @@ Partial Public Class frmFicha1
         End Select
     End Sub
 
-    Private Sub frmCltesFicha_Load(sender As Object, e As EventArgs)
+    Private Sub frmCltesFicha_Load(sender As Object, e As EventArgs) Handles Me.Load
         PestanaO1.Text = vvvOpc1
         PestanaO2.Text = vvvOpc2
         PestanaO3.Text = vvvOpc3
@@ -247,7 +247,7 @@ Partial Public Class frmFicha1
     ''' Puts the caret at the end so typing adds to the note instead of replacing it. TextBox clamps
     ''' a start past the end to the text length.
     ''' </summary>
-    Private Sub txtNota_gotfocus(sender As Object, e As EventArgs)
+    Private Sub txtNota_gotfocus(sender As Object, e As EventArgs) Handles Nota.GotFocus
         If Len(sender.text) > 0 Then
             sender.SelectionStart = Len(sender.text) + 1
             sender.selectionLength = 1
