@@ -165,6 +165,14 @@ Partial Public Class frmFicha2
         LeerRegistro()
     End Sub
 
+    ' "Mover" puts the contact on a campaign's work list.
+    Private Sub btnMover_Click(sender As Object, e As EventArgs) Handles btnMover.Click
+        If vContactoID = 0 Then Exit Sub
+        Using f As New frmContactosAddtoListWork With {.ContactoID = vContactoID, .ContactoTipo = vContactoTipo}
+            f.ShowDialog()
+        End Using
+    End Sub
+
     Private Sub btnAyuda_Click(sender As Object, e As EventArgs) Handles btnAyuda.Click, btnYouTube.Click
         Ayuda.Text = "Ficha de " & vTabla & " (" & vContactoID & ")"
     End Sub

@@ -649,7 +649,7 @@ Partial Public Class frmMenuEmpresa
 
                     ' A failed insert shows its message and the loop goes on with the next
                     ' selected row.
-                    If Linea.Substring(1, 2) = "KO" Then
+                    If Linea.Substring(0, 2) = "KO" Then
                         Avisos.Exclamacion(Linea, "ERROR AÑADIENDO CONTACTOS A LISTA")
                     End If
 
