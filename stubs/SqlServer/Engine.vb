@@ -52,6 +52,7 @@ Class Engine
         Cn.CreateFunction("upper", Function(x As Object) If(TypeOf x Is String, CStr(x).ToUpperInvariant(), x))
         Cn.CreateFunction("lower", Function(x As Object) If(TypeOf x Is String, CStr(x).ToLowerInvariant(), x))
         Cn.CreateFunction("like", Function(p As String, x As String) If(p Is Nothing OrElse x Is Nothing, CType(Nothing, Object), If(LikeRx(p).IsMatch(x), 1L, 0L)))
+        Cn.CreateFunction("isnumeric", Function(x As Object) If(x IsNot Nothing AndAlso Double.TryParse(Convert.ToString(x, Globalization.CultureInfo.InvariantCulture), Globalization.NumberStyles.Any, Globalization.CultureInfo.InvariantCulture, Nothing), 1L, 0L))
         Raw("PRAGMA busy_timeout=20000")
         Raw("ATTACH ':memory:' AS information_schema")
         Raw("CREATE TABLE information_schema.columns(TABLE_CATALOG TEXT, TABLE_SCHEMA TEXT, TABLE_NAME TEXT COLLATE NOCASE, COLUMN_NAME TEXT COLLATE NOCASE, ORDINAL_POSITION INT, DATA_TYPE TEXT, CHARACTER_MAXIMUM_LENGTH INT, IS_NULLABLE TEXT)")
