@@ -33,6 +33,8 @@ Partial Public Class frmCltesBuscar
     ''' </summary>
     Private Sub frmCltesBuscar_Shown(sender As Object, e As EventArgs) Handles Me.Shown
         Dim vParam As String
+        ' Mono raises Shown again when Visible turns True below; the form loads once.
+        Static vMostrado As Boolean : If vMostrado Then Exit Sub Else vMostrado = True
 
         Me.Visible = False
         lblC1.Text = vvvCat1
