@@ -438,7 +438,7 @@ Partial Module modFunciones
 
     Public Sub BorrarConfiguracion()
         Try
-            modDeclaraciones.vvvRutaConfiguracion = Environment.SystemDirectory.ToString.Substring(0, 3) & "NorviNor" & GetCarpetaActual() & "\"
+            modDeclaraciones.vvvRutaConfiguracion = GetCarpetaConfiguracion()
             Dim vFichero As String = modDeclaraciones.vvvRutaConfiguracion & "ctmk.cdconfig"
             If System.IO.File.Exists(vFichero) Then
                 System.IO.File.Delete(vFichero)
@@ -450,7 +450,7 @@ Partial Module modFunciones
 
     Public Function GuardarConfiguracionUSU(ByVal _usu As String, ByVal _usupwd As String, _recordar As String, _inbound As Boolean) As Boolean
         Try
-            modDeclaraciones.vvvRutaConfiguracion = Environment.SystemDirectory.ToString.Substring(0, 3) & "NorviNor" & GetCarpetaActual() & "\"
+            modDeclaraciones.vvvRutaConfiguracion = GetCarpetaConfiguracion()
             If Not IO.Directory.Exists(modDeclaraciones.vvvRutaConfiguracion) Then
                 IO.Directory.CreateDirectory(modDeclaraciones.vvvRutaConfiguracion)
             End If
@@ -499,7 +499,7 @@ Partial Module modFunciones
 
     Public Function GuardarConfiguracion(_tipoBD As String, _server As String, _bd As String, _user As String, _pwd As String, _port As String) As Boolean
         Try
-            modDeclaraciones.vvvRutaConfiguracion = "C:\NorviNor" & GetCarpetaActual() & "\"
+            modDeclaraciones.vvvRutaConfiguracion = GetCarpetaConfiguracion()
             If Not IO.Directory.Exists(modDeclaraciones.vvvRutaConfiguracion) Then
                 IO.Directory.CreateDirectory(modDeclaraciones.vvvRutaConfiguracion)
             End If
@@ -529,7 +529,7 @@ Partial Module modFunciones
 
     Public Function GuardarCFGServicioEMAILs(_Minutos As String, _Proceso As String, _Inicio As String, _Minimizar As String, _DiasArchivo As String) As Boolean
         Try
-            modDeclaraciones.vvvRutaConfiguracion = Environment.SystemDirectory.ToString.Substring(0, 3) & "NorviNor" & GetCarpetaActual() & "\"
+            modDeclaraciones.vvvRutaConfiguracion = GetCarpetaConfiguracion()
             If Not IO.Directory.Exists(modDeclaraciones.vvvRutaConfiguracion) Then
                 IO.Directory.CreateDirectory(modDeclaraciones.vvvRutaConfiguracion)
             End If
@@ -556,10 +556,15 @@ Partial Module modFunciones
         End Try
     End Function
 
+    ' Folder of ctmk.cdconfig: <system drive>NorviNor<current folder>\. Mono has no SystemDirectory, so there it hangs from the user's home.
+    Public Function GetCarpetaConfiguracion() As String
+        If Environment.SystemDirectory = "" Then Return Environment.GetFolderPath(Environment.SpecialFolder.UserProfile) & "/NorviNor" & GetCarpetaActual() & "/"
+        Return Environment.SystemDirectory.ToString.Substring(0, 3) & "NorviNor" & GetCarpetaActual() & "\"
+    End Function
     Public Function GetCarpetaActual() As String
         ' Esta función devuelve el nombre de la carpeta actual  
         Dim Ruta As String = System.IO.Directory.GetCurrentDirectory
-        Dim Carpeta As Integer = Ruta.LastIndexOf("\")
+        Dim Carpeta As Integer = Ruta.LastIndexOf(System.IO.Path.DirectorySeparatorChar)
         If Carpeta >= 0 Then
             Return Ruta.Substring(Carpeta)
         Else
@@ -569,7 +574,7 @@ Partial Module modFunciones
 
     Public Function CompruebaFicheroConfiguracion(inbound As Boolean) As Boolean
         CompruebaFicheroConfiguracion = False
-        modDeclaraciones.vvvRutaConfiguracion = Environment.SystemDirectory.ToString.Substring(0, 3) & "NorviNor" & GetCarpetaActual() & "\"
+        modDeclaraciones.vvvRutaConfiguracion = GetCarpetaConfiguracion()
         If Not System.IO.Directory.Exists(modDeclaraciones.vvvRutaConfiguracion) Then
             System.IO.Directory.CreateDirectory(modDeclaraciones.vvvRutaConfiguracion)
             '
@@ -638,7 +643,7 @@ Partial Module modFunciones
         Dim vstreamEnt As System.IO.StreamReader = Nothing
         Try
             LeerConfiguracionUSU = False
-            modDeclaraciones.vvvRutaConfiguracion = Environment.SystemDirectory.ToString.Substring(0, 3) & "NorviNor" & GetCarpetaActual() & "\"
+            modDeclaraciones.vvvRutaConfiguracion = GetCarpetaConfiguracion()
             If Not System.IO.Directory.Exists(modDeclaraciones.vvvRutaConfiguracion) Then
                 System.IO.Directory.CreateDirectory(modDeclaraciones.vvvRutaConfiguracion)
             End If

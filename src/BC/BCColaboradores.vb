@@ -150,7 +150,7 @@ order by isnull(s.Nombre,'N/A') + '('+ isnull(ps.Descripcion,'-')+')'")
 
                 vvvColEmail = NoNulos(oDs.Rows(0)("EmailD"))
                 vvvColEmailRemitente = NoNulos(oDs.Rows(0)("EmailUsu"))
-                vvvColEmailPwd = Utils.CriptoUtil.Desencriptar(NoNulos(oDs.Rows(0)("EmailPwd")))
+                vvvColEmailPwd = CriptoUtil.Desencriptar(NoNulos(oDs.Rows(0)("EmailPwd")))
 
                 vvvColEmailCal = NoNulos(oDs.Rows(0)("EmailCalendario"))
                 vvvColEmailPuerto = CLng(NoNulosN(oDs.Rows(0)("EmailPuerto")))

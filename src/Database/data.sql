@@ -22,5 +22,5 @@ INSERT INTO dbo.Oficinas (Codigo, Nombre, Orden) VALUES ('01', 'Central', '1')
 GO
 INSERT INTO dbo.TiposIva (Codigo, Descripcion, Iva, Recargo, Incluido) VALUES ('G', 'General', 21, 5.2, 0)
 GO
-INSERT INTO dbo.Colaboradores (ID, Codigo, PWD, PIN, Oficina, Perfil, Nombre, Alta, Activo, EmailSSL, AgendaExterna, FindAllContacts, Recordar, ALLOW_ADDING_CONTACTS, AVISOS) VALUES (1, 'admin', 'admin', '', '01', 'E', 'Administrador', GETDATE(), 1, 0, 0, 1, 0, 1, 0)
+INSERT INTO dbo.Colaboradores (ID, Codigo, PWD, PIN, Oficina, Perfil, Nombre, Alta, Activo, EmailSSL, AgendaExterna, FindAllContacts, Recordar, ALLOW_ADDING_CONTACTS, AVISOS) VALUES (1, 'admin', 'admin', '', '01', 'E', 'Administrador', GETDATE(), 0, 0, 0, 1, 0, 1, 0)
 GO
