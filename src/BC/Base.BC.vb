@@ -189,6 +189,8 @@ Public Class Base
         frmMenuEmpresa.BringToFront()
     End Sub
     Public Shared Sub CerrarAplicacion(formulario As String)
+        ' A logged-in user is logged out first, as the company menu does on closing.
+        If vvvUsu <> "" Then BCColaboradores.Colaboradores_UpdateState(vvvUsuCampana, vvvUsuLista, False, "Logout", vvvUsu, False, False)
         Application.Exit()
     End Sub
     ''' <summary>Shows the notice in the company menu's status line when that form is open; with siempre, in a message box.</summary>
