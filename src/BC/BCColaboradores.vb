@@ -150,7 +150,7 @@ order by isnull(s.Nombre,'N/A') + '('+ isnull(ps.Descripcion,'-')+')'")
 
                 vvvColEmail = NoNulos(oDs.Rows(0)("EmailD"))
                 vvvColEmailRemitente = NoNulos(oDs.Rows(0)("EmailUsu"))
-                vvvColEmailPwd = CriptoUtil.Desencriptar(NoNulos(oDs.Rows(0)("EmailPwd")))
+                vvvColEmailPwd = CRM.Utils.CriptoUtil.Desencriptar(NoNulos(oDs.Rows(0)("EmailPwd")))
 
                 vvvColEmailCal = NoNulos(oDs.Rows(0)("EmailCalendario"))
                 vvvColEmailPuerto = CLng(NoNulosN(oDs.Rows(0)("EmailPuerto")))
@@ -165,7 +165,7 @@ order by isnull(s.Nombre,'N/A') + '('+ isnull(ps.Descripcion,'-')+')'")
                 vvvFindAllContacts = NoNulosBool(oDs.Rows(0)("FindAllContacts"))
 
                 If IsDate(NoActivo) Then
-                    If CDate(NoActivo).Date <= Today Then
+                    If fmtFecha(NoActivo) <= fmtFecha(Now()) Then
                         vPerfil = "B"
                         BorrarConfiguracion()
                     End If
