@@ -165,7 +165,7 @@ order by isnull(s.Nombre,'N/A') + '('+ isnull(ps.Descripcion,'-')+')'")
                 vvvFindAllContacts = NoNulosBool(oDs.Rows(0)("FindAllContacts"))
 
                 If IsDate(NoActivo) Then
-                    If fmtFecha(NoActivo) <= fmtFecha(Now()) Then
+                    If CDate(NoActivo).Date <= Today Then
                         vPerfil = "B"
                         BorrarConfiguracion()
                     End If
