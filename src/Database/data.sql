@@ -24,3 +24,5 @@ INSERT INTO dbo.TiposIva (Codigo, Descripcion, Iva, Recargo, Incluido) VALUES ('
 GO
 INSERT INTO dbo.Colaboradores (ID, Codigo, PWD, PIN, Oficina, Perfil, Nombre, Alta, Activo, EmailSSL, AgendaExterna, FindAllContacts, Recordar, ALLOW_ADDING_CONTACTS, AVISOS) VALUES (1, 'admin', 'admin', '', '01', 'E', 'Administrador', GETDATE(), 1, 0, 0, 1, 0, 1, 0)
 GO
+INSERT INTO dbo.Operaciones (Codigo, Descripcion, Serie, Numero) VALUES ('PV', 'Pedido de venta', 'PV', 0)
+GO

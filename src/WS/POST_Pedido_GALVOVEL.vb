@@ -48,6 +48,7 @@ Public Class POST_Pedido_GALVOVEL
 
             'ENVIO AL WS
             AvisoEspera("Enviando Pedido a ERP")
+            MiResult = ClientesWS.Llamar(ClientesWS.Url(vvvURIWSPE, ""), MiJSON)
             GrabarLog("POST_Pedido_GALVOVEL", "CrearActualizarPedido: Response", MiResult)
             AvisoEspera("")
 

@@ -21,6 +21,7 @@ Namespace WS
                 ' Assigning this callback replaces certificate validation for every HTTPS
                 ' connection in the process, not just this request.
                 System.Net.ServicePointManager.ServerCertificateValidationCallback = (AddressOf galvovel_Validacion.ValidarCertificado)
+                resultado2 = ClientesWS.Llamar(ClientesWS.Url(vvvURIWSCH, cliente))
 
 
                 If resultado2.Length > 0 Then
@@ -51,6 +52,7 @@ Namespace WS
                 Dim resultado2 As String = ""
 
                 System.Net.ServicePointManager.ServerCertificateValidationCallback = (AddressOf galvovel_Validacion.ValidarCertificado)
+                resultado2 = ClientesWS.Llamar(ClientesWS.Url(vvvURIWSCH2, cliente))
 
                 If resultado2.Length > 0 Then
                     Return WS_GALVOVEL_ResponseJSONtoTable.WS_GALVOVEL_HistoricoAcumulado(resultado2, cliente)
