@@ -3658,7 +3658,7 @@ BEGIN
 SET NOCOUNT ON;
 IF @Accion = 'FC'
 BEGIN
-SELECT a.Codigo, a.Descripcion, ISNULL(ca.Precio, a.Venta) AS Precio, a.TipoIVA, a.TipoUni, a.UniCaja, ISNULL(ca.Descuento, a.Descuento) AS Descuento, ISNULL(ca.Promo, a.Promo) AS Promo, a.IPV, a.IBA, a.stock AS Stock, ca.Orden FROM CampanasAr ca INNER JOIN Articulos a ON ca.Articulo = a.Codigo WHERE ca.Campana = @Campana AND a.Codigo LIKE '%' + ISNULL(@Codigo, '') + '%' AND a.Descripcion LIKE '%' + ISNULL(@Descripcion, '') + '%'
+SELECT a.Id AS [ID], a.Codigo AS [Artículo], a.Descripcion AS [Descripción], CAST(0 AS BIT) AS [(_)], 0.0 AS [VENTA_HOY], 0.0 AS [C_BONIF], 0.0 AS [C_TOTAL], ISNULL(a.TipoUni,'C') AS [TU], ISNULL(a.TipoUni,'C') AS [TUA], ISNULL(a.UniCaja,1) AS [UD_CAJA], ISNULL(ca.Precio, a.Venta) AS [PRECIO], ISNULL(ca.Precio, a.Venta)*ISNULL(a.UniCaja,1) AS [PRECIO_CAJA], CASE WHEN ISNULL(a.TipoUni,'C')='C' THEN ISNULL(ca.Precio, a.Venta)*ISNULL(a.UniCaja,1) ELSE ISNULL(ca.Precio, a.Venta) END AS [PRECIO_HOY], ISNULL(ca.Descuento, a.Descuento) AS [DTO_HOY], ISNULL(ca.Promo, a.Promo) AS [PROMO], a.TipoIVA AS [tIVA], ISNULL(i.Iva,0) AS [%IVA], ISNULL(i.Recargo,0) AS [%REQ], ISNULL(a.IPV,0) AS [IPV], ISNULL(a.IBA,0) AS [IBA], ISNULL(a.DtoMax,'') AS [DTO_MAX], '' AS [DTO_TIPO], '' AS [STOCK_C], '' AS [STOCK_U], '' AS [F_ENTRADA], ca.Orden AS [ORDEN] FROM CampanasAr ca INNER JOIN Articulos a ON ca.Articulo = a.Codigo LEFT JOIN TiposIva i ON a.TipoIVA = i.Codigo WHERE ca.Campana = @Campana AND a.Codigo LIKE '%' + ISNULL(@Codigo, '') + '%' AND a.Descripcion LIKE '%' + ISNULL(@Descripcion, '') + '%'
 SET @Result = 'OK|'
 RETURN 0
 END
@@ -3769,7 +3769,7 @@ RETURN 0
 END
 IF @Accion = 'FC'
 BEGIN
-SELECT t.Articulo AS Codigo, a.Descripcion, t.Precio, t.Descuento, t.Promo, t.Desde, t.Hasta, t.Activa, t.TIPO, a.TipoIVA, a.TipoUni, a.UniCaja, a.IPV, a.IBA FROM Ofertas t LEFT JOIN Articulos a ON t.Articulo = a.Codigo WHERE t.Campana = @Campana AND t.Cliente = @Cliente AND t.Articulo LIKE '%' + ISNULL(@Codigo, '') + '%' AND ISNULL(a.Descripcion, '') LIKE '%' + ISNULL(@Descripcion, '') + '%'
+SELECT a.Id AS [ID], a.Codigo AS [Artículo], a.Descripcion AS [Descripción], CAST(0 AS BIT) AS [(_)], 0.0 AS [VENTA_HOY], 0.0 AS [C_BONIF], 0.0 AS [C_TOTAL], ISNULL(a.TipoUni,'C') AS [TU], ISNULL(a.TipoUni,'C') AS [TUA], ISNULL(a.UniCaja,1) AS [UD_CAJA], ISNULL(t.Precio, a.Venta) AS [PRECIO], ISNULL(t.Precio, a.Venta)*ISNULL(a.UniCaja,1) AS [PRECIO_CAJA], CASE WHEN ISNULL(a.TipoUni,'C')='C' THEN ISNULL(t.Precio, a.Venta)*ISNULL(a.UniCaja,1) ELSE ISNULL(t.Precio, a.Venta) END AS [PRECIO_HOY], ISNULL(t.Descuento, a.Descuento) AS [DTO_HOY], ISNULL(t.Promo, a.Promo) AS [PROMO], a.TipoIVA AS [tIVA], ISNULL(i.Iva,0) AS [%IVA], ISNULL(i.Recargo,0) AS [%REQ], ISNULL(a.IPV,0) AS [IPV], ISNULL(a.IBA,0) AS [IBA], ISNULL(a.DtoMax,'') AS [DTO_MAX], '' AS [DTO_TIPO], '' AS [STOCK_C], '' AS [STOCK_U], '' AS [F_ENTRADA], t.Desde, t.Hasta, t.TIPO FROM Ofertas t INNER JOIN Articulos a ON t.Articulo = a.Codigo LEFT JOIN TiposIva i ON a.TipoIVA = i.Codigo WHERE t.Campana = @Campana AND t.Cliente = @Cliente AND a.Codigo LIKE '%' + ISNULL(@Codigo, '') + '%' AND ISNULL(a.Descripcion, '') LIKE '%' + ISNULL(@Descripcion, '') + '%'
 SET @Result = 'OK|'
 RETURN 0
 END
