@@ -204,6 +204,7 @@ Partial Class frmPanelVentaEnergia
         Label7.TabIndex = 383
         Label7.Text = "CP | Población        "
         Label7.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        AddHandler Label7.Click, AddressOf Label7_Click
         AddHandler Label7.Click, AddressOf Me.Label7_Click
         '
         'Label8
@@ -431,6 +432,7 @@ Partial Class frmPanelVentaEnergia
         Label4.TabIndex = 386
         Label4.Text = "CP | Población        "
         Label4.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        AddHandler Label4.Click, AddressOf Label4_Click
         AddHandler Label4.Click, AddressOf Me.Label4_Click
         '
         'Label25
