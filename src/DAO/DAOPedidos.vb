@@ -52,8 +52,8 @@ Namespace DAO
 
         ''' <summary>Adds a cart line, or replaces the line of the same article, module and lot.</summary>
         Public Shared Function ReservasTMP_UPSETLinea(d As DTOReserva) As String
-            Dim f As Object = If(IsDate(d.F_Pedido), CDate(d.F_Pedido), CType(Now, Object))
-            Dim fe As Object = If(IsDate(d.F_Envio), CDate(d.F_Envio), Nothing)
+            Dim f As Object = If(IsDate(d.F_Pedido), CDate(d.F_Pedido), Now)
+            Dim fe As Object = If(IsDate(d.F_Envio), CObj(CDate(d.F_Envio)), Nothing)
             Dim p() As Object = {"@IdLista", d.IdLista, "@ContactoID", d.ContactoID, "@ContactoTipo", d.ContactoTipo, "@Articulo", NoNulos(d.Articulo), "@Modulo", NoNulos(d.Modulo), "@Lote", NoNulos(d.Lote),
                 "@FechaPedido", f, "@FechaEnvio", fe, "@Accion", If(d.Accion, d.TA), "@Descripcion", d.Descripcion, "@Colaborador", d.Colaborador, "@Campana", d.Campana, "@Lista", d.Lista,
                 "@Coste", d.Coste, "@Venta", d.Venta, "@pDto", d.pDto, "@PrecioNeto", d.PrecioNeto, "@CantidadV", d.CantidadV, "@CantidadB", d.CantidadB, "@Bruto", d.Bruto, "@IDto", d.IDto,
@@ -143,7 +143,7 @@ Namespace DAO
         Public Shared Function FindByDateAndText(fecha As String, texto As String) As DataTable
             Dim s = Cabeceras & " AND (c.Nombre LIKE @T OR c.Codigo LIKE @T OR v.PedidoSr LIKE @T OR v.RefVenta LIKE @T OR v.PedidoERP LIKE @T)"
             If IsDate(fecha) Then s &= " AND v.PedidoFe>=@F AND v.PedidoFe<DATEADD(day,1,@F)"
-            Return Datos(s & " ORDER BY v.PedidoFe DESC, v.PedidoNr DESC", "@T", "%" & texto & "%", "@F", If(IsDate(fecha), CDate(fecha).Date, Nothing))
+            Return Datos(s & " ORDER BY v.PedidoFe DESC, v.PedidoNr DESC", "@T", "%" & texto & "%", "@F", If(IsDate(fecha), CObj(CDate(fecha).Date), Nothing))
         End Function
 
         Public Shared Function Pedidos_GetForEditor(fecha As Date, controlfecha As Boolean, filtro As String) As DataTable
@@ -161,9 +161,9 @@ Namespace DAO
             Return ObtenerDatos(sql)
         End Function
 
-        ' Lines of order sr-nr, or, while it has no number, the lines of this call's contact.
+        ' Lines of order sr-nr or, with no number given, the lines ordered in this call (work-list entry) by the contact.
         Private Shared Function FiltroReservas(nr As Long) As String
-            Return If(nr <> 0, " WHERE ISNULL(t0.PedidoSr,'')=@Sr AND t0.PedidoNr=@Nr", " WHERE t0.IdLista=@IdLista AND t0.ContactoID=@ContactoID AND t0.ContactoTipo=@ContactoTipo AND ISNULL(t0.PedidoNr,0)=0")
+            Return If(nr <> 0, " WHERE ISNULL(t0.PedidoSr,'')=@Sr AND t0.PedidoNr=@Nr", " WHERE t0.IdLista=@IdLista AND t0.ContactoID=@ContactoID AND t0.ContactoTipo=@ContactoTipo")
         End Function
 
         Public Shared Function Reservas_GetbyKey(idLista As Long, accion As String, contactoID As Long, contactoTipo As String, carro As String, sr As String, nr As Long) As DataTable

@@ -8,7 +8,7 @@ Namespace DAO
         Public Shared Function Ventas_UPDATE(v As DTOAccionFull) As String
             Return DAOPedidos.Ejecuta("UPDATE Ventas SET Nota=@Nota, FechaEnvio=@FechaEnvio, ruta=@Ruta, Fp=@Fp, Tarjeta=@Tarjeta, Validez=@Validez, autorizacion=@Aut, CCV=@CCV, IBAN1=@I1, IBAN2=@I2, IBAN3=@I3, " &
                 "IBAN4=@I4, IBAN5=@I5, IBAN6=@I6, Mayorista=@May, CodMay=@CodMay, Portes=@Portes, RefVenta=@Ref, Campana=@Campana, Lista=@Lista, Colaborador=@Col, IDCliente=@IDCliente WHERE PedidoSr=@Sr AND PedidoNr=@Nr",
-                "@Nota", v.Nota, "@FechaEnvio", If(IsDate(v.FechaEnvio), CDate(v.FechaEnvio), Nothing), "@Ruta", v.Ruta, "@Fp", v.FP, "@Tarjeta", v.Tarjeta, "@Validez", v.Validez, "@Aut", v.Autorizacion,
+                "@Nota", v.Nota, "@FechaEnvio", If(IsDate(v.FechaEnvio), CObj(CDate(v.FechaEnvio)), Nothing), "@Ruta", v.Ruta, "@Fp", v.FP, "@Tarjeta", v.Tarjeta, "@Validez", v.Validez, "@Aut", v.Autorizacion,
                 "@CCV", v.CCV, "@I1", v.IBAN1, "@I2", v.IBAN2, "@I3", v.IBAN3, "@I4", v.IBAN4, "@I5", v.IBAN5, "@I6", v.IBAN6, "@May", v.Mayorista, "@CodMay", v.CodMayorista, "@Portes", v.Portes,
                 "@Ref", v.RefPedido, "@Campana", v.Campana, "@Lista", v.Lista, "@Col", v.Colaborador, "@IDCliente", v.IDCliente, "@Sr", v.PedidoSr, "@Nr", v.PedidoNr)
         End Function
@@ -25,7 +25,7 @@ Namespace DAO
             If IsNumeric(nr) Then s &= " AND t0.PedidoNr=@Nr"
             grid.Tag = "."
             grid.DataSource = DAOPedidos.Datos(s & " ORDER BY t0.Fecha DESC, t0.Articulo", "@Id", contactoID, "@Tipo", contactoTipo, "@Cod", "%" & codigo & "%", "@Txt", "%" & texto & "%",
-                "@F", If(IsDate(fecha), CDate(fecha).Date, Nothing), "@Sr", sr, "@Nr", If(IsNumeric(nr), CLng(nr), 0))
+                "@F", If(IsDate(fecha), CObj(CDate(fecha).Date), Nothing), "@Sr", sr, "@Nr", If(IsNumeric(nr), CLng(nr), 0))
         End Sub
     End Class
 
