@@ -22,13 +22,13 @@ Partial Public Class frmEditorPedidos
     End Sub
 
 
-    Private Sub btnCliente_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub btnCliente_Click(sender As System.Object, e As System.EventArgs) Handles btnCliente.Click
         Dim xContacto As New CRM.Contactos.Contactos
         Dim vTipoContacto As New CRM.DTO.IDTipoContacto
         vTipoContacto = xContacto.AbrirContacto(vIDCLiente, "C", vvvAplicacion)
         LeerCliente()
     End Sub
-    Private Sub btnEmail_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub btnEmail_Click(sender As System.Object, e As System.EventArgs) Handles btnEmail.Click
         ' With no email address, nothing is sent.
         If vEmail = "" Then Exit Sub
         EnviamosEmailVenta()
@@ -113,15 +113,15 @@ Partial Public Class frmEditorPedidos
 
     End Sub
 
-    Private Sub btnExcell_Click(sender As Object, e As EventArgs)
+    Private Sub btnExcell_Click(sender As Object, e As EventArgs) Handles btnExcell.Click
         ImprimirVenta("E")
     End Sub
 
-    Private Sub btnSelTodo_Click(sender As Object, e As EventArgs)
+    Private Sub btnSelTodo_Click(sender As Object, e As EventArgs) Handles btnSelTodo.Click
         gridP.SelectAll()
     End Sub
 
-    Private Sub btnAnulSel_Click(sender As Object, e As EventArgs)
+    Private Sub btnAnulSel_Click(sender As Object, e As EventArgs) Handles btnAnulSel.Click
         gridP.ClearSelection()
     End Sub
 End Class

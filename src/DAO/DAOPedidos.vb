@@ -102,12 +102,17 @@ Namespace DAO
                 r = Ejecuta("INSERT INTO Ventas (IdLista, PedidoSr, PedidoNr, PedidoFe, IDCliente, Campana, Lista, Colaborador, Accion) VALUES (@IdLista, @Sr, @Nr, @F, CASE WHEN @ContactoTipo='C' THEN @ContactoID END, @Campana, @Lista, @Operador, 'PV')", p)
                 If r.StartsWith("KO") Then Return r
             End If
-            r = Ejecuta("UPDATE Ventas SET Bruto=(SELECT SUM(ISNULL(Bruto,0)) FROM Reservas WHERE PedidoSr=@Sr AND PedidoNr=@Nr), Base=(SELECT SUM(ISNULL(Base,0)) FROM Reservas WHERE PedidoSr=@Sr AND PedidoNr=@Nr), " &
-                "IvaI=(SELECT SUM(ISNULL(IIva,0)) FROM Reservas WHERE PedidoSr=@Sr AND PedidoNr=@Nr), RecI=(SELECT SUM(ISNULL(IReq,0)) FROM Reservas WHERE PedidoSr=@Sr AND PedidoNr=@Nr), " &
-                "Importe=(SELECT SUM(ISNULL(Total,0)) FROM Reservas WHERE PedidoSr=@Sr AND PedidoNr=@Nr) WHERE PedidoSr=@Sr AND PedidoNr=@Nr", p)
+            r = TotalesVenta(sr, nr)
             If r.StartsWith("KO") Then Return r
             Ejecuta("DELETE FROM Reservas_tmp WHERE" & Clave, p)
             Return "OK|" & sr & "-" & nr
+        End Function
+
+        ' Sums the lines of order sr-nr into its Ventas header.
+        Friend Shared Function TotalesVenta(sr As String, nr As Long) As String
+            Return Ejecuta("UPDATE Ventas SET Bruto=(SELECT SUM(ISNULL(Bruto,0)) FROM Reservas WHERE PedidoSr=@Sr AND PedidoNr=@Nr), Base=(SELECT SUM(ISNULL(Base,0)) FROM Reservas WHERE PedidoSr=@Sr AND PedidoNr=@Nr), " &
+                "IvaI=(SELECT SUM(ISNULL(IIva,0)) FROM Reservas WHERE PedidoSr=@Sr AND PedidoNr=@Nr), RecI=(SELECT SUM(ISNULL(IReq,0)) FROM Reservas WHERE PedidoSr=@Sr AND PedidoNr=@Nr), " &
+                "Importe=(SELECT SUM(ISNULL(Total,0)) FROM Reservas WHERE PedidoSr=@Sr AND PedidoNr=@Nr) WHERE PedidoSr=@Sr AND PedidoNr=@Nr", "@Sr", sr, "@Nr", nr)
         End Function
 
         ''' <summary>Saves the cart as a new order numbered from the "PV" operation's series.</summary>
