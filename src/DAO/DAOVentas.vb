@@ -36,8 +36,8 @@ Namespace DAO
             Return DAOPedidos.Datos("SELECT p.ID AS [ID], p.Modulo AS [Módulo], p.Lote AS [LOTE], p.Articulo AS [Artículo], a.Descripcion AS [Descripción], CAST(0 AS BIT) AS [(_)], 0.0 AS [VENTA_HOY], " &
                 "0.0 AS [C_BONIF], 0.0 AS [C_TOTAL], ISNULL(p.Cantidad,0) AS [C_LOTE], p.Tipo AS [TIPO], ISNULL(p.TipoUni, a.TipoUni) AS [TU], ISNULL(a.UniCaja,1) AS [UD_CAJA], " &
                 "ISNULL(p.Precio, a.Venta) AS [PRECIO], ISNULL(p.Precio, a.Venta)*(1-ISNULL(p.Descuento,0)/100.0) AS [PRECIO_HOY], ISNULL(p.Descuento,0) AS [DTO_HOY], ISNULL(a.Promo,'') AS [PROMO], " &
-                "ISNULL(p.Cantidad,0) AS [MIN_REQ], ISNULL(p.Cantidad,0) AS [MAX_OPC], a.TipoIVA AS [tIVA], '' AS [STOCK_C], '' AS [STOCK_U], '' AS [F_ENTRADA], ISNULL(l.Color,0) AS [Color] " &
-                "FROM Promociones p LEFT JOIN Articulos a ON p.Articulo=a.Codigo LEFT JOIN Lotes l ON p.Lote=l.Codigo WHERE p.Campana=@Campana AND p.Modulo=@Modulo " &
+                "ISNULL(p.Cantidad,0) AS [MIN_REQ], ISNULL(p.Cantidad,0) AS [MAX_OPC], a.TipoIVA AS [tIVA], ISNULL(a.IPV,0) AS [IPV], ISNULL(a.IBA,0) AS [IBA], ISNULL(i.Iva,0) AS [%IVA], ISNULL(i.Recargo,0) AS [%REQ], '' AS [STOCK_C], '' AS [STOCK_U], '' AS [F_ENTRADA], ISNULL(l.Color,0) AS [Color] " &
+                "FROM Promociones p LEFT JOIN Articulos a ON p.Articulo=a.Codigo LEFT JOIN Lotes l ON p.Lote=l.Codigo LEFT JOIN TiposIva i ON a.TipoIVA=i.Codigo WHERE p.Campana=@Campana AND p.Modulo=@Modulo " &
                 "AND (@Todas=1 OR (ISNULL(p.Activa,'S')<>'N' AND ISNULL(p.Desde,GETDATE())<=GETDATE() AND ISNULL(p.Hasta,GETDATE())>=GETDATE())) ORDER BY p.Lote, p.ID",
                 "@Campana", vvvUsuCampana, "@Modulo", codigo, "@Todas", If(soloActivas, 0, 1))
         End Function
@@ -51,7 +51,8 @@ Namespace DAO
         Public Shared Function GetEscaladosByCodigoandCampana(escalado As String, soloActivos As Boolean) As DataTable
             Return DAOPedidos.Datos("SELECT MIN(e.ID) AS [ID], e.Modulo AS [Módulo], e.Lote AS [LOTE], e.Articulo AS [Artículo], a.Descripcion AS [Descripción], CAST(0 AS BIT) AS [(_)], 0.0 AS [VENTA_HOY], " &
                 "ISNULL(a.Venta,0) AS [PRECIO], 0.0 AS [DTO_HOY], 0.0 AS [PRECIO_HOY], 0.0 AS [IMPORTE_VENTA], 0.0 AS [C_BONIF], 0.0 AS [C_TOTAL], ISNULL(a.TipoUni,'') AS [TU], ISNULL(a.UniCaja,1) AS [UD_CAJA], " &
-                "'' AS [PROMO], a.TipoIVA AS [tIVA], MAX(ISNULL(l.Color,0)) AS [Color] " & Lineas & " GROUP BY e.Modulo, e.Lote, e.Articulo, a.Descripcion, a.Venta, a.TipoUni, a.UniCaja, a.TipoIVA ORDER BY e.Lote, e.Articulo",
+                "'' AS [PROMO], a.TipoIVA AS [tIVA], MAX(ISNULL(a.IPV,0)) AS [IPV], MAX(ISNULL(a.IBA,0)) AS [IBA], MAX(ISNULL(i.Iva,0)) AS [%IVA], MAX(ISNULL(i.Recargo,0)) AS [%REQ], MAX(ISNULL(l.Color,0)) AS [Color] " &
+                Lineas.Replace(" WHERE", " LEFT JOIN TiposIva i ON a.TipoIVA=i.Codigo WHERE") & " GROUP BY e.Modulo, e.Lote, e.Articulo, a.Descripcion, a.Venta, a.TipoUni, a.UniCaja, a.TipoIVA ORDER BY e.Lote, e.Articulo",
                 "@Campana", vvvUsuCampana, "@Escalado", escalado)
         End Function
 
