@@ -8,7 +8,7 @@ Public Class PedidosTests
     Public Sub New()
         Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("es-ES")
         Db.Conectar()
-        vvvUsuCampana = "CP" & lista : MiRutaGD = IO.Path.GetTempPath()
+        vvvUsuCampana = "CP" & lista : MiRutaGD = IO.Path.GetTempPath() : MiRutaAplicacion = MiRutaGD
         EjecutaBD(String.Format("INSERT INTO Clientes (ID, Codigo, Nombre, TipoRE) VALUES ({0}, 'C{0}', 'Cliente {0}', 'S')", cliente), False)
     End Sub
 
