@@ -343,10 +343,10 @@ Partial Public Class frmCarroCompra
             Dim _c As String = grid.Columns(e.ColumnIndex).Name.ToUpper
 
             Select Case _c
-                ' CellFormatting runs for every painted cell. A non-empty value therefore shows
-                ' the whole column and locks its row each time the cell is drawn.
+                ' CellFormatting runs for every painted cell. A non-empty value shows the whole
+                ' column and locks its row once; setting them on each paint repaints without end.
                 Case "MÓDULO"
-                    If NoNulos(e.Value.ToString) <> "" Then
+                    If NoNulos(e.Value.ToString) <> "" And Not grid.Rows(e.RowIndex).ReadOnly Then
                         grid.Columns(e.ColumnIndex).Visible = True
                         grid.Rows(e.RowIndex).ReadOnly = True
                     End If
@@ -364,7 +364,7 @@ Partial Public Class frmCarroCompra
                     End If
 
                 Case "LOTE"
-                    If NoNulos(e.Value.ToString) <> "" Then
+                    If NoNulos(e.Value.ToString) <> "" And Not grid.Rows(e.RowIndex).ReadOnly Then
                         grid.Columns(e.ColumnIndex).Visible = True
                         grid.Rows(e.RowIndex).ReadOnly = True
                     End If

@@ -575,7 +575,7 @@ Partial Public Class frmCarroCompra
             QuitarFiltro()
             btnVPArticulos.BackColor = Color.Black
             btnVPArticulos.ForeColor = Color.White
-            GV.DataSource = ""
+            GV.DataSource = Nothing
             CargarArticulosCampana()
             PosicionaLinea0()
             GV1.Visible = False
