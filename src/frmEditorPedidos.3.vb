@@ -5,6 +5,8 @@ Imports NorviNor.CRM.DTO
 Partial Public Class frmEditorPedidos
     Inherits System.Windows.Forms.Form
 
+    Private vVenta As DataRow
+
     Public Sub New()
         InitializeComponent()
     End Sub
@@ -26,7 +28,7 @@ Partial Public Class frmEditorPedidos
     Private Sub BuscarPedidos()
         gridP.Tag = "."
         gridP.DataSource = If(chkValidar.Checked, BCPedidos.Pedidos_GetForEditorVerify(FechaB.Text, FechaB.Checked, txtBuscarPed.Text), BCPedidos.Pedidos_GetForEditor(FechaB.Text, FechaB.Checked, txtBuscarPed.Text))
-        If gridP.Columns.Contains("INFORME") Then gridP.Columns("INFORME").Visible = False
+        If gridP.Columns.Contains("INFORME") Then gridP.Columns("INFORME").Visible = False : gridP.Columns("Fecha").DefaultCellStyle.Format = "dd/MM/yyyy" : gridP.Columns("Importe").DefaultCellStyle.Format = "C2"
         gridP.Tag = ""
         If gridP.Rows.Count > 0 Then gridP_SelectionChanged(gridP, EventArgs.Empty) Else grid.DataSource = Nothing
     End Sub
@@ -41,15 +43,18 @@ Partial Public Class frmEditorPedidos
         For Each c As DataGridViewColumn In grid.Columns
             c.ReadOnly = Not {"Cantidad", "Descuento"}.Contains(c.Name)
             If {"ID", "IDLista", "Stock_C", "Stock_U", "F_Entrada", "TIPOLINEA", "Color", "Orden"}.Contains(c.Name) Then c.Visible = False
+            If {"Precio", "Precio_Hoy", "IDTO", "Bruto", "IPV", "IBA", "Base", "I_IVA", "I_REQ", "Importe"}.Contains(c.Name) Then c.DefaultCellStyle.Format = "C" & vvvDecimales
         Next
         grid.Tag = ""
         Dim v As DataTable = DAOPedidos.Datos("SELECT * FROM Ventas WHERE PedidoSr=@Sr AND PedidoNr=@Nr", "@Sr", txtSr.Text, "@Nr", nr)
         Dim r As DataRow = If(v.Rows.Count > 0, v.Rows(0), v.NewRow())
+        vVenta = r
         vIDCLiente = NoNulosN(r("IDCliente")) : vIDLista = NoNulosN(r("IdLista")) : vCampana = NoNulos(r("Campana")) : vLista = NoNulos(r("Lista")) : vColaborador = NoNulos(r("Colaborador"))
         cboFP.SelectedValue = NoNulos(r("Fp")) : txtNotaPedido.Text = NoNulos(r("Nota")) : txtRefVenta.Text = NoNulos(r("RefVenta"))
         txtIBAN1.Text = NoNulos(r("IBAN1")) : txtIBAN2.Text = NoNulos(r("IBAN2")) : txtIBAN3.Text = NoNulos(r("IBAN3"))
         txtIBAN4.Text = NoNulos(r("IBAN4")) : txtIBAN5.Text = NoNulos(r("IBAN5")) : txtIBAN6.Text = NoNulos(r("IBAN6"))
-        txtTarjeta.Text = NoNulos(r("Tarjeta")) : txtValidez.Text = NoNulos(r("Validez")) : txtCCV.Text = NoNulos(r("CCV"))
+        txtTarjeta.Text = NorviNor.CRM.Utils.CriptoUtil.Desencriptar(NoNulos(r("Tarjeta")))
+        txtValidez.Text = NorviNor.CRM.Utils.CriptoUtil.Desencriptar(NoNulos(r("Validez"))) : txtCCV.Text = NorviNor.CRM.Utils.CriptoUtil.Desencriptar(NoNulos(r("CCV")))
         cboMayor.SelectedValue = NoNulos(r("Mayorista")) : txtMayor.Text = NoNulos(r("CodMay"))
         LeerCliente()
         calcularTotales()
@@ -97,7 +102,8 @@ Partial Public Class frmEditorPedidos
         Dim r = DAOVentas.Ventas_UPDATE(New DTOAccionFull With {.PedidoSr = txtSr.Text, .PedidoNr = CLng(txtNumero.Text), .IDCliente = vIDCLiente, .Campana = vCampana, .Lista = vLista, .Colaborador = vColaborador,
             .Nota = txtNotaPedido.Text, .FP = NoNulos(cboFP.SelectedValue), .Tarjeta = NorviNor.CRM.Utils.CriptoUtil.Encriptar(txtTarjeta.Text), .Validez = NorviNor.CRM.Utils.CriptoUtil.Encriptar(txtValidez.Text),
             .CCV = NorviNor.CRM.Utils.CriptoUtil.Encriptar(txtCCV.Text), .IBAN1 = txtIBAN1.Text, .IBAN2 = txtIBAN2.Text, .IBAN3 = txtIBAN3.Text, .IBAN4 = txtIBAN4.Text, .IBAN5 = txtIBAN5.Text, .IBAN6 = txtIBAN6.Text,
-            .Mayorista = NoNulos(cboMayor.SelectedValue), .CodMayorista = txtMayor.Text, .RefPedido = txtRefVenta.Text})
+            .Mayorista = NoNulos(cboMayor.SelectedValue), .CodMayorista = txtMayor.Text, .RefPedido = txtRefVenta.Text,
+            .Portes = NoNulosN(vVenta("Portes")), .FechaEnvio = NoNulos(vVenta("FechaEnvio")), .Ruta = NoNulos(vVenta("ruta")), .Autorizacion = NoNulos(vVenta("autorizacion"))})
         If Mid(r, 1, 2) <> "OK" Then MsgBox(r, MsgBoxStyle.Exclamation, "ERROR ACTUALIZANDO VENTAS")
         vCambios = False
     End Sub
