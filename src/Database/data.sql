@@ -26,3 +26,12 @@ INSERT INTO dbo.Colaboradores (ID, Codigo, PWD, PIN, Oficina, Perfil, Nombre, Al
 GO
 INSERT INTO dbo.Operaciones (Codigo, Descripcion, Serie, Numero) VALUES ('PV', 'Pedido de venta', 'PV', 0)
 GO
+-- E-mail and SMS for runs on this machine: the SMTP server and the SMS gateway stand-in that start.sh starts
+UPDATE dbo.Configuracion SET EmailServidor = '127.0.0.1', EmailPuerto = '2525', EmailDireccion = 'crm@norvinor.local', EmailUsu = 'NorviNor CRM', EmailsCC = ''
+GO
+INSERT INTO dbo.SMSConfigWS (Codigo, Activo, Proveedor, Servidor, Enviar, Usuario, Remitente, LimiteCaracteres) VALUES ('MENSATEK', 1, 'MENSATEK', 'http://127.0.0.1:18090/', 'mensatek/enviar', 'crm', 'NorviNor', 160)
+GO
+INSERT INTO dbo.AccionesTipo (Codigo, Descripcion, Orden, Email, Sms) VALUES ('EMAIL', 'Email', '90', 1, 0)
+GO
+INSERT INTO dbo.AccionesTipo (Codigo, Descripcion, Orden, Email, Sms) VALUES ('SMS', 'SMS', '91', 0, 1)
+GO
