@@ -274,6 +274,7 @@ Partial Public Class frmCarroCompra
 
                     End If
                 Next
+                Progreso.Ocultar()
 
                 CargarRejillaCompra()
             End If
