@@ -65,6 +65,7 @@ Partial Public Class frmEditorPedidos2
     ''' <summary>The order as PDF ("P"), Excel ("E") or on the printer (other), filed under the orders' folder; the file goes into Ventas.ruta.</summary>
     Private Sub imprimirVenta(tipo As String)
         If Not IsNumeric(txtNumero.Text) OrElse grid.Rows.Count = 0 Then Exit Sub
+        MiImp.cr.rutaRpt = NoNulos(MiRutaInformes)
         MiImp.cr.RutaArchivo = Venta.PrepararRutaArchivoPedido(Fecha.Text, vCampana, lblCodigo.Text, lblProvincia.Text, txtSr.Text, txtNumero.Text, tipo, NoNulos(cboFP.SelectedValue), NoNulos(cboMayor.SelectedValue))
         Dim par As String = String.Format("Fecha;{0},Sr;{1},Nr;{2}", Fecha.Text, txtSr.Text, txtNumero.Text)
         Select Case tipo
