@@ -197,6 +197,7 @@ Partial Public Class frmCarroCompra
             ' expression.
             dv2.Sort = "FechaO DESC, SR DESC, [Nº] DESC"
             GV1.DataSource = dv2
+            AvisoEspera("")
         End If
 
 

@@ -136,8 +136,11 @@ Namespace DAO
             Return Datos(BC.BCPedidos.QueryLineasHistorico() & " WHERE t0.ContactoID=@Id AND ISNULL(t0.PedidoNr,0)<>0 ORDER BY t0.Fecha DESC, t0.Id", "@Id", contactoID)
         End Function
 
+        ''' <summary>Articles the contact has ordered, one row each, with the cart's working columns and an empty Color, which the cart paints lots by.</summary>
         Public Shared Function Pedidos_GetSumArticulos(contactoID As Long) As DataTable
-            Return Datos(BC.BCPedidos.QueryHistoricoArticulos() & " WHERE t0.ContactoID=@Id AND ISNULL(t0.PedidoNr,0)<>0", "@Id", contactoID)
+            Dim dt = Datos(BC.BCPedidos.QueryHistoricoArticulos() & " WHERE t0.ContactoID=@Id AND ISNULL(t0.PedidoNr,0)<>0", "@Id", contactoID)
+            dt.Columns.Add("Color", GetType(Long))
+            Return dt
         End Function
 
         Private Const Cabeceras As String = "SELECT v.PedidoFe AS [Fecha], v.PedidoSr AS [SR], v.PedidoNr AS [Nº], c.Codigo AS [codigo], c.Nombre AS [Nombre], c.Provincia AS [provincia], v.Importe AS [Importe], " &
