@@ -3,7 +3,7 @@
 # 127.0.0.1 (database in ~/.norvinor/crm.db), then runs the program under Mono (under Xvfb when there is no display).
 set -e
 cd "$(dirname "$0")"
-export MONO_IOMAP=all
+export MONO_IOMAP=all LANG=es_ES.UTF-8
 if ! command -v mono >/dev/null || ! command -v xvfb-run >/dev/null; then
   apt-get update -qq && DEBIAN_FRONTEND=noninteractive apt-get install -y -qq mono-complete xvfb >/dev/null
 fi
