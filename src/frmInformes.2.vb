@@ -109,7 +109,7 @@ Partial Public Class frmInformes
         MarcarSeleccion()
     End Sub
 
-    Private Sub frmInformes_Activated(sender As Object, e As EventArgs)
+    Private Sub frmInformes_Activated(sender As Object, e As EventArgs) Handles Me.Activated
         ' Rechecked on every call, so the notice follows the current demo flag.
         If modFunciones.vvvModoDemo = True Then
             lblDemo.Visible = True
