@@ -1,6 +1,6 @@
 ' Stand-in for CrystalDecisions (Crystal Reports engine and viewer): the report engine is not
-' to be had here, so reports load by file name only, render and export nothing, and the viewer
-' shows a notice instead of the report.
+' to be had here, so reports load by file name only and render nothing; export writes a plain PDF
+' (or a tab-separated sheet) listing the report's name and parameters, and the viewer shows the same list.
 Imports System.ComponentModel
 
 Namespace Global.CrystalDecisions.[Shared]
@@ -93,10 +93,37 @@ Namespace Global.CrystalDecisions.CrystalReports.Engine
             If Not IO.File.Exists(filename) Then Throw New IO.FileNotFoundException("Load report failed.", filename)
             Me.FileName = filename
         End Sub
-        ' The report engine is not to be had here: parameters are taken and nothing is rendered.
+        Public ReadOnly Property Parametros As New Specialized.OrderedDictionary
         Public Sub SetParameterValue(name As String, val As Object)
+            Parametros(name) = val
         End Sub
+        Public Function Lineas() As List(Of String)
+            Dim l As New List(Of String) From {"Report: " & IO.Path.GetFileName(FileName)}
+            For Each k As DictionaryEntry In Parametros : l.Add(k.Key & ": " & Convert.ToString(k.Value)) : Next
+            Return l
+        End Function
         Public Sub Export(options As CrystalDecisions.Shared.ExportOptions)
+            Dim ruta As String = CType(options.DestinationOptions, CrystalDecisions.Shared.DiskFileDestinationOptions).DiskFileName
+            If options.ExportFormatType = CrystalDecisions.Shared.ExportFormatType.Excel Then
+                IO.File.WriteAllLines(ruta, Lineas().Select(Function(x) x.Replace(": ", vbTab)), Text.Encoding.UTF8)
+                Return
+            End If
+            Dim t As New Text.StringBuilder("BT /F1 10 Tf 40 800 Td 14 TL")
+            For Each x In Lineas() : t.Append(" (" & x.Replace("\", "\\").Replace("(", "\(").Replace(")", "\)") & ") '") : Next
+            t.Append(" ET")
+            Dim objs = {"<< /Type /Catalog /Pages 2 0 R >>", "<< /Type /Pages /Kids [3 0 R] /Count 1 >>",
+                "<< /Type /Page /Parent 2 0 R /MediaBox [0 0 595 842] /Resources << /Font << /F1 5 0 R >> >> /Contents 4 0 R >>",
+                "<< /Length " & t.Length & " >>" & vbLf & "stream" & vbLf & t.ToString & vbLf & "endstream",
+                "<< /Type /Font /Subtype /Type1 /BaseFont /Helvetica /Encoding /WinAnsiEncoding >>"}
+            Dim pdf As New Text.StringBuilder("%PDF-1.4" & vbLf), pos As New List(Of Integer)
+            For i = 0 To objs.Length - 1
+                pos.Add(pdf.Length) : pdf.Append((i + 1) & " 0 obj" & vbLf & objs(i) & vbLf & "endobj" & vbLf)
+            Next
+            Dim xref = pdf.Length
+            pdf.Append("xref" & vbLf & "0 " & (objs.Length + 1) & vbLf & "0000000000 65535 f " & vbLf)
+            For Each p In pos : pdf.Append(p.ToString("0000000000") & " 00000 n " & vbLf) : Next
+            pdf.Append("trailer << /Size " & (objs.Length + 1) & " /Root 1 0 R >>" & vbLf & "startxref" & vbLf & xref & vbLf & "%%EOF" & vbLf)
+            IO.File.WriteAllBytes(ruta, Text.Encoding.GetEncoding(1252).GetBytes(pdf.ToString))
         End Sub
         Public Sub Close()
         End Sub
@@ -150,7 +177,7 @@ Namespace Global.CrystalDecisions.Windows.Forms
         Protected Overrides Sub OnPaint(e As System.Windows.Forms.PaintEventArgs)
             MyBase.OnPaint(e)
             Dim rpt = TryCast(_source, CrystalDecisions.CrystalReports.Engine.ReportDocument)
-            If rpt IsNot Nothing Then e.Graphics.DrawString("Report viewer not available here: " & rpt.FileName, Font, Drawing.SystemBrushes.ControlText, 8, 8)
+            If rpt IsNot Nothing Then e.Graphics.DrawString(String.Join(vbCrLf, rpt.Lineas()), Font, Drawing.SystemBrushes.ControlText, 8, 8)
         End Sub
     End Class
 End Namespace
