@@ -286,19 +286,8 @@ Partial Public Class frmMenuEmpresa
     Private Sub btnProductividad_Click_1(sender As Object, e As EventArgs) Handles btnProductividad.Click
         Productividad(Application.ProductName)
     End Sub
-
-    ''' <summary>Opens the productivity screen; the menu passes the application name.</summary>
-    Private Sub Productividad(aplicacion As String)
-        Dim F As New frmProductividad
-        F.Show()
-    End Sub
 #End Region
 
-
-    Private Sub btnInformes_Click(sender As Object, e As EventArgs) Handles btnInformes.Click
-        Dim F As New frmInformes
-        F.Show()
-    End Sub
 
     Private Sub btnMasInfo_Click(sender As Object, e As EventArgs) Handles btnMasInfo.Click
 
