@@ -35,8 +35,8 @@ Partial Public Class frmPanel
     Private Sub frmPanel_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         For a As Integer = Now.Year - 5 To Now.Year : cboAno.Items.Add(a.ToString) : Next
         cboAno.Text = Now.Year.ToString
-        Base.CargarCampanas(cboCampana)
-        Base.CargarColaboradores(cboOperador, "", "", "")
+        BC.Base.CargarCampanas(cboCampana)
+        BC.Base.CargarColaboradores(cboOperador, "", "", "")
         With cboSituaciones
             .DataSource = ObtenerDatos("select Codigo, Descripcion from Situaciones order by orden ")
             .DisplayMember = "Descripcion"
@@ -48,7 +48,7 @@ Partial Public Class frmPanel
     End Sub
 
     Private Sub cboCampana_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cboCampana.SelectedIndexChanged
-        If cboCampana.SelectedIndex >= 0 Then Base.CargarListas(cboLista, NoNulos(cboCampana.SelectedValue))
+        If cboCampana.SelectedIndex >= 0 Then BC.Base.CargarListas(cboLista, NoNulos(cboCampana.SelectedValue))
     End Sub
 
     ''' <summary>A month label takes that month of the chosen year; Acum the year up to today.</summary>

@@ -5,7 +5,7 @@ Public Class PanelTests
         Db.Conectar()
         Dim c As String = "P" & DateTime.Now.Ticks.ToString().Substring(10)
         EjecutaBD(String.Format("INSERT INTO Campanas (Codigo,Descripcion,Cerrada,Orden) VALUES ('{0}','Campaña {0}',0,'0')", c), False)
-        EjecutaBD(String.Format("INSERT INTO Colaboradores (Codigo,Nombre,Activo) VALUES ('{0}','Operador {0}',1)", c), False)
+        EjecutaBD(String.Format("INSERT INTO Colaboradores (ID,Codigo,Nombre,Activo) SELECT MAX(ID)+1,'{0}','Operador {0}',1 FROM Colaboradores", c), False)
         EjecutaBD(String.Format("INSERT INTO Resultados (Codigo,Descripcion,Venta,Led,SINRespuesta) VALUES ('V{0}','Venta',1,0,0),('L{0}','Lead',0,1,0),('S{0}','SR',0,0,1),('N{0}','No',0,0,0)", c), False)
         For Each a In {"V;2026-03-02", "V;2026-03-10", "L;2026-03-11", "S;2026-03-20", "N;2026-03-31 18:00", "V;2026-04-01"}
             Dim p = a.Split(";"c)
