@@ -37,6 +37,7 @@ Partial Public Class frmPanel
         cboAno.Text = Now.Year.ToString
         BC.Base.CargarCampanas(cboCampana)
         BC.Base.CargarColaboradores(cboOperador, "", "", "")
+        cboCampana.SelectedIndex = -1 : cboOperador.SelectedIndex = -1
         With cboSituaciones
             .DataSource = ObtenerDatos("select Codigo, Descripcion from Situaciones order by orden ")
             .DisplayMember = "Descripcion"
@@ -48,7 +49,9 @@ Partial Public Class frmPanel
     End Sub
 
     Private Sub cboCampana_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cboCampana.SelectedIndexChanged
-        If cboCampana.SelectedIndex >= 0 Then BC.Base.CargarListas(cboLista, NoNulos(cboCampana.SelectedValue))
+        If cboCampana.SelectedIndex < 0 Then Exit Sub
+        BC.Base.CargarListas(cboLista, NoNulos(cboCampana.SelectedValue))
+        cboLista.SelectedIndex = -1
     End Sub
 
     ''' <summary>A month label takes that month of the chosen year; Acum the year up to today.</summary>

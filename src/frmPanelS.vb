@@ -1,4 +1,4 @@
-''' <summary>Read-only grid of the dashboards: btnVer shows the rows of the query held in btnVer.Tag.</summary>
+''' <summary>Read-only grid of the dashboards: btnVer (and opening the form) shows the rows of the query held in btnVer.Tag.</summary>
 Public Class frmPanelS
     Inherits System.Windows.Forms.Form
 
@@ -14,7 +14,7 @@ Public Class frmPanelS
         StartPosition = FormStartPosition.CenterScreen
     End Sub
 
-    Private Sub btnVer_Click(sender As Object, e As EventArgs) Handles btnVer.Click
+    Private Sub btnVer_Click(sender As Object, e As EventArgs) Handles btnVer.Click, MyBase.Load
         If NoNulos(btnVer.Tag) = "" Then Exit Sub
         Dim dt As DataTable = ObtenerDatos(NoNulos(btnVer.Tag))
         Grid.DataSource = dt

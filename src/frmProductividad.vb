@@ -333,7 +333,7 @@ Public Class frmProductividad
         ' A non-empty Tag stops Grid_ColumnWidthChanged from saving widths while the columns are
         ' rebuilt. Clearing the source and refreshing shows an empty grid while the query runs.
         Me.Grid.Tag = "." ' Indicando que está bloqueado
-        Me.Grid.DataSource = ""
+        Me.Grid.DataSource = Nothing
         Me.Refresh()
 
         Me.Grid.DataSource = ObtenerDatos(strSQL)

@@ -80,7 +80,7 @@ Partial Class frmRobinson
         Me.btnGrabar.TabIndex = 1
         Me.ToolTip1.SetToolTip(Me.btnGrabar, "Añadir a lista Robinson")
         Me.btnGrabar.UseVisualStyleBackColor = True
-        Me.btnGrabar.Visible = False
+        Me.btnGrabar.Visible = True
         '
         'btnNuevo
         '
@@ -95,7 +95,7 @@ Partial Class frmRobinson
         Me.btnNuevo.TabIndex = 3
         Me.ToolTip1.SetToolTip(Me.btnNuevo, "Limpiar campo")
         Me.btnNuevo.UseVisualStyleBackColor = True
-        Me.btnNuevo.Visible = False
+        Me.btnNuevo.Visible = True
         '
         'btnBorrar
         '
@@ -252,7 +252,7 @@ Partial Class frmRobinson
         Me.GroupBox3.TabIndex = 351
         Me.GroupBox3.TabStop = False
         Me.GroupBox3.Text = "Motivo"
-        Me.GroupBox3.Visible = False
+        Me.GroupBox3.Visible = True
         '
         'txtMotivo
         '

@@ -5,7 +5,7 @@ Imports NorviNor.CRM.Impresion
 Public Class InformesTests
     Private Shared Function Preparar() As String
         Db.Conectar()
-        MiRutaInformes = AppDomain.CurrentDomain.BaseDirectory & "Informes\"
+        MiRutaInformes = Path.GetDirectoryName(GetType(InformesTests).Assembly.Location) & "\Informes\"
         MiRutaGD = Path.Combine(Path.GetTempPath(), "gd" & Now.Ticks) & "\"
         Directory.CreateDirectory(MiRutaGD)
         vvvUsu = "admin" : MiNombreCial = "Empresa"
@@ -45,7 +45,7 @@ Public Class InformesTests
         Assert.Contains("MiNombre: Empresa", File.ReadAllText(ruta))
         imp.GenerarPDF("App", "Generando PDF", "rptLEADsArchivo.rpt", "", "IDAccion;7,", True, ruta)
         Assert.Contains("IDAccion: 7", File.ReadAllText(ruta))
-        Assert.Contains("ID: 42", File.ReadAllText(Directory.GetFiles(gd, "T-0000042.pdf.*").Single))
+        Assert.Contains("ID: 42", File.ReadAllText(Directory.GetFiles(gd).Single(Function(x) Path.GetFileName(x).StartsWith("T-0000042.pdf."))))
         Cerrar()
     End Sub
 

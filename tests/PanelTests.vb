@@ -3,6 +3,7 @@ Public Class PanelTests
     ''' one action in April and one of another operator in another campaign.</summary>
     Private Shared Function Campana() As String
         Db.Conectar()
+        vvvTrue = "1"
         Dim c As String = "P" & DateTime.Now.Ticks.ToString().Substring(10)
         EjecutaBD(String.Format("INSERT INTO Campanas (Codigo,Descripcion,Cerrada,Orden) VALUES ('{0}','Campaña {0}',0,'0')", c), False)
         EjecutaBD(String.Format("INSERT INTO Colaboradores (ID,Codigo,Nombre,Activo) SELECT MAX(ID)+1,'{0}','Operador {0}',1 FROM Colaboradores", c), False)
