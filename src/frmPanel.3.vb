@@ -87,8 +87,6 @@ Partial Public Class frmPanel
     Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
         PanelCuadro.Visible = False
         PanelActividad.Visible = True
-        PanelActividad.Dock = DockStyle.Fill
-        PanelActividad.BringToFront()
         btnDetener.Tag = ""
         VerActividad()
         Timer1.Interval = CInt(numSegundos.Value) * 1000
@@ -107,8 +105,6 @@ Partial Public Class frmPanel
         Timer1.Stop()
         PanelActividad.Visible = False
         PanelCuadro.Visible = True
-        PanelCuadro.Dock = DockStyle.Fill
-        PanelCuadro.BringToFront()
         btnVer.PerformClick()
     End Sub
 
