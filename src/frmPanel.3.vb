@@ -1,4 +1,3 @@
-Imports NorviNor.CRM.DAO.DAOComandos
 Partial Public Class frmPanel
     Private components As System.ComponentModel.IContainer
     Friend WithEvents TabControl1 As TabControl
