@@ -17,13 +17,6 @@ Partial Public Class frmPanel
 
     Public Sub New()
         InitializeComponent()
-        AddHandler Button1.Click, AddressOf Button1_Click_2
-        AddHandler btnDetener.Click, AddressOf Button1_Click_1
-        AddHandler chkTDias.CheckedChanged, AddressOf chkTDias_CheckedChanged
-        AddHandler Me.Closing, AddressOf frmPanel_Closing
-        AddHandler btnManual.Click, AddressOf btnManual_Click
-        AddHandler btnVideo.Click, AddressOf btnVideo_Click
-        AddHandler btnInforme.Click, AddressOf btnInforme_Click
     End Sub
 
     Protected Overrides Sub Dispose(disposing As Boolean)

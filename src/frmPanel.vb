@@ -106,13 +106,13 @@ Partial Public Class frmPanel
         frmD.Show()
         frmD.BringToFront()
     End Sub
-    Private Sub Button1_Click_1(sender As System.Object, e As System.EventArgs)
+    Private Sub Button1_Click_1(sender As System.Object, e As System.EventArgs) Handles btnDetener.Click
         btnDetener.Tag = "."
         Timer1.Stop()
     End Sub
     Private Sub GridA_CellContentClick(sender As Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles GridA.CellContentClick
     End Sub
-    Private Sub chkTDias_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub chkTDias_CheckedChanged(sender As Object, e As EventArgs) Handles chkTDias.CheckedChanged
         ' Keeps chkDias the opposite of chkTDias. Only chkTDias has this handler, so the change
         ' does not bounce back.
         If chkTDias.Checked Then
@@ -122,22 +122,22 @@ Partial Public Class frmPanel
         End If
     End Sub
 
-    Private Sub frmPanel_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
+    Private Sub frmPanel_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Me.Closing
         My.Application.OpenForms("FRMMENUEMPRESA").WindowState = FormWindowState.Maximized
         My.Application.OpenForms("FRMMENUEMPRESA").BringToFront()
         ' SaveSetting stores the report type in the per-user registry under the product and form
         ' names.
         SaveSetting(Application.ProductName, Me.Name, "Informe", TiPoInforme.Value.ToString)
     End Sub
-    Private Sub btnManual_Click(sender As Object, e As EventArgs)
+    Private Sub btnManual_Click(sender As Object, e As EventArgs) Handles btnManual.Click
         MostrarManual("CM", "-")
     End Sub
 
-    Private Sub btnVideo_Click(sender As Object, e As EventArgs)
+    Private Sub btnVideo_Click(sender As Object, e As EventArgs) Handles btnVideo.Click
         MostrarVideo("CTMK_CM", "-")
     End Sub
 
-    Private Sub Button1_Click_2(sender As Object, e As EventArgs)
+    Private Sub Button1_Click_2(sender As Object, e As EventArgs) Handles Button1.Click
         ' GetClipboardContent copies only selected cells, so everything is selected first. It
         ' returns Nothing when no cells are selected.
         GridA.SelectAll()
@@ -149,7 +149,7 @@ Partial Public Class frmPanel
 
     End Sub
 
-    Private Sub btnInforme_Click(sender As Object, e As EventArgs)
+    Private Sub btnInforme_Click(sender As Object, e As EventArgs) Handles btnInforme.Click
         Dim sCampana As String = ""
         Dim sCampanaN As String = ""
         Dim sLista As String = ""
