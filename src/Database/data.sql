@@ -1,6 +1,6 @@
 -- Rows the program needs to start: company settings (demo mode, no licence key), profiles, one office, one VAT type and the administrator (user admin, password admin).
 INSERT INTO dbo.Configuracion (usCIF, usNombreCial, usRazonSocial, usDireccion1, usCPostal, usPoblacion, usProvincia, usTelefono1, usMail, usNSerie, usIDSerie, usEmpresas, usSupervisores, usUsuarios, usEmpresasA, usSupervisoresA, usUsuariosA, bdRutaAplicacion, bdRutaBD, bdRutaInformes, bdRutaFotos, bdRutaDNI, bdRutaLOPD, bdRutaContratosRH, bdRutaCuestionarios, bdRutaFacturas, bdRutaGD, bdRutaGrabaciones, bdExtDNI, bdExtCuestionarios, bdExtFotos, bdDNIAmbasCaras, cfIRPF, EmailSSL, MinutosSR, DecPrecio, decCant, Categoria1, Categoria2, Categoria3, Categoria4, AgendarSR, AgendarLEAD, NuevaAccion, AdminLlamadas, MostrarVencidas, MostrarHVencidas, Avisos, AgenteEditor, TipoIvaPortes)
-VALUES ('B00000000', 'Empresa', 'Empresa S.L.', 'Calle Mayor 1', '28001', 'Madrid', 'Madrid', '910000000', 'info@example.com', '', '', 1, 1, 1, 0, 0, 0, '/tmp/', '/tmp/', '/tmp/', '/tmp/', '/tmp/', '/tmp/', '/tmp/', '/tmp/', '/tmp/', '/tmp/', '/tmp/', '.jpg', '.pdf', '.jpg', 0, 0, 0, 5, 2, 2, 'Actividad', 'Origen', 'Tipo Clte', 'Zona', 0, 0, 0, 0, 0, 0, 0, 0, 'G')
+VALUES ('B00000000', 'Empresa', 'Empresa S.L.', 'Calle Mayor 1', '28001', 'Madrid', 'Madrid', '910000000', 'info@example.com', '', '', 1, 1, 1, 0, 0, 0, '/tmp/', '/tmp/', 'Informes\', '/tmp/', '/tmp/', '/tmp/', '/tmp/', '/tmp/', '/tmp/', '/tmp/', '/tmp/', '.jpg', '.pdf', '.jpg', 0, 0, 0, 5, 2, 2, 'Actividad', 'Origen', 'Tipo Clte', 'Zona', 0, 0, 0, 0, 0, 0, 0, 0, 'G')
 GO
 INSERT INTO dbo.Perfiles (Codigo, Descripcion, Orden, Empresa, Supervisor, Operador, Comercial, Cliente, Potencial, Contacto, Centralita) VALUES ('E', 'Empresa (administrador)', '1', 1, 0, 0, 0, 0, 0, 0, 0)
 GO
@@ -23,6 +23,8 @@ GO
 INSERT INTO dbo.TiposIva (Codigo, Descripcion, Iva, Recargo, Incluido) VALUES ('G', 'General', 21, 5.2, 0)
 GO
 INSERT INTO dbo.Colaboradores (ID, Codigo, PWD, PIN, Oficina, Perfil, Nombre, Alta, Activo, EmailSSL, AgendaExterna, FindAllContacts, Recordar, ALLOW_ADDING_CONTACTS, AVISOS) VALUES (1, 'admin', 'admin', '', '01', 'E', 'Administrador', GETDATE(), 0, 0, 0, 1, 0, 1, 0)
+GO
+INSERT INTO dbo.Operaciones (Codigo, Descripcion, Serie, Numero) VALUES ('PV', 'Pedido de venta', 'PV', 0)
 GO
 -- E-mail and SMS for runs on this machine: the SMTP server and the SMS gateway stand-in that start.sh starts
 UPDATE dbo.Configuracion SET EmailServidor = '127.0.0.1', EmailPuerto = '2525', EmailDireccion = 'crm@norvinor.local', EmailUsu = 'NorviNor CRM', EmailsCC = ''
