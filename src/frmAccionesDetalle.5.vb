@@ -680,8 +680,9 @@ Partial Public Class frmAccionesDetalle
     Private Sub btnSubirFTP_Click(sender As Object, e As EventArgs) Handles btnSubirFTP.Click
         If gridG.CurrentRow Is Nothing Then Exit Sub
         Dim fichero As String = gridG.CurrentRow.Cells("Fichero").Value
-        Dim ftp As New ClsFTP(GetSetting("NorviNor", "Configuracion", "FTPServidor", ""), GetSetting("NorviNor", "Configuracion", "FTPUsuario", ""), GetSetting("NorviNor", "Configuracion", "FTPPwd", ""))
-        lblFTPConfig.Text = ftp.subirFichero(fichero, IO.Path.GetFileName(fichero), "")
+        Dim host As String = GetSetting("NorviNor", "Configuracion", "FTPServidor", "")
+        Dim ftp As New ClsFTP(host, GetSetting("NorviNor", "Configuracion", "FTPUsuario", ""), GetSetting("NorviNor", "Configuracion", "FTPPwd", ""))
+        lblFTPConfig.Text = ftp.subirFichero(fichero, "ftp://" & host & "/" & vIDContacto & "/" & IO.Path.GetFileName(fichero), "ftp://" & host & "/" & vIDContacto & "/")
     End Sub
 #End Region
 
