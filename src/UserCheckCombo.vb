@@ -1,5 +1,5 @@
-''' <summary>Characteristics picker of the contact screens (frmAccionesDetalle, frmFicha2): a check list over the form.</summary>
+''' <summary>Combo with check items that the forms create in code; Abierto tells whether its list is shown.</summary>
 Public Class UserCheckCombo
-    Inherits CheckedListBox
-    Public Abierto As Boolean
+    Inherits ComboBox
+    Public Property Abierto As Boolean
 End Class
