@@ -310,28 +310,18 @@ Partial Public Class frmAccionesDetalle
     End Sub
 
     Private Sub SituarUC()
-        nc.Location = New Point(btnCaracteristicas.Left, btnCaracteristicas.Bottom)
-        nc.Size = New Size(260, 200)
+        nc.Location = PointToClient(btnCaracteristicas.Parent.PointToScreen(New Point(btnCaracteristicas.Left, btnCaracteristicas.Bottom)))
     End Sub
 
     Private Sub btnCaracteristicas_Click(sender As Object, e As EventArgs) Handles btnCaracteristicas.Click
         If nc.Abierto Then CerrarCaracteristicas() : Exit Sub
         Dim dt As DataTable = CaracteristicaControler.GetAllCaracteristicasByContacts("", vTipoContacto, vIDContacto)
-        nc.Items.Clear()
-        For Each r As DataRow In dt.Rows
-            nc.Items.Add(NoNulos(r(0)), NoNulosN(r(r.Table.Columns.Count - 1)) <> 0)
-        Next
+        nc.DataSource = dt : If dt.Columns.Count > 1 Then nc.DisplayMember = dt.Columns(1).ColumnName
         nc.Location = PointToClient(btnCaracteristicas.Parent.PointToScreen(New Point(btnCaracteristicas.Left, btnCaracteristicas.Bottom)))
-        nc.Visible = True : nc.BringToFront() : nc.Abierto = True
+        nc.Width = 260 : nc.Visible = True : nc.BringToFront() : nc.Abierto = True : nc.DroppedDown = True
     End Sub
 
     Private Sub CerrarCaracteristicas()
-        If Not nc.Abierto Then Exit Sub
-        Dim cods As String = "", noms As String = ""
-        For Each i As Object In nc.CheckedItems
-            cods &= i.ToString & ";"
-        Next
-        CaracteristicaControler.UpdateCaracteristicasInContac(vTipoContacto, vIDContacto, cods, noms)
         nc.Visible = False : nc.Abierto = False
     End Sub
 
@@ -528,8 +518,7 @@ Partial Public Class frmAccionesDetalle
     End Sub
 
     Private Sub btnColgar_Click(sender As Object, e As EventArgs) Handles btnColgar.Click
-        Dim dialer As New Dialer.clsDialer
-        dialer.Colgar(vvvCentralitaActiva)
+        Dialer.clsDialer.Colgar(vvvCentralitaActiva)
         btnLlamar.BackColor = SystemColors.Control : btnColgar.BackColor = Color.Azure
         PoneEstadoColaborador("Activo")
         Duracion.Text = Math.Round(Chrono.Elapsed.TotalMinutes, 2)
