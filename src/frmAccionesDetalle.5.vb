@@ -205,7 +205,7 @@ Partial Public Class frmAccionesDetalle
             If NoNulosN(r("Agenda")) <> 0 Then vTipoResultado = "A"
             vVenta = vTipoResultado = "V" : vLed = vTipoResultado = "L"
             vConfirmarAccion = NoNulos(r("CONFIRMARACCION"))
-            If NoNulos(r("Nueva")) <> "" Then cboTA.Tag = NoNulos(r("Nueva"))
+            If NoNulos(r("Nueva")) <> "" Then vProximaA = NoNulos(r("Nueva"))
         End If
         dt.Dispose()
         PanelVenta.Visible = vTipoResultado = "V" Or Pestanas.SelectedTab Is tabVentas
@@ -391,7 +391,7 @@ Partial Public Class frmAccionesDetalle
 
     Private Sub cboResultado_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cboResultado.SelectedIndexChanged
         LeeTipoResultado()
-        If NoNulos(cboTA.Tag) <> "" And vTipoResultado = "A" Then cboTA.SelectedValue = cboTA.Tag
+        If vTipoResultado = "A" Then opcAccion.Checked = True : grpFechaPA.Visible = True
     End Sub
 
     Private Sub cboArticulo_SelectedValueChanged(sender As Object, e As EventArgs) Handles cboArticulo.SelectedValueChanged
@@ -739,7 +739,7 @@ Partial Public Class frmAccionesDetalle
         a.Categoria = NoNulos(cboCategoria.SelectedValue) : a.Prioridad = NoNulos(cboPrioridad.SelectedValue) : a.Etiqueta = NoNulos(cboEtiqueta.SelectedValue)
         If vPedirFechaEnvio Then a.FechaEnvio = FechaEnvio.Value
         If opcAccion.Checked And IsDate(FechaP.Text) And Not vEsBotonRapido Then
-            a.AccionNueva = NoNulos(IIf(NoNulos(cboTA.Tag) <> "", cboTA.Tag, cboTA.SelectedValue))
+            a.AccionNueva = If(NoNulos(vProximaA) <> "", vProximaA, NoNulos(cboTA.SelectedValue))
             a.FechaNA = CDate(FechaP.Text)
             a.OperadorNA = NoNulos(IIf(cboColaborador.SelectedIndex >= 0, cboColaborador.SelectedValue, vvvUsu))
         End If
