@@ -75,6 +75,7 @@ Partial Public Class frmAccionesDetalle
         End If
         dt.Dispose()
         vvvNombreCampana = NombreCampana(vvvUsuCampana)
+        DAOConfiguracion.GetConfBotonesAcciones()
     End Sub
 
     Private Sub CargarArticulos()
@@ -294,13 +295,14 @@ Partial Public Class frmAccionesDetalle
     End Sub
 
     Private Sub ControlDeuda()
-        If txtCif.Text = "" Then Exit Sub
-        GVDeuda.DataSource = BCContactos.ControlDeuda(txtCif.Text)
+        lblMoroso.Text = ""
+        If NoNulos(vvvURIWSEF) = "" Then Exit Sub
+        BCClientes.ControlDeuda("GVDeuda", txtNemonico.Text, GVDeuda)
+        If GVDeuda.Rows.Count > 0 Then lblMoroso.Text = vvvAlertaDeuda
     End Sub
 
     Private Sub btnConsultarDeuda_Click(sender As Object, e As EventArgs) Handles btnConsultarDeuda.Click
-        GVDeuda.DataSource = BCContactos.ControlDeuda(txtCif.Text)
-        lblMoroso.Text = If(GVDeuda.Rows.Count > 0, "Con deuda", "Sin deuda")
+        ControlDeuda()
     End Sub
 #End Region
 
@@ -726,7 +728,7 @@ Partial Public Class frmAccionesDetalle
         SincronizarNotas()
         If IsNothing(vNota) Then vNota = txtNota.Text
         Dim a As New DTOAccion
-        a.id = IIf(IsPredictiva Or isEditedForAgent Or _Edicion, vIDLlamada, 0)
+        a.id = vIDLlamada
         a.Fecha = FechaAccion.Value : a.Campana = vvvUsuCampana : a.Lista = vvvUsuLista
         a.Operador = vvvUsu : a.Supervisor = vvvUsuSupervisor : a.Extension = vMiExt
         a.Accion = NoNulos(cboTA.SelectedValue) : a.Resultado = NoNulos(cboResultado.SelectedValue)

@@ -24,3 +24,24 @@ INSERT INTO dbo.TiposIva (Codigo, Descripcion, Iva, Recargo, Incluido) VALUES ('
 GO
 INSERT INTO dbo.Colaboradores (ID, Codigo, PWD, PIN, Oficina, Perfil, Nombre, Alta, Activo, EmailSSL, AgendaExterna, FindAllContacts, Recordar, ALLOW_ADDING_CONTACTS, AVISOS) VALUES (1, 'admin', 'admin', '', '01', 'E', 'Administrador', GETDATE(), 1, 0, 0, 1, 0, 1, 0)
 GO
+-- Results of the call screen's five quick buttons, and the buttons themselves (Parametrica AccBtnN|campaign or * = caption|tooltip|result).
+INSERT INTO dbo.Resultados (Codigo, Descripcion, Orden, Accion, Venta, Led, SINRespuesta, NOInteresa, Robinson, Agenda, Cierra, ErrorFax, ErrorNumero) VALUES ('SR', 'Sin respuesta', '91', '*', 0, 0, 1, 0, 0, 0, 0, 0, 0)
+GO
+INSERT INTO dbo.Resultados (Codigo, Descripcion, Orden, Accion, Venta, Led, SINRespuesta, NOInteresa, Robinson, Agenda, Cierra, ErrorFax, ErrorNumero) VALUES ('EN', 'Número erróneo', '92', '*', 0, 0, 0, 0, 0, 0, 1, 0, 1)
+GO
+INSERT INTO dbo.Resultados (Codigo, Descripcion, Orden, Accion, Venta, Led, SINRespuesta, NOInteresa, Robinson, Agenda, Cierra, ErrorFax, ErrorNumero) VALUES ('EF', 'Es un fax', '93', '*', 0, 0, 0, 0, 0, 0, 1, 1, 0)
+GO
+INSERT INTO dbo.Resultados (Codigo, Descripcion, Orden, Accion, Venta, Led, SINRespuesta, NOInteresa, Robinson, Agenda, Cierra, ErrorFax, ErrorNumero) VALUES ('NI', 'No interesa', '94', '*', 0, 0, 0, 1, 0, 0, 1, 0, 0)
+GO
+INSERT INTO dbo.Resultados (Codigo, Descripcion, Orden, Accion, Venta, Led, SINRespuesta, NOInteresa, Robinson, Agenda, Cierra, ErrorFax, ErrorNumero) VALUES ('RB', 'Robinson', '95', '*', 0, 0, 0, 0, 1, 0, 1, 0, 0)
+GO
+INSERT INTO dbo.Parametrica (Clave, Valor) VALUES ('AccBtn1|*', 'Sin Rpta.|No contesta|SR')
+GO
+INSERT INTO dbo.Parametrica (Clave, Valor) VALUES ('AccBtn2|*', 'Error Nº|Número erróneo|EN')
+GO
+INSERT INTO dbo.Parametrica (Clave, Valor) VALUES ('AccBtn3|*', 'Fax|Es un fax|EF')
+GO
+INSERT INTO dbo.Parametrica (Clave, Valor) VALUES ('AccBtn4|*', 'No interesa|No le interesa|NI')
+GO
+INSERT INTO dbo.Parametrica (Clave, Valor) VALUES ('AccBtn5|*', 'Robinson|No desea ser llamado|RB')
+GO
