@@ -428,7 +428,7 @@ Partial Class frmAccionesDetalle
         Me.Timer1.Interval = 1000 : Me.TimerVencidas.Interval = 60000 : Me.TimerParpadeo.Interval = 500
         Me.PanelInbound.Visible = False : Me.PanelAviso.Visible = False : Me.panelBloqueo.Visible = False : Me.btnImprimeLOPD.Visible = False : Me.btnEnviarSMS.Visible = False : Me.btnColgar.Visible = False
         Me.PanelA.AutoScroll = True : Me.PanelAccion.AutoScroll = True : Me.PanelVenta.AutoScroll = True
-        Me.lblMenosDetalle.Visible = False
+        Me.lblMenosDetalle.Visible = False : Me.opcLista.Checked = True
         Me.FechaAccion.Format = DateTimePickerFormat.Custom : Me.FechaAccion.CustomFormat = "dd/MM/yyyy HH:mm"
         Me.FechaPA.Format = DateTimePickerFormat.Custom : Me.FechaPA.CustomFormat = "dd/MM/yyyy HH:mm" : Me.FechaEnvio.Format = DateTimePickerFormat.Short
         Me.cboTA.DropDownStyle = ComboBoxStyle.DropDownList : Me.cboResultado.DropDownStyle = ComboBoxStyle.DropDownList : Me.cboArticulo.DropDownStyle = ComboBoxStyle.DropDownList

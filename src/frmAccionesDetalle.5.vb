@@ -76,6 +76,8 @@ Partial Public Class frmAccionesDetalle
         dt.Dispose()
         vvvNombreCampana = NombreCampana(vvvUsuCampana)
         DAOConfiguracion.GetConfBotonesAcciones()
+        dt = Consulta("select Cuestionario from CampanasCu where Campana=@p0", vvvUsuCampana)
+        btnCuestionario.Tag = If(dt.Rows.Count > 0, NoNulos(dt.Rows(0)(0)), "")
     End Sub
 
     Private Sub CargarArticulos()
@@ -206,6 +208,7 @@ Partial Public Class frmAccionesDetalle
             If NoNulosN(r("Agenda")) <> 0 Then vTipoResultado = "A"
             vVenta = vTipoResultado = "V" : vLed = vTipoResultado = "L"
             vConfirmarAccion = NoNulos(r("CONFIRMARACCION"))
+            If NoNulos(r("Cuestionario")) <> "" Then btnCuestionario.Tag = NoNulos(r("Cuestionario"))
             If NoNulos(r("Nueva")) <> "" Then vProximaA = NoNulos(r("Nueva"))
         End If
         dt.Dispose()
@@ -393,7 +396,6 @@ Partial Public Class frmAccionesDetalle
 
     Private Sub cboResultado_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cboResultado.SelectedIndexChanged
         LeeTipoResultado()
-        If vTipoResultado = "A" Then opcAccion.Checked = True : grpFechaPA.Visible = True
     End Sub
 
     Private Sub cboArticulo_SelectedValueChanged(sender As Object, e As EventArgs) Handles cboArticulo.SelectedValueChanged
@@ -499,12 +501,11 @@ Partial Public Class frmAccionesDetalle
     End Sub
 
     Private Sub opcAccion_Click(sender As Object, e As EventArgs) Handles opcAccion.Click, opcFicha.Click, opcLista.Click
-        grpFechaPA.Visible = opcAccion.Checked
+        txtNota.Focus() : PosicionaNota()
     End Sub
 
     Private Sub btnNueva_Click(sender As Object, e As EventArgs) Handles btnNueva.Click
         If Not IsDate(FechaP.Text) Then FechaPA.Value = DateAdd(DateInterval.Day, 1, Now) : FechaP.Text = FechaPA.Value.ToString("dd/MM/yyyy HH:mm")
-        opcAccion.Checked = True : grpFechaPA.Visible = True
         If cboTA.SelectedIndex < 0 And cboTA.Items.Count > 0 Then cboTA.SelectedIndex = 0
     End Sub
 
@@ -724,7 +725,6 @@ Partial Public Class frmAccionesDetalle
         LeeTipoResultado()
         If Not HayResultado Then MsgBox("Seleccione un resultado", MsgBoxStyle.Exclamation) : cboResultado.Focus() : Return False
         If cboTA.SelectedIndex < 0 Then MsgBox("Seleccione una acción", MsgBoxStyle.Exclamation) : cboTA.Focus() : Return False
-        If opcAccion.Checked And Not vEsBotonRapido And Not IsDate(FechaP.Text) Then MsgBox("Indique la fecha de la próxima acción", MsgBoxStyle.Exclamation) : Return False
         SincronizarNotas()
         If IsNothing(vNota) Then vNota = txtNota.Text
         Dim a As New DTOAccion
@@ -740,7 +740,7 @@ Partial Public Class frmAccionesDetalle
         a.Cuestionario = NoNulos(btnCuestionario.Tag) : a.Localizador = NoNulos(vCuestionario.Localizador) : a.Adjuntos = NoNulos(vAdjuntos)
         a.Categoria = NoNulos(cboCategoria.SelectedValue) : a.Prioridad = NoNulos(cboPrioridad.SelectedValue) : a.Etiqueta = NoNulos(cboEtiqueta.SelectedValue)
         If vPedirFechaEnvio Then a.FechaEnvio = FechaEnvio.Value
-        If opcAccion.Checked And IsDate(FechaP.Text) And Not vEsBotonRapido Then
+        If IsDate(FechaP.Text) And Not vEsBotonRapido Then
             a.AccionNueva = If(NoNulos(vProximaA) <> "", vProximaA, NoNulos(cboTA.SelectedValue))
             a.FechaNA = CDate(FechaP.Text)
             a.OperadorNA = NoNulos(IIf(cboColaborador.SelectedIndex >= 0, cboColaborador.SelectedValue, vvvUsu))
@@ -762,9 +762,11 @@ Partial Public Class frmAccionesDetalle
             s &= c & "=" & IIf(NoNulosN(r(c)) <> 0, 1, 0) & ","
         Next
         s &= "Cerrado=" & IIf(NoNulosN(r("Cierra")) <> 0, 1, 0) & ", Contactado=" & IIf(NoNulosN(r("SinRespuesta")) = 0 And NoNulosN(r("ErrorNumero")) = 0 And NoNulosN(r("ErrorFax")) = 0, 1, 0)
-        Dim prox As Boolean = IsDate(FechaP.Text) And opcAccion.Checked And Not vEsBotonRapido
+        Dim prox As Boolean = IsDate(FechaP.Text) And Not vEsBotonRapido
         If prox Then s &= ", Proxima=@p3, ProximaA=@p4"
-        If vIDLista > 0 Then Consulta("update ListaTrabajo set " & s & ", Nota=@p1, Articulo=@p2 where ID=@p0", vIDLista, vNota, NoNulos(cboArticulo.SelectedValue), IIf(prox, FechaPA.Value, Nothing), NoNulos(cboTA.SelectedValue))
+        If opcLista.Checked Then s &= ", Nota=@p1"
+        If vIDLista > 0 Then Consulta("update ListaTrabajo set " & s & ", Articulo=@p2 where ID=@p0", vIDLista, vNota, NoNulos(cboArticulo.SelectedValue), IIf(prox, FechaPA.Value, Nothing), NoNulos(cboTA.SelectedValue))
+        If opcFicha.Checked And TablaContacto() <> "" Then Consulta("update " & TablaContacto() & " set Nota=@p1 where ID=@p0", vIDContacto, vNota)
         If NoNulosN(r("Robinson")) <> 0 And TablaContacto() <> "" Then Consulta("update " & TablaContacto() & " set Robinson=1 where ID=@p0", vIDContacto)
         dt.Dispose()
     End Sub

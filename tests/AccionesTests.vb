@@ -1,0 +1,155 @@
+Imports NorviNor.CRM.DAO
+
+' The call screen (frmAccionesDetalle) as an operator uses it: opened through Acciones.clsAccion, driven by its own buttons.
+Public Class AccionesTests
+    Private Shared n As Integer
+
+    ''' <summary>A campaign with a call action (LL) and an appointment result (AG), and a client with a phone; returns the client's ID.</summary>
+    Private Shared Function Preparar(Optional robinson As Integer = 0) As Long
+        Db.Conectar()
+        n += 1
+        Dim k As String = "C" & (DateTime.Now.Ticks \ 10000 Mod 10000000).ToString & n
+        vvvUsu = "admin" : vvvUsuCampana = k : vvvUsuLista = "L" & k : vvvAplicacion = "CRM"
+        EjecutaBD("insert into Campanas (Codigo, Descripcion, Intentos) values ('" & k & "', 'Campaña " & k & "', 3)")
+        EjecutaBD("insert into ListasT (Codigo, Descripcion) values ('L" & k & "', 'Lista')")
+        EjecutaBD("insert into AccionesTipo (Codigo, Descripcion, Orden, Llamada) select 'LL', 'Llamada', '1', 1 where not exists (select 1 from AccionesTipo where Codigo='LL')")
+        EjecutaBD("insert into Resultados (Codigo, Descripcion, Orden, Accion, Agenda) select 'AG', 'Volver a llamar', '1', '*', 1 where not exists (select 1 from Resultados where Codigo='AG')")
+        EjecutaBD("insert into CampanasAC (Campana, AccionT) values ('" & k & "', 'LL')")
+        For Each r As String In {"AG", "SR", "RB"}
+            EjecutaBD("insert into CampanasRE (Campana, ResultadoT) values ('" & k & "', '" & r & "')")
+        Next
+        Dim id As Long = NuevoIDCliente()
+        EjecutaBD("insert into Clientes (ID, Nombre, Telefono1, Robinson) values (" & id & ", 'Cliente " & k & "', '600" & n & "', " & robinson & ")")
+        Return id
+    End Function
+
+    ''' <summary>Opens the call screen for the client the way the work list does; Nothing when it does not show.</summary>
+    Private Shared Function Abrir(id As Long) As frmAccionesDetalle
+        Call New Acciones.clsAccion().NuevaAccion(id, "C", 0, 0, True, vvvAplicacion, False)
+        Application.DoEvents()
+        Return Application.OpenForms.OfType(Of frmAccionesDetalle)().LastOrDefault(Function(f) f.Visible)
+    End Function
+
+    ''' <summary>Runs accion on the first visible form that cumple describes, as soon as one opens (message boxes, dialogs).</summary>
+    Private Shared Sub Cuando(cumple As Func(Of Form, Boolean), accion As Action(Of Form))
+        Dim t As New Timer With {.Interval = 100}
+        AddHandler t.Tick, Sub()
+                               Dim f As Form = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(x) x.Visible AndAlso cumple(x))
+                               If f IsNot Nothing Then t.Stop() : accion(f)
+                           End Sub
+        t.Start()
+    End Sub
+
+    Private Shared Function Acciones(id As Long) As DataTable
+        Return ObtenerDatos("select * from Acciones where ContactoTipo='C' and ContactoID=" & id & " order by ID")
+    End Function
+
+    Private Shared Function Lista(id As Long) As DataRow
+        Return ObtenerDatos("select * from ListaTrabajo where ContactoTipo='C' and ContactoID=" & id).Rows(0)
+    End Function
+
+    Private Shared Sub Callback(f As frmAccionesDetalle, fecha As Date)
+        f.cboTA.SelectedValue = "LL" : f.cboResultado.SelectedValue = "AG"
+        f.txtNota.Text = "Volver a llamar"
+        f.FechaP.Text = fecha.ToString("dd/MM/yyyy HH:mm")
+        f.btnGrabaOperacion.PerformClick()
+    End Sub
+
+    <Fact>
+    Public Sub Saving_records_the_result_the_note_and_the_callback()
+        Dim id As Long = Preparar()
+        Dim f As frmAccionesDetalle = Abrir(id)
+        Callback(f, Now.AddDays(1))
+        Dim a As DataTable = Acciones(id)
+        Assert.Equal(2, a.Rows.Count)
+        Assert.Equal("AG", a.Rows(0)("Resultado"))
+        Assert.Equal("Volver a llamar", a.Rows(0)("Nota"))
+        Assert.Equal("LL", a.Rows(1)("Accion"))
+        Assert.True(IsDBNull(a.Rows(1)("Resultado")))
+        Assert.Equal(Now.AddDays(1).Date, CDate(a.Rows(1)("Fecha")).Date)
+        Assert.Equal(1, CInt(Lista(id)("Intentos")))
+        Assert.True(CBool(Lista(id)("Agenda")))
+        Assert.False(f.Visible)
+    End Sub
+
+    <Fact>
+    Public Sub An_overdue_callback_is_listed_in_the_agenda_and_editing_it_records_its_result()
+        Dim id As Long = Preparar()
+        Callback(Abrir(id), Now.AddMinutes(-5))
+        Dim ag As New frmLlamadasAgendadas With {.Operador = vvvUsu}
+        ag.Show() : Application.DoEvents()
+        Dim fila As DataGridViewRow = ag.Grid.Rows.Cast(Of DataGridViewRow)().First(Function(r) CLng(r.Cells("ContactoID").Value) = id)
+        ag.Close()
+        Acciones.clsAccion.EditarAgendada(CLng(fila.Cells("Id").Value), vvvAplicacion, isModal:=False)
+        Application.DoEvents()
+        Dim f As frmAccionesDetalle = Application.OpenForms.OfType(Of frmAccionesDetalle)().Last(Function(x) x.Visible)
+        f.cboResultado.SelectedValue = "SR"
+        f.btnGrabaOperacion.PerformClick()
+        Dim a As DataTable = Acciones(id)
+        Assert.Equal(2, a.Rows.Count)
+        Assert.Equal("SR", a.Rows(1)("Resultado"))
+        Assert.Equal(2, CInt(Lista(id)("Intentos")))
+    End Sub
+
+    <Fact>
+    Public Sub A_quick_result_button_saves_its_result_in_one_click()
+        Dim id As Long = Preparar()
+        Dim f As frmAccionesDetalle = Abrir(id)
+        Assert.Equal("SR", f.btnSinRpta.Tag)
+        f.btnSinRpta.PerformClick()
+        Dim a As DataTable = Acciones(id)
+        Assert.Equal(1, a.Rows.Count)
+        Assert.Equal("SR", a.Rows(0)("Resultado"))
+        Assert.True(CBool(Lista(id)("SinRespuesta")))
+        Assert.False(f.Visible)
+    End Sub
+
+    <Fact>
+    Public Sub A_save_with_no_result_is_refused()
+        Dim id As Long = Preparar()
+        Dim f As frmAccionesDetalle = Abrir(id)
+        Dim aviso As String = Nothing
+        Cuando(Function(x) Not TypeOf x Is frmAccionesDetalle, Sub(m)
+                                                                    aviso = m.Text & m.Controls.Cast(Of Control).Aggregate("", Function(s, c) s & c.Text)
+                                                                    m.Close()
+                                                                End Sub)
+        f.btnGrabaOperacion.PerformClick()
+        Assert.Contains("resultado", aviso)
+        Assert.Equal(0, Acciones(id).Rows.Count)
+        Assert.True(f.Visible)
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub The_Robinson_button_marks_the_contact_and_the_screen_then_refuses_it()
+        Dim id As Long = Preparar()
+        Abrir(id).btnRobinson.PerformClick()
+        Assert.True(CBool(ObtenerDatos("select Robinson from Clientes where ID=" & id).Rows(0)(0)))
+        Dim cerrado As Boolean = False
+        Cuando(Function(x) Not TypeOf x Is frmAccionesDetalle, Sub(m) cerrado = True : m.Close())
+        Assert.Null(Abrir(id))
+        Assert.True(cerrado)
+        Assert.Equal(1, Acciones(id).Rows.Count)
+    End Sub
+
+    <Fact>
+    Public Sub Questionnaire_answers_given_during_the_call_are_stored_and_read_back()
+        Dim id As Long = Preparar()
+        Dim q As String = "Q" & vvvUsuCampana
+        EjecutaBD("insert into Cuestionarios (Codigo, Descripcion, Orden, Serie, Numero) values ('" & q & "', 'Encuesta', '1', 'E', 0)")
+        EjecutaBD("insert into CuestionariosLineas (Codigo, Pregunta, Orden) values ('" & q & "', '¿Le interesa?', '1')")
+        EjecutaBD("insert into CampanasCu (Campana, Cuestionario) values ('" & vvvUsuCampana & "', '" & q & "')")
+        Dim f As frmAccionesDetalle = Abrir(id)
+        f.Pestanas.SelectedTab = f.tabEncuesta
+        Cuando(Function(x) TypeOf x Is frmCuestionario, Sub(c)
+                                                            Dim fc As frmCuestionario = c
+                                                            fc.Grid.Rows(0).Cells("Respuesta").Value = "Sí"
+                                                            fc.btnGrabar.PerformClick()
+                                                        End Sub)
+        f.btnCuestionario.PerformClick()
+        Assert.Equal("E000001", f.cboLocalizadores.Text)
+        Assert.Equal("Sí", f.GridC.Rows(0).Cells("Respuesta").Value)
+        Assert.Equal("Sí", BC.BCCuestionarios.GetAnswersByLocator("E000001").Rows(0)("Respuesta"))
+        f.Close()
+    End Sub
+End Class
