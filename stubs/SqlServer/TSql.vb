@@ -312,7 +312,7 @@ Class TSql
 
     ' end of the statement starting at t(i) (exclusive)
     Shared Function StEnd(t As List(Of Tk), i As Integer, n As Integer) As Integer
-        Dim first = t(i).U, d = 0, cs = 0, vals = False
+        Dim first = t(i).U, d = 0, cs = 0, vals = False, sets = 0
         If first = "BEGIN" OrElse first = "COMMIT" OrElse first = "ROLLBACK" Then
             Dim j0 = i + 1
             If j0 < n AndAlso (t(j0).U = "TRAN" OrElse t(j0).U = "TRANSACTION") Then j0 += 1
@@ -339,7 +339,9 @@ Class TSql
                     If pv = "UNION" OrElse pv = "ALL" OrElse pv = "EXCEPT" OrElse pv = "INTERSECT" Then Continue For
                     If first = "INSERT" AndAlso Not vals Then vals = True : Continue For
                     Return j
-                Case "SET" : If first <> "UPDATE" AndAlso first <> "CREATE" AndAlso first <> "ALTER" Then Return j
+                Case "SET"
+                    sets += 1
+                    If (first <> "UPDATE" OrElse sets > 1) AndAlso first <> "CREATE" AndAlso first <> "ALTER" Then Return j
                 Case "UPDATE", "DELETE" : If t(j - 1).U <> "ON" AndAlso t(j - 1).U <> "FOR" Then Return j
                 Case "CREATE", "INSERT", "DECLARE", "IF", "BEGIN", "RETURN", "EXEC", "EXECUTE", "PRINT", "RAISERROR", "THROW", "WHILE", "COMMIT", "ROLLBACK", "DROP", "TRUNCATE"
                     If (first = "CREATE" OrElse first = "ALTER") AndAlso k.U <> "CREATE" AndAlso k.U <> "INSERT" AndAlso k.U <> "IF" Then Continue For
