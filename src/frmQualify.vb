@@ -34,7 +34,7 @@ Public Class frmQualify
     ''' Handler for phoner call-state changes. For outgoing calls it binds each CallOut to its
     ''' CallID and maps states to TrataResultado codes.
     ''' </summary>
-    Private Sub myPhoner_OnChangeState(ByVal CallID As Integer)
+    Private Sub myPhoner_OnChangeState(ByVal CallID As Integer) Handles myPhoner.OnChangeState
         'si CallID es igual a cero, no puede haber un 'status' para este (CallId=0)
         '                       (necesitamos un CallId!=0 )
         Application.DoEvents()
