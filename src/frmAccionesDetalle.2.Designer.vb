@@ -4,75 +4,98 @@ Partial Class frmAccionesDetalle
     <System.Diagnostics.DebuggerStepThrough()>
     Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container()
-        Me.txtIBAN4 = New TextBox() : Me.cboFP = New ComboBox() : Me.txtIBAN3 = New TextBox() : Me.txtIBAN2 = New TextBox()
-        Me.txtIBAN1 = New TextBox() : Me.Label16 = New Label() : Me.txtTarjeta = New TextBox() : Me.Label3 = New Label()
-        Me.txtValidez = New MaskedTextBox() : Me.cboArticulo = New ComboBox() : Me.cboTA = New ComboBox() : Me.cboResultado = New ComboBox()
-        Me.numImporte = New MaskedTextBox() : Me.FechaAccion = New DateTimePicker() : Me.FechaPA = New DateTimePicker() : Me.btnGrabaOperacion = New Button()
-        Me.txtNombre = New TextBox() : Me.txtDireccion = New TextBox() : Me.txtCPostal = New TextBox() : Me.Label7 = New Label()
-        Me.txtPoblacion = New TextBox() : Me.txtProvincia = New TextBox() : Me.txtCif = New TextBox() : Me.txtTelefono = New TextBox()
-        Me.lblLlamadasDiaC = New Label() : Me.LLD = New Label() : Me.lblLlamadas = New Label() : Me.lblMinutosCampana = New Label()
-        Me.lblTll = New Label() : Me.Label10 = New Label() : Me.Label12 = New Label() : Me.Intento = New Label()
-        Me.Label13 = New Label() : Me.Label14 = New Label() : Me.lblIntentos = New Label() : Me.cboTipoC = New ComboBox()
-        Me.btnEnviarEmail = New Button() : Me.txtMail = New TextBox() : Me.btnSinRpta = New Button() : Me.btnNoInteresa = New Button()
-        Me.btnRobinson = New Button() : Me.lblFP = New Label() : Me.PanelFP = New Panel() : Me.Timer1 = New System.Windows.Forms.Timer(Me.components)
-        Me.btnLista = New Button() : Me.btnManual = New Button() : Me.btnArgumentario = New Button() : Me.btnCuestionario = New Button()
-        Me.btnLlamar = New Button() : Me.ToolTip1 = New ToolTip(Me.components) : Me.txtRefVenta = New TextBox() : Me.txtMovil = New TextBox()
-        Me.txtTelefono2 = New TextBox() : Me.txtFax = New TextBox() : Me.btnFax = New Button() : Me.btnMovil = New Button()
-        Me.btnEnviarSMS = New Button() : Me.btnTel2 = New Button() : Me.PanelAviso = New Panel() : Me.PanelAccion = New Panel()
-        Me.btnAccion = New Button() : Me.txtQAccion = New TextBox() : Me.btnResultado = New Button() : Me.txtQArt = New TextBox()
-        Me.PanelOpciones = New Panel() : Me.chkLOPD = New CheckBox() : Me.chkSMS = New CheckBox() : Me.chkEmails = New CheckBox()
-        Me.chkCorreo = New CheckBox() : Me.btnImprimeLOPD = New Button() : Me.btnArticulo = New Button() : Me.opcFicha = New RadioButton()
-        Me.opcLista = New RadioButton() : Me.PanelVenta = New Panel() : Me.Grid = New DataGridView() : Me.Duracion = New MaskedTextBox()
-        Me.opcAccion = New RadioButton() : Me.btnMasCampo = New Button() : Me.GridI = New DataGridView() : Me.GridC = New DataGridView()
-        Me.chkPDF = New CheckBox() : Me.chkImprimir = New CheckBox() : Me.txtNumero = New TextBox() : Me.txtSr = New TextBox()
-        Me.chkEnviar = New CheckBox() : Me.FechaP = New MaskedTextBox() : Me.Fecha = New MaskedTextBox() : Me.btnNueva = New Button()
-        Me.chkEnviarSMS = New CheckBox() : Me.btnNuevo = New Button() : Me.PanelCita = New Panel() : Me.GridA = New DataGridView()
-        Me.cboColaborador = New ComboBox() : Me.btnOperador = New Button() : Me.Foto = New PictureBox() : Me.btnFichaCllte = New Button()
-        Me.chkCalendar = New CheckBox() : Me.lblNota = New Label() : Me.PanelCampana = New Panel() : Me.ImageList1 = New ImageList(Me.components)
-        Me.MenuC = New ContextMenuStrip(Me.components) : Me.MenuCEditar = New ToolStripMenuItem() : Me.MenuCBorrar = New ToolStripMenuItem() : Me.cboCargo = New ComboBox()
-        Me.txtContacto = New TextBox() : Me.Label9 = New Label() : Me.btnErrorNumero = New Button() : Me.btnErrorFax = New Button()
-        Me.chkEmailContacto = New CheckBox() : Me.chkOutLook = New CheckBox() : Me.chkSMSContacto = New CheckBox() : Me.chkFax = New CheckBox()
-        Me.lblCtaSI = New Label() : Me.lblCtaNO = New Label() : Me.txtIBAN6 = New TextBox() : Me.txtIBAN5 = New TextBox()
-        Me.txtCCV = New TextBox() : Me.Label18 = New Label() : Me.lblNOT = New Label() : Me.lblOKT = New Label()
-        Me.Pestanas = New TabControl() : Me.tabNotas = New TabPage() : Me.tabVentas = New TabPage() : Me.tabConcertacion = New TabPage()
-        Me.tabEncuesta = New TabPage() : Me.btnNA = New Button() : Me.tabHistorico = New TabPage() : Me.tabProximas = New TabPage()
-        Me.txtNota = New RichTextBox() : Me.btnMemo = New Button() : Me.GridH = New DataGridView() : Me.GridP = New DataGridView()
-        Me.txtNotaC = New RichTextBox() : Me.lblCantP = New Label() : Me.lblDesPie = New Label() : Me.lblImporteP = New Label()
-        Me.lblCTotalP = New Label() : Me.lblBonfT = New Label() : Me.gridIVA = New DataGridView() : Me.txtNotaPedido = New TextBox()
-        Me.tabHV = New TabPage() : Me.txtFiltroHV = New TextBox() : Me.btnBuscarHVentas = New Button() : Me.GridHV = New DataGridView()
-        Me.tblHV = New TableLayoutPanel() : Me.btnLimpiarHV = New Button() : Me.cboNRHV = New ComboBox() : Me.cboSrHV = New ComboBox()
-        Me.cboFecHV = New ComboBox() : Me.txtfiltroCodHV = New TextBox() : Me.cboMayor = New ComboBox() : Me.txtMayor = New TextBox()
-        Me.Label17 = New Label() : Me.txtfiltroMayor = New TextBox() : Me.panelBloqueo = New Panel() : Me.lblTBloqueo = New Label()
-        Me.lblBloqueo = New Label() : Me.cboAno = New ComboBox() : Me.btnHVMeses = New Button() : Me.btnVencidas = New Button()
-        Me.TimerVencidas = New System.Windows.Forms.Timer(Me.components) : Me.TimerParpadeo = New System.Windows.Forms.Timer(Me.components) : Me.btnBuscarNIF = New Button() : Me.BtnBorrarNota = New Button()
-        Me.btnCIFProvisional = New Button() : Me.Button3 = New Button() : Me.txtCampoLibre = New TextBox() : Me.txtNombrePropio = New TextBox()
-        Me.txtTratamiento = New TextBox() : Me.lblOrigen = New Label() : Me.lblActividad = New Label() : Me.lblZona = New Label()
-        Me.lblTipoClte = New Label() : Me.lblPrioridad = New Label() : Me.lblCategoria = New Label() : Me.cboPrioridad = New ComboBox()
-        Me.cboCategoria = New ComboBox() : Me.cboOrigen = New ComboBox() : Me.cboZona = New ComboBox() : Me.cboTipoClte = New ComboBox()
-        Me.cboActividad = New ComboBox() : Me.PanelDetalleNotas = New TableLayoutPanel() : Me.lblSituacion = New Label() : Me.cboSituacion = New ComboBox()
-        Me.cboEtiqueta = New ComboBox() : Me.Hasta2 = New MaskedTextBox() : Me.Desde2 = New MaskedTextBox() : Me.Hasta = New MaskedTextBox()
-        Me.Desde = New MaskedTextBox() : Me.btnClteWS = New Button() : Me.txtNemonico = New TextBox() : Me.txtAutorizacion = New TextBox()
-        Me.Label21 = New Label() : Me.grpFechaPA = New GroupBox() : Me.FechaEnvio = New DateTimePicker() : Me.tabFP = New TabControl()
-        Me.tabFPCTA = New TabPage() : Me.tabFPMAY = New TabPage() : Me.tabFPTA = New TabPage() : Me.cboRutas = New ComboBox()
-        Me.GroupBox2 = New GroupBox() : Me.GroupBox3 = New GroupBox() : Me.TabControl1 = New TabControl() : Me.TabPage1 = New TabPage()
-        Me.GroupBox5 = New GroupBox() : Me.GroupBox4 = New GroupBox() : Me.TabPage2 = New TabPage() : Me.lblAlternativa = New Label()
-        Me.lblPlanificado = New Label() : Me.Panel3 = New Panel() : Me.Label2 = New Label() : Me.Label1 = New Label()
-        Me.Label19 = New Label() : Me.lblTotalPedido = New Label() : Me.lblPortes = New Label() : Me.lblPlanif = New GroupBox()
-        Me.txtPortes = New MaskedTextBox() : Me.Panel4 = New Panel() : Me.Label23 = New Label() : Me.FecVacHasta = New MaskedTextBox()
-        Me.PanelVacDesde = New Panel() : Me.Label22 = New Label() : Me.FecVacDesde = New MaskedTextBox() : Me.btnCerrarAviso = New Button()
-        Me.btnColgar = New Button() : Me.btnVideo = New Button() : Me.PanelInbound = New Panel() : Me.btnInbound = New Button()
-        Me.lblInbound = New Label() : Me.Button1 = New Button() : Me.btnPersonas = New Button() : Me.PanelNota = New Panel()
-        Me.lblShowDetail = New Label() : Me.lblMenosDetalle = New Label() : Me.PanelA = New Panel() : Me.btnCaracteristicas = New Button()
-        Me.txtSaldo = New TextBox() : Me.lblSaldo = New Label() : Me.cboCuestionario = New ComboBox() : Me.Ayuda = New Label()
-        Me.cboTienda = New ComboBox() : Me.btnEmailaTienda = New Button() : Me.lblPhone = New Label() : Me.tabDeuda = New TabPage()
-        Me.lblMoroso = New Label() : Me.btnConsultarDeuda = New Button() : Me.GVDeuda = New DataGridView() : Me.btnEditarCue = New Button()
-        Me.cboLocalizadores = New ComboBox() : Me.tabGrabaciones = New TabPage() : Me.gridG = New DataGridView() : Me.btnCopiarGrabacion = New Button()
-        Me.btnRefrescar = New Button() : Me.btnRepoducir = New Button() : Me.TableLayoutPanel1 = New TableLayoutPanel() : Me.Label8 = New Label()
-        Me.lblRutaGrabaciones = New Label() : Me.lblDestino = New Label() : Me.lblTextoDestino = New Label() : Me.btnGrabarRutas = New Button()
-        Me.btnAplicar = New Button() : Me.Label11 = New Label() : Me.txtIDSMS = New TextBox() : Me.GroupBox6 = New GroupBox()
-        Me.GroupBox1 = New GroupBox() : Me.lstGrabaciones = New ListBox() : Me.btnEmailAcreditacion = New Button() : Me.btnAbrir = New Button()
-        Me.OFD = New OpenFileDialog() : Me.PanelBotones = New Panel() : Me.btnSubirFTP = New Button() : Me.lblFTPConfig = New Label()
-        Me.lblCL = New Label() : Me.FConfirmacion = New MaskedTextBox()
+        Me.txtIBAN4 = New TextBox() : Me.txtIBAN4.Name = "txtIBAN4" : Me.cboFP = New ComboBox() : Me.cboFP.Name = "cboFP" : Me.txtIBAN3 = New TextBox() : Me.txtIBAN3.Name = "txtIBAN3"
+        Me.txtIBAN2 = New TextBox() : Me.txtIBAN2.Name = "txtIBAN2" : Me.txtIBAN1 = New TextBox() : Me.txtIBAN1.Name = "txtIBAN1" : Me.Label16 = New Label() : Me.Label16.Name = "Label16"
+        Me.txtTarjeta = New TextBox() : Me.txtTarjeta.Name = "txtTarjeta" : Me.Label3 = New Label() : Me.Label3.Name = "Label3" : Me.txtValidez = New MaskedTextBox() : Me.txtValidez.Name = "txtValidez"
+        Me.cboArticulo = New ComboBox() : Me.cboArticulo.Name = "cboArticulo" : Me.cboTA = New ComboBox() : Me.cboTA.Name = "cboTA" : Me.cboResultado = New ComboBox() : Me.cboResultado.Name = "cboResultado"
+        Me.numImporte = New MaskedTextBox() : Me.numImporte.Name = "numImporte" : Me.FechaAccion = New DateTimePicker() : Me.FechaAccion.Name = "FechaAccion" : Me.FechaPA = New DateTimePicker() : Me.FechaPA.Name = "FechaPA"
+        Me.btnGrabaOperacion = New Button() : Me.btnGrabaOperacion.Name = "btnGrabaOperacion" : Me.txtNombre = New TextBox() : Me.txtNombre.Name = "txtNombre" : Me.txtDireccion = New TextBox() : Me.txtDireccion.Name = "txtDireccion"
+        Me.txtCPostal = New TextBox() : Me.txtCPostal.Name = "txtCPostal" : Me.Label7 = New Label() : Me.Label7.Name = "Label7" : Me.txtPoblacion = New TextBox() : Me.txtPoblacion.Name = "txtPoblacion"
+        Me.txtProvincia = New TextBox() : Me.txtProvincia.Name = "txtProvincia" : Me.txtCif = New TextBox() : Me.txtCif.Name = "txtCif" : Me.txtTelefono = New TextBox() : Me.txtTelefono.Name = "txtTelefono"
+        Me.lblLlamadasDiaC = New Label() : Me.lblLlamadasDiaC.Name = "lblLlamadasDiaC" : Me.LLD = New Label() : Me.LLD.Name = "LLD" : Me.lblLlamadas = New Label() : Me.lblLlamadas.Name = "lblLlamadas"
+        Me.lblMinutosCampana = New Label() : Me.lblMinutosCampana.Name = "lblMinutosCampana" : Me.lblTll = New Label() : Me.lblTll.Name = "lblTll" : Me.Label10 = New Label() : Me.Label10.Name = "Label10"
+        Me.Label12 = New Label() : Me.Label12.Name = "Label12" : Me.Intento = New Label() : Me.Intento.Name = "Intento" : Me.Label13 = New Label() : Me.Label13.Name = "Label13"
+        Me.Label14 = New Label() : Me.Label14.Name = "Label14" : Me.lblIntentos = New Label() : Me.lblIntentos.Name = "lblIntentos" : Me.cboTipoC = New ComboBox() : Me.cboTipoC.Name = "cboTipoC"
+        Me.btnEnviarEmail = New Button() : Me.btnEnviarEmail.Name = "btnEnviarEmail" : Me.txtMail = New TextBox() : Me.txtMail.Name = "txtMail" : Me.btnSinRpta = New Button() : Me.btnSinRpta.Name = "btnSinRpta"
+        Me.btnNoInteresa = New Button() : Me.btnNoInteresa.Name = "btnNoInteresa" : Me.btnRobinson = New Button() : Me.btnRobinson.Name = "btnRobinson" : Me.lblFP = New Label() : Me.lblFP.Name = "lblFP"
+        Me.PanelFP = New Panel() : Me.PanelFP.Name = "PanelFP" : Me.Timer1 = New System.Windows.Forms.Timer(Me.components) : Me.btnLista = New Button() : Me.btnLista.Name = "btnLista"
+        Me.btnManual = New Button() : Me.btnManual.Name = "btnManual" : Me.btnArgumentario = New Button() : Me.btnArgumentario.Name = "btnArgumentario" : Me.btnCuestionario = New Button() : Me.btnCuestionario.Name = "btnCuestionario"
+        Me.btnLlamar = New Button() : Me.btnLlamar.Name = "btnLlamar" : Me.ToolTip1 = New ToolTip(Me.components) : Me.txtRefVenta = New TextBox() : Me.txtRefVenta.Name = "txtRefVenta"
+        Me.txtMovil = New TextBox() : Me.txtMovil.Name = "txtMovil" : Me.txtTelefono2 = New TextBox() : Me.txtTelefono2.Name = "txtTelefono2" : Me.txtFax = New TextBox() : Me.txtFax.Name = "txtFax"
+        Me.btnFax = New Button() : Me.btnFax.Name = "btnFax" : Me.btnMovil = New Button() : Me.btnMovil.Name = "btnMovil" : Me.btnEnviarSMS = New Button() : Me.btnEnviarSMS.Name = "btnEnviarSMS"
+        Me.btnTel2 = New Button() : Me.btnTel2.Name = "btnTel2" : Me.PanelAviso = New Panel() : Me.PanelAviso.Name = "PanelAviso" : Me.PanelAccion = New Panel() : Me.PanelAccion.Name = "PanelAccion"
+        Me.btnAccion = New Button() : Me.btnAccion.Name = "btnAccion" : Me.txtQAccion = New TextBox() : Me.txtQAccion.Name = "txtQAccion" : Me.btnResultado = New Button() : Me.btnResultado.Name = "btnResultado"
+        Me.txtQArt = New TextBox() : Me.txtQArt.Name = "txtQArt" : Me.PanelOpciones = New Panel() : Me.PanelOpciones.Name = "PanelOpciones" : Me.chkLOPD = New CheckBox() : Me.chkLOPD.Name = "chkLOPD"
+        Me.chkSMS = New CheckBox() : Me.chkSMS.Name = "chkSMS" : Me.chkEmails = New CheckBox() : Me.chkEmails.Name = "chkEmails" : Me.chkCorreo = New CheckBox() : Me.chkCorreo.Name = "chkCorreo"
+        Me.btnImprimeLOPD = New Button() : Me.btnImprimeLOPD.Name = "btnImprimeLOPD" : Me.btnArticulo = New Button() : Me.btnArticulo.Name = "btnArticulo" : Me.opcFicha = New RadioButton() : Me.opcFicha.Name = "opcFicha"
+        Me.opcLista = New RadioButton() : Me.opcLista.Name = "opcLista" : Me.PanelVenta = New Panel() : Me.PanelVenta.Name = "PanelVenta" : Me.Grid = New DataGridView() : Me.Grid.Name = "Grid"
+        Me.Duracion = New MaskedTextBox() : Me.Duracion.Name = "Duracion" : Me.opcAccion = New RadioButton() : Me.opcAccion.Name = "opcAccion" : Me.btnMasCampo = New Button() : Me.btnMasCampo.Name = "btnMasCampo"
+        Me.GridI = New DataGridView() : Me.GridI.Name = "GridI" : Me.GridC = New DataGridView() : Me.GridC.Name = "GridC" : Me.chkPDF = New CheckBox() : Me.chkPDF.Name = "chkPDF"
+        Me.chkImprimir = New CheckBox() : Me.chkImprimir.Name = "chkImprimir" : Me.txtNumero = New TextBox() : Me.txtNumero.Name = "txtNumero" : Me.txtSr = New TextBox() : Me.txtSr.Name = "txtSr"
+        Me.chkEnviar = New CheckBox() : Me.chkEnviar.Name = "chkEnviar" : Me.FechaP = New MaskedTextBox() : Me.FechaP.Name = "FechaP" : Me.Fecha = New MaskedTextBox() : Me.Fecha.Name = "Fecha"
+        Me.btnNueva = New Button() : Me.btnNueva.Name = "btnNueva" : Me.chkEnviarSMS = New CheckBox() : Me.chkEnviarSMS.Name = "chkEnviarSMS" : Me.btnNuevo = New Button() : Me.btnNuevo.Name = "btnNuevo"
+        Me.PanelCita = New Panel() : Me.PanelCita.Name = "PanelCita" : Me.GridA = New DataGridView() : Me.GridA.Name = "GridA" : Me.cboColaborador = New ComboBox() : Me.cboColaborador.Name = "cboColaborador"
+        Me.btnOperador = New Button() : Me.btnOperador.Name = "btnOperador" : Me.Foto = New PictureBox() : Me.Foto.Name = "Foto" : Me.btnFichaCllte = New Button() : Me.btnFichaCllte.Name = "btnFichaCllte"
+        Me.chkCalendar = New CheckBox() : Me.chkCalendar.Name = "chkCalendar" : Me.lblNota = New Label() : Me.lblNota.Name = "lblNota" : Me.PanelCampana = New Panel() : Me.PanelCampana.Name = "PanelCampana"
+        Me.ImageList1 = New ImageList(Me.components) : Me.MenuC = New ContextMenuStrip(Me.components) : Me.MenuC.Name = "MenuC" : Me.MenuCEditar = New ToolStripMenuItem() : Me.MenuCEditar.Name = "MenuCEditar"
+        Me.MenuCBorrar = New ToolStripMenuItem() : Me.MenuCBorrar.Name = "MenuCBorrar" : Me.cboCargo = New ComboBox() : Me.cboCargo.Name = "cboCargo" : Me.txtContacto = New TextBox() : Me.txtContacto.Name = "txtContacto"
+        Me.Label9 = New Label() : Me.Label9.Name = "Label9" : Me.btnErrorNumero = New Button() : Me.btnErrorNumero.Name = "btnErrorNumero" : Me.btnErrorFax = New Button() : Me.btnErrorFax.Name = "btnErrorFax"
+        Me.chkEmailContacto = New CheckBox() : Me.chkEmailContacto.Name = "chkEmailContacto" : Me.chkOutLook = New CheckBox() : Me.chkOutLook.Name = "chkOutLook" : Me.chkSMSContacto = New CheckBox() : Me.chkSMSContacto.Name = "chkSMSContacto"
+        Me.chkFax = New CheckBox() : Me.chkFax.Name = "chkFax" : Me.lblCtaSI = New Label() : Me.lblCtaSI.Name = "lblCtaSI" : Me.lblCtaNO = New Label() : Me.lblCtaNO.Name = "lblCtaNO"
+        Me.txtIBAN6 = New TextBox() : Me.txtIBAN6.Name = "txtIBAN6" : Me.txtIBAN5 = New TextBox() : Me.txtIBAN5.Name = "txtIBAN5" : Me.txtCCV = New TextBox() : Me.txtCCV.Name = "txtCCV"
+        Me.Label18 = New Label() : Me.Label18.Name = "Label18" : Me.lblNOT = New Label() : Me.lblNOT.Name = "lblNOT" : Me.lblOKT = New Label() : Me.lblOKT.Name = "lblOKT"
+        Me.Pestanas = New TabControl() : Me.Pestanas.Name = "Pestanas" : Me.tabNotas = New TabPage() : Me.tabNotas.Name = "tabNotas" : Me.tabVentas = New TabPage() : Me.tabVentas.Name = "tabVentas"
+        Me.tabConcertacion = New TabPage() : Me.tabConcertacion.Name = "tabConcertacion" : Me.tabEncuesta = New TabPage() : Me.tabEncuesta.Name = "tabEncuesta" : Me.btnNA = New Button() : Me.btnNA.Name = "btnNA"
+        Me.tabHistorico = New TabPage() : Me.tabHistorico.Name = "tabHistorico" : Me.tabProximas = New TabPage() : Me.tabProximas.Name = "tabProximas" : Me.txtNota = New RichTextBox() : Me.txtNota.Name = "txtNota"
+        Me.btnMemo = New Button() : Me.btnMemo.Name = "btnMemo" : Me.GridH = New DataGridView() : Me.GridH.Name = "GridH" : Me.GridP = New DataGridView() : Me.GridP.Name = "GridP"
+        Me.txtNotaC = New RichTextBox() : Me.txtNotaC.Name = "txtNotaC" : Me.lblCantP = New Label() : Me.lblCantP.Name = "lblCantP" : Me.lblDesPie = New Label() : Me.lblDesPie.Name = "lblDesPie"
+        Me.lblImporteP = New Label() : Me.lblImporteP.Name = "lblImporteP" : Me.lblCTotalP = New Label() : Me.lblCTotalP.Name = "lblCTotalP" : Me.lblBonfT = New Label() : Me.lblBonfT.Name = "lblBonfT"
+        Me.gridIVA = New DataGridView() : Me.gridIVA.Name = "gridIVA" : Me.txtNotaPedido = New TextBox() : Me.txtNotaPedido.Name = "txtNotaPedido" : Me.tabHV = New TabPage() : Me.tabHV.Name = "tabHV"
+        Me.txtFiltroHV = New TextBox() : Me.txtFiltroHV.Name = "txtFiltroHV" : Me.btnBuscarHVentas = New Button() : Me.btnBuscarHVentas.Name = "btnBuscarHVentas" : Me.GridHV = New DataGridView() : Me.GridHV.Name = "GridHV"
+        Me.tblHV = New TableLayoutPanel() : Me.tblHV.Name = "tblHV" : Me.btnLimpiarHV = New Button() : Me.btnLimpiarHV.Name = "btnLimpiarHV" : Me.cboNRHV = New ComboBox() : Me.cboNRHV.Name = "cboNRHV"
+        Me.cboSrHV = New ComboBox() : Me.cboSrHV.Name = "cboSrHV" : Me.cboFecHV = New ComboBox() : Me.cboFecHV.Name = "cboFecHV" : Me.txtfiltroCodHV = New TextBox() : Me.txtfiltroCodHV.Name = "txtfiltroCodHV"
+        Me.cboMayor = New ComboBox() : Me.cboMayor.Name = "cboMayor" : Me.txtMayor = New TextBox() : Me.txtMayor.Name = "txtMayor" : Me.Label17 = New Label() : Me.Label17.Name = "Label17"
+        Me.txtfiltroMayor = New TextBox() : Me.txtfiltroMayor.Name = "txtfiltroMayor" : Me.panelBloqueo = New Panel() : Me.panelBloqueo.Name = "panelBloqueo" : Me.lblTBloqueo = New Label() : Me.lblTBloqueo.Name = "lblTBloqueo"
+        Me.lblBloqueo = New Label() : Me.lblBloqueo.Name = "lblBloqueo" : Me.cboAno = New ComboBox() : Me.cboAno.Name = "cboAno" : Me.btnHVMeses = New Button() : Me.btnHVMeses.Name = "btnHVMeses"
+        Me.btnVencidas = New Button() : Me.btnVencidas.Name = "btnVencidas" : Me.TimerVencidas = New System.Windows.Forms.Timer(Me.components) : Me.TimerParpadeo = New System.Windows.Forms.Timer(Me.components)
+        Me.btnBuscarNIF = New Button() : Me.btnBuscarNIF.Name = "btnBuscarNIF" : Me.BtnBorrarNota = New Button() : Me.BtnBorrarNota.Name = "BtnBorrarNota" : Me.btnCIFProvisional = New Button() : Me.btnCIFProvisional.Name = "btnCIFProvisional"
+        Me.Button3 = New Button() : Me.Button3.Name = "Button3" : Me.txtCampoLibre = New TextBox() : Me.txtCampoLibre.Name = "txtCampoLibre" : Me.txtNombrePropio = New TextBox() : Me.txtNombrePropio.Name = "txtNombrePropio"
+        Me.txtTratamiento = New TextBox() : Me.txtTratamiento.Name = "txtTratamiento" : Me.lblOrigen = New Label() : Me.lblOrigen.Name = "lblOrigen" : Me.lblActividad = New Label() : Me.lblActividad.Name = "lblActividad"
+        Me.lblZona = New Label() : Me.lblZona.Name = "lblZona" : Me.lblTipoClte = New Label() : Me.lblTipoClte.Name = "lblTipoClte" : Me.lblPrioridad = New Label() : Me.lblPrioridad.Name = "lblPrioridad"
+        Me.lblCategoria = New Label() : Me.lblCategoria.Name = "lblCategoria" : Me.cboPrioridad = New ComboBox() : Me.cboPrioridad.Name = "cboPrioridad" : Me.cboCategoria = New ComboBox() : Me.cboCategoria.Name = "cboCategoria"
+        Me.cboOrigen = New ComboBox() : Me.cboOrigen.Name = "cboOrigen" : Me.cboZona = New ComboBox() : Me.cboZona.Name = "cboZona" : Me.cboTipoClte = New ComboBox() : Me.cboTipoClte.Name = "cboTipoClte"
+        Me.cboActividad = New ComboBox() : Me.cboActividad.Name = "cboActividad" : Me.PanelDetalleNotas = New TableLayoutPanel() : Me.PanelDetalleNotas.Name = "PanelDetalleNotas" : Me.lblSituacion = New Label() : Me.lblSituacion.Name = "lblSituacion"
+        Me.cboSituacion = New ComboBox() : Me.cboSituacion.Name = "cboSituacion" : Me.cboEtiqueta = New ComboBox() : Me.cboEtiqueta.Name = "cboEtiqueta" : Me.Hasta2 = New MaskedTextBox() : Me.Hasta2.Name = "Hasta2"
+        Me.Desde2 = New MaskedTextBox() : Me.Desde2.Name = "Desde2" : Me.Hasta = New MaskedTextBox() : Me.Hasta.Name = "Hasta" : Me.Desde = New MaskedTextBox() : Me.Desde.Name = "Desde"
+        Me.btnClteWS = New Button() : Me.btnClteWS.Name = "btnClteWS" : Me.txtNemonico = New TextBox() : Me.txtNemonico.Name = "txtNemonico" : Me.txtAutorizacion = New TextBox() : Me.txtAutorizacion.Name = "txtAutorizacion"
+        Me.Label21 = New Label() : Me.Label21.Name = "Label21" : Me.grpFechaPA = New GroupBox() : Me.grpFechaPA.Name = "grpFechaPA" : Me.FechaEnvio = New DateTimePicker() : Me.FechaEnvio.Name = "FechaEnvio"
+        Me.tabFP = New TabControl() : Me.tabFP.Name = "tabFP" : Me.tabFPCTA = New TabPage() : Me.tabFPCTA.Name = "tabFPCTA" : Me.tabFPMAY = New TabPage() : Me.tabFPMAY.Name = "tabFPMAY"
+        Me.tabFPTA = New TabPage() : Me.tabFPTA.Name = "tabFPTA" : Me.cboRutas = New ComboBox() : Me.cboRutas.Name = "cboRutas" : Me.GroupBox2 = New GroupBox() : Me.GroupBox2.Name = "GroupBox2"
+        Me.GroupBox3 = New GroupBox() : Me.GroupBox3.Name = "GroupBox3" : Me.TabControl1 = New TabControl() : Me.TabControl1.Name = "TabControl1" : Me.TabPage1 = New TabPage() : Me.TabPage1.Name = "TabPage1"
+        Me.GroupBox5 = New GroupBox() : Me.GroupBox5.Name = "GroupBox5" : Me.GroupBox4 = New GroupBox() : Me.GroupBox4.Name = "GroupBox4" : Me.TabPage2 = New TabPage() : Me.TabPage2.Name = "TabPage2"
+        Me.lblAlternativa = New Label() : Me.lblAlternativa.Name = "lblAlternativa" : Me.lblPlanificado = New Label() : Me.lblPlanificado.Name = "lblPlanificado" : Me.Panel3 = New Panel() : Me.Panel3.Name = "Panel3"
+        Me.Label2 = New Label() : Me.Label2.Name = "Label2" : Me.Label1 = New Label() : Me.Label1.Name = "Label1" : Me.Label19 = New Label() : Me.Label19.Name = "Label19"
+        Me.lblTotalPedido = New Label() : Me.lblTotalPedido.Name = "lblTotalPedido" : Me.lblPortes = New Label() : Me.lblPortes.Name = "lblPortes" : Me.lblPlanif = New GroupBox() : Me.lblPlanif.Name = "lblPlanif"
+        Me.txtPortes = New MaskedTextBox() : Me.txtPortes.Name = "txtPortes" : Me.Panel4 = New Panel() : Me.Panel4.Name = "Panel4" : Me.Label23 = New Label() : Me.Label23.Name = "Label23"
+        Me.FecVacHasta = New MaskedTextBox() : Me.FecVacHasta.Name = "FecVacHasta" : Me.PanelVacDesde = New Panel() : Me.PanelVacDesde.Name = "PanelVacDesde" : Me.Label22 = New Label() : Me.Label22.Name = "Label22"
+        Me.FecVacDesde = New MaskedTextBox() : Me.FecVacDesde.Name = "FecVacDesde" : Me.btnCerrarAviso = New Button() : Me.btnCerrarAviso.Name = "btnCerrarAviso" : Me.btnColgar = New Button() : Me.btnColgar.Name = "btnColgar"
+        Me.btnVideo = New Button() : Me.btnVideo.Name = "btnVideo" : Me.PanelInbound = New Panel() : Me.PanelInbound.Name = "PanelInbound" : Me.btnInbound = New Button() : Me.btnInbound.Name = "btnInbound"
+        Me.lblInbound = New Label() : Me.lblInbound.Name = "lblInbound" : Me.Button1 = New Button() : Me.Button1.Name = "Button1" : Me.btnPersonas = New Button() : Me.btnPersonas.Name = "btnPersonas"
+        Me.PanelNota = New Panel() : Me.PanelNota.Name = "PanelNota" : Me.lblShowDetail = New Label() : Me.lblShowDetail.Name = "lblShowDetail" : Me.lblMenosDetalle = New Label() : Me.lblMenosDetalle.Name = "lblMenosDetalle"
+        Me.PanelA = New Panel() : Me.PanelA.Name = "PanelA" : Me.btnCaracteristicas = New Button() : Me.btnCaracteristicas.Name = "btnCaracteristicas" : Me.txtSaldo = New TextBox() : Me.txtSaldo.Name = "txtSaldo"
+        Me.lblSaldo = New Label() : Me.lblSaldo.Name = "lblSaldo" : Me.cboCuestionario = New ComboBox() : Me.cboCuestionario.Name = "cboCuestionario" : Me.Ayuda = New Label() : Me.Ayuda.Name = "Ayuda"
+        Me.cboTienda = New ComboBox() : Me.cboTienda.Name = "cboTienda" : Me.btnEmailaTienda = New Button() : Me.btnEmailaTienda.Name = "btnEmailaTienda" : Me.lblPhone = New Label() : Me.lblPhone.Name = "lblPhone"
+        Me.tabDeuda = New TabPage() : Me.tabDeuda.Name = "tabDeuda" : Me.lblMoroso = New Label() : Me.lblMoroso.Name = "lblMoroso" : Me.btnConsultarDeuda = New Button() : Me.btnConsultarDeuda.Name = "btnConsultarDeuda"
+        Me.GVDeuda = New DataGridView() : Me.GVDeuda.Name = "GVDeuda" : Me.btnEditarCue = New Button() : Me.btnEditarCue.Name = "btnEditarCue" : Me.cboLocalizadores = New ComboBox() : Me.cboLocalizadores.Name = "cboLocalizadores"
+        Me.tabGrabaciones = New TabPage() : Me.tabGrabaciones.Name = "tabGrabaciones" : Me.gridG = New DataGridView() : Me.gridG.Name = "gridG" : Me.btnCopiarGrabacion = New Button() : Me.btnCopiarGrabacion.Name = "btnCopiarGrabacion"
+        Me.btnRefrescar = New Button() : Me.btnRefrescar.Name = "btnRefrescar" : Me.btnRepoducir = New Button() : Me.btnRepoducir.Name = "btnRepoducir" : Me.TableLayoutPanel1 = New TableLayoutPanel() : Me.TableLayoutPanel1.Name = "TableLayoutPanel1"
+        Me.Label8 = New Label() : Me.Label8.Name = "Label8" : Me.lblRutaGrabaciones = New Label() : Me.lblRutaGrabaciones.Name = "lblRutaGrabaciones" : Me.lblDestino = New Label() : Me.lblDestino.Name = "lblDestino"
+        Me.lblTextoDestino = New Label() : Me.lblTextoDestino.Name = "lblTextoDestino" : Me.btnGrabarRutas = New Button() : Me.btnGrabarRutas.Name = "btnGrabarRutas" : Me.btnAplicar = New Button() : Me.btnAplicar.Name = "btnAplicar"
+        Me.Label11 = New Label() : Me.Label11.Name = "Label11" : Me.txtIDSMS = New TextBox() : Me.txtIDSMS.Name = "txtIDSMS" : Me.GroupBox6 = New GroupBox() : Me.GroupBox6.Name = "GroupBox6"
+        Me.GroupBox1 = New GroupBox() : Me.GroupBox1.Name = "GroupBox1" : Me.lstGrabaciones = New ListBox() : Me.lstGrabaciones.Name = "lstGrabaciones" : Me.btnEmailAcreditacion = New Button() : Me.btnEmailAcreditacion.Name = "btnEmailAcreditacion"
+        Me.btnAbrir = New Button() : Me.btnAbrir.Name = "btnAbrir" : Me.OFD = New OpenFileDialog() : Me.PanelBotones = New Panel() : Me.PanelBotones.Name = "PanelBotones"
+        Me.btnSubirFTP = New Button() : Me.btnSubirFTP.Name = "btnSubirFTP" : Me.lblFTPConfig = New Label() : Me.lblFTPConfig.Name = "lblFTPConfig" : Me.lblCL = New Label() : Me.lblCL.Name = "lblCL"
+        Me.FConfirmacion = New MaskedTextBox() : Me.FConfirmacion.Name = "FConfirmacion"
         Me.SuspendLayout()
         Me.Pestanas.Dock = DockStyle.Fill : Me.Controls.Add(Me.Pestanas)
         Me.PanelOpciones.Dock = DockStyle.Top : Me.PanelOpciones.Height = 30 : Me.Controls.Add(Me.PanelOpciones)

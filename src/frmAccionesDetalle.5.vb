@@ -70,8 +70,8 @@ Partial Public Class frmAccionesDetalle
             lblIntentos.Text = NoNulosN(dt.Rows(0)("Intentos"))
             vvvCampanaSector = NoNulos(dt.Rows(0)("Sector"))
             vMotivoUnico = NoNulos(dt.Rows(0)("MotivoUnico"))
-            vchkMotivoU = NoNulosN(dt.Rows(0)("chkMotivoU")) <> 0
-            vPedirFechaEnvio = NoNulosN(dt.Rows(0)("FechaEnvio")) <> 0
+            vchkMotivoU = NoNulosBool(dt.Rows(0)("chkMotivoU"))
+            vPedirFechaEnvio = NoNulosBool(dt.Rows(0)("FechaEnvio"))
         End If
         dt.Dispose()
         vvvNombreCampana = NombreCampana(vvvUsuCampana)
@@ -110,7 +110,7 @@ Partial Public Class frmAccionesDetalle
             vNota = NoNulos(r("Nota"))
             txtSr.Text = NoNulos(r("PedidoSr")) : txtNumero.Text = NoNulosN(r("PedidoNr"))
             vBloqueado = NoNulosN(r("Duracion")) = -1
-            vRobinson = NoNulosN(r("Robinson")) <> 0
+            vRobinson = NoNulosBool(r("Robinson"))
             If IsDate(r("Proxima")) Then vProxima = r("Proxima")
             vProximaA = NoNulos(r("ProximaA"))
             If NoNulos(r("TA")) <> "" Then cboTA.SelectedValue = NoNulos(r("TA"))
@@ -148,9 +148,9 @@ Partial Public Class frmAccionesDetalle
             cboZona.SelectedValue = NoNulos(r("Zona")) : cboTipoClte.SelectedValue = NoNulos(r("TipoClte"))
             cboCategoria.SelectedValue = NoNulos(r("Categoria")) : cboPrioridad.SelectedValue = NoNulos(r("Prioridad"))
             cboRutas.SelectedValue = NoNulos(r("Ruta"))
-            chkLOPD.Checked = NoNulosN(r("LOPD")) <> 0 : chkSMS.Checked = NoNulosN(r("SMS")) <> 0
-            chkEmails.Checked = NoNulosN(r("Emails")) <> 0 : chkCorreo.Checked = NoNulosN(r("Correspondencia")) <> 0
-            vRobinson = vRobinson Or NoNulosN(r("Robinson")) <> 0
+            chkLOPD.Checked = NoNulosBool(r("LOPD")) : chkSMS.Checked = NoNulosBool(r("SMS"))
+            chkEmails.Checked = NoNulosBool(r("Emails")) : chkCorreo.Checked = NoNulosBool(r("Correspondencia"))
+            vRobinson = vRobinson Or NoNulosBool(r("Robinson"))
             If IsNothing(vNota) OrElse vNota = "" Then vNota = NoNulos(r("Nota"))
         End If
         dt.Dispose()
@@ -203,9 +203,9 @@ Partial Public Class frmAccionesDetalle
         Dim dt As DataTable = Consulta("select * from Resultados where Codigo=@p0", NoNulos(cboResultado.SelectedValue))
         If dt.Rows.Count > 0 Then
             Dim r As DataRow = dt.Rows(0)
-            If NoNulosN(r("Venta")) <> 0 Then vTipoResultado = "V"
-            If NoNulosN(r("Led")) <> 0 Then vTipoResultado = "L"
-            If NoNulosN(r("Agenda")) <> 0 Then vTipoResultado = "A"
+            If NoNulosBool(r("Venta")) Then vTipoResultado = "V"
+            If NoNulosBool(r("Led")) Then vTipoResultado = "L"
+            If NoNulosBool(r("Agenda")) Then vTipoResultado = "A"
             vVenta = vTipoResultado = "V" : vLed = vTipoResultado = "L"
             vConfirmarAccion = NoNulos(r("CONFIRMARACCION"))
             If NoNulos(r("Cuestionario")) <> "" Then btnCuestionario.Tag = NoNulos(r("Cuestionario"))
@@ -484,8 +484,12 @@ Partial Public Class frmAccionesDetalle
         Beep()
     End Sub
 
-    Private Sub Fechas_ValueChanged(sender As Object, e As EventArgs) Handles FechaAccion.ValueChanged, FechaPA.ValueChanged, FechaEnvio.ValueChanged, FechaAccion.VisibleChanged, FechaPA.VisibleChanged
-        If sender Is FechaPA AndAlso FechaPA.Visible Then FechaP.Text = FechaPA.Value.ToString("dd/MM/yyyy HH:mm")
+    Private Sub Fechas_ValueChanged(sender As Object, e As EventArgs) Handles FechaAccion.ValueChanged, FechaPA.ValueChanged, FechaEnvio.ValueChanged
+        If sender Is FechaPA Then FechaP.Text = FechaPA.Value.ToString("g")
+    End Sub
+
+    Private Sub Fechas_VisibleChanged(sender As Object, e As EventArgs) Handles FechaAccion.VisibleChanged, FechaPA.VisibleChanged
+        If Not sender.Visible And sender Is FechaPA Then FechaP.Text = ""
     End Sub
 
     Private Sub FechaP_TextChanged(sender As Object, e As EventArgs) Handles FechaP.TextChanged
@@ -505,7 +509,7 @@ Partial Public Class frmAccionesDetalle
     End Sub
 
     Private Sub btnNueva_Click(sender As Object, e As EventArgs) Handles btnNueva.Click
-        If Not IsDate(FechaP.Text) Then FechaPA.Value = DateAdd(DateInterval.Day, 1, Now) : FechaP.Text = FechaPA.Value.ToString("dd/MM/yyyy HH:mm")
+        If Not IsDate(FechaP.Text) Then FechaPA.Value = DateAdd(DateInterval.Day, 1, Now) : FechaP.Text = FechaPA.Value.ToString("g")
         If cboTA.SelectedIndex < 0 And cboTA.Items.Count > 0 Then cboTA.SelectedIndex = 0
     End Sub
 
@@ -725,6 +729,7 @@ Partial Public Class frmAccionesDetalle
         LeeTipoResultado()
         If Not HayResultado Then MsgBox("Seleccione un resultado", MsgBoxStyle.Exclamation) : cboResultado.Focus() : Return False
         If cboTA.SelectedIndex < 0 Then MsgBox("Seleccione una acción", MsgBoxStyle.Exclamation) : cboTA.Focus() : Return False
+        If txtNota.Text <> NoNulos(vNota) Or txtNotaC.Text <> NoNulos(vNota) Then vNota = Nothing
         SincronizarNotas()
         If IsNothing(vNota) Then vNota = txtNota.Text
         Dim a As New DTOAccion
@@ -759,15 +764,15 @@ Partial Public Class frmAccionesDetalle
         If dt.Rows.Count = 0 Then dt.Dispose() : Exit Sub
         Dim r As DataRow = dt.Rows(0), s As String = ""
         For Each c As String In {"Venta", "Led", "SinRespuesta", "NoInteresa", "Robinson", "Agenda", "ErrorFax", "ErrorNumero"}
-            s &= c & "=" & IIf(NoNulosN(r(c)) <> 0, 1, 0) & ","
+            s &= c & "=" & IIf(NoNulosBool(r(c)), 1, 0) & ","
         Next
-        s &= "Cerrado=" & IIf(NoNulosN(r("Cierra")) <> 0, 1, 0) & ", Contactado=" & IIf(NoNulosN(r("SinRespuesta")) = 0 And NoNulosN(r("ErrorNumero")) = 0 And NoNulosN(r("ErrorFax")) = 0, 1, 0)
+        s &= "Cerrado=" & IIf(NoNulosBool(r("Cierra")), 1, 0) & ", Contactado=" & IIf(Not (NoNulosBool(r("SinRespuesta")) Or NoNulosBool(r("ErrorNumero")) Or NoNulosBool(r("ErrorFax"))), 1, 0)
         Dim prox As Boolean = IsDate(FechaP.Text) And Not vEsBotonRapido
         If prox Then s &= ", Proxima=@p3, ProximaA=@p4"
         If opcLista.Checked Then s &= ", Nota=@p1"
         If vIDLista > 0 Then Consulta("update ListaTrabajo set " & s & ", Articulo=@p2 where ID=@p0", vIDLista, vNota, NoNulos(cboArticulo.SelectedValue), IIf(prox, FechaPA.Value, Nothing), NoNulos(cboTA.SelectedValue))
         If opcFicha.Checked And TablaContacto() <> "" Then Consulta("update " & TablaContacto() & " set Nota=@p1 where ID=@p0", vIDContacto, vNota)
-        If NoNulosN(r("Robinson")) <> 0 And TablaContacto() <> "" Then Consulta("update " & TablaContacto() & " set Robinson=1 where ID=@p0", vIDContacto)
+        If NoNulosBool(r("Robinson")) And TablaContacto() <> "" Then Consulta("update " & TablaContacto() & " set Robinson=1 where ID=@p0", vIDContacto)
         dt.Dispose()
     End Sub
 #End Region

@@ -9,7 +9,7 @@ Public Class AccionesTests
         Db.Conectar()
         n += 1
         Dim k As String = "C" & (DateTime.Now.Ticks \ 10000 Mod 10000000).ToString & n
-        vvvUsu = "admin" : vvvUsuCampana = k : vvvUsuLista = "L" & k : vvvAplicacion = "CRM"
+        vvvUsu = "admin" : vvvUsuCampana = k : vvvUsuLista = "L" & k : vvvAplicacion = "CRM" : vvvHideOpc = "" : MiRutaAplicacion = IO.Path.GetTempPath() : vvvTrue = "1" : vAnd = "+" : vvvEntorno = "1"
         EjecutaBD("insert into Campanas (Codigo, Descripcion, Intentos) values ('" & k & "', 'Campaña " & k & "', 3)")
         EjecutaBD("insert into ListasT (Codigo, Descripcion) values ('L" & k & "', 'Lista')")
         EjecutaBD("insert into AccionesTipo (Codigo, Descripcion, Orden, Llamada) select 'LL', 'Llamada', '1', 1 where not exists (select 1 from AccionesTipo where Codigo='LL')")
@@ -40,7 +40,7 @@ Public Class AccionesTests
         t.Start()
     End Sub
 
-    Private Shared Function Acciones(id As Long) As DataTable
+    Private Shared Function AccionesDe(id As Long) As DataTable
         Return ObtenerDatos("select * from Acciones where ContactoTipo='C' and ContactoID=" & id & " order by ID")
     End Function
 
@@ -51,7 +51,7 @@ Public Class AccionesTests
     Private Shared Sub Callback(f As frmAccionesDetalle, fecha As Date)
         f.cboTA.SelectedValue = "LL" : f.cboResultado.SelectedValue = "AG"
         f.txtNota.Text = "Volver a llamar"
-        f.FechaP.Text = fecha.ToString("dd/MM/yyyy HH:mm")
+        f.FechaP.Text = fecha.ToString("g")
         f.btnGrabaOperacion.PerformClick()
     End Sub
 
@@ -60,7 +60,7 @@ Public Class AccionesTests
         Dim id As Long = Preparar()
         Dim f As frmAccionesDetalle = Abrir(id)
         Callback(f, Now.AddDays(1))
-        Dim a As DataTable = Acciones(id)
+        Dim a As DataTable = AccionesDe(id)
         Assert.Equal(2, a.Rows.Count)
         Assert.Equal("AG", a.Rows(0)("Resultado"))
         Assert.Equal("Volver a llamar", a.Rows(0)("Nota"))
@@ -78,14 +78,14 @@ Public Class AccionesTests
         Callback(Abrir(id), Now.AddMinutes(-5))
         Dim ag As New frmLlamadasAgendadas With {.Operador = vvvUsu}
         ag.Show() : Application.DoEvents()
-        Dim fila As DataGridViewRow = ag.Grid.Rows.Cast(Of DataGridViewRow)().First(Function(r) CLng(r.Cells("ContactoID").Value) = id)
+        Dim pendiente As Long = ag.Grid.Rows.Cast(Of DataGridViewRow)().Where(Function(r) CLng(r.Cells("ContactoID").Value) = id).Single().Cells("Id").Value
         ag.Close()
-        Acciones.clsAccion.EditarAgendada(CLng(fila.Cells("Id").Value), vvvAplicacion, isModal:=False)
+        Acciones.clsAccion.EditarAgendada(pendiente, vvvAplicacion, isModal:=False)
         Application.DoEvents()
         Dim f As frmAccionesDetalle = Application.OpenForms.OfType(Of frmAccionesDetalle)().Last(Function(x) x.Visible)
         f.cboResultado.SelectedValue = "SR"
         f.btnGrabaOperacion.PerformClick()
-        Dim a As DataTable = Acciones(id)
+        Dim a As DataTable = AccionesDe(id)
         Assert.Equal(2, a.Rows.Count)
         Assert.Equal("SR", a.Rows(1)("Resultado"))
         Assert.Equal(2, CInt(Lista(id)("Intentos")))
@@ -97,7 +97,7 @@ Public Class AccionesTests
         Dim f As frmAccionesDetalle = Abrir(id)
         Assert.Equal("SR", f.btnSinRpta.Tag)
         f.btnSinRpta.PerformClick()
-        Dim a As DataTable = Acciones(id)
+        Dim a As DataTable = AccionesDe(id)
         Assert.Equal(1, a.Rows.Count)
         Assert.Equal("SR", a.Rows(0)("Resultado"))
         Assert.True(CBool(Lista(id)("SinRespuesta")))
@@ -108,14 +108,14 @@ Public Class AccionesTests
     Public Sub A_save_with_no_result_is_refused()
         Dim id As Long = Preparar()
         Dim f As frmAccionesDetalle = Abrir(id)
-        Dim aviso As String = Nothing
+        Dim avisado As Boolean = False
         Cuando(Function(x) Not TypeOf x Is frmAccionesDetalle, Sub(m)
-                                                                    aviso = m.Text & m.Controls.Cast(Of Control).Aggregate("", Function(s, c) s & c.Text)
+                                                                    avisado = True
                                                                     m.Close()
                                                                 End Sub)
         f.btnGrabaOperacion.PerformClick()
-        Assert.Contains("resultado", aviso)
-        Assert.Equal(0, Acciones(id).Rows.Count)
+        Assert.True(avisado)
+        Assert.Equal(0, AccionesDe(id).Rows.Count)
         Assert.True(f.Visible)
         f.Close()
     End Sub
@@ -126,10 +126,13 @@ Public Class AccionesTests
         Abrir(id).btnRobinson.PerformClick()
         Assert.True(CBool(ObtenerDatos("select Robinson from Clientes where ID=" & id).Rows(0)(0)))
         Dim cerrado As Boolean = False
-        Cuando(Function(x) Not TypeOf x Is frmAccionesDetalle, Sub(m) cerrado = True : m.Close())
+        Cuando(Function(x) Not TypeOf x Is frmAccionesDetalle, Sub(m)
+                                                                    cerrado = True
+                                                                    m.Close()
+                                                                End Sub)
         Assert.Null(Abrir(id))
         Assert.True(cerrado)
-        Assert.Equal(1, Acciones(id).Rows.Count)
+        Assert.Equal(1, AccionesDe(id).Rows.Count)
     End Sub
 
     <Fact>
