@@ -685,6 +685,7 @@ Partial Public Class frmAccionesDetalle
 #Region " FORMULARIO "
     Private Sub frmAccionesDetalle_Load(sender As Object, e As EventArgs) Handles Me.Load
         TimerVencidas.Enabled = Not IsPredictiva
+        chkCalendar.Checked = vLeadCalendar : chkOutLook.Checked = vLeadOutLook
     End Sub
 
     Private Sub frmAccionesDetalle_Resize(sender As Object, e As EventArgs) Handles Me.Resize, Me.SizeChanged
@@ -754,6 +755,8 @@ Partial Public Class frmAccionesDetalle
         If Mid(NoNulos(r), 1, 2) <> "OK" Then MsgBox("No se ha podido grabar la acción" & vbCrLf & r, MsgBoxStyle.Critical) : Return False
         vIDNuevaAccion = NoNulosN(Split(r, "|")(1))
         ActualizarMarcas(a.Resultado)
+        If a.AccionNueva <> "" And chkCalendar.Checked Then BCGoogle.InsertEventGoogleCalendarAPIV3(a.OperadorNA, FechaP.Text, txtNombre.Text, vNota, txtDireccion.Text & " " & txtPoblacion.Text)
+        If a.AccionNueva <> "" And chkOutLook.Checked Then BCOutlook.AddEventOutlook(a.OperadorNA, txtNombre.Text, txtDireccion.Text & " " & txtPoblacion.Text, vNota, FechaP.Text)
         Acciones.clsAccion.Seguir = True
         If vSalir Or vEsBotonRapido Then Me.Close()
         Return True
