@@ -1,45 +1,28 @@
-Imports System.Data.SqlClient
-
 Namespace DAO
-''' <summary>Questionnaires of a campaign, their answers by locator, situations and the locator counter (tables Cuestionarios, CampanasCU, CuestionariosC/R/Lineas, Situaciones).</summary>
-Public Class DAOCuestionarios
-
-    Friend Shared Function Datos(sql As String, ParamArray v() As Object) As DataTable
-        Dim dt As New DataTable
-        Using cn As New SqlConnection(strConexion), da As New SqlDataAdapter(sql, cn)
-            For i As Integer = 0 To v.Length - 1
-                da.SelectCommand.Parameters.AddWithValue("@p" & i, If(v(i), DBNull.Value))
-            Next
-            da.Fill(dt)
-        End Using
-        Return dt
-    End Function
-
-    Public Shared Sub GetCuestionariosCampana(campana As String, ByRef cbo As ComboBox)
-        cbo.DisplayMember = "Descripcion" : cbo.ValueMember = "Codigo"
-        cbo.DataSource = Datos("select t1.Codigo, t1.Descripcion from CampanasCU as t0 inner join Cuestionarios as t1 on t0.Cuestionario=t1.Codigo where t0.Campana=@p0 order by t1.Orden", campana)
-    End Sub
-
-    Public Shared Function GetAnswersByLocator(localizador As String) As DataTable
-        Return Datos("select l.Id as IDLinea, l.Pregunta, l.Tipo, r.Respuesta, c.Nota, c.Id as IDCabecera from (CuestionariosC as c inner join CuestionariosLineas as l on l.Codigo=c.Cuestionario) " &
-                     "left join CuestionariosR as r on r.IDCabecera=c.Id and r.IDLinea=l.Id where c.Localizador=@p0 order by l.Orden, l.Id", localizador)
-    End Function
-
-    Public Shared Sub GetSituacionesCuestionario(grupo As String, ByRef cbo As ComboBox)
-        cbo.DisplayMember = "Descripcion" : cbo.ValueMember = "Codigo"
-        cbo.DataSource = Datos("select Codigo, Descripcion from Situaciones where isnull(@p0,'')='' or Grupo=@p0 order by Orden", grupo)
-    End Sub
-
-    ''' <summary>The next locator of a questionnaire: its series followed by its counter plus one.</summary>
-    Public Shared Function GetLocatorFromCounter(cuestionario As String) As String
-        Dim dt As DataTable = Datos("select Serie, Numero from Cuestionarios where Codigo=@p0", cuestionario)
-        If dt.Rows.Count = 0 Then Return ""
-        Return NoNulos(dt.Rows(0)("Serie")) & Format(NoNulosN(dt.Rows(0)("Numero")) + 1, "000000")
-    End Function
-
-    Public Shared Function UpdateCounter(cuestionario As String) As String
-        Datos("update Cuestionarios set Numero=isnull(Numero,0)+1 where Codigo=@p0", cuestionario)
-        Return "OK"
-    End Function
-End Class
+    ''' <summary>Questionnaires (Cuestionarios, with Serie/Numero as locator counter), answers (CuestionariosC/R) and their combos.</summary>
+    Public Class DAOCuestionarios
+        Private Shared Sub Llenar(cbo As ComboBox, dt As DataTable)
+            cbo.DisplayMember = "Descripcion" : cbo.ValueMember = "Codigo" : cbo.DataSource = dt
+        End Sub
+        ''' <summary>Questions and answers of the questionnaire with that locator (PREGUNTA, RESPUESTA, Nota).</summary>
+        Public Shared Function GetAnswersByLocator(locator As String) As DataTable
+            Return SqlTabla("SELECT l.Pregunta AS PREGUNTA, r.Respuesta AS RESPUESTA, c.Nota FROM CuestionariosC c JOIN CuestionariosR r ON r.IDCabecera=c.Id LEFT JOIN CuestionariosLineas l ON l.Id=r.IDLinea WHERE c.Localizador=@loc ORDER BY l.Orden, r.Id",
+                            Prm("@loc", locator))
+        End Function
+        Public Shared Sub GetSituacionesCuestionario(grupo As String, ByRef cboSituaciones As ComboBox)
+            Llenar(cboSituaciones, SqlTabla("SELECT Codigo, Descripcion FROM Situaciones WHERE Grupo=@g ORDER BY Orden", Prm("@g", grupo)))
+        End Sub
+        Public Shared Sub GetCuestionariosCampana(campana As String, cbo As ComboBox)
+            Llenar(cbo, SqlTabla("SELECT q.Codigo, q.Descripcion FROM CampanasCu c JOIN Cuestionarios q ON q.Codigo=c.Cuestionario WHERE c.Campana=@c ORDER BY q.Orden", Prm("@c", campana)))
+        End Sub
+        ''' <summary>The next locator of a questionnaire: its Serie and the number after Numero (UpdateCounter then takes it).</summary>
+        Public Shared Function GetLocatorFromCounter(cuestionario As String) As String
+            Dim dt = SqlTabla("SELECT Serie, Numero FROM Cuestionarios WHERE Codigo=@q", Prm("@q", cuestionario))
+            If dt.Rows.Count = 0 Then Return ""
+            Return NoNulos(dt.Rows(0)("Serie")) & (NoNulosN(dt.Rows(0)("Numero")) + 1).ToString
+        End Function
+        Public Shared Function UpdateCounter(cuestionario As String) As String
+            Return SqlEjecuta("UPDATE Cuestionarios SET Numero=ISNULL(Numero,0)+1 WHERE Codigo=@q", Prm("@q", cuestionario)).ToString
+        End Function
+    End Class
 End Namespace
