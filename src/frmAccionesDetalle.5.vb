@@ -46,18 +46,12 @@ Partial Public Class frmAccionesDetalle
 
 #Region " LECTURA "
     Private Function Consulta(texto As String, ParamArray v() As Object) As DataTable
-        Dim dt As New DataTable
         Try
-            Using cn As New SqlClient.SqlConnection(strConexion), da As New SqlClient.SqlDataAdapter(texto, cn)
-                For i As Integer = 0 To v.Length - 1
-                    da.SelectCommand.Parameters.AddWithValue("@p" & i, If(v(i), DBNull.Value))
-                Next
-                da.Fill(dt)
-            End Using
+            Return DAO.DAOComandos.SqlTabla(texto, v.Select(Function(x, i) DAO.DAOComandos.Prm("@p" & i, x)).ToArray())
         Catch ex As Exception
             Base.MostrarError(ex.Message, texto, "Consulta", "BD")
+            Return New DataTable
         End Try
-        Return dt
     End Function
 
     Private Function TablaContacto() As String

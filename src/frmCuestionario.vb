@@ -14,6 +14,10 @@ Public Class frmCuestionario
     Private vRet As Cuestionarios.clsCuestionarios.MiCuestionario
     Private vIDCab As Long, vIDLista As Long
 
+    Private Shared Function Datos(sql As String, ParamArray v() As Object) As DataTable
+        Return DAO.DAOComandos.SqlTabla(sql, v.Select(Function(x, i) DAO.DAOComandos.Prm("@p" & i, x)).ToArray())
+    End Function
+
     Public Sub New()
         Grid = New DataGridView With {.Dock = DockStyle.Fill, .AllowUserToAddRows = False, .AllowUserToDeleteRows = False, .RowHeadersVisible = False, .AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.Fill}
         PanelCab = New Panel With {.Dock = DockStyle.Top, .Height = 64}
@@ -44,7 +48,8 @@ Public Class frmCuestionario
     End Function
 
     Private Sub Leer()
-        Dim dt As DataTable = BCCuestionarios.GetAnswersByLocator(vRet.Localizador)
+        Dim dt As DataTable = Datos("select l.Id as IDLinea, l.Pregunta, l.Tipo, r.Respuesta, c.Nota, c.Id as IDCabecera from (CuestionariosC as c inner join CuestionariosLineas as l on l.Codigo=c.Cuestionario) " &
+                                    "left join CuestionariosR as r on r.IDCabecera=c.Id and r.IDLinea=l.Id where c.Localizador=@p0 order by l.Orden, l.Id", vRet.Localizador)
         If dt.Rows.Count > 0 Then vIDCab = NoNulosN(dt.Rows(0)("IDCabecera")) : txtNota.Text = NoNulos(dt.Rows(0)("Nota"))
         Grid.DataSource = dt
         For Each c As DataGridViewColumn In Grid.Columns
@@ -56,11 +61,11 @@ Public Class frmCuestionario
     Private Sub btnGrabar_Click(sender As Object, e As EventArgs) Handles btnGrabar.Click
         Grid.EndEdit()
         For Each r As DataGridViewRow In Grid.Rows
-            DAOCuestionarios.Datos("delete from CuestionariosR where IDCabecera=@p0 and IDLinea=@p1", vIDCab, r.Cells("IDLinea").Value)
-            DAOCuestionarios.Datos("insert into CuestionariosR (IDCabecera, Cuestionario, IDLinea, ContactoID, ContactoTipo, IdLista, Respuesta) values (@p0, @p1, @p2, @p3, @p4, @p5, @p6)",
+            Datos("delete from CuestionariosR where IDCabecera=@p0 and IDLinea=@p1", vIDCab, r.Cells("IDLinea").Value)
+            Datos("insert into CuestionariosR (IDCabecera, Cuestionario, IDLinea, ContactoID, ContactoTipo, IdLista, Respuesta) values (@p0, @p1, @p2, @p3, @p4, @p5, @p6)",
                                    vIDCab, vRet.Cuestionario, r.Cells("IDLinea").Value, vRet.ContactoID, vRet.ContactoTipo, vIDLista, NoNulos(r.Cells("Respuesta").Value))
         Next
-        DAOCuestionarios.Datos("update CuestionariosC set Nota=@p1, Situacion=isnull(@p2, Situacion) where Id=@p0", vIDCab, txtNota.Text, cboSituacion.SelectedValue)
+        Datos("update CuestionariosC set Nota=@p1, Situacion=isnull(@p2, Situacion) where Id=@p0", vIDCab, txtNota.Text, cboSituacion.SelectedValue)
         Close()
     End Sub
 

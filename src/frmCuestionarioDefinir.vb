@@ -7,6 +7,10 @@ Public Class frmCuestionarioDefinir
     Friend WithEvents GridC, GridL As DataGridView
     Friend WithEvents btnGrabar As Button
 
+    Private Shared Function Datos(sql As String, ParamArray v() As Object) As DataTable
+        Return DAO.DAOComandos.SqlTabla(sql, v.Select(Function(x, i) DAO.DAOComandos.Prm("@p" & i, x)).ToArray())
+    End Function
+
     Public Sub New()
         GridC = New DataGridView With {.Dock = DockStyle.Left, .Width = 420, .RowHeadersVisible = False}
         GridL = New DataGridView With {.Dock = DockStyle.Fill, .AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.Fill}
@@ -16,13 +20,13 @@ Public Class frmCuestionarioDefinir
     End Sub
 
     Private Sub frmCuestionarioDefinir_Load(sender As Object, e As EventArgs) Handles Me.Load
-        GridC.DataSource = DAOCuestionarios.Datos("select Id, Codigo, Descripcion, Orden, Serie, Numero from Cuestionarios order by Orden")
+        GridC.DataSource = Datos("select Id, Codigo, Descripcion, Orden, Serie, Numero from Cuestionarios order by Orden")
         GridC.Columns("Id").Visible = False
     End Sub
 
     Private Sub GridC_SelectionChanged(sender As Object, e As EventArgs) Handles GridC.SelectionChanged
         If GridC.CurrentRow Is Nothing OrElse GridC.CurrentRow.IsNewRow Then GridL.DataSource = Nothing : Exit Sub
-        GridL.DataSource = DAOCuestionarios.Datos("select Id, Codigo, Orden, Pregunta, Tipo from CuestionariosLineas where Codigo=@p0 order by Orden, Id", NoNulos(GridC.CurrentRow.Cells("Codigo").Value))
+        GridL.DataSource = Datos("select Id, Codigo, Orden, Pregunta, Tipo from CuestionariosLineas where Codigo=@p0 order by Orden, Id", NoNulos(GridC.CurrentRow.Cells("Codigo").Value))
         GridL.Columns("Id").Visible = False : GridL.Columns("Codigo").Visible = False
     End Sub
 
@@ -31,13 +35,13 @@ Public Class frmCuestionarioDefinir
         For Each r As DataRow In t.Rows
             Select Case r.RowState
                 Case DataRowState.Deleted
-                    DAOCuestionarios.Datos("delete from " & tabla & " where Id=@p0", r("Id", DataRowVersion.Original))
+                    Datos("delete from " & tabla & " where Id=@p0", r("Id", DataRowVersion.Original))
                 Case DataRowState.Added, DataRowState.Modified
                     Dim v As Object() = cols.Select(Function(c) r(c)).ToArray()
                     If r.RowState = DataRowState.Added Then
-                        DAOCuestionarios.Datos("insert into " & tabla & " (" & String.Join(",", cols) & ") values (" & String.Join(",", cols.Select(Function(c, i) "@p" & i)) & ")", v)
+                        Datos("insert into " & tabla & " (" & String.Join(",", cols) & ") values (" & String.Join(",", cols.Select(Function(c, i) "@p" & i)) & ")", v)
                     Else
-                        DAOCuestionarios.Datos("update " & tabla & " set " & String.Join(",", cols.Select(Function(c, i) c & "=@p" & i)) & " where Id=@p" & cols.Length, v.Concat({r("Id")}).ToArray())
+                        Datos("update " & tabla & " set " & String.Join(",", cols.Select(Function(c, i) c & "=@p" & i)) & " where Id=@p" & cols.Length, v.Concat({r("Id")}).ToArray())
                     End If
             End Select
         Next

@@ -150,9 +150,9 @@ Public Class AccionesTests
                                                             fc.btnGrabar.PerformClick()
                                                         End Sub)
         f.btnCuestionario.PerformClick()
-        Assert.Equal("E000001", f.cboLocalizadores.Text)
+        Assert.Equal("E1", f.cboLocalizadores.Text)
         Assert.Equal("Sí", f.GridC.Rows(0).Cells("Respuesta").Value)
-        Assert.Equal("Sí", BC.BCCuestionarios.GetAnswersByLocator("E000001").Rows(0)("Respuesta"))
+        Assert.Equal("Sí", BC.BCCuestionarios.GetAnswersByLocator("E1").Rows(0)("Respuesta"))
         f.Close()
     End Sub
 End Class
