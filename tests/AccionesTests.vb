@@ -136,6 +136,37 @@ Public Class AccionesTests
     End Sub
 
     <Fact>
+    Public Sub Llamar_dials_the_contact_through_the_softphone_but_not_a_Robinson_number()
+        Dim id As Long = Preparar()
+        Dim telefono As String = "91" & (DateTime.Now.Ticks Mod 10000000).ToString("0000000")
+        EjecutaBD("update Clientes set Telefono1='" & telefono & "' where ID=" & id)
+        Dim sp As String = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Softphone.exe")
+        vvvCentralitaActiva = "Phoner" : vvvDialerTipo = "PHN" : vvvDialerRuta = sp : vvvDialerDial = "CONNECT <Nº>"
+        Dim log As String = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "softphone.log")
+        Dim f As frmAccionesDetalle = Abrir(id)
+        f.btnLlamar.PerformClick()
+        Dim hasta As Date = Now.AddSeconds(15)
+        While Now < hasta AndAlso Not (IO.File.Exists(log) AndAlso IO.File.ReadAllText(log).Contains("CONNECT " & telefono))
+            Threading.Thread.Sleep(200)
+        End While
+        Assert.Contains("CONNECT " & telefono, IO.File.ReadAllText(log))
+        Assert.True(f.btnColgar.Visible)
+        f.Close()
+        EjecutaBD("insert into Robinson (TELEFONO1, Fecha, Deleted) values ('" & telefono & "', GETDATE(), 0)")
+        f = Abrir(id)
+        Dim avisado As Boolean = False
+        Cuando(Function(x) Not TypeOf x Is frmAccionesDetalle, Sub(m)
+                                                                    avisado = True
+                                                                    m.Close()
+                                                                End Sub)
+        f.btnLlamar.PerformClick()
+        Assert.True(avisado)
+        Assert.False(f.btnColgar.Visible)
+        f.Close()
+        vvvCentralitaActiva = ""
+    End Sub
+
+    <Fact>
     Public Sub Questionnaire_answers_given_during_the_call_are_stored_and_read_back()
         Dim id As Long = Preparar()
         Dim q As String = "Q" & vvvUsuCampana
