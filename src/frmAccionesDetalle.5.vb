@@ -214,7 +214,7 @@ Partial Public Class frmAccionesDetalle
 #Region " GRIDS Y PESTAÑAS "
     Private Sub LeerHistorico()
         GridH.DataSource = ObtenerHistoricoContactos(vIDContacto, vTipoContacto)
-        If GridH.Columns.Contains("ID") Then GridH.Columns("ID").Visible = False
+        OcultarID(GridH)
     End Sub
 
     Private Function SqlAcciones(pendientes As Boolean) As String
@@ -226,12 +226,18 @@ Partial Public Class frmAccionesDetalle
 
     Private Sub LeerProximasAcciones()
         GridP.DataSource = Consulta(SqlAcciones(True), vIDContacto, vTipoContacto)
-        If GridP.Columns.Contains("ID") Then GridP.Columns("ID").Visible = False
+        OcultarID(GridP)
     End Sub
 
     Private Sub LeerUltimasAcciones()
         GridA.DataSource = Consulta(SqlAcciones(False), vIDContacto, vTipoContacto)
-        If GridA.Columns.Contains("ID") Then GridA.Columns("ID").Visible = False
+        OcultarID(GridA)
+    End Sub
+
+    Private Sub OcultarID(g As DataGridView)
+        For Each c As DataGridViewColumn In g.Columns
+            If c.Name.ToUpper = "ID" Then c.Visible = False
+        Next
     End Sub
 
     Private Sub DimensionarHV()
