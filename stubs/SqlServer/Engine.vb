@@ -130,8 +130,11 @@ Class Engine
                     o.RS = New ResultSet
                     Dim st As SQLitePCL.sqlite3_stmt = Nothing, tail As String = Nothing
                     SQLitePCL.raw.sqlite3_prepare_v2(Cn.Handle, sql, st, tail)
+                    Dim sel = Regex.Match(sql, "\bselect\b(.*?)\bfrom\b", RegexOptions.IgnoreCase Or RegexOptions.Singleline).Groups(1).Value
                     For i = 0 To r.FieldCount - 1
-                        o.RS.Cols.Add(r.GetName(i))
+                        ' a column named as the select list types it, as SQL Server does (SQLite gives the declared name)
+                        Dim nm = r.GetName(i), mt = Regex.Match(sel, "(?<![\w@#$])" & Regex.Escape(nm) & "(?![\w#$])", RegexOptions.IgnoreCase)
+                        o.RS.Cols.Add(If(mt.Success, mt.Value, nm))
                         o.RS.Decl.Add(If(st Is Nothing, Nothing, SQLitePCL.raw.sqlite3_column_decltype(st, i).utf8_to_string()))
                     Next
                     If st IsNot Nothing Then st.Dispose()
