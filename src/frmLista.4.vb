@@ -257,7 +257,7 @@ Partial Public Class frmLista
         GridO.Tag = "."
         Dim vContactoID As Long = NoNulosN(Grid.CurrentRow.DataBoundItem.Item("ContactoID"))
         Dim vContactoTipo As String = NoNulos(Grid.CurrentRow.DataBoundItem.Item("ContactoTipo"))
-        GridO.DataSource = ""
+        GridO.DataSource = Nothing
         ' Company and supervisor profiles see a contact's history across all campaigns and lists.
         ' Other profiles only see history for the current campaign and list.
         If vvvTipoPerfil = vvvPerfilEmpresa Or vvvTipoPerfil = vvvPerfilSupervisor Then

@@ -127,7 +127,7 @@ Class TSql
                 If i + 1 < b AndAlso t(i + 1).U = "NOLOCK" Then i = j + 1 : Continue While
                 Dim st As Boolean
                 pc.X = "(" & Tr(t, i + 1, j, st) & ")" : pc.Str = st : i = j + 1
-            ElseIf k.K = "i"c AndAlso k.U <> "TOP" AndAlso IsO(t, i + 1, "(") AndAlso i + 1 < b Then
+            ElseIf k.K = "i"c AndAlso k.U <> "TOP" AndAlso IsO(t, i + 1, "(") AndAlso i + 1 < b AndAlso Not (k.U <> "WITH" AndAlso i + 2 < b AndAlso t(i + 2).U = "NOLOCK") Then
                 Dim j = Math.Min(Match(t, i + 1), b)
                 If k.U = "WITH" AndAlso i + 2 < t.Count AndAlso t(i + 2).U = "NOLOCK" Then i = j + 1 : Continue While
                 pc.X = Fn(k, t, Args(t, i + 2, j), pc.Str) : i = j + 1
