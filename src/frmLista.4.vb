@@ -280,7 +280,7 @@ Partial Public Class frmLista
             GridO.Columns.Item("Base").DefaultCellStyle.Format = "c2"
             GridO.Columns.Item("V").Visible = True
             GridO.Columns.Item("L").Visible = True
-            GridO.Columns.Item("Sr").Visible = True
+            GridO.Columns.Item("SR").Visible = True
             GridO.Columns.Item("Pedido").Visible = True
             GridO.Columns.Item("Pedido").DefaultCellStyle.Format = "n0"
             GridO.Columns.Item("Pedido").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight

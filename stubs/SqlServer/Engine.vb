@@ -133,7 +133,7 @@ Class Engine
                     Dim sel = Regex.Match(sql, "\bselect\b(.*?)\bfrom\b", RegexOptions.IgnoreCase Or RegexOptions.Singleline).Groups(1).Value
                     For i = 0 To r.FieldCount - 1
                         ' a column named as the select list types it, as SQL Server does (SQLite gives the declared name)
-                        Dim nm = r.GetName(i), mt = Regex.Match(sel, "(?<![\w@#$])" & Regex.Escape(nm) & "(?![\w#$])", RegexOptions.IgnoreCase)
+                        Dim nm = r.GetName(i), mt = Regex.Match(sel, "(?<=(^|[\s,.]))" & Regex.Escape(nm) & "(?=\s*(,|$))", RegexOptions.IgnoreCase)
                         o.RS.Cols.Add(If(mt.Success, mt.Value, nm))
                         o.RS.Decl.Add(If(st Is Nothing, Nothing, SQLitePCL.raw.sqlite3_column_decltype(st, i).utf8_to_string()))
                     Next
