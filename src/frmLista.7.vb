@@ -7,11 +7,7 @@ Partial Public Class frmLista
         CargarGrid()
         Dim dt As DataTable = TryCast(Grid.DataSource, DataTable)
         If dt Is Nothing Then Exit Sub
-        Dim filtros As New Dictionary(Of String, CheckBox) From {{"C", chkC}, {"SR", chkSR}, {"NO", chkNO}, {"R", chkR}, {"V", chkV}, {"L", chkL}, {"A", chkA}}
-        For i As Integer = dt.Rows.Count - 1 To 0 Step -1
-            If filtros.Any(Function(f) Not f.Value.Checked AndAlso NoNulosBool(dt.Rows(i)(f.Key))) Then dt.Rows(i).Delete()
-        Next
-        dt.AcceptChanges()
+        dt.DefaultView.RowFilter = String.Join(" AND ", {chkC, chkSR, chkNO, chkR, chkV, chkL, chkA}.Where(Function(c) Not c.Checked).Select(Function(c) "ISNULL([" & c.Name.Substring(3) & "], false) = false"))
         If Grid.Rows.Count > 0 Then Posicionar()
     End Sub
 

@@ -167,6 +167,29 @@ Public Class AccionesTests
     End Sub
 
     <Fact>
+    Public Sub The_work_list_filters_by_state_and_Accion_records_a_result_for_the_selected_row()
+        Dim id As Long = Preparar()
+        Abrir(id).btnSinRpta.PerformClick()
+        Dim otro As Long = Preparar()
+        vvvUsuCampana = ObtenerDatos("select Campana from ListaTrabajo where ContactoID=" & id).Rows(0)(0)
+        vvvUsuLista = "L" & vvvUsuCampana
+        EjecutaBD("insert into ListaTrabajo (Campana, Lista, Operador, ContactoID, ContactoTipo, Nombre) values ('" & vvvUsuCampana & "', '" & vvvUsuLista & "', '*', " & otro & ", 'C', 'Otro')")
+        EjecutaBD("update Colaboradores set ACampana='" & vvvUsuCampana & "', ALista='" & vvvUsuLista & "' where Codigo='admin'")
+        vvvCat1 = "Actividad" : vvvCat2 = "Origen" : vvvCat3 = "Tipo Clte" : vvvCat4 = "Zona" : vvvContactC = "Categoría" : vvvContactP = "Prioridad" : vvvContactS = "Situación"
+        Dim l As New frmLista
+        l.Show() : Application.DoEvents()
+        Assert.Equal(2, l.Grid.Rows.Count)
+        l.btnLimpiarCombos.PerformClick()
+        l.chkSR.Checked = False
+        Assert.Equal(1, l.Grid.Rows.Count)
+        Cuando(Function(x) TypeOf x Is frmAccionesDetalle, Sub(f) CType(f, frmAccionesDetalle).btnNoInteresa.PerformClick())
+        l.btnLlamar.PerformClick()
+        Assert.True(CBool(Lista(otro)("NoInteresa")))
+        Assert.Equal("NI", AccionesDe(otro).Rows(0)("Resultado"))
+        l.Close()
+    End Sub
+
+    <Fact>
     Public Sub Questionnaire_answers_given_during_the_call_are_stored_and_read_back()
         Dim id As Long = Preparar()
         Dim q As String = "Q" & vvvUsuCampana
