@@ -257,7 +257,7 @@ Partial Public Class frmLista
         GridO.Tag = "."
         Dim vContactoID As Long = NoNulosN(Grid.CurrentRow.DataBoundItem.Item("ContactoID"))
         Dim vContactoTipo As String = NoNulos(Grid.CurrentRow.DataBoundItem.Item("ContactoTipo"))
-        GridO.DataSource = ""
+        GridO.DataSource = Nothing
         ' Company and supervisor profiles see a contact's history across all campaigns and lists.
         ' Other profiles only see history for the current campaign and list.
         If vvvTipoPerfil = vvvPerfilEmpresa Or vvvTipoPerfil = vvvPerfilSupervisor Then
@@ -280,7 +280,7 @@ Partial Public Class frmLista
             GridO.Columns.Item("Base").DefaultCellStyle.Format = "c2"
             GridO.Columns.Item("V").Visible = True
             GridO.Columns.Item("L").Visible = True
-            GridO.Columns.Item("Sr").Visible = True
+            GridO.Columns.Item("SR").Visible = True
             GridO.Columns.Item("Pedido").Visible = True
             GridO.Columns.Item("Pedido").DefaultCellStyle.Format = "n0"
             GridO.Columns.Item("Pedido").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
