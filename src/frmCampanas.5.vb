@@ -278,7 +278,7 @@ Partial Public Class frmCampanas
         CalcularT1()
     End Sub
 
-    Private Sub frmCampanas_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub frmCampanas_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         Me.GridC.Columns.Clear()
         CargarListas()
         CargarAcciones()

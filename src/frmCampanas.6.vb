@@ -638,10 +638,7 @@ Partial Public Class frmCampanas
 
     End Sub
 
-    ''' <summary>
-    ''' This handler has no Handles clause, so it runs only if attached with AddHandler.
-    ''' </summary>
-    Private Sub frmCampanas_Closed(sender As System.Object, e As System.EventArgs)
+    Private Sub frmCampanas_Closed(sender As System.Object, e As System.EventArgs) Handles Me.Closed
         DAOCampanas.Campanas_GetAutoClicks()
         Base.ShowMenuEmpresa()
     End Sub
