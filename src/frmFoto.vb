@@ -1,14 +1,18 @@
-''' <summary>Photo viewer of clsCallaRiaWeb.VerFoto: shows the file named in the title.</summary>
+''' <summary>Picture viewer opened by clsCiTiWeb.VerFoto: Text holds the file, CargarFoto shows it.</summary>
 Public Class frmFoto
-    Inherits Form
-    Friend Foto As New PictureBox With {.Dock = DockStyle.Fill, .SizeMode = PictureBoxSizeMode.Zoom}
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Foto As PictureBox
 
     Public Sub New()
+        Foto = New PictureBox With {.Dock = DockStyle.Fill, .SizeMode = PictureBoxSizeMode.Zoom}
         Controls.Add(Foto)
-        Size = New Size(800, 600)
+        Name = "frmFoto" : ClientSize = New Size(800, 600) : StartPosition = FormStartPosition.CenterScreen
     End Sub
 
     Public Sub CargarFoto()
-        Foto.Image = Image.FromFile(Text)
+        Using s As New IO.FileStream(Text, IO.FileMode.Open, IO.FileAccess.Read)
+            Foto.Image = New Bitmap(Image.FromStream(s))
+        End Using
     End Sub
 End Class

@@ -1,5 +1,5 @@
 Namespace Mantenimientos
-''' <summary>The web and photo viewer the callers name clsCallaRiaWeb is the class held in clsCiTiWeb.vb.</summary>
+''' <summary>The name most callers give the web/photo viewer clsCiTiWeb: the same class under its newer name.</summary>
 Public Class clsCallaRiaWeb
     Inherits clsCiTiWeb
 End Class
