@@ -349,6 +349,8 @@ Partial Public Class frmCampanas
     End Sub
 
     Private Sub GridC_SelectionChanged(sender As Object, e As EventArgs) Handles GridC.SelectionChanged
+        ' Mono's grid raises this while the form is being disposed.
+        If IsDisposed Or Disposing Then Exit Sub
 
         ' The ID is cleared before anything else. If there is no current row, the form is left in
         ' the "new campaign" state and a save inserts.

@@ -264,9 +264,8 @@ Partial Public Class frmCampanas
                 Case "."
                     miCadena = Replace(miCadena, ",", ".")
             End Select
-            ' Assigning Text raises this handler again. On that pass there is no separator left to
-            ' swap, so the text is unchanged and the calculation simply runs one extra time.
-            sender.text = miCadena
+            ' Mono's MaskedTextBox raises TextChanged even for the same text, so only a changed text is assigned.
+            If sender.text <> miCadena Then sender.text = miCadena
             ' Assigning Text moves the caret to the start. This puts it back at the end so typing
             ' can continue.
             sender.Select(Len(sender.text), 1)

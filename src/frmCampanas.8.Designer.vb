@@ -649,6 +649,7 @@ Partial Class frmCampanas
         Me.lblIBANno.Visible = False
         Me.lblCtaNO.ForeColor = Color.Red
         Me.lblCtaNO.Visible = False
+        Me.InicioC.Mask = "00/00/0000" : Me.FinalC.Mask = "00/00/0000" : Me.FePresupuesto.Mask = "00/00/0000"
         Me.Logo.SizeMode = PictureBoxSizeMode.Zoom
         Me.Logo.BorderStyle = BorderStyle.FixedSingle
         Me.txtNota.Multiline = True

@@ -131,7 +131,9 @@ Class Engine
                     Dim st As SQLitePCL.sqlite3_stmt = Nothing, tail As String = Nothing
                     SQLitePCL.raw.sqlite3_prepare_v2(Cn.Handle, sql, st, tail)
                     For i = 0 To r.FieldCount - 1
-                        o.RS.Cols.Add(r.GetName(i))
+                        ' SQL Server names an unaliased column as the select list writes it (t0.ID gives ID); SQLite gives the declared name.
+                        Dim w = Regex.Match(Regex.Match(sql, "^\s*select\b(.*?)\bfrom\b", RegexOptions.IgnoreCase Or RegexOptions.Singleline).Groups(1).Value, "(?<=[\s.,\[])" & Regex.Escape(r.GetName(i)) & "(?=[\s,\]]|$)", RegexOptions.IgnoreCase)
+                        o.RS.Cols.Add(If(w.Success, w.Value, r.GetName(i)))
                         o.RS.Decl.Add(If(st Is Nothing, Nothing, SQLitePCL.raw.sqlite3_column_decltype(st, i).utf8_to_string()))
                     Next
                     If st IsNot Nothing Then st.Dispose()
