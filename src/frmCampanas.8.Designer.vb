@@ -470,7 +470,7 @@ Partial Class frmCampanas
         Me.GroupBox6.Name = "GroupBox6"
         Me.txtFiltro.Name = "txtFiltro"
         Me.pesCerrarCampana.Name = "pesCerrarCampana" : Me.pesCerrarCampana.Text = "Cerrar"
-        Me.GroupBox8.Name = "GroupBox8" : Me.GroupBox8.Text = "Min./llamada · Precio min. · Precio hora/llamada · Tipo · Llamadas/hora · Total"
+        Me.GroupBox8.Name = "GroupBox8" : Me.GroupBox8.Text = "Tarifa"
         Me.GroupBox13.Name = "GroupBox13" : Me.GroupBox13.Text = "Acciones"
         Me.opcPendientes.Name = "opcPendientes" : Me.opcPendientes.Text = "Pendientes"
         Me.opcVencidas.Name = "opcVencidas" : Me.opcVencidas.Text = "Vencidas"
@@ -571,7 +571,7 @@ Partial Class frmCampanas
         Me.Label11.Name = "Label11" : Me.Label11.Text = "Campaña"
         Me.Label18.Name = "Label18" : Me.Label18.Text = "Desde"
         Me.Label15.Name = "Label15" : Me.Label15.Text = "Hasta"
-        Me.Label19.Name = "Label19" : Me.Label19.Text = "Días/sem, días, h/día, pos., intentos"
+        Me.Label19.Name = "Label19" : Me.Label19.Text = "Días/sem"
         Me.MD.Name = "MD"
         Me.MS.Name = "MS"
         Me.MM.Name = "MM"
@@ -740,31 +740,31 @@ Partial Class frmCampanas
         Me.GroupBox6.Controls.Add(Me.txtCodigoC)
         Me.Label11.AutoSize = True : Me.Label11.Location = New Point(182, 17)
         Me.GroupBox6.Controls.Add(Me.Label11)
-        Me.txtNombreC.SetBounds(241, 14, 220, 20)
+        Me.txtNombreC.SetBounds(241, 14, 180, 20)
         Me.GroupBox6.Controls.Add(Me.txtNombreC)
-        Me.Label18.AutoSize = True : Me.Label18.Location = New Point(465, 17)
+        Me.Label18.AutoSize = True : Me.Label18.Location = New Point(425, 17)
         Me.GroupBox6.Controls.Add(Me.Label18)
-        Me.InicioC.SetBounds(510, 14, 90, 20)
+        Me.InicioC.SetBounds(470, 14, 90, 20)
         Me.GroupBox6.Controls.Add(Me.InicioC)
-        Me.Label15.AutoSize = True : Me.Label15.Location = New Point(604, 17)
+        Me.Label15.AutoSize = True : Me.Label15.Location = New Point(564, 17)
         Me.GroupBox6.Controls.Add(Me.Label15)
-        Me.FinalC.SetBounds(649, 14, 90, 20)
+        Me.FinalC.SetBounds(609, 14, 90, 20)
         Me.GroupBox6.Controls.Add(Me.FinalC)
-        Me.Label19.AutoSize = True : Me.Label19.Location = New Point(743, 17)
+        Me.Label19.AutoSize = True : Me.Label19.Location = New Point(703, 17)
         Me.GroupBox6.Controls.Add(Me.Label19)
-        Me.cboXSemana.SetBounds(1012, 14, 70, 20)
+        Me.cboXSemana.SetBounds(769, 14, 70, 20)
         Me.GroupBox6.Controls.Add(Me.cboXSemana)
-        Me.numDias.SetBounds(1086, 14, 45, 20)
+        Me.numDias.SetBounds(843, 14, 45, 20)
         Me.GroupBox6.Controls.Add(Me.numDias)
-        Me.numHorasDia.SetBounds(1135, 14, 45, 20)
+        Me.numHorasDia.SetBounds(892, 14, 45, 20)
         Me.GroupBox6.Controls.Add(Me.numHorasDia)
-        Me.numPosiciones.SetBounds(1184, 14, 45, 20)
+        Me.numPosiciones.SetBounds(941, 14, 45, 20)
         Me.GroupBox6.Controls.Add(Me.numPosiciones)
-        Me.numIntentos.SetBounds(1233, 14, 45, 20)
+        Me.numIntentos.SetBounds(990, 14, 45, 20)
         Me.GroupBox6.Controls.Add(Me.numIntentos)
-        Me.numIDCampana.SetBounds(1282, 14, 45, 20)
+        Me.numIDCampana.SetBounds(1039, 14, 45, 20)
         Me.GroupBox6.Controls.Add(Me.numIDCampana)
-        Me.txtFiltro.SetBounds(1331, 14, 80, 20)
+        Me.txtFiltro.SetBounds(1088, 14, 80, 20)
         Me.GroupBox6.Controls.Add(Me.txtFiltro)
         Me.GroupBox6.Location = New Point(6, 50)
         Me.GroupBox6.Size = New Size(1150, 44)
