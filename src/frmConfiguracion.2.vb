@@ -13,11 +13,11 @@ Partial Public Class frmConfiguracion
     ''' Application.Exit ends the whole application, so closing this screen also closes every other
     ''' open form, not just this one.
     ''' </summary>
-    Private Sub frmConfiguracion_FormClosed(sender As Object, e As FormClosedEventArgs)
+    Private Sub frmConfiguracion_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
         Windows.Forms.Application.Exit()
     End Sub
 
-    Private Sub frmConfiguracion_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub frmConfiguracion_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         Try
 
             With cboPerfilSup

@@ -33,7 +33,7 @@ Partial Public Class frmConfiguracion
     End Sub
 
 
-    Private Sub frmConfiguracion_Shown(sender As Object, e As EventArgs)
+    Private Sub frmConfiguracion_Shown(sender As Object, e As EventArgs) Handles Me.Shown
         System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default
     End Sub
 #Region "Entidades"
