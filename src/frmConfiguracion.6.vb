@@ -87,7 +87,7 @@ Partial Public Class frmConfiguracion
         If sender Is btnCambiarFoco Then txtFocoCampo.Text = ColorDialog1.Color.ToArgb Else txtFondoCampo.Text = ColorDialog1.Color.ToArgb
     End Sub
     Private Sub txtFocoCampo_TextChanged(sender As Object, e As EventArgs) Handles txtFocoCampo.TextChanged, txtFondoCampo.TextChanged
-        If IsNumeric(sender.Text) Then sender.BackColor = Color.FromArgb(CInt(sender.Text))
+        If IsNumeric(sender.Text) Then sender.BackColor = Color.FromArgb(255, Color.FromArgb(CInt(sender.Text)))
     End Sub
     Private Sub bdRutaDNI_TextChanged(sender As Object, e As EventArgs) Handles bdRutaDNI.TextChanged, bdRutaGD.TextChanged, bdRutaInformes.TextChanged, bdRutaLOPD.TextChanged
         chkDni.Checked = compruebaDirectorio(bdRutaDNI.Text)

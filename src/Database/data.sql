@@ -25,7 +25,7 @@ GO
 INSERT INTO dbo.Colaboradores (ID, Codigo, PWD, PIN, Oficina, Perfil, Nombre, Alta, Activo, EmailSSL, AgendaExterna, FindAllContacts, Recordar, ALLOW_ADDING_CONTACTS, AVISOS) VALUES (1, 'admin', 'admin', '', '01', 'E', 'Administrador', GETDATE(), 1, 0, 0, 1, 0, 1, 0)
 GO
 -- E-mail and SMS for runs on this machine: the SMTP server and the SMS gateway stand-in that start.sh starts
-UPDATE dbo.Configuracion SET EmailServidor = '127.0.0.1', EmailPuerto = '2525', EmailDireccion = 'crm@norvinor.local', EmailUsu = 'NorviNor CRM', EmailsCC = ''
+UPDATE dbo.Configuracion SET EmailServidor = '127.0.0.1', EmailPuerto = '2525', EmailDireccion = 'crm@norvinor.local', EmailUsu = 'NorviNor CRM', EmailsCC = '', ExploradorDefecto = 0
 GO
 INSERT INTO dbo.SMSConfigWS (Codigo, Activo, Proveedor, Servidor, Enviar, Usuario, Remitente, LimiteCaracteres) VALUES ('MENSATEK', 1, 'MENSATEK', 'http://127.0.0.1:18090/', 'mensatek/enviar', 'crm', 'NorviNor', 160)
 GO

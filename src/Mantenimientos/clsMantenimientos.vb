@@ -73,11 +73,12 @@ Friend Class frmMantenimiento
     End Sub
 
     Friend Sub Cargar()
-        Datos = ObtenerDatos("select * from " & Tabla)
+        ' Rows are reloaded into the bound table: Mono's grid fails when rebound after a deletion.
+        If Datos Is Nothing Then Datos = ObtenerDatos("select * from " & Tabla) Else Datos.Clear() : Datos.Merge(ObtenerDatos("select * from " & Tabla)) : Datos.AcceptChanges()
         Dim dv As DataView = Datos.DefaultView
         If Datos.Columns.Contains("Orden") Then dv.Sort = "Orden"
         If Filtro <> "" AndAlso Datos.Columns.Contains("Codigo") Then dv.RowFilter = "Codigo like '" & Replace(Filtro, "'", "''") & "*'"
-        Grid.DataSource = dv
+        If Grid.DataSource Is Nothing Then Grid.DataSource = dv
         Dim k As String = Clave()
         If k <> "" AndAlso Grid.Columns.Contains(k) Then Grid.Columns(k).ReadOnly = True
         If Codigo <> "" AndAlso Datos.Columns.Contains("Codigo") Then

@@ -1,0 +1,57 @@
+' Configuration window, table maintenance (clsMantenimientos) and Parametrica keys.
+Public Class ConfiguracionTests
+    Private Shared Function Marca() As String
+        Return "Q" & DateTime.Now.Ticks.ToString().Substring(10)
+    End Function
+
+    <Fact>
+    Public Sub A_setting_saved_in_the_configuration_window_is_read_back_when_it_opens_again()
+        Db.Conectar()
+        vvvEntorno = "1" : vvvTrue = "1" : vAnd = "+" : vvvModoDemo = False : MiLicencia = ""
+        Dim m As String = Marca()
+        Dim F As New frmConfiguracion
+        F.Show()
+        F.usNombreCial.Text = "Empresa " & m : F.usCIF.Text = "B" & m
+        F.btnGrabar.PerformClick()
+        Dim G As New frmConfiguracion
+        G.Show()
+        Assert.Equal("Empresa " & m, G.usNombreCial.Text)
+        Assert.Equal("B" & m, G.usCIF.Text)
+        Assert.False(G.usEmpresas.Enabled)
+    End Sub
+
+    <Fact>
+    Public Sub A_maintenance_adds_changes_deletes_and_returns_the_chosen_code()
+        Db.Conectar()
+        Dim m As String = Marca()
+        Dim F As New Mantenimientos.frmMantenimiento("TiposVia", "", False)
+        F.Show()
+        Dim r As DataRow = F.Datos.NewRow : r("Codigo") = m : r("Descripcion") = "Vía " & m : F.Datos.Rows.Add(r)
+        F.Grabar()
+        Dim fila = F.Datos.Select("Codigo='" & m & "'")(0)
+        fila("Descripcion") = "Calle " & m
+        F.Grabar()
+        Assert.Equal("Calle " & m, ObtenerDatos("select Descripcion from TiposVia where Codigo='" & m & "'").Rows(0)(0))
+        Dim G As New Mantenimientos.frmMantenimiento("TiposVia", m, False)
+        G.Show()
+        G.btnElegir.PerformClick()
+        Assert.Equal(m, G.Resultado)
+        G.Datos.Select("Codigo='" & m & "'")(0).Delete()
+        G.Grabar()
+        Assert.Equal(0, ObtenerDatos("select * from TiposVia where Codigo='" & m & "'").Rows.Count)
+    End Sub
+
+    <Fact>
+    Public Sub A_Parametrica_key_is_added_changed_and_deleted_from_its_window()
+        Db.Conectar()
+        Dim k As String = "K" & Marca()
+        Dim F As New frmParametrica
+        F.Show()
+        F.txtClave.Text = k : F.txtValor.Text = "uno" : F.btnGrabar.PerformClick()
+        F.txtValor.Text = "dos" : F.btnGrabar.PerformClick()
+        Assert.Equal("dos", BC.Base.LeeParametro(k, "S"))
+        Assert.Equal(1, ObtenerDatos("select * from Parametrica where Clave='" & k & "'").Rows.Count)
+        BC.BCParametrica.Parametrica_CRUD("D", k, "", False, 0)
+        Assert.Equal("", BC.Base.LeeParametro(k, "S"))
+    End Sub
+End Class
