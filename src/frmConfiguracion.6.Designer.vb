@@ -250,7 +250,7 @@ Partial Class frmConfiguracion
         Me.MenuSuperior = New ToolStrip()
         Me.btnSalir = New ToolStripButton()
         Me.btnNuevo = New ToolStripButton()
-        Me.btnGrabar = New New()
+        Me.btnGrabar = New ToolStripButton()
         Me.btnAyuda = New ToolStripButton()
         Me.Tab = New TabControl()
         Me.TabPage1 = New TabPage()
@@ -352,7 +352,6 @@ Partial Class frmConfiguracion
         Me.ToolStripSeparator6 = New ToolStripSeparator()
         Me.ToolStripSeparator5 = New ToolStripSeparator()
         Me.ToolStripSeparator4 = New ToolStripSeparator()
-        Me.cboCampana = New New()
         Me.SuspendLayout()
         Me.usFecContrato.Name = "usFecContrato"
         Me.Label26.Name = "Label26" : Me.Label26.Text = "Contrato"
@@ -698,7 +697,6 @@ Partial Class frmConfiguracion
         Me.ToolStripSeparator6.Name = "ToolStripSeparator6"
         Me.ToolStripSeparator5.Name = "ToolStripSeparator5"
         Me.ToolStripSeparator4.Name = "ToolStripSeparator4"
-        Me.cboCampana.Name = "cboCampana"
         Me.ToolTip1.SetToolTip(Me.usCPostal, "C. postal")
         Me.ToolTip1.SetToolTip(Me.usPoblacion, "Población")
         Me.ToolTip1.SetToolTip(Me.usProvincia, "Provincia")
