@@ -197,6 +197,7 @@ Partial Public Class frmCarroCompra
             ' expression.
             dv2.Sort = "FechaO DESC, SR DESC, [Nº] DESC"
             GV1.DataSource = dv2
+            AvisoEspera("")
         End If
 
 
@@ -343,10 +344,10 @@ Partial Public Class frmCarroCompra
             Dim _c As String = grid.Columns(e.ColumnIndex).Name.ToUpper
 
             Select Case _c
-                ' CellFormatting runs for every painted cell. A non-empty value therefore shows
-                ' the whole column and locks its row each time the cell is drawn.
+                ' CellFormatting runs for every painted cell. A non-empty value shows the whole
+                ' column and locks its row once; setting them on each paint repaints without end.
                 Case "MÓDULO"
-                    If NoNulos(e.Value.ToString) <> "" Then
+                    If NoNulos(e.Value.ToString) <> "" And Not grid.Rows(e.RowIndex).ReadOnly Then
                         grid.Columns(e.ColumnIndex).Visible = True
                         grid.Rows(e.RowIndex).ReadOnly = True
                     End If
@@ -364,7 +365,7 @@ Partial Public Class frmCarroCompra
                     End If
 
                 Case "LOTE"
-                    If NoNulos(e.Value.ToString) <> "" Then
+                    If NoNulos(e.Value.ToString) <> "" And Not grid.Rows(e.RowIndex).ReadOnly Then
                         grid.Columns(e.ColumnIndex).Visible = True
                         grid.Rows(e.RowIndex).ReadOnly = True
                     End If

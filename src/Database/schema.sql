@@ -2058,6 +2058,7 @@ CREATE TABLE dbo.Reservas (
 [FechaEnvio] DATETIME NULL,
 [Orden] NVARCHAR(255) NULL,
 [Modulo] NVARCHAR(255) NULL,
+[Lote] NVARCHAR(255) NULL,
 [IPV] REAL NULL,
 [IBA] REAL NULL,
 [TipoUni] NVARCHAR(255) NULL,
@@ -3686,7 +3687,7 @@ BEGIN
 SET NOCOUNT ON;
 IF @Accion = 'FC'
 BEGIN
-SELECT a.Codigo, a.Descripcion, ISNULL(ca.Precio, a.Venta) AS Precio, a.TipoIVA, a.TipoUni, a.UniCaja, ISNULL(ca.Descuento, a.Descuento) AS Descuento, ISNULL(ca.Promo, a.Promo) AS Promo, a.IPV, a.IBA, a.stock AS Stock, ca.Orden FROM CampanasAr ca INNER JOIN Articulos a ON ca.Articulo = a.Codigo WHERE ca.Campana = @Campana AND a.Codigo LIKE '%' + ISNULL(@Codigo, '') + '%' AND a.Descripcion LIKE '%' + ISNULL(@Descripcion, '') + '%'
+SELECT a.Id AS [ID], a.Codigo AS [Artículo], a.Descripcion AS [Descripción], CAST(0 AS BIT) AS [(_)], 0.0 AS [VENTA_HOY], 0.0 AS [C_BONIF], 0.0 AS [C_TOTAL], ISNULL(a.TipoUni,'C') AS [TU], ISNULL(a.TipoUni,'C') AS [TUA], ISNULL(a.UniCaja,1) AS [UD_CAJA], ISNULL(ca.Precio, a.Venta) AS [PRECIO], ISNULL(ca.Precio, a.Venta)*ISNULL(a.UniCaja,1) AS [PRECIO_CAJA], CASE WHEN ISNULL(a.TipoUni,'C')='C' THEN ISNULL(ca.Precio, a.Venta)*ISNULL(a.UniCaja,1) ELSE ISNULL(ca.Precio, a.Venta) END AS [PRECIO_HOY], ISNULL(ca.Descuento, a.Descuento) AS [DTO_HOY], ISNULL(ca.Promo, a.Promo) AS [PROMO], a.TipoIVA AS [tIVA], ISNULL(i.Iva,0) AS [%IVA], ISNULL(i.Recargo,0) AS [%REQ], ISNULL(a.IPV,0) AS [IPV], ISNULL(a.IBA,0) AS [IBA], ISNULL(a.DtoMax,'') AS [DTO_MAX], '' AS [DTO_TIPO], '' AS [STOCK_C], '' AS [STOCK_U], '' AS [F_ENTRADA], ca.Orden AS [ORDEN] FROM CampanasAr ca INNER JOIN Articulos a ON ca.Articulo = a.Codigo LEFT JOIN TiposIva i ON a.TipoIVA = i.Codigo WHERE ca.Campana = @Campana AND a.Codigo LIKE '%' + ISNULL(@Codigo, '') + '%' AND a.Descripcion LIKE '%' + ISNULL(@Descripcion, '') + '%'
 SET @Result = 'OK|'
 RETURN 0
 END
@@ -3797,7 +3798,7 @@ RETURN 0
 END
 IF @Accion = 'FC'
 BEGIN
-SELECT t.Articulo AS Codigo, a.Descripcion, t.Precio, t.Descuento, t.Promo, t.Desde, t.Hasta, t.Activa, t.TIPO, a.TipoIVA, a.TipoUni, a.UniCaja, a.IPV, a.IBA FROM Ofertas t LEFT JOIN Articulos a ON t.Articulo = a.Codigo WHERE t.Campana = @Campana AND t.Cliente = @Cliente AND t.Articulo LIKE '%' + ISNULL(@Codigo, '') + '%' AND ISNULL(a.Descripcion, '') LIKE '%' + ISNULL(@Descripcion, '') + '%'
+SELECT a.Id AS [ID], a.Codigo AS [Artículo], a.Descripcion AS [Descripción], CAST(0 AS BIT) AS [(_)], 0.0 AS [VENTA_HOY], 0.0 AS [C_BONIF], 0.0 AS [C_TOTAL], ISNULL(a.TipoUni,'C') AS [TU], ISNULL(a.TipoUni,'C') AS [TUA], ISNULL(a.UniCaja,1) AS [UD_CAJA], ISNULL(t.Precio, a.Venta) AS [PRECIO], ISNULL(t.Precio, a.Venta)*ISNULL(a.UniCaja,1) AS [PRECIO_CAJA], CASE WHEN ISNULL(a.TipoUni,'C')='C' THEN ISNULL(t.Precio, a.Venta)*ISNULL(a.UniCaja,1) ELSE ISNULL(t.Precio, a.Venta) END AS [PRECIO_HOY], ISNULL(t.Descuento, a.Descuento) AS [DTO_HOY], ISNULL(t.Promo, a.Promo) AS [PROMO], a.TipoIVA AS [tIVA], ISNULL(i.Iva,0) AS [%IVA], ISNULL(i.Recargo,0) AS [%REQ], ISNULL(a.IPV,0) AS [IPV], ISNULL(a.IBA,0) AS [IBA], ISNULL(a.DtoMax,'') AS [DTO_MAX], '' AS [DTO_TIPO], '' AS [STOCK_C], '' AS [STOCK_U], '' AS [F_ENTRADA], NULL AS [ORDEN], t.Desde, t.Hasta, t.TIPO FROM Ofertas t INNER JOIN Articulos a ON t.Articulo = a.Codigo LEFT JOIN TiposIva i ON a.TipoIVA = i.Codigo WHERE t.Campana = @Campana AND t.Cliente = @Cliente AND a.Codigo LIKE '%' + ISNULL(@Codigo, '') + '%' AND ISNULL(a.Descripcion, '') LIKE '%' + ISNULL(@Descripcion, '') + '%'
 SET @Result = 'OK|'
 RETURN 0
 END
@@ -4184,7 +4185,7 @@ CREATE PROCEDURE DameDatosActividadFCLO
 AS
 BEGIN
 SET NOCOUNT ON;
-SELECT a.Campana, cp.Descripcion AS CampanaNombre, a.Lista, a.Operador, o.Nombre AS OperadorNombre, COUNT(a.Id) AS Acciones, SUM(CASE WHEN r.Venta = 1 THEN 1 ELSE 0 END) AS Ventas, SUM(CASE WHEN r.Led = 1 THEN 1 ELSE 0 END) AS Leads, SUM(CASE WHEN r.SINRespuesta = 1 THEN 1 ELSE 0 END) AS SinRespuesta, SUM(CASE WHEN r.NOInteresa = 1 THEN 1 ELSE 0 END) AS NoInteresa, SUM(CASE WHEN r.Agenda = 1 THEN 1 ELSE 0 END) AS Agenda, SUM(CASE WHEN ISNULL(a.Resultado, '') = '' THEN 1 ELSE 0 END) AS Pendientes, SUM(ISNULL(a.Duracion, 0)) AS Duracion FROM Acciones a LEFT JOIN Resultados r ON a.Resultado = r.Codigo LEFT JOIN Colaboradores o ON a.Operador = o.Codigo LEFT JOIN Campanas cp ON a.Campana = cp.Codigo WHERE a.Fecha >= @FechaI AND a.Fecha < DATEADD(DAY, 1, @FechaF) AND ISNULL(a.Campana, '') LIKE ISNULL(@Campana, '%') AND ISNULL(a.Lista, '') LIKE ISNULL(@Lista, '%') AND ISNULL(a.Operador, '') LIKE ISNULL(@Operador, '%') GROUP BY a.Campana, cp.Descripcion, a.Lista, a.Operador, o.Nombre
+SELECT CASE WHEN @Agrupacion = '4' THEN CONVERT(VARCHAR(10), a.Fecha, 103) ELSE '' END AS Fecha, CASE WHEN @Agrupacion = '4' THEN '' ELSE a.Operador END AS Operador, CASE WHEN @Agrupacion = '4' THEN '' ELSE o.Nombre END AS [Operador(a)], CASE WHEN @Agrupacion IN ('1','3','5') THEN a.Campana ELSE '' END AS Campana, CASE WHEN @Agrupacion IN ('1','3','5') THEN cp.Descripcion ELSE '' END AS [Campaña], CASE WHEN @Agrupacion IN ('2','3','5') THEN a.Lista ELSE '' END AS ListaC, CASE WHEN @Agrupacion IN ('2','3','5') THEN lt.Descripcion ELSE '' END AS Lista, COUNT(a.Id) AS Acciones, SUM(CASE WHEN r.Venta = 1 THEN 1 ELSE 0 END) AS Ventas, SUM(CASE WHEN r.Led = 1 THEN 1 ELSE 0 END) AS Leads, SUM(CASE WHEN r.SINRespuesta = 1 THEN 1 ELSE 0 END) AS SinRespuesta, SUM(CASE WHEN r.NOInteresa = 1 THEN 1 ELSE 0 END) AS NoInteresa, SUM(CASE WHEN r.Agenda = 1 THEN 1 ELSE 0 END) AS Agenda, SUM(CASE WHEN ISNULL(a.Resultado, '') = '' THEN 1 ELSE 0 END) AS Pendientes, SUM(ISNULL(a.Duracion, 0)) AS Duracion FROM Acciones a LEFT JOIN Resultados r ON a.Resultado = r.Codigo LEFT JOIN Colaboradores o ON a.Operador = o.Codigo LEFT JOIN Campanas cp ON a.Campana = cp.Codigo LEFT JOIN ListasT lt ON a.Lista = lt.Codigo WHERE a.Fecha >= @FechaI AND a.Fecha < DATEADD(DAY, 1, @FechaF) AND ISNULL(a.Campana, '') LIKE ISNULL(@Campana, '%') AND ISNULL(a.Lista, '') LIKE ISNULL(@Lista, '%') AND ISNULL(a.Operador, '') LIKE ISNULL(@Operador, '%') GROUP BY CASE WHEN @Agrupacion = '4' THEN CONVERT(VARCHAR(10), a.Fecha, 103) ELSE '' END, CASE WHEN @Agrupacion = '4' THEN '' ELSE a.Operador END, CASE WHEN @Agrupacion = '4' THEN '' ELSE o.Nombre END, CASE WHEN @Agrupacion IN ('1','3','5') THEN a.Campana ELSE '' END, CASE WHEN @Agrupacion IN ('1','3','5') THEN cp.Descripcion ELSE '' END, CASE WHEN @Agrupacion IN ('2','3','5') THEN a.Lista ELSE '' END, CASE WHEN @Agrupacion IN ('2','3','5') THEN lt.Descripcion ELSE '' END ORDER BY 1, 3
 RETURN 0
 END
 GO
