@@ -42,6 +42,20 @@ Public Class ConfiguracionTests
     End Sub
 
     <Fact>
+    Public Sub New_routes_take_the_next_route_number()
+        Db.Conectar()
+        Dim m As String = Marca()
+        Dim F As New frmRutas
+        F.Show()
+        For Each c In {"A", "B"}
+            Dim r As DataRow = F.Datos.NewRow : r("Codigo") = c & m : F.Datos.Rows.Add(r)
+        Next
+        F.Grabar()
+        Dim t As DataTable = ObtenerDatos("select ID_RUTA from Rutas where Codigo in ('A" & m & "', 'B" & m & "') order by ID_RUTA")
+        Assert.Equal(CLng(t.Rows(0)(0)) + 1, CLng(t.Rows(1)(0)))
+    End Sub
+
+    <Fact>
     Public Sub A_Parametrica_key_is_added_changed_and_deleted_from_its_window()
         Db.Conectar()
         Dim k As String = "K" & Marca()

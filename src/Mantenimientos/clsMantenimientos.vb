@@ -51,7 +51,7 @@ Public Class clsMantenimientos
     End Function
 End Class
 
-Friend Class frmMantenimiento
+Public Class frmMantenimiento
     Inherits Form
     Friend Tabla, Codigo, Filtro, Resultado As String
     Friend Datos As DataTable
@@ -115,6 +115,8 @@ Friend Class frmMantenimiento
                 End If
                 Select Case r.RowState
                     Case DataRowState.Added
+                        ' An ID_ key is no identity: a new row takes the next number.
+                        If k.ToUpper.StartsWith("ID_") Then campos.Add("[" & k & "]") : valores.Add("(select isnull(max([" & k & "]),0)+1 from " & Tabla & ")")
                         cmd.CommandText = "INSERT INTO " & Tabla & " (" & String.Join(",", campos) & ") VALUES (" & String.Join(",", valores) & ")"
                     Case DataRowState.Modified
                         cmd.CommandText = "UPDATE " & Tabla & " SET " & String.Join(",", campos.Select(Function(c, i) c & "=" & valores(i))) & " WHERE [" & k & "]=@k"
