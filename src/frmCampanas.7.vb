@@ -334,19 +334,14 @@ Partial Public Class frmCampanas
         If Not IsDate(FePresupuesto.Text) Then FePresupuesto.Text = Format(Now, "dd/MM/yyyy")
         Datos("update Campanas set SrPresupuesto=@p1, NrPresupuesto=@p2, FePresupuesto=@p3, ImPresupuesto=@p4 where Id=@p0", CInt(Val(numIDCampana.Text)), SrPresupuesto.Text, CInt(Val(NrPresupuesto.Text)), CDate(FePresupuesto.Text), NoNulosN(ITotal.Text))
     End Sub
+    ''' <summary>The campaign's budget row, printed through the grid printout.</summary>
     Private Sub btnImprimirP_Click(sender As Object, e As EventArgs) Handles btnImprimirP.Click
-        Dim pd As New Printing.PrintDocument
-        AddHandler pd.PrintPage, Sub(s, a) a.Graphics.DrawString(TextoPresupuesto(), New Font("Arial", 10), Brushes.Black, 50, 50)
-        pd.Print()
+        If numIDCampana.Text <= "0" Then Exit Sub
+        Dim dt As DataTable = Datos("select Codigo as [Código], Descripcion as [Campaña], Desde, Hasta, SrPresupuesto, NrPresupuesto, FePresupuesto, ImPresupuesto, Empresa from Campanas where Id=@p0", CInt(Val(numIDCampana.Text)))
+        Call New Impresion.Imprimir().ImprimirGrid(vvvAplicacion, "Presupuesto " & SrPresupuesto.Text & "/" & NrPresupuesto.Text, txtNombreC.Text, dt, GridC)
     End Sub
-    Friend Function TextoPresupuesto() As String
-        Return "Presupuesto " & SrPresupuesto.Text & "/" & NrPresupuesto.Text & "  " & FePresupuesto.Text & vbCrLf &
-            "Campaña " & txtCodigoC.Text & " " & txtNombreC.Text & "  " & InicioC.Text & " - " & FinalC.Text & vbCrLf &
-            "Empresa " & txtEmpresa.Text & " " & txt_Nombre.Text & vbCrLf & "Importe campaña: " & ICam.Text & "   Minutos: " & IMC.Text & "   Total: " & ITotal.Text
-    End Function
     Private Sub btnEnviarEmail_Click(sender As Object, e As EventArgs) Handles btnEnviarEmail.Click
-        If txt_Email.Text = "" Then Exit Sub
-        Process.Start("mailto:" & txt_Email.Text & "?subject=" & Uri.EscapeDataString("Campaña " & txtNombreC.Text) & "&body=" & Uri.EscapeDataString(TextoPresupuesto()))
+        MailSMS.EMAIL.EnviarEmail(vvvAplicacion, txtCodigoC.Text, "", "", "", 0, "", txt_Nombre.Text, txt_Email.Text, vAsunto:="Campaña " & txtNombreC.Text)
     End Sub
 #End Region
 
