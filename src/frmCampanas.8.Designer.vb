@@ -469,7 +469,7 @@ Partial Class frmCampanas
         Me.Label34.Name = "Label34" : Me.Label34.Text = "Código"
         Me.GroupBox6.Name = "GroupBox6"
         Me.txtFiltro.Name = "txtFiltro"
-        Me.pesCerrarCampana.Name = "pesCerrarCampana" : Me.pesCerrarCampana.Text = "Cerrar"
+        Me.pesCerrarCampana.Name = "pesCerrarCampana" : Me.pesCerrarCampana.Text = "Borrar acciones"
         Me.GroupBox8.Name = "GroupBox8" : Me.GroupBox8.Text = "Tarifa"
         Me.GroupBox13.Name = "GroupBox13" : Me.GroupBox13.Text = "Acciones"
         Me.opcPendientes.Name = "opcPendientes" : Me.opcPendientes.Text = "Pendientes"
@@ -494,7 +494,7 @@ Partial Class frmCampanas
         Me.cboMotivosUnico.Name = "cboMotivosUnico"
         Me.chkPedirEnvio.Name = "chkPedirEnvio" : Me.chkPedirEnvio.Text = "Pedir fecha envío"
         Me.chkMostrarTodosArt.Name = "chkMostrarTodosArt" : Me.chkMostrarTodosArt.Text = "Mostrar todos los artículos"
-        Me.pesLimpiar.Name = "pesLimpiar" : Me.pesLimpiar.Text = "Limpiar"
+        Me.pesLimpiar.Name = "pesLimpiar" : Me.pesLimpiar.Text = "Cerrar campaña"
         Me.cboCampanaO.Name = "cboCampanaO"
         Me.GroupBox15.Name = "GroupBox15" : Me.GroupBox15.Text = "Origen (campaña, lista, operador)"
         Me.GroupBox16.Name = "GroupBox16" : Me.GroupBox16.Text = "Archivar en (campaña, lista, operador)"
@@ -1231,15 +1231,6 @@ Partial Class frmCampanas
         Me.GroupBox3.SetBounds(472, 6, 116, 44)
         Me.Duplicar.Controls.Add(Me.GroupBox3)
         Me.pesCerrarCampana.AutoScroll = True
-        Me.chkBorrarAcFueraC.AutoSize = True : Me.chkBorrarAcFueraC.Location = New Point(6, 21)
-        Me.GroupBox7.Controls.Add(Me.chkBorrarAcFueraC)
-        Me.btnCerrarCampana.SetBounds(6, 48, 120, 24)
-        Me.GroupBox7.Controls.Add(Me.btnCerrarCampana)
-        Me.btnActivar.SetBounds(130, 48, 80, 24)
-        Me.GroupBox7.Controls.Add(Me.btnActivar)
-        Me.GroupBox7.SetBounds(6, 6, 334, 74)
-        Me.pesCerrarCampana.Controls.Add(Me.GroupBox7)
-        Me.pesLimpiar.AutoScroll = True
         Me.cboCampanaO.SetBounds(6, 18, 200, 20)
         Me.GroupBox15.Controls.Add(Me.cboCampanaO)
         Me.cboListaO.SetBounds(6, 48, 200, 20)
@@ -1247,7 +1238,7 @@ Partial Class frmCampanas
         Me.cboOperadorO.SetBounds(6, 78, 200, 20)
         Me.GroupBox15.Controls.Add(Me.cboOperadorO)
         Me.GroupBox15.SetBounds(6, 6, 216, 104)
-        Me.pesLimpiar.Controls.Add(Me.GroupBox15)
+        Me.pesCerrarCampana.Controls.Add(Me.GroupBox15)
         Me.chkAccionesLista.AutoSize = True : Me.chkAccionesLista.Location = New Point(6, 21)
         Me.GroupBox16.Controls.Add(Me.chkAccionesLista)
         Me.cboCampanaE.SetBounds(6, 48, 200, 20)
@@ -1257,7 +1248,7 @@ Partial Class frmCampanas
         Me.cboOperadorE.SetBounds(6, 108, 200, 20)
         Me.GroupBox16.Controls.Add(Me.cboOperadorE)
         Me.GroupBox16.SetBounds(228, 6, 216, 134)
-        Me.pesLimpiar.Controls.Add(Me.GroupBox16)
+        Me.pesCerrarCampana.Controls.Add(Me.GroupBox16)
         Me.opcPendientes.AutoSize = True : Me.opcPendientes.Location = New Point(6, 21)
         Me.GroupBox13.Controls.Add(Me.opcPendientes)
         Me.opcVencidas.AutoSize = True : Me.opcVencidas.Location = New Point(6, 51)
@@ -1265,21 +1256,30 @@ Partial Class frmCampanas
         Me.OpcTodas.AutoSize = True : Me.OpcTodas.Location = New Point(6, 81)
         Me.GroupBox13.Controls.Add(Me.OpcTodas)
         Me.GroupBox13.SetBounds(6, 144, 110, 104)
-        Me.pesLimpiar.Controls.Add(Me.GroupBox13)
+        Me.pesCerrarCampana.Controls.Add(Me.GroupBox13)
         Me.FDesde.SetBounds(6, 18, 140, 20)
         Me.GroupBox11.Controls.Add(Me.FDesde)
         Me.GroupBox11.SetBounds(122, 144, 156, 44)
-        Me.pesLimpiar.Controls.Add(Me.GroupBox11)
+        Me.pesCerrarCampana.Controls.Add(Me.GroupBox11)
         Me.fHasta.SetBounds(6, 18, 140, 20)
         Me.GroupBox12.Controls.Add(Me.fHasta)
         Me.GroupBox12.SetBounds(284, 144, 156, 44)
-        Me.pesLimpiar.Controls.Add(Me.GroupBox12)
+        Me.pesCerrarCampana.Controls.Add(Me.GroupBox12)
         Me.btnBorrarAcciones.SetBounds(6, 18, 130, 24)
         Me.GroupBox9.Controls.Add(Me.btnBorrarAcciones)
         Me.btnQuitarSelecciones.SetBounds(6, 48, 130, 24)
         Me.GroupBox9.Controls.Add(Me.btnQuitarSelecciones)
         Me.GroupBox9.SetBounds(446, 144, 146, 74)
-        Me.pesLimpiar.Controls.Add(Me.GroupBox9)
+        Me.pesCerrarCampana.Controls.Add(Me.GroupBox9)
+        Me.pesLimpiar.AutoScroll = True
+        Me.chkBorrarAcFueraC.AutoSize = True : Me.chkBorrarAcFueraC.Location = New Point(6, 21)
+        Me.GroupBox7.Controls.Add(Me.chkBorrarAcFueraC)
+        Me.btnCerrarCampana.SetBounds(6, 48, 120, 24)
+        Me.GroupBox7.Controls.Add(Me.btnCerrarCampana)
+        Me.btnActivar.SetBounds(130, 48, 80, 24)
+        Me.GroupBox7.Controls.Add(Me.btnActivar)
+        Me.GroupBox7.SetBounds(6, 6, 334, 74)
+        Me.pesLimpiar.Controls.Add(Me.GroupBox7)
         Me.Pestanas.TabPages.AddRange(New TabPage() {Me.Planificacion, Me.Empresa, Me.Listas, Me.Acciones, Me.Resultados, Me.Oportunidades, Me.Operadores, Me.FpCampana, Me.Cuestionarios, Me.Duplicar, Me.pesCerrarCampana, Me.pesLimpiar})
         Me.Controls.Add(Me.Pestanas)
         Me.Controls.Add(Me.GridC)

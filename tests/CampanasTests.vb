@@ -33,11 +33,14 @@ Public Class CampanasTests
         Next
     End Sub
 
-    ''' <summary>Answers Yes to the message boxes a click raises.</summary>
+    ''' <summary>Answers Yes to the message boxes a click raises, and a wrong password to frmPWD.</summary>
+    Private Shared Vistos As New List(Of String)
     Private Shared Sub ContestarSi(accion As Action)
         Dim t As New System.Windows.Forms.Timer With {.Interval = 200}
         AddHandler t.Tick, Sub()
                                For Each f As System.Windows.Forms.Form In System.Windows.Forms.Application.OpenForms.Cast(Of System.Windows.Forms.Form).ToArray
+                                   If TypeOf f Is frmPWD Then CType(f, frmPWD).txtPWD.Text = "mal" : f.DialogResult = System.Windows.Forms.DialogResult.OK
+                                   If f.Modal AndAlso Not Vistos.Contains(f.Text) Then Vistos.Add(f.Text)
                                    If f.Modal AndAlso f.GetType.Name.Contains("MessageBox") Then f.DialogResult = System.Windows.Forms.DialogResult.Yes
                                Next
                            End Sub
@@ -96,7 +99,7 @@ Public Class CampanasTests
         Dim F = Abrir()
         F.chkCerradas.Checked = True : F.btnActualizarC.PerformClick() : Elegir(F, c)
         F.InicioC.Text = "01/01/2026" : F.FinalC.Text = "31/12/2026"
-        F.Pestanas.SelectedTab = F.pesCerrarCampana : F.chkBorrarAcFueraC.Checked = True
+        F.Pestanas.SelectedTab = F.pesLimpiar : F.chkBorrarAcFueraC.Checked = True
         Assert.Equal(c, F.txtCodigoC.Text)
         ContestarSi(Sub() F.btnCerrarCampana.PerformClick())
         Assert.Equal(1, Cuenta("select * from Campanas where Codigo='" & c & "' and Cerrada=1"))
@@ -107,16 +110,24 @@ Public Class CampanasTests
     End Sub
 
     <Fact>
-    Public Sub The_clean_up_password_is_refused_when_wrong_or_not_set()
-        Db.Conectar()
-        Dim k As String = "PWD_" & Marca()
+    Public Sub A_wrong_or_unset_clean_up_password_deletes_no_pending_action()
+        Dim c As String = Marca(), k As String = "PWD_CONF_1"
+        Dim F = Abrir()
+        EjecutaBD("delete from Parametrica where Clave='" & k & "'")
         Dim P As New frmPWD With {.claveParametro = k}
-        P.txtPWD.Text = ""
         Assert.False(P.Comprobar())
         EjecutaBD("insert into Parametrica (Clave, Valor) values ('" & k & "', 'secreto')")
-        P.txtPWD.Text = "otra"
-        Assert.False(P.Comprobar())
+        EjecutaBD("insert into Campanas (Codigo, Descripcion, Cerrada, Orden) values ('" & c & "', 'Limpiar', 0, '0')")
+        EjecutaBD("insert into Acciones (Fecha, Campana) values (DATEADD(day, -2, GETDATE()), '" & c & "')")
+        F.Pestanas.SelectedTab = F.pesCerrarCampana
+        F.cboCampanaO.SelectedValue = c : F.cboListaO.SelectedIndex = -1 : F.cboOperadorO.SelectedIndex = -1
+        Vistos.Clear()
+        ContestarSi(Sub() F.btnBorrarAcciones.PerformClick())
+        Assert.Contains("CLAVE INVÁLIDA", Vistos)
+        Assert.DoesNotContain("PROCESO COMPLETADO", Vistos)
+        Assert.Equal(1, Cuenta("select * from Acciones where Campana='" & c & "'"))
         P.txtPWD.Text = "secreto"
         Assert.True(P.Comprobar())
+        F.Close()
     End Sub
 End Class
