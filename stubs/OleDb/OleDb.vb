@@ -1,0 +1,190 @@
+' Stand-in for System.Data.OleDb with the Microsoft ACE provider (Excel and text files): Mono has no OleDb and ACE is a
+' Windows program. Sheets of .xlsx files are read and written through EPPlus: SELECT * FROM [Sheet$], the sheet list
+' (GetOleDbSchemaTable), and SELECT ... INTO [sheet] ... IN ''[ODBC;...] (rows from SQL Server) or
+' IN ''[Excel 12.0;DATABASE=file] FROM file.txt (rows of a delimited text file). Other connection strings go to SqlClient.
+Imports System.Data.Common
+Imports System.Data.SqlClient
+Imports System.Text.RegularExpressions
+Imports OfficeOpenXml
+
+Namespace Global.System.Data.OleDb
+    Public Class OleDbSchemaGuid
+        Public Shared ReadOnly Tables As New Guid("c8b52229-5cf3-11ce-ade5-00aa0044773d")
+    End Class
+
+    Public Class OleDbConnection
+        Implements IDisposable
+        Public Property ConnectionString As String
+        Public Property State As ConnectionState = ConnectionState.Closed
+        Public Sub New(Optional connectionString As String = "")
+            Me.ConnectionString = connectionString
+        End Sub
+        Friend Function Valor(clave As String) As String
+            Dim b As New DbConnectionStringBuilder With {.ConnectionString = ConnectionString}
+            Return If(b.ContainsKey(clave), CStr(b(clave)), "")
+        End Function
+        Friend ReadOnly Property EsAce As Boolean
+            Get
+                Return Valor("Provider").ToUpper.Contains("ACE") OrElse Valor("Provider").ToUpper.Contains("JET")
+            End Get
+        End Property
+        Friend Function SqlCadena() As String
+            Dim b As New DbConnectionStringBuilder With {.ConnectionString = ConnectionString}
+            b.Remove("Provider")
+            Return b.ConnectionString
+        End Function
+        Public Sub Open()
+            If EsAce AndAlso Not Valor("Extended Properties").ToUpper.Contains("TEXT") AndAlso Not IO.File.Exists(Valor("Data Source")) AndAlso Not Valor("Data Source").EndsWith(".xlsx", StringComparison.OrdinalIgnoreCase) Then Throw New IO.FileNotFoundException("No se encuentra el fichero", Valor("Data Source"))
+            State = ConnectionState.Open
+        End Sub
+        Public Sub Close()
+            State = ConnectionState.Closed
+        End Sub
+        Public Sub Dispose() Implements IDisposable.Dispose
+            Close()
+        End Sub
+        Public Function GetOleDbSchemaTable(schema As Guid, restrictions As Object()) As DataTable
+            Dim dt As New DataTable
+            dt.Columns.Add("TABLE_NAME")
+            dt.Columns.Add("TABLE_TYPE")
+            For Each h In Libro.Hojas(Valor("Data Source"))
+                dt.Rows.Add(h & "$", "TABLE")
+            Next
+            Return dt
+        End Function
+    End Class
+
+    Public Class OleDbCommand
+        Implements IDisposable
+        Public Property CommandText As String
+        Public Property Connection As OleDbConnection
+        Public Sub New(Optional sql As String = "", Optional cn As OleDbConnection = Nothing)
+            CommandText = sql : Connection = cn
+        End Sub
+        ''' <summary>SELECT ... INTO [sheet]: the rows of the rest of the statement go to a new sheet; returns their count.</summary>
+        Public Function ExecuteNonQuery() As Integer
+            Dim sql = CommandText
+            Dim mInto = Regex.Match(sql, "\bINTO\s+\[([^\]]+)\]", RegexOptions.IgnoreCase)
+            Dim mIn = Regex.Match(sql, "\bIN\s+''\[([^\]]*)\]", RegexOptions.IgnoreCase)
+            If Not mInto.Success Then Throw New NotSupportedException("OleDb stand-in: only SELECT ... INTO [sheet] is available here.")
+            sql = sql.Remove(mIn.Index, mIn.Length).Remove(mInto.Index, mInto.Length)
+            Dim ext As New DbConnectionStringBuilder With {.ConnectionString = "X=" & mIn.Groups(1).Value}
+            Dim dt As DataTable, destino As String
+            If mIn.Groups(1).Value.StartsWith("ODBC;", StringComparison.OrdinalIgnoreCase) Then
+                destino = Connection.Valor("Data Source")
+                sql = Regex.Replace(sql, "#(\d\d)/(\d\d)/(\d{4})( [\d:]+)?#", "'$3$1$2$4'")
+                dt = New DataTable
+                Using da As New SqlDataAdapter(sql, String.Format("Data Source={0};Initial Catalog={1};User ID={2};Password={3}", ext("Server"), ext("Database"), ext("UID"), ext("PWD")))
+                    da.Fill(dt)
+                End Using
+            Else
+                destino = CStr(ext("DATABASE"))
+                dt = Libro.LeerTexto(Regex.Match(sql, "\bFROM\s+(.+?)\s*$", RegexOptions.IgnoreCase).Groups(1).Value.Trim("["c, "]"c))
+            End If
+            Libro.Escribir(destino, mInto.Groups(1).Value, dt)
+            Return dt.Rows.Count
+        End Function
+        Public Sub Dispose() Implements IDisposable.Dispose
+        End Sub
+    End Class
+
+    Public Class OleDbDataAdapter
+        Implements IDisposable
+        Public ReadOnly Property TableMappings As New DataTableMappingCollection
+        Private ReadOnly vSql As String, vCn As OleDbConnection
+        Public Sub New(sql As String, cn As OleDbConnection)
+            vSql = sql : vCn = cn
+        End Sub
+        Public Sub New(sql As String, connectionString As String)
+            Me.New(sql, New OleDbConnection(connectionString))
+        End Sub
+        Public Function Fill(dt As DataTable) As Integer
+            If Not vCn.EsAce Then
+                Using da As New SqlDataAdapter(vSql, vCn.SqlCadena())
+                    Return da.Fill(dt)
+                End Using
+            End If
+            Dim hoja = Regex.Match(vSql, "\bFROM\s+\[([^\]]+)\]", RegexOptions.IgnoreCase).Groups(1).Value.TrimEnd("$"c)
+            Libro.Leer(vCn.Valor("Data Source"), hoja, dt, Not vCn.Valor("Extended Properties").ToUpper.Contains("HDR=NO"))
+            Return dt.Rows.Count
+        End Function
+        Public Function Fill(ds As DataSet) As Integer
+            Dim nombre = If(TableMappings.Contains("Table"), TableMappings("Table").DataSetTable, "Table")
+            Dim dt = If(ds.Tables.Contains(nombre), ds.Tables(nombre), ds.Tables.Add(nombre))
+            Return Fill(dt)
+        End Function
+        Public Sub Dispose() Implements IDisposable.Dispose
+        End Sub
+    End Class
+
+    ''' <summary>Workbook access through EPPlus (.xlsx) and delimited text files.</summary>
+    Friend Module Libro
+        Private Function Paquete(ruta As String) As ExcelPackage
+            If ruta.EndsWith(".xls", StringComparison.OrdinalIgnoreCase) Then Throw New NotSupportedException("Formato .xls (Excel 97-2003) no disponible aquí: use .xlsx")
+            Return New ExcelPackage(New IO.FileInfo(ruta))
+        End Function
+        Function Hojas(ruta As String) As List(Of String)
+            Using p = Paquete(ruta)
+                Return p.Workbook.Worksheets.Select(Function(w) w.Name).ToList()
+            End Using
+        End Function
+        ''' <summary>A sheet into dt; columns of numbers only are Double, of dates only DateTime, else String.</summary>
+        Sub Leer(ruta As String, hoja As String, dt As DataTable, cabecera As Boolean)
+            Using p = Paquete(ruta)
+                Dim w = If(hoja = "", p.Workbook.Worksheets.FirstOrDefault(), p.Workbook.Worksheets(hoja))
+                If w Is Nothing Then Throw New ArgumentException("No existe la hoja " & hoja)
+                If w.Dimension Is Nothing Then Return
+                Dim f0 = w.Dimension.Start.Row, nf = w.Dimension.End.Row, nc = w.Dimension.End.Column
+                Dim d0 = If(cabecera, f0 + 1, f0)
+                For c = 1 To nc
+                    Dim vals = Enumerable.Range(d0, Math.Max(0, nf - d0 + 1)).Select(Function(f) w.Cells(f, c).Value).Where(Function(v) v IsNot Nothing AndAlso CStr(v.ToString) <> "").ToList()
+                    Dim tipo = If(vals.Count > 0 AndAlso vals.All(Function(v) TypeOf v Is Double), GetType(Double), If(vals.Count > 0 AndAlso vals.All(Function(v) TypeOf v Is DateTime), GetType(DateTime), GetType(String)))
+                    Dim nombre = If(cabecera AndAlso w.Cells(f0, c).Value IsNot Nothing, w.Cells(f0, c).Value.ToString, "F" & c)
+                    If dt.Columns.Contains(nombre) Then nombre = "F" & c
+                    dt.Columns.Add(nombre, tipo)
+                Next
+                For f = d0 To nf
+                    Dim r = dt.NewRow()
+                    For c = 1 To nc
+                        Dim v = w.Cells(f, c).Value
+                        If v IsNot Nothing AndAlso v.ToString <> "" Then r(c - 1) = If(dt.Columns(c - 1).DataType Is GetType(String), v.ToString, v)
+                    Next
+                    dt.Rows.Add(r)
+                Next
+            End Using
+        End Sub
+        ''' <summary>A new sheet with a header row and the rows of dt (the file is created when missing).</summary>
+        Sub Escribir(ruta As String, hoja As String, dt As DataTable)
+            Using p = Paquete(ruta)
+                If p.Workbook.Worksheets(hoja) IsNot Nothing Then Throw New InvalidOperationException("La tabla '" & hoja & "' ya existe.")
+                Dim w = p.Workbook.Worksheets.Add(hoja)
+                For c = 0 To dt.Columns.Count - 1
+                    w.Cells(1, c + 1).Value = dt.Columns(c).ColumnName
+                    For f = 0 To dt.Rows.Count - 1
+                        If Not IsDBNull(dt.Rows(f)(c)) Then w.Cells(f + 2, c + 1).Value = dt.Rows(f)(c)
+                        If TypeOf dt.Rows(f)(c) Is DateTime Then w.Cells(f + 2, c + 1).Style.Numberformat.Format = "dd/mm/yyyy hh:mm"
+                    Next
+                Next
+                p.Save()
+            End Using
+        End Sub
+        ''' <summary>A delimited text file with a header row (delimiter: the first of ; | + found in the header, else comma).</summary>
+        Function LeerTexto(ruta As String) As DataTable
+            Dim dt As New DataTable
+            Dim lineas = IO.File.ReadAllLines(ruta, Text.Encoding.Default)
+            If lineas.Length = 0 Then Return dt
+            Dim sep As Char = ","c
+            For Each ch In ";|+"
+                If lineas(0).Contains(ch) Then sep = ch : Exit For
+            Next
+            Dim partir = Function(l As String) Regex.Split(l, Regex.Escape(sep.ToString) & "(?=(?:[^""]*""[^""]*"")*[^""]*$)").Select(Function(x) x.Trim(""""c)).ToArray()
+            For Each n In partir(lineas(0))
+                dt.Columns.Add(n)
+            Next
+            For Each l In lineas.Skip(1)
+                dt.Rows.Add(partir(l).Take(dt.Columns.Count).ToArray())
+            Next
+            Return dt
+        End Function
+    End Module
+End Namespace
