@@ -135,8 +135,10 @@ Partial Public Class frmImportar
                 vContactoID = If(w = "", 0, NoNulosN(SqlEscalar("SELECT TOP 1 ID FROM " & tabla & " WHERE " & w & " ORDER BY ID", prms.ToArray())))
                 Dim vals = campos.Select(Function(c, i) Prm("@v" & i, c.Value)).ToArray()
                 If vContactoID = 0 Then
-                    vContactoID = NoNulosN(SqlEscalar("INSERT INTO " & tabla & " (" & String.Join(",", campos.Keys.Select(Function(c) "[" & c & "]")) & ") VALUES (" &
-                                                      String.Join(",", vals.Select(Function(p) p.ParameterName)) & "); SELECT SCOPE_IDENTITY()", vals))
+                    ' Contact tables number their rows themselves (ID is the next after the highest, as the card does).
+                    vContactoID = NoNulosN(SqlEscalar("SELECT ISNULL(MAX(ID),0)+1 FROM " & tabla))
+                    SqlEjecuta("INSERT INTO " & tabla & " (ID" & String.Concat(campos.Keys.Select(Function(c) ",[" & c & "]")) & ") VALUES (" & vContactoID &
+                               String.Concat(vals.Select(Function(p) "," & p.ParameterName)) & ")", vals)
                     nNuevos += 1
                 Else
                     nExisten += 1

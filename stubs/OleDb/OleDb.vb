@@ -74,7 +74,9 @@ Namespace Global.System.Data.OleDb
                 destino = Connection.Valor("Data Source")
                 sql = Regex.Replace(sql, "#(\d\d)/(\d\d)/(\d{4})( [\d:]+)?#", "'$3$1$2$4'")
                 dt = New DataTable
-                Using da As New SqlDataAdapter(sql, String.Format("Data Source={0};Initial Catalog={1};User ID={2};Password={3}", ext("Server"), ext("Database"), ext("UID"), ext("PWD")))
+                ' The ODBC string names no port: the program's own (vvvPuerto) is taken then.
+                Dim srv = CStr(ext("Server")) & If(CStr(ext("Server")).Contains(",") OrElse Global.NorviNor.CRM.vvvPuerto = 0, "", "," & Global.NorviNor.CRM.vvvPuerto)
+                Using da As New SqlDataAdapter(sql, String.Format("Data Source={0};Initial Catalog={1};User ID={2};Password={3}", srv, ext("Database"), ext("UID"), ext("PWD")))
                     da.Fill(dt)
                 End Using
             Else

@@ -1,0 +1,133 @@
+Imports System.Windows.Forms
+Imports OfficeOpenXml
+
+' Import and export: contacts into a campaign list from an Excel file (frmImportar), televenta articles
+' (frmImportTeleventa), activity export to Excel (frmExportarActividad) and query export (frmExportarConsulta).
+Public Class ImportarTests
+    Private Shared ReadOnly M As String = "I" & DateTime.Now.Ticks.ToString().Substring(9)
+    Private Shared Aviso As String
+
+    Private Shared Sub Preparar()
+        Db.Conectar()
+        vvvTrue = "1" : vvvUsu = "admin"
+        vvvServidor = "127.0.0.1" : vvvPuerto = CLng(If(Environment.GetEnvironmentVariable("NORVINOR_SQL_PORT"), "14330")) : vvvBD = "CRM" : vvvBDUsuario = "sa" : vvvBDPwd = "x"
+        MiRutaAplicacion = IO.Path.Combine(IO.Path.GetTempPath(), M) & IO.Path.DirectorySeparatorChar
+        For Each d In {"", "Ficheros", "FicherosImport", "Export"}
+            IO.Directory.CreateDirectory(MiRutaAplicacion & d)
+        Next
+    End Sub
+
+    ' Answers every message box with OK (or Yes) and keeps the texts seen.
+    Private Shared Function Responder() As Timer
+        Aviso = ""
+        Dim t As New Timer With {.Interval = 150}
+        AddHandler t.Tick, Sub()
+                               For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.GetType().Name.Contains("MessageBox")).ToList()
+                                   Aviso &= String.Join("|", f.Controls.Cast(Of Control)().Select(Function(c) c.Text)) & "#"
+                                   Dim b = f.Controls.OfType(Of Button)().FirstOrDefault(Function(x) x.DialogResult = DialogResult.OK Or x.DialogResult = DialogResult.Yes)
+                                   If b IsNot Nothing Then b.PerformClick() Else f.Close()
+                               Next
+                           End Sub
+        t.Start()
+        Return t
+    End Function
+
+    Private Shared Sub Hoja(ruta As String, filas As Object()())
+        Using p As New ExcelPackage(New IO.FileInfo(ruta))
+            Dim w = p.Workbook.Worksheets.Add("Hoja1")
+            For f = 0 To filas.Length - 1
+                For c = 0 To filas(f).Length - 1
+                    w.Cells(f + 1, c + 1).Value = filas(f)(c)
+                Next
+            Next
+            p.Save()
+        End Using
+    End Sub
+
+    Private Shared Function N(sql As String) As Long
+        Return NoNulosN(ObtenerDatos(sql).Rows(0)(0))
+    End Function
+
+    Private Shared Sub CampanaLista(c As String, l As String)
+        EjecutaBD("insert into Campanas (Codigo, Descripcion, Cerrada, Orden) values ('" & c & "', 'Camp " & c & "', 0, '1')")
+        EjecutaBD("insert into ListasT (Codigo, Descripcion) values ('" & l & "', 'Lista " & l & "')")
+        EjecutaBD("insert into CampanasLT (Campana, ListaT) values ('" & c & "', '" & l & "')")
+    End Sub
+
+    <Fact>
+    Public Sub ImportaContactosEnListaSinDuplicarCIFyMarcaRobinson()
+        Preparar()
+        Dim c = "C" & M, l = "L" & M, pl = "P" & M
+        CampanaLista(c, l)
+        EjecutaBD("insert into Importaciones (Plantilla, Origen, Destino, Tipo, NoSiExiste) values ('" & pl & "', 'NOMBRE', 'Nombre', 'C', 0), ('" & pl & "', 'NIF', 'CIF', 'C', 1), ('" & pl & "', 'TELEFONO', 'Telefono1', 'C', 0)")
+        EjecutaBD("insert into Robinson (TELEFONO1, Fecha) values ('9" & M.Substring(1, 7) & "4', getdate())")
+        Hoja(MiRutaAplicacion & "Ficheros\imp.xlsx".Replace("\", IO.Path.DirectorySeparatorChar), {
+             New Object() {"NOMBRE", "NIF", "TELEFONO"},
+             New Object() {"Uno", M & "A", "9" & M.Substring(1, 7) & "1"},
+             New Object() {"Dos", M & "B", "9" & M.Substring(1, 7) & "2"},
+             New Object() {"Uno bis", M & "A", "9" & M.Substring(1, 7) & "3"},
+             New Object() {"Cuatro", M & "D", "9" & M.Substring(1, 7) & "4"},
+             New Object() {"Cinco", M & "E", "9" & M.Substring(1, 7) & "5"}})
+        Dim t = Responder()
+        Dim f As New frmImportar
+        f.Show() : Application.DoEvents()
+        f.cboPlantilla.SelectedValue = pl
+        f.txtFichero.Text = "imp.xlsx" : f.txtFichero.Tag = MiRutaAplicacion & "Ficheros\imp.xlsx"
+        f.btnVP.PerformClick()
+        Assert.Equal(5, f.Grid.Rows.Count)
+        f.cboCampana.SelectedValue = c : f.cboLista.SelectedValue = l : f.chkClte.Checked = True
+        f.btnImportar.PerformClick()
+        t.Stop() : f.Close()
+        Assert.Contains("4 nuevos, 1 ya existían, 1 en lista Robinson", Aviso)
+        Assert.Equal(4, N("select count(*) from Clientes where CIF like '" & M & "%'"))
+        Assert.Equal("Uno", NoNulos(ObtenerDatos("select Nombre from Clientes where CIF='" & M & "A'").Rows(0)(0)))
+        Assert.Equal(4, N("select count(*) from ListaTrabajo where Campana='" & c & "' and Lista='" & l & "'"))
+        Assert.Equal(1, N("select count(*) from ListaTrabajo where Campana='" & c & "' and Robinson=1 and Telefono1='9" & M.Substring(1, 7) & "4'"))
+    End Sub
+
+    <Fact>
+    Public Sub ImportaArticulosDeTeleventa()
+        Preparar()
+        Dim c = "C" & M & "T"
+        CampanaLista(c, "LT" & M)
+        Hoja(MiRutaAplicacion & "FicherosImport/Articulos.xlsx", {New Object() {"Codigo", "Descripcion", "Venta"}, New Object() {"A" & M, "Artículo uno", 12.5}, New Object() {"B" & M, "Artículo dos", 3.0}})
+        Dim t = Responder()
+        Dim f As New frmImportTeleventa
+        f.Show() : Application.DoEvents()
+        f.cboFicheros.SelectedIndex = 0 : f.cboCampana.SelectedValue = c
+        f.btnVerFichero.PerformClick()
+        f.opcInsertar.Checked = True
+        f.btnImportar.PerformClick()
+        t.Stop() : f.Close()
+        Assert.Contains("Terminada la importación de 2", Aviso)
+        Assert.Equal(12.5, CDbl(ObtenerDatos("select Venta from Articulos where Codigo='A" & M & "'").Rows(0)(0)))
+        Assert.Equal(2, N("select count(*) from Articulos where Codigo like '_" & M & "'"))
+    End Sub
+
+    <Fact>
+    Public Sub ExportaAccionesYConsultaAExcel()
+        Preparar()
+        Dim t = Responder()
+        Dim f As New frmExportarActividad
+        f.Show() : Application.DoEvents()
+        f.lblRuta.Text = MiRutaAplicacion : f.txtFichero.Text = "act" & M
+        f.chkResultados.Checked = True
+        f.btnExportar.PerformClick()
+        f.Close()
+        Using p As New ExcelPackage(New IO.FileInfo(MiRutaAplicacion & "act" & M & ".xlsx"))
+            Dim w = p.Workbook.Worksheets.First()
+            Assert.Equal(N("select count(*) from sqAcciones"), CLng(If(w.Dimension Is Nothing, 0, w.Dimension.End.Row - 1)))
+        End Using
+        Dim q As New frmExportarConsulta With {.strConsulta = "select Codigo, Descripcion from ListasT where Codigo like 'L" & M & "%' order by Codigo"}
+        q.Show() : Application.DoEvents()
+        q.chkCSV.Checked = True : q.chkXLSX.Checked = True : q.txtHoja.Text = "Listas" : q.txtDelimitador.Text = ";" : q.txtFichero.Text = "q" & M
+        q.btnExportar.PerformClick()
+        t.Stop()
+        Dim lineas = IO.File.ReadAllLines(MiRutaAplicacion & "Export/q" & M & ".txt")
+        Assert.Equal("""L" & M & """;""Lista L" & M & """", lineas.Last())
+        Using p As New ExcelPackage(New IO.FileInfo(MiRutaAplicacion & "Export/q" & M & ".xlsx"))
+            Dim w = p.Workbook.Worksheets("Listas")
+            Assert.Equal("L" & M, CStr(w.Cells(w.Dimension.End.Row, 1).Value))
+        End Using
+    End Sub
+End Class
