@@ -975,7 +975,7 @@ Public Class frmExportarActividad
         cboLista.SelectedValue = ""
         cboOperador.SelectedValue = ""
         cboExpediente.SelectedValue = ""
-        Grid.DataSource = ""
+        Grid.DataSource = Nothing
         Grid.Refresh()
     End Sub
 
@@ -986,7 +986,7 @@ Public Class frmExportarActividad
         If cboExpediente.SelectedIndex < 0 Then Exit Sub
         CargarSituacionesExpediente(cboExpediente.SelectedValue)
         Dim strSelect As String = "select Pregunta as [Campo] from CuestionariosLineas where Codigo='" & cboExpediente.SelectedValue & "' order by Orden "
-        Grid.DataSource = ""
+        Grid.DataSource = Nothing
         Grid.Refresh()
         Grid.DataSource = ObtenerDatos(strSelect)
         If Grid.RowCount > 0 Then

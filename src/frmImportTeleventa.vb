@@ -43,7 +43,7 @@ Public Class frmImportTeleventa
 
     Private Sub VerFicheroNormal()
         HayErrorCampo = False : btnImportar.Enabled = True
-        Grid.DataSource = ""
+        Grid.DataSource = Nothing
 
         Call Progreso.Ver("Leyendo datos del fichero... gracias por su paciencia", 0, 1, 0)
         ' The type letter and the selected campaign go to the reader. The result can be Nothing.
@@ -54,7 +54,7 @@ Public Class frmImportTeleventa
                 ' importar[120]". An empty read keeps the plain title.
                 grpFichero.Text = grpFichero.Tag + "[" + rc.Rows.Count.ToString + "]"
             End If
-            Grid.DataSource = "" : Call Progreso.Ver("Presentando datos... gracias por su paciencia", 0, 1, 0)
+            Grid.DataSource = Nothing : Call Progreso.Ver("Presentando datos... gracias por su paciencia", 0, 1, 0)
             Grid.DataSource = rc : rc.Dispose()
             Call Progreso.Ocultar()
 
@@ -76,14 +76,14 @@ Public Class frmImportTeleventa
         Else
             ' When the reader returns Nothing, the grid is just emptied and no message is shown.
             ' VerFicheroEscalados reports the same case with a message box.
-            Grid.DataSource = ""
+            Grid.DataSource = Nothing
         End If
         Call Progreso.Ocultar()
     End Sub
 
     Private Sub VerFicheroEscalados()
         HayErrorCampo = False : btnImportar.Enabled = True
-        Grid.DataSource = ""
+        Grid.DataSource = Nothing
 
         Call Progreso.Ver("Leyendo datos del fichero... gracias por su paciencia", 0, 1, 0)
         ' Escalados are read from the sheet named in cboEscalado. No campaign is passed to the
@@ -93,7 +93,7 @@ Public Class frmImportTeleventa
             If rc.Rows.Count > 0 Then
                 grpFichero.Text = grpFichero.Tag + "[" + rc.Rows.Count.ToString + "]"
             End If
-            Grid.DataSource = "" : Call Progreso.Ver("Presentando datos... gracias por su paciencia", 0, 1, 0)
+            Grid.DataSource = Nothing : Call Progreso.Ver("Presentando datos... gracias por su paciencia", 0, 1, 0)
             Grid.DataSource = rc : rc.Dispose()
             Call Progreso.Ocultar()
 
@@ -110,7 +110,7 @@ Public Class frmImportTeleventa
                 Exit Sub
             End If
         Else
-            Grid.DataSource = "" : MsgBox("No hay datos para importar", vbOKOnly, "POR ERROR EN LA LECTURA")
+            Grid.DataSource = Nothing : MsgBox("No hay datos para importar", vbOKOnly, "POR ERROR EN LA LECTURA")
         End If
         Call Progreso.Ocultar()
     End Sub
@@ -505,7 +505,7 @@ Public Class frmImportTeleventa
 
     Private Sub cboFicheros_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cboFicheros.SelectedIndexChanged
         If IsNothing(cboFicheros) Then Exit Sub
-        Grid.DataSource = ""
+        Grid.DataSource = Nothing
         grpActualizacion.Visible = True
         grpCampana.Visible = True
         btnImportar.Enabled = False

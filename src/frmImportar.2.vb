@@ -143,7 +143,7 @@ Partial Public Class frmImportar
 
             Dim vDataSet As New DataSet
             Adaptador.Fill(vDataSet)
-            Grid.DataSource = ""
+            Grid.DataSource = Nothing
             Grid.Columns.Clear()
             Grid.Refresh()
             Grid.DataSource = vDataSet.Tables(vDataSet.Tables.Count - 1)

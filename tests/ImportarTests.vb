@@ -17,13 +17,13 @@ Public Class ImportarTests
         Next
     End Sub
 
-    ' Answers every message box with OK (or Yes) and keeps the texts seen.
+    ' Answers every message box with OK (or Yes) and keeps the texts seen (Mono's message box holds its text in msgbox_text).
     Private Shared Function Responder() As Timer
         Aviso = ""
         Dim t As New Timer With {.Interval = 150}
         AddHandler t.Tick, Sub()
                                For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.GetType().Name.Contains("MessageBox")).ToList()
-                                   Aviso &= String.Join("|", f.Controls.Cast(Of Control)().Select(Function(c) c.Text)) & "#"
+                                   Aviso &= CStr(f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)?.GetValue(f)) & "#"
                                    Dim b = f.Controls.OfType(Of Button)().FirstOrDefault(Function(x) x.DialogResult = DialogResult.OK Or x.DialogResult = DialogResult.Yes)
                                    If b IsNot Nothing Then b.PerformClick() Else f.Close()
                                Next
