@@ -9,7 +9,7 @@ Public Class ImportarTests
 
     Private Shared Sub Preparar()
         Db.Conectar()
-        vvvTrue = "1" : vvvUsu = "admin"
+        vvvTrue = "1" : vAnd = "+" : vvvUsu = "admin" : vvvUsuCampana = ""
         vvvServidor = "127.0.0.1" : vvvPuerto = CLng(If(Environment.GetEnvironmentVariable("NORVINOR_SQL_PORT"), "14330")) : vvvBD = "CRM" : vvvBDUsuario = "sa" : vvvBDPwd = "x"
         MiRutaAplicacion = IO.Path.Combine(IO.Path.GetTempPath(), M) & IO.Path.DirectorySeparatorChar
         For Each d In {"", "Ficheros", "FicherosImport", "Export"}
@@ -104,30 +104,27 @@ Public Class ImportarTests
         Assert.Equal(2, N("select count(*) from Articulos where Codigo like '_" & M & "'"))
     End Sub
 
+    ' Without a licence (demo mode, as on this machine) the activity export stays off; the query export works.
     <Fact>
-    Public Sub ExportaAccionesYConsultaAExcel()
+    Public Sub ExportaConsultaACsvYXlsxYActividadNoEnDemo()
         Preparar()
+        CampanaLista("C" & M & "Q", "L" & M & "Q")
         Dim t = Responder()
         Dim f As New frmExportarActividad
         f.Show() : Application.DoEvents()
-        f.lblRuta.Text = MiRutaAplicacion : f.txtFichero.Text = "act" & M
-        f.chkResultados.Checked = True
-        f.btnExportar.PerformClick()
+        Assert.True(vvvModoDemo)
+        Assert.False(f.btnExportar.Enabled)
         f.Close()
-        Using p As New ExcelPackage(New IO.FileInfo(MiRutaAplicacion & "act" & M & ".xlsx"))
-            Dim w = p.Workbook.Worksheets.First()
-            Assert.Equal(N("select count(*) from sqAcciones"), CLng(If(w.Dimension Is Nothing, 0, w.Dimension.End.Row - 1)))
-        End Using
         Dim q As New frmExportarConsulta With {.strConsulta = "select Codigo, Descripcion from ListasT where Codigo like 'L" & M & "%' order by Codigo"}
         q.Show() : Application.DoEvents()
         q.chkCSV.Checked = True : q.chkXLSX.Checked = True : q.txtHoja.Text = "Listas" : q.txtDelimitador.Text = ";" : q.txtFichero.Text = "q" & M
         q.btnExportar.PerformClick()
         t.Stop()
-        Dim lineas = IO.File.ReadAllLines(MiRutaAplicacion & "Export/q" & M & ".txt")
-        Assert.Equal("""L" & M & """;""Lista L" & M & """", lineas.Last())
+        Assert.Contains("Nº Registros afectados: 1", Aviso)
+        Assert.Equal("""L" & M & "Q"";""Lista L" & M & "Q""", IO.File.ReadAllLines(MiRutaAplicacion & "Export/q" & M & ".txt").Last())
         Using p As New ExcelPackage(New IO.FileInfo(MiRutaAplicacion & "Export/q" & M & ".xlsx"))
             Dim w = p.Workbook.Worksheets("Listas")
-            Assert.Equal("L" & M, CStr(w.Cells(w.Dimension.End.Row, 1).Value))
+            Assert.Equal({"Codigo", "L" & M & "Q"}, {CStr(w.Cells(1, 1).Value), CStr(w.Cells(2, 1).Value)})
         End Using
     End Sub
 End Class
