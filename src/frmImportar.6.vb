@@ -54,9 +54,9 @@ Partial Public Class frmImportar
 
     Private Sub CargarPlantillas()
         With cboPlantilla
-            .DataSource = SqlTabla("SELECT DISTINCT Plantilla FROM Importaciones ORDER BY Plantilla")
             .DisplayMember = "Plantilla"
             .ValueMember = "Plantilla"
+            .DataSource = SqlTabla("SELECT DISTINCT Plantilla FROM Importaciones ORDER BY Plantilla")
         End With
     End Sub
 

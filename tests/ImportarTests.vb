@@ -55,19 +55,19 @@ Public Class ImportarTests
     End Sub
 
     <Fact>
-    Public Sub ImportaContactosEnListaSinDuplicarCIFyMarcaRobinson()
+    Public Sub ImportaContactosConDireccionEnListaSinDuplicarCIFyMarcaRobinson()
         Preparar()
         Dim c = "C" & M, l = "L" & M, pl = "P" & M
         CampanaLista(c, l)
-        EjecutaBD("insert into Importaciones (Plantilla, Origen, Destino, Tipo, NoSiExiste) values ('" & pl & "', 'NOMBRE', 'Nombre', 'C', 0), ('" & pl & "', 'NIF', 'CIF', 'C', 1), ('" & pl & "', 'TELEFONO', 'Telefono1', 'C', 0)")
+        EjecutaBD("insert into Importaciones (Plantilla, Origen, Destino, Tipo, NoSiExiste) values ('" & pl & "', 'NOMBRE', 'Nombre', 'C', 0), ('" & pl & "', 'NIF', 'CIF', 'C', 1), ('" & pl & "', 'TELEFONO', 'Telefono1', 'C', 0), ('" & pl & "', 'CALLE', 'D1', 'D1', 0)")
         EjecutaBD("insert into Robinson (TELEFONO1, Fecha) values ('9" & M.Substring(1, 7) & "4', getdate())")
         Hoja(MiRutaAplicacion & "Ficheros\imp.xlsx".Replace("\", IO.Path.DirectorySeparatorChar), {
-             New Object() {"NOMBRE", "NIF", "TELEFONO"},
-             New Object() {"Uno", M & "A", "9" & M.Substring(1, 7) & "1"},
-             New Object() {"Dos", M & "B", "9" & M.Substring(1, 7) & "2"},
-             New Object() {"Uno bis", M & "A", "9" & M.Substring(1, 7) & "3"},
-             New Object() {"Cuatro", M & "D", "9" & M.Substring(1, 7) & "4"},
-             New Object() {"Cinco", M & "E", "9" & M.Substring(1, 7) & "5"}})
+             New Object() {"NOMBRE", "NIF", "TELEFONO", "CALLE"},
+             New Object() {"Uno", M & "A", "9" & M.Substring(1, 7) & "1", "Calle 1"},
+             New Object() {"Dos", M & "B", "9" & M.Substring(1, 7) & "2", "Calle 2"},
+             New Object() {"Uno bis", M & "A", "9" & M.Substring(1, 7) & "3", "Calle 3"},
+             New Object() {"Cuatro", M & "D", "9" & M.Substring(1, 7) & "4", "Calle 4"},
+             New Object() {"Cinco", M & "E", "9" & M.Substring(1, 7) & "5", "Calle 5"}})
         Dim t = Responder()
         Dim f As New frmImportar
         f.Show() : Application.DoEvents()
@@ -83,6 +83,7 @@ Public Class ImportarTests
         Assert.Equal("Uno", NoNulos(ObtenerDatos("select Nombre from Clientes where CIF='" & M & "A'").Rows(0)(0)))
         Assert.Equal(4, N("select count(*) from ListaTrabajo where Campana='" & c & "' and Lista='" & l & "'"))
         Assert.Equal(1, N("select count(*) from ListaTrabajo where Campana='" & c & "' and Robinson=1 and Telefono1='9" & M.Substring(1, 7) & "4'"))
+        Assert.Equal(1, N("select count(*) from Direcciones d join Clientes c on d.ContactoID=c.ID and d.ContactoTipo='C' where c.CIF='" & M & "B' and d.D1='Calle 2'"))
     End Sub
 
     <Fact>
@@ -115,9 +116,9 @@ Public Class ImportarTests
         Assert.True(vvvModoDemo)
         Assert.False(f.btnExportar.Enabled)
         f.Close()
-        Dim q As New frmExportarConsulta With {.strConsulta = "select Codigo, Descripcion from ListasT where Codigo like 'L" & M & "%' order by Codigo"}
+        Dim q As New frmExportarConsulta With {.strConsulta = "select Codigo, Descripcion from ListasT where Codigo='L" & M & "Q'"}
         q.Show() : Application.DoEvents()
-        q.chkCSV.Checked = True : q.chkXLSX.Checked = True : q.txtHoja.Text = "Listas" : q.txtDelimitador.Text = ";" : q.txtFichero.Text = "q" & M
+        q.chkCSV.Checked = True : q.chkXLS.Checked = False : q.chkXLSX.Checked = True : q.txtHoja.Text = "Listas" : q.txtDelimitador.Text = ";" : q.txtFichero.Text = "q" & M
         q.btnExportar.PerformClick()
         t.Stop()
         Assert.Contains("Nº Registros afectados: 1", Aviso)

@@ -1,9 +1,9 @@
 Namespace DAO
     ''' <summary>Import templates (table Importaciones) and the checks of coded fields against their tables.</summary>
     Public Class DAOImportaciones
-        ''' <summary>The template's field mappings of one kind (D addresses, P persons).</summary>
+        ''' <summary>The template's field mappings of one kind (D addresses, P persons), every set of it (Tipo D1, D2, ...).</summary>
         Public Shared Function GetPlantillaImportacion(plantilla As String, tipo As String) As DataTable
-            Return SqlTabla("SELECT * FROM Importaciones WHERE Plantilla=@p AND Tipo=@t ORDER BY Id", Prm("@p", plantilla), Prm("@t", tipo))
+            Return SqlTabla("SELECT * FROM Importaciones WHERE Plantilla=@p AND Tipo LIKE @t ORDER BY Id", Prm("@p", plantilla), Prm("@t", tipo & "%"))
         End Function
         ''' <summary>
         ''' The code of tabla for valor: valor given as a number is first put in formato (e.g. "000"), then looked up
