@@ -51,15 +51,6 @@ Public Class frmPanelPipe
     End Sub
 End Class
 
-''' <summary>Calls logged in Llamadas, newest first.</summary>
-Public Class frmPanelLlamadas
-    Inherits frmPanelS
-    Public Sub New()
-        Text = "Llamadas recibidas"
-        btnVer.Tag = "select Inicio, Final, Direccion, Status, Telefono, Nombre, ContactoTipo, ContactoID, Campana, Lista, Operador, Resultado from Llamadas order by Inicio desc"
-    End Sub
-End Class
-
 ''' <summary>LEADs received from outside (actions marked LED that carry an origin), newest first.</summary>
 Public Class frmLeadsRecibidos
     Inherits frmPanelS
