@@ -127,7 +127,7 @@ Class TSql
                 If i + 1 < b AndAlso t(i + 1).U = "NOLOCK" Then i = j + 1 : Continue While
                 Dim st As Boolean
                 pc.X = "(" & Tr(t, i + 1, j, st) & ")" : pc.Str = st : i = j + 1
-            ElseIf k.K = "i"c AndAlso k.U <> "TOP" AndAlso IsO(t, i + 1, "(") AndAlso i + 1 < b AndAlso (k.U = "WITH" OrElse i + 2 >= t.Count OrElse t(i + 2).U <> "NOLOCK") Then
+            ElseIf k.K = "i"c AndAlso k.U <> "TOP" AndAlso IsO(t, i + 1, "(") AndAlso i + 1 < b AndAlso Not (k.U <> "WITH" AndAlso i + 2 < b AndAlso t(i + 2).U = "NOLOCK") Then
                 Dim j = Math.Min(Match(t, i + 1), b)
                 If k.U = "WITH" AndAlso i + 2 < t.Count AndAlso t(i + 2).U = "NOLOCK" Then i = j + 1 : Continue While
                 pc.X = Fn(k, t, Args(t, i + 2, j), pc.Str) : i = j + 1
@@ -312,7 +312,7 @@ Class TSql
 
     ' end of the statement starting at t(i) (exclusive)
     Shared Function StEnd(t As List(Of Tk), i As Integer, n As Integer) As Integer
-        Dim first = t(i).U, d = 0, cs = 0, vals = False
+        Dim first = t(i).U, d = 0, cs = 0, vals = False, sets = 0
         If first = "BEGIN" OrElse first = "COMMIT" OrElse first = "ROLLBACK" Then
             Dim j0 = i + 1
             If j0 < n AndAlso (t(j0).U = "TRAN" OrElse t(j0).U = "TRANSACTION") Then j0 += 1
@@ -339,7 +339,9 @@ Class TSql
                     If pv = "UNION" OrElse pv = "ALL" OrElse pv = "EXCEPT" OrElse pv = "INTERSECT" Then Continue For
                     If first = "INSERT" AndAlso Not vals Then vals = True : Continue For
                     Return j
-                Case "SET" : If first <> "UPDATE" AndAlso first <> "CREATE" AndAlso first <> "ALTER" Then Return j
+                Case "SET"
+                    sets += 1
+                    If (first <> "UPDATE" OrElse sets > 1) AndAlso first <> "CREATE" AndAlso first <> "ALTER" Then Return j
                 Case "UPDATE", "DELETE" : If t(j - 1).U <> "ON" AndAlso t(j - 1).U <> "FOR" Then Return j
                 Case "CREATE", "INSERT", "DECLARE", "IF", "BEGIN", "RETURN", "EXEC", "EXECUTE", "PRINT", "RAISERROR", "THROW", "WHILE", "COMMIT", "ROLLBACK", "DROP", "TRUNCATE"
                     If (first = "CREATE" OrElse first = "ALTER") AndAlso k.U <> "CREATE" AndAlso k.U <> "INSERT" AndAlso k.U <> "IF" Then Continue For
