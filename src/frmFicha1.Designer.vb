@@ -574,7 +574,7 @@ Partial Class frmFicha1
         modFichaDiseno.Poner(Me.FrameCuerpo, 300, Me.lblTipoID, Me.txt_CIF, Me.btnDNIR, "Alias", Me.txtAlias, "Abreviado", Me.txtAbreviado, Me.Alta, Me.Button1, "|", "Tratam.", Me.txtTratamiento, Me.btnTratamiento, Me.cboTipo1, "Nombre", Me.txtNombrePropio, "Razón social", Me.txt_Nombre, "|", Me.CboTipoVia, "Dirección", Me.txt_Direccion, Me.txt_Direccion1, "C.P.", Me.txt_CPostal, Me.btnCPostal, "|", "Población", Me.txt_Poblacion, "Provincia", Me.txt_Provincia, "País", Me.cboPais, Me.btnPais, Me.lblBandera, "|", "Teléfonos", Me.txt_Telefono, Me.btnTel1, Me.txt_Telefono1, Me.btnTel2, Me.Button6, "Móvil", Me.txtMovil, Me.btnMovil, "Fax", Me.txtFax, Me.chkFax, "|", "Email", Me.txt_Email, Me.btnEnviarEmail, Me.chkEmails, Me.chkSMS, Me.btnSMS, Me.chkCorreo, Me.chkLOPD, Me.btnImprimeLOPD, Me.chkRobinson, "|", "Tipo", Me.cboTclte, Me.btnTipoClte, "Zona", Me.cboZona, Me.btnZona, "Actividad", Me.cboActividad, Me.btnActividad, "Origen", Me.cboRelacion, Me.btnRelacion, "|", "Colaborador", Me.cboColaboradores, Me.btnColaborador, "Prioridad", "Categoría", "|", "Ruta", "Contacto", Me.txtContacto, Me.cboCargo, Me.GroupBox7, "|", Me.GroupBox11, Me.txtNemonico, Me.Saldo)
         modFichaDiseno.Poner(Me.Notas, 0, Me.GroupBox9, Me.cboSIC, Me.Button5, Me.Button4, Me.cboCNAE)
         Me.Controls.Add(Me.FrameCuerpo)
-        Me.MenuSuperior.LayoutStyle = ToolStripLayoutStyle.Flow : Me.MenuSuperior.Dock = DockStyle.Top : Me.Controls.Add(Me.MenuSuperior)
+        Me.MenuSuperior.Dock = DockStyle.Top : Me.Controls.Add(Me.MenuSuperior)
         Me.lblAyuda.Dock = DockStyle.Bottom : Me.Controls.Add(Me.lblAyuda)
         Me.ClientSize = New Size(1150, 820)
         Me.KeyPreview = True

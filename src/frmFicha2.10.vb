@@ -219,6 +219,7 @@ Partial Public Class frmFicha2
             raiz.Nodes.Add(Trim(NoNulos(p("Nombre")) & " " & NoNulos(p("NombreP"))) & If(NoNulos(p("Cargo")) = "", "", " (" & NoNulos(p("Cargo")) & ")")).Tag = p("ID")
         Next
         PanelContacto.Visible = False : btnGrabarCon.Visible = False : btnBorrarCon.Visible = False : btnNuevoCon.Tag = ""
+        TreeCon.ExpandAll()
     End Sub
 
     Private Sub LeerContactoAdicional()

@@ -761,11 +761,11 @@ Partial Class frmFicha2
         For Each c As Control In New Control() {Me.cboFecHV, Me.cboSrHV, Me.cboNRHV, Me.txtfiltroCodHV, Me.txtFiltroHV, Me.btnBuscarHVentas, Me.btnLimpiarHV}
             Me.tblHV.ColumnStyles.Add(New ColumnStyle(SizeType.Absolute, 120)) : c.Dock = DockStyle.Fill : Me.tblHV.Controls.Add(c)
         Next
-        Me.SplitContainer1.Dock = DockStyle.Fill : Me.SplitContainer1.SplitterDistance = 250
+        Me.SplitContainer1.Size = New Size(1100, 400) : Me.SplitContainer1.SplitterDistance = 250 : Me.SplitContainer1.FixedPanel = FixedPanel.Panel1 : Me.SplitContainer1.Dock = DockStyle.Fill
         Me.TreeDir.Dock = DockStyle.Fill : Me.Panel1.Dock = DockStyle.Fill
         Me.SplitContainer1.Panel1.Controls.Add(Me.TreeDir) : Me.SplitContainer1.Panel2.Controls.Add(Me.Panel1)
         Me.Direcciones.Controls.Add(Me.SplitContainer1)
-        Me.SplitContainer2.Dock = DockStyle.Fill : Me.SplitContainer2.SplitterDistance = 250
+        Me.SplitContainer2.Size = New Size(1100, 400) : Me.SplitContainer2.SplitterDistance = 250 : Me.SplitContainer2.FixedPanel = FixedPanel.Panel1 : Me.SplitContainer2.Dock = DockStyle.Fill
         Me.TreeCon.Dock = DockStyle.Fill : Me.Panel3.Dock = DockStyle.Fill
         Me.SplitContainer2.Panel1.Controls.Add(Me.TreeCon) : Me.SplitContainer2.Panel2.Controls.Add(Me.Panel3)
         Me.Personas.Controls.Add(Me.SplitContainer2)
@@ -823,7 +823,7 @@ Partial Class frmFicha2
         modFichaDiseno.Poner(Me.Panel2, -1)
         modFichaDiseno.Poner(Me.PanelCuerpo, 300, Me.PanelCodigo, Me.lblTipoID, Me.txt_CIF, Me.btnDNIR, "Alias", Me.txtAlias, "Abreviado", Me.txtAbreviado, Me.PanelSaldo, Me.lblAlta, Me.Alta, Me.Button1, "|", "Tratam.", Me.txtTratamiento, Me.btnTratamiento, Me.cboTipo1, "Nombre", Me.txtNombrePropio, "Razón social", Me.txt_Nombre, "|", Me.CboTipoVia, "Dirección", Me.txt_Direccion, Me.txt_Direccion1, "C.P.", Me.txt_CPostal, Me.btnCPostal, "|", "Población", Me.txt_Poblacion, "Provincia", Me.txt_Provincia, "País", Me.cboPais, Me.btnPais, Me.lblBandera, "|", "Teléfonos", Me.txt_Telefono, Me.btnTel1, Me.txt_Telefono1, Me.btnTel2, Me.Button6, "Móvil", Me.txtMovil, Me.btnMovil, "Fax", Me.txtFax, Me.chkFax, "|", "Email", Me.txt_Email, Me.btnEnviarEmail, Me.chkEmails, Me.chkSMS, Me.btnSMS, Me.chkCorreo, Me.chkLOPD, Me.btnImprimeLOPD, Me.chkRobinson, Me.btnCaracteristicas, "|", "Tipo", Me.cboTclte, Me.btnTipoClte, "Zona", Me.cboZona, Me.btnZona, "Actividad", Me.cboActividad, Me.btnActividad, "Origen", Me.cboRelacion, Me.btnRelacion, "|", "Colaborador", Me.cboColaboradores, Me.btnColaborador, "Prioridad", Me.cboPrioridad, Me.btnPrioridad, "Categoría", Me.cboCategoria, Me.btnCategoria, "|", "Ruta", Me.cboRutas, Me.btnRuta, Me.lblTienda, Me.cboOficinas, Me.lblCL, Me.txtCampoLibre, "Contacto", Me.txtContacto, Me.cboCargo, Me.Button14, Me.GroupBox7, "|", Me.GrupoBloqueo, Me.GroupBox11, Me.PanelUltimaA)
         Me.Controls.Add(Me.PanelCuerpo)
-        Me.MenuSuperior.LayoutStyle = ToolStripLayoutStyle.Flow : Me.MenuSuperior.Dock = DockStyle.Top : Me.Controls.Add(Me.MenuSuperior)
+        Me.MenuSuperior.Dock = DockStyle.Top : Me.Controls.Add(Me.MenuSuperior)
         Me.lblAyuda.Dock = DockStyle.Bottom : Me.Controls.Add(Me.lblAyuda)
         Me.ClientSize = New Size(1150, 820)
         Me.KeyPreview = True
