@@ -106,7 +106,7 @@ Partial Public Class frmFicha1
         ' GridH.Tag holds "." while the grid is rebound and is cleared at the end. Clearing the
         ' data source first drops the columns left over from the previous record.
         GridH.Tag = "."
-        GridH.DataSource = ""
+        GridH.DataSource = Nothing
         GridH.Refresh()
         GridH.DataSource = modAccesoDatos.ObtenerHistoricoContactosFicha(vContactoID, vContactoTipo, False)
         If GridH.Rows.Count > 0 Then

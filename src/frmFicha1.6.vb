@@ -120,7 +120,7 @@ Partial Public Class frmFicha1
             End If
         Else
             ' Clearing the source empties the answers grid when the options list has no rows.
-            GridR1.DataSource = ""
+            GridR1.DataSource = Nothing
         End If
 
     End Sub
@@ -171,7 +171,7 @@ Partial Public Class frmFicha1
                 GridR2.Visible = False
             End If
         Else
-            GridR2.DataSource = ""
+            GridR2.DataSource = Nothing
         End If
 
 
@@ -223,7 +223,7 @@ Partial Public Class frmFicha1
                 GridR3.Visible = False
             End If
         Else
-            GridR3.DataSource = ""
+            GridR3.DataSource = Nothing
         End If
     End Sub
 

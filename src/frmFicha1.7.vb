@@ -392,7 +392,7 @@ Partial Public Class frmFicha1
         Else
             ' With no rows, the answers grid is unbound so it does not keep showing a previous
             ' questionnaire.
-            Me.GridR4.DataSource = ""
+            Me.GridR4.DataSource = Nothing
         End If
 
     End Sub

@@ -254,7 +254,7 @@ Partial Public Class frmFicha2
         GridH.Tag = "."
         ' The old source is cleared and the grid refreshed so no columns from the previous record
         ' remain.
-        GridH.DataSource = ""
+        GridH.DataSource = Nothing
         GridH.Refresh()
         ' CBool of CheckState treats Indeterminate as True, just like Checked.
         GridH.DataSource = ObtenerHistoricoContactosFicha(vContactoID, vContactoTipo, CBool(chkPendientes.CheckState))

@@ -48,7 +48,7 @@ Partial Public Class frmFicha2
 				GridR2.Visible = False
 			End If
 		Else
-			GridR2.DataSource = ""
+			GridR2.DataSource = Nothing
 		End If
 	End Sub
 
@@ -84,7 +84,7 @@ Partial Public Class frmFicha2
 				GridR3.Visible = False
 			End If
 		Else
-			GridR3.DataSource = ""
+			GridR3.DataSource = Nothing
 		End If
 	End Sub
 

@@ -243,7 +243,7 @@ Partial Public Class frmFicha2
         GridR4.Visible = False
       End If
     Else
-      GridR4.DataSource = ""
+      GridR4.DataSource = Nothing
     End If
   End Sub
 
