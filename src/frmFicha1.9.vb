@@ -230,4 +230,73 @@ Partial Public Class frmFicha1
         If compruebaFichero(txtDirectorio.Text) Then Process.Start(txtDirectorio.Text)
     End Sub
 #End Region
+
+#Region "Comunicación y mantenimientos"
+    Private Sub btnTel_Click(sender As Object, e As EventArgs) Handles btnTel1.Click, btnTel2.Click, btnMovil.Click, btnTelC1.Click, btnTelC2.Click, btnMovilC.Click
+        Dim campo As New Dictionary(Of Object, TextBox) From {{btnTel1, txt_Telefono}, {btnTel2, txt_Telefono1}, {btnMovil, txtMovil}, {btnTelC1, txtTel1C}, {btnTelC2, txtTel2C}, {btnMovilC, txtMovilC}}
+        If campo(sender).Text = "" Then Exit Sub
+        Dim Mp As New NorviNor.CRM.Dialer.clsDialer With {.Centratita = vvvCentralitaActiva, .Conexion = strConexion, .NTelefono = campo(sender).Text}
+        Mp.Llamar(campo(sender).Text, vvvUsu, vvvAplicacion, vvvCentralitaActiva)
+    End Sub
+
+    Private Sub btnEnviarEmail_Click(sender As Object, e As EventArgs) Handles btnEnviarEmail.Click, btnMailC.Click
+        Dim correo = If(sender Is btnMailC, txtMailC.Text, txt_Email.Text)
+        If correo <> "" Then NorviNor.CRM.MailSMS.EMAIL.EnviarEmail(vvvAplicacion, vvvUsuCampana, vvvUsuLista, "", "", vContactoID, vContactoTipo, txt_Nombre.Text, correo)
+    End Sub
+
+    Private Sub btnSMS_Click(sender As Object, e As EventArgs) Handles btnSMS.Click
+        If txtMovil.Text <> "" Then NorviNor.CRM.MailSMS.SMS.EnviarSMS(vvvAplicacion, txt_Nombre.Text, vContactoID, vContactoTipo, txtMovil.Text, "", False, True)
+    End Sub
+
+    Private Sub btnWeb_Click(sender As Object, e As EventArgs) Handles btnWeb.Click, btnFacebook.Click, btnTwitter.Click
+        Dim url = If(sender Is btnFacebook, txtFacebook.Text, If(sender Is btnTwitter, txttwitter.Text, txtWeb.Text))
+        If url = "" Then Exit Sub
+        If Not url.ToLower().StartsWith("http") Then url = "http://" & url
+        Call New clsCallaRiaWeb().Mostrar(url, True, False, Me.Name)
+    End Sub
+
+    ' The maintenance window of the list's table returns the chosen code, which the reloaded list then selects.
+    Private Sub btnMantener_Click(sender As Object, e As EventArgs) Handles btnActividad.Click, btnRelacion.Click, btnTipoClte.Click, btnZona.Click, btnFP.Click, btnColaborador.Click
+        Dim t As New Dictionary(Of Object, Tuple(Of String, ComboBox, Action)) From {
+            {btnActividad, Tuple.Create("Actividades", cboActividad, CType(AddressOf CargarActividades, Action))}, {btnRelacion, Tuple.Create("Origenes", cboRelacion, CType(AddressOf CargarOrigenes, Action))},
+            {btnTipoClte, Tuple.Create("TiposCltes", cboTclte, CType(AddressOf CargarTCltes, Action))}, {btnZona, Tuple.Create("Zonas", cboZona, CType(AddressOf CargarZonas, Action))},
+            {btnFP, Tuple.Create("TiposFP", cboFP, CType(AddressOf CargarFP, Action))}, {btnColaborador, Tuple.Create("Colaboradores", cboColaboradores, CType(AddressOf CargarColaboradores, Action))}}
+        Dim s = New clsMantenimientos().Mantenimiento(t(sender).Item1, vvvAplicacion)
+        t(sender).Item3.Invoke()
+        If s <> "" Then t(sender).Item2.SelectedValue = s
+    End Sub
+
+    Private Sub btnEntidad_Click(sender As Object, e As EventArgs) Handles btnEntidad.Click
+        Dim s = New clsMantenimientos().Mantenimiento("Entidades", vvvAplicacion)
+        If s <> "" Then txtIBAN2.Text = s
+    End Sub
+
+    Private Sub btnDNIR_Click(sender As Object, e As EventArgs) Handles btnDNIR.Click
+        Dim tipos = {"N", "C", "E", "P"}, textos = {"NIF", "CIF", "NIE", "PAS"}
+        Dim i = (Array.IndexOf(tipos, NoNulos(lblTipoID.Tag)) + 1) Mod 4
+        lblTipoID.Tag = tipos(i) : lblTipoID.Text = textos(i)
+    End Sub
+
+    Private Sub btnFirmaMandato_Click(sender As Object, e As EventArgs) Handles btnFirmaMandato.Click
+        If CMDLG.ShowDialog() = DialogResult.OK Then txtFirmaMandato.Text = CMDLG.FileName
+    End Sub
+
+    Private Sub btnAbrirMandato_Click(sender As Object, e As EventArgs) Handles btnAbrirMandato.Click
+        If compruebaFichero(txtFirmaMandato.Text) Then Process.Start(txtFirmaMandato.Text)
+    End Sub
+
+    Private Sub GridR_DataBindingComplete(sender As Object, e As DataGridViewBindingCompleteEventArgs) Handles GridR1.DataBindingComplete, GridR2.DataBindingComplete, GridR3.DataBindingComplete, GridR4.DataBindingComplete
+        For Each c In New String() {"ID", "Tipo"}
+            If sender.Columns.Contains(c) Then sender.Columns(c).Visible = False
+        Next
+    End Sub
+
+    Private Sub MenuC_Opened(sender As Object, e As EventArgs) Handles MenuC.Opened
+        MenuCExpediente.Enabled = vLocalizadorH <> "" And vCuestionarioH <> ""
+    End Sub
+
+    Private Sub btnAyuda_Click(sender As Object, e As EventArgs) Handles btnAyuda.Click, btnYouTube.Click
+        Ayuda.Text = "Ficha de " & vTabla & " (" & vContactoID & ")"
+    End Sub
+#End Region
 End Class
