@@ -34,7 +34,7 @@ Public Class frmQualify
     ''' Handler for phoner call-state changes. For outgoing calls it binds each CallOut to its
     ''' CallID and maps states to TrataResultado codes.
     ''' </summary>
-    Private Sub myPhoner_OnChangeState(ByVal CallID As Integer)
+    Private Sub myPhoner_OnChangeState(ByVal CallID As Integer) Handles myPhoner.OnChangeState
         'si CallID es igual a cero, no puede haber un 'status' para este (CallId=0)
         '                       (necesitamos un CallId!=0 )
         Application.DoEvents()
@@ -1171,7 +1171,7 @@ Public Class frmQualify
     Private Sub btnFicha_Click(sender As Object, e As EventArgs) Handles btnFicha.Click
         If vContactoId = 0 Then Exit Sub
         If vContactoTipo = "" Then Exit Sub
-        Dim f As New Contactos
+        Dim f As New Contactos.Contactos
         f.AbrirNoModal(vContactoId, vContactoTipo, Application.ProductName, "")
     End Sub
 
