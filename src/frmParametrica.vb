@@ -14,8 +14,13 @@ Public Class frmParametrica
         Text = "Parametrica" : Size = New Size(1000, 550)
     End Sub
 
+    ''' <summary>Reloads the keys and stays on the key being edited.</summary>
     Friend Sub Cargar()
+        Dim k As String = txtClave.Text
         Grid.DataSource = ObtenerDatos("select Clave, Valor, VALORBOOL, VALORNUM, Descripcion from Parametrica order by Clave")
+        For Each r As DataGridViewRow In Grid.Rows
+            If NoNulos(r.Cells("Clave").Value) = k Then Grid.CurrentCell = r.Cells("Clave")
+        Next
     End Sub
 
     Private Sub frmParametrica_Load(sender As Object, e As EventArgs) Handles Me.Load

@@ -74,7 +74,7 @@ Public Class frmMantenimiento
 
     Friend Sub Cargar()
         ' Rows are reloaded into the bound table: Mono's grid fails when rebound after a deletion.
-        If Datos Is Nothing Then Datos = ObtenerDatos("select * from " & Tabla) Else Datos.Clear() : Datos.Merge(ObtenerDatos("select * from " & Tabla)) : Datos.AcceptChanges()
+        If Datos Is Nothing Then Datos = ObtenerDatos("select * from " & Tabla) Else Datos.Clear() : For Each r As DataRow In ObtenerDatos("select * from " & Tabla).Rows : Datos.Rows.Add(r.ItemArray) : Next : Datos.AcceptChanges()
         Dim dv As DataView = Datos.DefaultView
         If Datos.Columns.Contains("Orden") Then dv.Sort = "Orden"
         If Filtro <> "" AndAlso Datos.Columns.Contains("Codigo") Then dv.RowFilter = "Codigo like '" & Replace(Filtro, "'", "''") & "*'"
