@@ -3,6 +3,13 @@ Imports System.Windows.Forms
 Module ImportAUT
     Sub Main()
         Application.EnableVisualStyles()
-        If CompruebaRegistro(False) Then Application.Run(New frmImportacionAutomatica)
+        If Not CompruebaRegistro(False) Then Exit Sub
+        ' With /I /F the import runs and the window closes within Load; Mono then fails to show it, and there's nothing left to run.
+        Dim f As New frmImportacionAutomatica
+        Try
+            f.Show()
+        Catch ex As ObjectDisposedException
+        End Try
+        If Not f.IsDisposed Then Application.Run(f)
     End Sub
 End Module

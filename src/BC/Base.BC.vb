@@ -188,7 +188,11 @@ Public Class Base
         frmMenuEmpresa.Show()
         frmMenuEmpresa.BringToFront()
     End Sub
+    Private Shared Cerrando As Boolean
     Public Shared Sub CerrarAplicacion(formulario As String)
+        ' Mono's Application.Exit closes the calling form again (FormClosing calls back here): once is enough.
+        If Cerrando Then Exit Sub
+        Cerrando = True
         ' A logged-in user is logged out first, as the company menu does on closing.
         If vvvUsu <> "" Then BCColaboradores.Colaboradores_UpdateState(vvvUsuCampana, vvvUsuLista, False, "Logout", vvvUsu, False, False)
         Application.Exit()
