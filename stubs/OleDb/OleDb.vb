@@ -1,7 +1,7 @@
 ' Stand-in for System.Data.OleDb with the Microsoft ACE provider (Excel and text files): Mono has no OleDb and ACE is a
-' Windows program. Sheets of .xlsx files are read and written through EPPlus: SELECT * FROM [Sheet$], the sheet list
-' (GetOleDbSchemaTable), and SELECT ... INTO [sheet] ... IN ''[ODBC;...] (rows from SQL Server) or
-' IN ''[Excel 12.0;DATABASE=file] FROM file.txt (rows of a delimited text file). Other connection strings go to SqlClient.
+' Windows program. Sheets are read through EPPlus (.xlsx) or ExcelDataReader (.xls): SELECT * FROM [Sheet$] and the sheet
+' list (GetOleDbSchemaTable); SELECT ... INTO [sheet] writes a new .xlsx sheet (EPPlus) from SQL Server (IN ''[ODBC;...])
+' or from a delimited text file (IN ''[Excel 12.0;DATABASE=file] FROM file.txt). Other connection strings go to SqlClient.
 Imports System.Data.Common
 Imports System.Data.SqlClient
 Imports System.Text.RegularExpressions
@@ -122,38 +122,66 @@ Namespace Global.System.Data.OleDb
     ''' <summary>Workbook access through EPPlus (.xlsx) and delimited text files.</summary>
     Friend Module Libro
         Private Function Paquete(ruta As String) As ExcelPackage
-            If ruta.EndsWith(".xls", StringComparison.OrdinalIgnoreCase) Then Throw New NotSupportedException("Formato .xls (Excel 97-2003) no disponible aquí: use .xlsx")
+            If EsXls(ruta) Then Throw New NotSupportedException("Escribir en formato .xls (Excel 97-2003) no está disponible aquí: use .xlsx")
             Return New ExcelPackage(New IO.FileInfo(ruta))
         End Function
-        Function Hojas(ruta As String) As List(Of String)
+        Private Function EsXls(ruta As String) As Boolean
+            Return ruta.EndsWith(".xls", StringComparison.OrdinalIgnoreCase)
+        End Function
+        ''' <summary>The sheets of a workbook with their rows (.xls through ExcelDataReader, .xlsx through EPPlus).</summary>
+        Private Function Libro(ruta As String) As List(Of KeyValuePair(Of String, List(Of Object())))
+            Dim l As New List(Of KeyValuePair(Of String, List(Of Object())))
+            If EsXls(ruta) Then
+                Using s = IO.File.OpenRead(ruta), x = ExcelDataReader.ExcelReaderFactory.CreateBinaryReader(s)
+                    Do
+                        Dim filas As New List(Of Object())
+                        While x.Read()
+                            filas.Add(Enumerable.Range(0, x.FieldCount).Select(Function(i) x.GetValue(i)).ToArray())
+                        End While
+                        l.Add(New KeyValuePair(Of String, List(Of Object()))(x.Name, filas))
+                    Loop While x.NextResult()
+                End Using
+                Return l
+            End If
             Using p = Paquete(ruta)
-                Return p.Workbook.Worksheets.Select(Function(w) w.Name).ToList()
+                For Each w In p.Workbook.Worksheets
+                    Dim filas As New List(Of Object())
+                    If w.Dimension IsNot Nothing Then
+                        For f = 1 To w.Dimension.End.Row
+                            filas.Add(Enumerable.Range(1, w.Dimension.End.Column).Select(Function(c) w.Cells(f, c).Value).ToArray())
+                        Next
+                    End If
+                    l.Add(New KeyValuePair(Of String, List(Of Object()))(w.Name, filas))
+                Next
             End Using
+            Return l
+        End Function
+        Function Hojas(ruta As String) As List(Of String)
+            Return Libro(ruta).Select(Function(h) h.Key).ToList()
         End Function
         ''' <summary>A sheet into dt; columns of numbers only are Double, of dates only DateTime, else String.</summary>
         Sub Leer(ruta As String, hoja As String, dt As DataTable, cabecera As Boolean)
-            Using p = Paquete(ruta)
-                Dim w = If(hoja = "", p.Workbook.Worksheets.FirstOrDefault(), p.Workbook.Worksheets(hoja))
-                If w Is Nothing Then Throw New ArgumentException("No existe la hoja " & hoja)
-                If w.Dimension Is Nothing Then Return
-                Dim f0 = w.Dimension.Start.Row, nf = w.Dimension.End.Row, nc = w.Dimension.End.Column
-                Dim d0 = If(cabecera, f0 + 1, f0)
-                For c = 1 To nc
-                    Dim vals = Enumerable.Range(d0, Math.Max(0, nf - d0 + 1)).Select(Function(f) w.Cells(f, c).Value).Where(Function(v) v IsNot Nothing AndAlso CStr(v.ToString) <> "").ToList()
-                    Dim tipo = If(vals.Count > 0 AndAlso vals.All(Function(v) TypeOf v Is Double), GetType(Double), If(vals.Count > 0 AndAlso vals.All(Function(v) TypeOf v Is DateTime), GetType(DateTime), GetType(String)))
-                    Dim nombre = If(cabecera AndAlso w.Cells(f0, c).Value IsNot Nothing, w.Cells(f0, c).Value.ToString, "F" & c)
-                    If dt.Columns.Contains(nombre) Then nombre = "F" & c
-                    dt.Columns.Add(nombre, tipo)
+            Dim h = Libro(ruta).Where(Function(x) hoja = "" OrElse x.Key = hoja).ToList()
+            If h.Count = 0 Then Throw New ArgumentException("No existe la hoja " & hoja)
+            Dim filas = h(0).Value
+            If filas.Count = 0 Then Return
+            Dim nc = filas.Max(Function(x) x.Length), d0 = If(cabecera, 1, 0)
+            Dim Valor = Function(f As Integer, c As Integer) If(c < filas(f).Length AndAlso filas(f)(c) IsNot Nothing AndAlso Not IsDBNull(filas(f)(c)) AndAlso filas(f)(c).ToString <> "", filas(f)(c), Nothing)
+            For c = 0 To nc - 1
+                Dim vals = Enumerable.Range(d0, filas.Count - d0).Select(Function(f) Valor(f, c)).Where(Function(v) v IsNot Nothing).ToList()
+                Dim tipo = If(vals.Count > 0 AndAlso vals.All(Function(v) TypeOf v Is Double), GetType(Double), If(vals.Count > 0 AndAlso vals.All(Function(v) TypeOf v Is DateTime), GetType(DateTime), GetType(String)))
+                Dim nombre = If(cabecera AndAlso Valor(0, c) IsNot Nothing, Valor(0, c).ToString, "F" & (c + 1))
+                If dt.Columns.Contains(nombre) Then nombre = "F" & (c + 1)
+                dt.Columns.Add(nombre, tipo)
+            Next
+            For f = d0 To filas.Count - 1
+                Dim r = dt.NewRow()
+                For c = 0 To nc - 1
+                    Dim v = Valor(f, c)
+                    If v IsNot Nothing Then r(c) = If(dt.Columns(c).DataType Is GetType(String), v.ToString, v)
                 Next
-                For f = d0 To nf
-                    Dim r = dt.NewRow()
-                    For c = 1 To nc
-                        Dim v = w.Cells(f, c).Value
-                        If v IsNot Nothing AndAlso v.ToString <> "" Then r(c - 1) = If(dt.Columns(c - 1).DataType Is GetType(String), v.ToString, v)
-                    Next
-                    dt.Rows.Add(r)
-                Next
-            End Using
+                dt.Rows.Add(r)
+            Next
         End Sub
         ''' <summary>A new sheet with a header row and the rows of dt (the file is created when missing).</summary>
         Sub Escribir(ruta As String, hoja As String, dt As DataTable)
