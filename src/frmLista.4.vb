@@ -336,4 +336,9 @@ Partial Public Class frmLista
             Return False
         End If
     End Function
+    ''' <summary>The Robinson count links to the official Robinson list check of this campaign and list.</summary>
+    Private Sub lblRobinson_Click(sender As Object, e As EventArgs) Handles lblRobinson.Click
+        Dim f As New frmRobinsonOficial With {.Campana = vvvUsuCampana, .Lista = vvvUsuLista, .CampanaNombre = lblNCampana.Tag, .ListaNombre = lblLista.Tag}
+        f.Show()
+    End Sub
 End Class

@@ -101,6 +101,7 @@ Public Class frmRobinsonOficial
     ''' </summary>
     Private Sub Ejecutar(app As String, ars As String)
         Dim command As String = ars
+        If Environment.OSVersion.Platform = PlatformID.Unix Then command = ars.Replace("\", "\\") ' Mono splits the arguments the Unix way, where a backslash escapes the next character
         Dim archivo As String = app
         Dim info As New ProcessStartInfo(archivo, command)
         info.UseShellExecute = False
