@@ -23,7 +23,7 @@ Partial Public Class frmMenuEmpresa
         If Not IsNothing(cboLista.DataSource) Then cboLista.SelectedValue = NoNulos(vvvUsuLista)
         If Not IsNothing(cboOperador.DataSource) Then cboOperador.SelectedValue = NoNulos(vvvUsu)
         vMostrar = True
-        If NorviNor.CRM.DAO.DAOConfiguracion.MostrarVencidas() Then frmRobotAgenda.Show() ' the tray robot that checks overdue actions
+        If NorviNor.CRM.DAO.DAOConfiguracion.MostrarVencidas() Then frmRobotAgenda.Show() : frmRobotAgenda.Hide() ' the tray robot that checks overdue actions (its Load hides it too soon to hold)
         WindowState = FormWindowState.Maximized
     End Sub
 
