@@ -276,6 +276,11 @@ Public Class frmPredictivaMenu
         End If
     End Sub
 
+    ''' <summary>Queue pause/play goes through the PBX when one is configured.</summary>
+    Private Sub frmPredictivaMenu_Load(sender As Object, e As EventArgs)
+        vvvAsteriskActiva = NoNulos(BCAsterisk.LeerAsterikConfig().AmiHost) <> ""
+    End Sub
+
     Private Sub frmPredictivaMenu_Shown(sender As Object, e As EventArgs) Handles Me.Shown
         OcultarImg()
         ' The pickers are set before Me.Tag becomes "", so setting them fires ValueChanged without
@@ -597,7 +602,7 @@ Public Class frmPredictivaMenu
     ''' </summary>
     ''' <param name="CallID"></param>
     ''' <remarks></remarks>
-    Private Sub myPhoner_OnChangeState(CallID As Integer)
+    Private Sub myPhoner_OnChangeState(CallID As Integer) Handles myPhoner.OnChangeState
         ' DoEvents lets pending window messages run before this call's state is read, so other
         ' handlers may run first, including another state change.
         Application.DoEvents()

@@ -34,7 +34,7 @@ Public Class frmQualify
     ''' Handler for phoner call-state changes. For outgoing calls it binds each CallOut to its
     ''' CallID and maps states to TrataResultado codes.
     ''' </summary>
-    Private Sub myPhoner_OnChangeState(ByVal CallID As Integer)
+    Private Sub myPhoner_OnChangeState(ByVal CallID As Integer) Handles myPhoner.OnChangeState
         'si CallID es igual a cero, no puede haber un 'status' para este (CallId=0)
         '                       (necesitamos un CallId!=0 )
         Application.DoEvents()
@@ -427,6 +427,13 @@ Public Class frmQualify
     End Sub
 
     Private vIdLista As Long = 0
+    ''' <summary>Fills the campaign combos Shown picks from; Tag "." keeps the list handlers quiet until Shown.</summary>
+    Private Sub frmQualify_Load(sender As Object, e As EventArgs)
+        Me.Tag = "."
+        Base.CargarCampanas(cboCampana)
+        Base.CargarCampanas(cboCampanaL)
+        cboTodos.SelectedIndex = 0
+    End Sub
     Private Sub frmQualify_Shown(sender As Object, e As EventArgs) Handles Me.Shown
         vIdLista = 0
         ' Me.Tag set to "." suppresses the cboTodos, cboPagina and tbTEstLLamada handlers, and

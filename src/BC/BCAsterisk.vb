@@ -343,7 +343,7 @@ Public Class BCAsterisk
             .QueueOriginalPosition = e.OriginalPosition
         End With
         Dim Q As String = "I" & vRonda.ToString
-        If vExtActuales.Count > 0 Then
+        If vExtActuales?.Count > 0 Then
         End If
         DaoPredictivaCalls.UpdateQueueCallerAbandonEvent(oLlamada, Q, vExtActuales, vUltimoAsignado)
 
