@@ -427,13 +427,6 @@ Public Class frmQualify
     End Sub
 
     Private vIdLista As Long = 0
-    ''' <summary>Fills the campaign combos Shown picks from; Tag "." keeps the list handlers quiet until Shown.</summary>
-    Private Sub frmQualify_Load(sender As Object, e As EventArgs)
-        Me.Tag = "."
-        Base.CargarCampanas(cboCampana)
-        Base.CargarCampanas(cboCampanaL)
-        cboTodos.SelectedIndex = 0
-    End Sub
     Private Sub frmQualify_Shown(sender As Object, e As EventArgs) Handles Me.Shown
         vIdLista = 0
         ' Me.Tag set to "." suppresses the cboTodos, cboPagina and tbTEstLLamada handlers, and
