@@ -10,6 +10,7 @@ Public Class frmDescanso
     Private minuto As Integer = 0
     Private segundo As Integer = 0
     Private milisegundo As Integer = 0
+    Private inicio As Date = Now
 
     Private Sub frmDescanso_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
         Timer1.Stop()
@@ -21,6 +22,7 @@ Public Class frmDescanso
             ' LeerImagen rethrows, so a failed photo lookup is shown here and the timer is never
             ' started.
             LeerImagen()
+            inicio = Now
             Timer1.Start()
 
         Catch ex As Exception
@@ -205,25 +207,12 @@ Public Class frmDescanso
 
 
     ''' <summary>
-    ''' Elapsed time is the number of ticks, not a clock reading. The designer sets no interval, so
-    ''' the default 100 ms makes each tick one tenth of a second, counted in milisegundo.
+    ''' Elapsed time is read from the clock since the pause began, so ticks that come late (a busy
+    ''' UI thread) lose no time; it is shown to the tenth of a second.
     ''' </summary>
     Private Sub Timer1_Tick(sender As Object, e As EventArgs) Handles Timer1.Tick
-
-        milisegundo += 1
-        If milisegundo = 10 Then
-            milisegundo = 0
-            segundo += 1
-            If segundo = 60 Then
-                segundo = 0
-                minuto += 1
-                If minuto = 60 Then
-                    minuto = 0
-                    hora += 1
-                End If
-            End If
-        End If
-
+        Dim t As TimeSpan = Now - inicio
+        hora = Int(t.TotalHours) : minuto = t.Minutes : segundo = t.Seconds : milisegundo = t.Milliseconds \ 100
         mostrarTiempo()
 
     End Sub

@@ -95,8 +95,8 @@ Partial Public Class frmPredictivaConfig
         txtIntentos.Text = ca.Intentos
         If IsDate(ca.Desde) Then Desde.Value = CDate(ca.Desde)
         If IsDate(ca.Hasta) Then Hasta.Value = CDate(ca.Hasta)
-        HoraI1.Text = ca.HoraI1 : HoraI2.Text = ca.HoraI2 : HoraI3.Text = ca.HoraI3 : HoraI4.Text = ca.HoraI4
-        HoraF1.Text = ca.HoraF1 : HoraF2.Text = ca.HoraF2 : HoraF3.Text = ca.HoraF3 : HoraF4.Text = ca.HoraF4
+        HoraI1.Text = NoNulos(ca.HoraI1) : HoraI2.Text = NoNulos(ca.HoraI2) : HoraI3.Text = NoNulos(ca.HoraI3) : HoraI4.Text = NoNulos(ca.HoraI4)
+        HoraF1.Text = NoNulos(ca.HoraF1) : HoraF2.Text = NoNulos(ca.HoraF2) : HoraF3.Text = NoNulos(ca.HoraF3) : HoraF4.Text = NoNulos(ca.HoraF4)
         txtExtens1.Text = ca.Extens1 : txtExtens2.Text = ca.Extens2 : txtExtens3.Text = ca.Extens3 : txtExtens4.Text = ca.Extens4
         GetDatosLista()
     End Sub

@@ -1,6 +1,6 @@
 ' Stand-in for AsterNET (Asterisk Manager Interface client): a small real AMI client. It logs
 ' in over TCP, sends actions, waits for their responses and raises the events the program
-' handles; every other event goes to UnhandledEvent.
+' handles; every other event goes to UnhandledEvent. Handlers run on the reader thread.
 Imports System.Net.Sockets
 Imports System.Threading
 
@@ -336,6 +336,8 @@ Namespace Global.AsterNET.Manager
             End Select
             e.Attributes = attrs
             e.Variables = vars
+            ' As the library does, a handler's failure is logged and the reader goes on with the next event.
+            Try
             Select Case True
                 Case TypeOf e Is [Event].DialBeginEvent : RaiseEvent DialBegin(Me, DirectCast(e, [Event].DialBeginEvent))
                 Case TypeOf e Is [Event].DialEndEvent : RaiseEvent DialEnd(Me, DirectCast(e, [Event].DialEndEvent))
@@ -349,6 +351,9 @@ Namespace Global.AsterNET.Manager
                 Case TypeOf e Is [Event].QueueCallerJoinEvent : RaiseEvent QueueCallerJoin(Me, DirectCast(e, [Event].QueueCallerJoinEvent))
                 Case Else : RaiseEvent UnhandledEvent(Me, e)
             End Select
+            Catch ex As Exception
+                Trace.WriteLine("AsterNET: event handler failed: " & ex.ToString())
+            End Try
         End Sub
     End Class
 End Namespace
