@@ -34,6 +34,13 @@ Public Class DialerTests
         If Not tel.GetCallInfo(id, st, d, a, b) Then Return -1
         Return st
     End Function
+    Private Shared Function IdDe(tel As CPhoner, numero As String, ByRef id As Integer) As Boolean
+        For i = 1 To 1000
+            Dim st As TCallState, d As TDirection, a As String = "", b As String = ""
+            If tel.GetCallInfo(i, st, d, a, b) AndAlso a = numero Then id = i : Return True
+        Next
+        Return False
+    End Function
     Private Shared Function Llamada(uid As String) As DataRow
         Dim t = ObtenerDatos("select * from PREDICTIVA_CALLS where UNIQUEID='" & uid & "'")
         Return If(t.Rows.Count = 1, t.Rows(0), Nothing)
@@ -108,25 +115,20 @@ Public Class DialerTests
         Dim otro = Numero()
         pbx.Llamar(otro, "302")
         Dim idOtro As Integer = 0
-        Assert.True(Esperar(Function()
-                                For i = 1 To 500
-                                    Dim st As TCallState, d As TDirection, a As String = "", b As String = ""
-                                    If F.myPhoner.GetCallInfo(i, st, d, a, b) AndAlso a = otro Then idOtro = i : Return st = TCallState.Offering
-                                Next
-                                Return False
-                            End Function))
+        Assert.True(Esperar(Function() IdDe(F.myPhoner, otro, idOtro) AndAlso Estado(F.myPhoner, idOtro) = TCallState.Offering))
         Esperar(Function() False, 1)
         Assert.Equal(TCallState.Offering, Estado(F.myPhoner, idOtro))
         Assert.Equal(-1L, pantalla)
         pbx.Colgar(otro)
         Assert.True(Esperar(Function() Estado(F.myPhoner, idOtro) = TCallState.Idle))
+        Esperar(Function() False, 0.5)
 
         pbx.Llamar(n, "302")
         Assert.True(Esperar(Function() pantalla <> -1, 10))
         t.Stop()
         Assert.Equal(idLista, pantalla)
         Dim id As Integer = 0
-        Integer.TryParse(F.GetType().GetField("vIDllamadaActiva", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(F), id)
+        IdDe(F.myPhoner, n, id)
         Assert.Equal(TCallState.Connected, Estado(F.myPhoner, id))
         F.btnColgar.PerformClick()
         Assert.True(Esperar(Function() Estado(F.myPhoner, id) = TCallState.Idle))

@@ -136,7 +136,10 @@ Public Class AsteriskStandIn
                 Dim a = linea.Trim().Split(" "c)
                 SyncLock Me
                     Select Case a(0).ToUpperInvariant()
-                        Case "REGISTER" : ext = a(1) : telefonos(ext) = w : AsignarEsperando()
+                        Case "REGISTER"
+                            ext = a(1) : telefonos(ext) = w
+                            For Each l In Esperando().Where(Function(x) x.Ext = a(1)) : Estado(l, Offering, "180:Ringing") : Next
+                            AsignarEsperando()
                         Case "DIAL" : Marcar(ext, a(1))
                         Case "ANSWER" : Contestar(CInt(a(1)))
                         Case "HANGUP"
