@@ -27,6 +27,10 @@ SMTPPID=$!
 dotnet build stubs/SmsGateway/SmsGatewayStandIn.vbproj -c Release -v q -nologo
 dotnet stubs/SmsGateway/bin/Release/net10.0/SmsGatewayStandIn.dll --port 18090 --store $M/sms.jsonl > $M/sms.log 2>&1 &
 SMSPID=$!
+# PBX stand-in: AMI on 127.0.0.1:5038 (user admin, secret admin, queue 600), phones on 127.0.0.1:5039 (stubs/README.md)
+dotnet build stubs/Asterisk/AsteriskStandIn.vbproj -c Release -v q -nologo
+mono stubs/Asterisk/bin/Release/net48/AsteriskStandIn.exe --port 5038 --phones 5039 --user admin --secret admin --queue 600 < /dev/null > $M/pbx.log 2>&1 &
+PBXPID=$!
 cat > $M/imap/dovecot.conf <<EOF2
 protocols = imap
 listen = 127.0.0.1
@@ -59,7 +63,7 @@ service imap-login {
 EOF2
 dovecot -c $M/imap/dovecot.conf
 export NORVINOR_IMAP=127.0.0.1:1143
-trap 'kill $SQLPID $SMTPPID $SMSPID 2>/dev/null; dovecot -c $M/imap/dovecot.conf stop 2>/dev/null' EXIT
+trap 'kill $SQLPID $SMTPPID $SMSPID $PBXPID 2>/dev/null; dovecot -c $M/imap/dovecot.conf stop 2>/dev/null' EXIT
 for i in $(seq 60); do grep -q listening ~/.norvinor/sql.log && break; sleep 1; done
 cd src/bin/Release/net48
 if [ -n "${DISPLAY:-}" ]; then mono NorviNorCRM.exe; else xvfb-run -a mono NorviNorCRM.exe; fi
