@@ -10,6 +10,7 @@ Public Class DialerTests
     Public Sub New()
         Db.Conectar()
         MiRutaAplicacion = IO.Path.GetTempPath() : vvvAplicacion = "CRM"
+        vvvHideOpc = "" : vvvTrue = "1" : vAnd = "+" : vvvEntorno = "1"
     End Sub
     ' Runs before any test makes a phone, so the phones find the PBX.
     Shared Sub New()
@@ -97,7 +98,6 @@ Public Class DialerTests
         EjecutaBD("insert into Campanas (Codigo, Descripcion, Intentos) values ('CP" & m & "', 'Campaña " & m & "', 3)")
         EjecutaBD("insert into ListasT (Codigo, Descripcion) values ('LP" & m & "', 'Lista')")
         vvvUsu = "admin" : vvvUsuCampana = "CP" & m : vvvUsuLista = "LP" & m : vvvUsuExt = "302"
-        vvvHideOpc = "" : vvvTrue = "1" : vAnd = "+" : vvvEntorno = "1"
         Environment.SetEnvironmentVariable("NORVINOR_PHONER_EXT", "302")
         Dim F As New frmPredictivaMenu
         F.Show() : Application.DoEvents()
@@ -153,5 +153,33 @@ Public Class DialerTests
         Assert.Equal("Tiempo NA (Café " & m & ")", r("Nota"))
         Assert.Equal("PNA", r("Accion"))
         Assert.InRange(CDbl(r("Duracion")), real - 0.01, real + 0.01)
+    End Sub
+
+    <Fact>
+    Public Sub Sessions_panel_shows_a_days_login_and_logout_with_its_pause_apart_from_calls()
+        Dim k = Numero(), u = "S" & k
+        EjecutaBD("insert into Colaboradores (ID, Codigo, Nombre) values (" & k & ", '" & u & "', 'Sesiones " & u & "')")
+        BC.BCColaboradores.Colaboradores_UpdateState("C", "L", False, "Login", u, True, True)
+        EjecutaBD("insert into MotivosNA (Codigo, Descripcion, Orden) values ('X" & u & "', 'Pausa " & u & "', '0')")
+        vvvUsu = u
+        Dim D As New frmDescanso
+        D.Show()
+        Assert.True(Esperar(Function() D.cboMotivo.Items.Count > 0))
+        D.cboMotivo.Text = "Pausa " & u
+        Esperar(Function() False, 1.5)
+        D.btnFinPausa.PerformClick()
+        BC.BCColaboradores.Colaboradores_UpdateState("C", "L", False, "Logout", u, False, False)
+        Dim F As New frmPanelSesiones
+        F.Show() : Application.DoEvents()
+        F.btnTodos.PerformClick() : F.btnAplicarFiltro.PerformClick()
+        Dim r = F.Grid.Rows.Cast(Of DataGridViewRow)().Single(Function(x) NoNulos(x.Cells("Colaborador").Value) = u)
+        Assert.False(String.IsNullOrEmpty(NoNulos(r.Cells("Entrada").Value)) Or String.IsNullOrEmpty(NoNulos(r.Cells("Salida").Value)))
+        Assert.InRange(CDbl(r.Cells("En Descansos").Value), 0.02, 0.1)
+        Assert.Equal(0L, CLng(r.Cells("Nº Llamadas").Value))
+        F.btnPausas.PerformClick()
+        Dim p = F.Grid.Rows.Cast(Of DataGridViewRow)().Single(Function(x) NoNulos(x.Cells("Operador").Value) = u)
+        Assert.Equal(1L, CLng(p.Cells("Pausas").Value))
+        Assert.Equal("00:00", p.Cells("Tiempo Total").Value)
+        F.Close()
     End Sub
 End Class

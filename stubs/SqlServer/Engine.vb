@@ -375,6 +375,8 @@ Class Engine
             Dim pos = decl.Count, sup = ps.FirstOrDefault(Function(p) p.Name.Equals(pn, StringComparison.OrdinalIgnoreCase))
             If sup Is Nothing AndAlso pos < ps.Count AndAlso ps(pos).Name = "" Then sup = ps(pos)
             If sup IsNot Nothing AndAlso (sup.Status And 2) = 0 Then v = sup.Value
+            ' As SQL Server, a DATE/DATETIME parameter takes text such as '2026.12.14' (year first, any separator).
+            If TypeOf v Is String AndAlso cx.Ty(pn).ToUpperInvariant().StartsWith("DATE") AndAlso Regex.IsMatch(CStr(v), "^\d{4}[.\-/]\d{2}[.\-/]\d{2}") Then v = Date.Parse(Regex.Replace(CStr(v), "^(\d{4})[.\-/](\d{2})[.\-/](\d{2})", "$1-$2-$3"), Globalization.CultureInfo.InvariantCulture)
             cx.V(pn) = v : decl.Add(pn) : j = k
         End While
         j += 1
