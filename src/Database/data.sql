@@ -22,16 +22,37 @@ INSERT INTO dbo.Oficinas (Codigo, Nombre, Orden) VALUES ('01', 'Central', '1')
 GO
 INSERT INTO dbo.TiposIva (Codigo, Descripcion, Iva, Recargo, Incluido) VALUES ('G', 'General', 21, 5.2, 0)
 GO
-INSERT INTO dbo.Colaboradores (ID, Codigo, PWD, PIN, Oficina, Perfil, Nombre, Alta, Activo, EmailSSL, AgendaExterna, FindAllContacts, Recordar, ALLOW_ADDING_CONTACTS, AVISOS) VALUES (1, 'admin', 'admin', '', '01', 'E', 'Administrador', GETDATE(), 1, 0, 0, 1, 0, 1, 0)
+INSERT INTO dbo.Colaboradores (ID, Codigo, PWD, PIN, Oficina, Perfil, Nombre, Alta, Activo, EmailSSL, AgendaExterna, FindAllContacts, Recordar, ALLOW_ADDING_CONTACTS, AVISOS) VALUES (1, 'admin', 'admin', '', '01', 'E', 'Administrador', GETDATE(), 0, 0, 0, 1, 0, 1, 0)
 GO
 INSERT INTO dbo.Operaciones (Codigo, Descripcion, Serie, Numero) VALUES ('PV', 'Pedido de venta', 'PV', 0)
 GO
 -- E-mail and SMS for runs on this machine: the SMTP server and the SMS gateway stand-in that start.sh starts
-UPDATE dbo.Configuracion SET EmailServidor = '127.0.0.1', EmailPuerto = '2525', EmailDireccion = 'crm@norvinor.local', EmailUsu = 'NorviNor CRM', EmailsCC = ''
+UPDATE dbo.Configuracion SET EmailServidor = '127.0.0.1', EmailPuerto = '2525', EmailDireccion = 'crm@norvinor.local', EmailUsu = 'NorviNor CRM', EmailsCC = '', ExploradorDefecto = 0
 GO
 INSERT INTO dbo.SMSConfigWS (Codigo, Activo, Proveedor, Servidor, Enviar, Usuario, Remitente, LimiteCaracteres) VALUES ('MENSATEK', 1, 'MENSATEK', 'http://127.0.0.1:18090/', 'mensatek/enviar', 'crm', 'NorviNor', 160)
 GO
 INSERT INTO dbo.AccionesTipo (Codigo, Descripcion, Orden, Email, Sms) VALUES ('EMAIL', 'Email', '90', 1, 0)
 GO
 INSERT INTO dbo.AccionesTipo (Codigo, Descripcion, Orden, Email, Sms) VALUES ('SMS', 'SMS', '91', 0, 1)
+GO
+-- Results of the call screen's five quick buttons, and the buttons themselves (Parametrica AccBtnN|campaign or * = caption|tooltip|result).
+INSERT INTO dbo.Resultados (Codigo, Descripcion, Orden, Accion, Venta, Led, SINRespuesta, NOInteresa, Robinson, Agenda, Cierra, ErrorFax, ErrorNumero) VALUES ('SR', 'Sin respuesta', '91', '*', 0, 0, 1, 0, 0, 0, 0, 0, 0)
+GO
+INSERT INTO dbo.Resultados (Codigo, Descripcion, Orden, Accion, Venta, Led, SINRespuesta, NOInteresa, Robinson, Agenda, Cierra, ErrorFax, ErrorNumero) VALUES ('EN', 'Número erróneo', '92', '*', 0, 0, 0, 0, 0, 0, 1, 0, 1)
+GO
+INSERT INTO dbo.Resultados (Codigo, Descripcion, Orden, Accion, Venta, Led, SINRespuesta, NOInteresa, Robinson, Agenda, Cierra, ErrorFax, ErrorNumero) VALUES ('EF', 'Es un fax', '93', '*', 0, 0, 0, 0, 0, 0, 1, 1, 0)
+GO
+INSERT INTO dbo.Resultados (Codigo, Descripcion, Orden, Accion, Venta, Led, SINRespuesta, NOInteresa, Robinson, Agenda, Cierra, ErrorFax, ErrorNumero) VALUES ('NI', 'No interesa', '94', '*', 0, 0, 0, 1, 0, 0, 1, 0, 0)
+GO
+INSERT INTO dbo.Resultados (Codigo, Descripcion, Orden, Accion, Venta, Led, SINRespuesta, NOInteresa, Robinson, Agenda, Cierra, ErrorFax, ErrorNumero) VALUES ('RB', 'Robinson', '95', '*', 0, 0, 0, 0, 1, 0, 1, 0, 0)
+GO
+INSERT INTO dbo.Parametrica (Clave, Valor) VALUES ('AccBtn1|*', 'Sin Rpta.|No contesta|SR')
+GO
+INSERT INTO dbo.Parametrica (Clave, Valor) VALUES ('AccBtn2|*', 'Error Nº|Número erróneo|EN')
+GO
+INSERT INTO dbo.Parametrica (Clave, Valor) VALUES ('AccBtn3|*', 'Fax|Es un fax|EF')
+GO
+INSERT INTO dbo.Parametrica (Clave, Valor) VALUES ('AccBtn4|*', 'No interesa|No le interesa|NI')
+GO
+INSERT INTO dbo.Parametrica (Clave, Valor) VALUES ('AccBtn5|*', 'Robinson|No desea ser llamado|RB')
 GO
