@@ -847,6 +847,7 @@ Public Class frmPredictivaMenu
             Application.DoEvents()
         End If
         Dim F As New frmDescanso
+        F.isAsterisk = vvvAsteriskActiva
         EstadoEnPausa("")
         ' ShowDialog blocks until the break form closes. The agent then goes straight back to
         ' active, with no extra click.

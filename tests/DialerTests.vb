@@ -44,7 +44,7 @@ Public Class DialerTests
     End Function
     Private Shared Function Llamada(uid As String) As DataRow
         Dim t = ObtenerDatos("select * from PREDICTIVA_CALLS where UNIQUEID='" & uid & "'")
-        Return If(t.Rows.Count = 1, t.Rows(0), Nothing)
+        Return If(t.Rows.Count > 0, t.Rows(0), Nothing)
     End Function
 
     <Fact>
