@@ -109,7 +109,7 @@ Public Class AccionesTests
         Dim id As Long = Preparar()
         Dim f As frmAccionesDetalle = Abrir(id)
         Dim avisado As Boolean = False
-        Cuando(Function(x) Not TypeOf x Is frmAccionesDetalle, Sub(m)
+        Cuando(Function(x) x.GetType().Namespace = "System.Windows.Forms", Sub(m)
                                                                     avisado = True
                                                                     m.Close()
                                                                 End Sub)
@@ -126,7 +126,7 @@ Public Class AccionesTests
         Abrir(id).btnRobinson.PerformClick()
         Assert.True(CBool(ObtenerDatos("select Robinson from Clientes where ID=" & id).Rows(0)(0)))
         Dim cerrado As Boolean = False
-        Cuando(Function(x) Not TypeOf x Is frmAccionesDetalle, Sub(m)
+        Cuando(Function(x) x.GetType().Namespace = "System.Windows.Forms", Sub(m)
                                                                     cerrado = True
                                                                     m.Close()
                                                                 End Sub)
@@ -155,7 +155,7 @@ Public Class AccionesTests
         EjecutaBD("insert into Robinson (TELEFONO1, Fecha, Deleted) values ('" & telefono & "', GETDATE(), 0)")
         f = Abrir(id)
         Dim avisado As Boolean = False
-        Cuando(Function(x) Not TypeOf x Is frmAccionesDetalle, Sub(m)
+        Cuando(Function(x) x.GetType().Namespace = "System.Windows.Forms", Sub(m)
                                                                     avisado = True
                                                                     m.Close()
                                                                 End Sub)
@@ -180,13 +180,13 @@ Public Class AccionesTests
         l.Show() : Application.DoEvents()
         Assert.Equal(2, l.Grid.Rows.Count)
         l.btnLimpiarCombos.PerformClick()
-        l.chkSR.Checked = False
+        l.chkSR.Checked = True : l.chkSR.Checked = False
         Assert.Equal(1, l.Grid.Rows.Count)
         Cuando(Function(x) TypeOf x Is frmAccionesDetalle, Sub(f) CType(f, frmAccionesDetalle).btnNoInteresa.PerformClick())
         l.btnLlamar.PerformClick()
         Assert.True(CBool(Lista(otro)("NoInteresa")))
         Assert.Equal("NI", AccionesDe(otro).Rows(0)("Resultado"))
-        l.Close()
+        l.Dispose()
     End Sub
 
     <Fact>
