@@ -52,6 +52,7 @@ Class Engine
         Cn.CreateFunction("upper", Function(x As Object) If(TypeOf x Is String, CStr(x).ToUpperInvariant(), x))
         Cn.CreateFunction("lower", Function(x As Object) If(TypeOf x Is String, CStr(x).ToLowerInvariant(), x))
         Cn.CreateFunction("like", Function(p As String, x As String) If(p Is Nothing OrElse x Is Nothing, CType(Nothing, Object), If(LikeRx(p).IsMatch(x), 1L, 0L)))
+        Cn.CreateFunction("isnumeric", Function(x As Object) If(x IsNot Nothing AndAlso Double.TryParse(Convert.ToString(x, Globalization.CultureInfo.InvariantCulture), Globalization.NumberStyles.Any, Globalization.CultureInfo.InvariantCulture, Nothing), 1L, 0L))
         Raw("PRAGMA busy_timeout=20000")
         Raw("ATTACH ':memory:' AS information_schema")
         Raw("CREATE TABLE information_schema.columns(TABLE_CATALOG TEXT, TABLE_SCHEMA TEXT, TABLE_NAME TEXT COLLATE NOCASE, COLUMN_NAME TEXT COLLATE NOCASE, ORDINAL_POSITION INT, DATA_TYPE TEXT, CHARACTER_MAXIMUM_LENGTH INT, IS_NULLABLE TEXT)")
@@ -132,8 +133,8 @@ Class Engine
                     SQLitePCL.raw.sqlite3_prepare_v2(Cn.Handle, sql, st, tail)
                     Dim sel = Regex.Match(sql, "\bselect\b(.*?)\bfrom\b", RegexOptions.IgnoreCase Or RegexOptions.Singleline).Groups(1).Value
                     For i = 0 To r.FieldCount - 1
-                        ' a column named as the select list types it, as SQL Server does (SQLite gives the declared name)
-                        Dim nm = r.GetName(i), mt = Regex.Match(sel, "(?<=(^|[\s,.]))" & Regex.Escape(nm) & "(?=\s*(,|$))", RegexOptions.IgnoreCase)
+                        ' SQL Server names an unaliased column as the select list writes it (t0.ID gives ID); SQLite gives the declared name.
+                        Dim nm = r.GetName(i), mt = Regex.Match(sel, "(?<=(^|[\s.,\[]))" & Regex.Escape(nm) & "(?=[\s,\]]|$)", RegexOptions.IgnoreCase)
                         o.RS.Cols.Add(If(mt.Success, mt.Value, nm))
                         o.RS.Decl.Add(If(st Is Nothing, Nothing, SQLitePCL.raw.sqlite3_column_decltype(st, i).utf8_to_string()))
                     Next
