@@ -135,7 +135,8 @@ Class Engine
                     For i = 0 To r.FieldCount - 1
                         ' SQL Server names an unaliased column as the select list writes it (t0.ID gives ID); SQLite gives the declared name.
                         Dim nm = r.GetName(i), mt = Regex.Match(sel, "(?<=(^|[\s.,\[]))" & Regex.Escape(nm) & "(?=[\s,\]]|$)", RegexOptions.IgnoreCase)
-                        o.RS.Cols.Add(If(mt.Success, mt.Value, nm))
+                        Dim esAlias = Regex.IsMatch(sel, "(?i:\bas)\s+\[?" & Regex.Escape(nm) & "(?=[\s,\]]|$)")
+                        o.RS.Cols.Add(If(mt.Success And Not esAlias, mt.Value, nm))
                         o.RS.Decl.Add(If(st Is Nothing, Nothing, SQLitePCL.raw.sqlite3_column_decltype(st, i).utf8_to_string()))
                     Next
                     If st IsNot Nothing Then st.Dispose()
