@@ -761,12 +761,14 @@ Partial Class frmFicha2
         For Each c As Control In New Control() {Me.cboFecHV, Me.cboSrHV, Me.cboNRHV, Me.txtfiltroCodHV, Me.txtFiltroHV, Me.btnBuscarHVentas, Me.btnLimpiarHV}
             Me.tblHV.ColumnStyles.Add(New ColumnStyle(SizeType.Absolute, 120)) : c.Dock = DockStyle.Fill : Me.tblHV.Controls.Add(c)
         Next
-        Me.SplitContainer1.Dock = DockStyle.Fill : Me.SplitContainer1.SplitterDistance = 250
+        Me.SplitContainer1.Size = New Size(1100, 400) : Me.SplitContainer1.SplitterDistance = 250 : Me.SplitContainer1.FixedPanel = FixedPanel.Panel1 : Me.SplitContainer1.Dock = DockStyle.Fill
         Me.TreeDir.Dock = DockStyle.Fill : Me.Panel1.Dock = DockStyle.Fill
         Me.SplitContainer1.Panel1.Controls.Add(Me.TreeDir) : Me.SplitContainer1.Panel2.Controls.Add(Me.Panel1)
-        Me.SplitContainer2.Dock = DockStyle.Fill : Me.SplitContainer2.SplitterDistance = 250
+        Me.Direcciones.Controls.Add(Me.SplitContainer1)
+        Me.SplitContainer2.Size = New Size(1100, 400) : Me.SplitContainer2.SplitterDistance = 250 : Me.SplitContainer2.FixedPanel = FixedPanel.Panel1 : Me.SplitContainer2.Dock = DockStyle.Fill
         Me.TreeCon.Dock = DockStyle.Fill : Me.Panel3.Dock = DockStyle.Fill
         Me.SplitContainer2.Panel1.Controls.Add(Me.TreeCon) : Me.SplitContainer2.Panel2.Controls.Add(Me.Panel3)
+        Me.Personas.Controls.Add(Me.SplitContainer2)
         modFichaDiseno.Poner(Me.PanelCodigo, -1, Me.Label27, Me.txtNemonico)
         modFichaDiseno.Poner(Me.PanelSaldo, -1, Me.lblLitSaldo, Me.Saldo)
         modFichaDiseno.Poner(Me.GroupBox7, -1)
