@@ -18,7 +18,10 @@ Public Class AccionesTests
         For Each r As String In {"AG", "SR", "RB"}
             EjecutaBD("insert into CampanasRE (Campana, ResultadoT) values ('" & k & "', '" & r & "')")
         Next
-        Dim id As Long = NuevoIDCliente()
+        For Each b As String In {"1|Sin Rpta.|No contesta|SR", "4|No interesa|No le interesa|NI", "5|Robinson|No desea ser llamado|RB"}
+            EjecutaBD("insert into Parametrica (Clave, Valor) values ('AccBtn" & b.Substring(0, 1) & "|" & k & "', '" & b.Substring(2) & "')")
+        Next
+        Dim id As Long = ObtenerDatos("select max(n) + 1 from (select max(ID) as n from Clientes union all select max(ContactoID) from Acciones union all select max(ContactoID) from ListaTrabajo) as x").Rows(0)(0)
         EjecutaBD("insert into Clientes (ID, Nombre, Telefono1, Robinson) values (" & id & ", 'Cliente " & k & "', '600" & n & "', " & robinson & ")")
         Return id
     End Function
@@ -109,7 +112,7 @@ Public Class AccionesTests
         Dim id As Long = Preparar()
         Dim f As frmAccionesDetalle = Abrir(id)
         Dim avisado As Boolean = False
-        Cuando(Function(x) Not TypeOf x Is frmAccionesDetalle, Sub(m)
+        Cuando(Function(x) x.GetType().Namespace = "System.Windows.Forms", Sub(m)
                                                                     avisado = True
                                                                     m.Close()
                                                                 End Sub)
@@ -126,7 +129,7 @@ Public Class AccionesTests
         Abrir(id).btnRobinson.PerformClick()
         Assert.True(CBool(ObtenerDatos("select Robinson from Clientes where ID=" & id).Rows(0)(0)))
         Dim cerrado As Boolean = False
-        Cuando(Function(x) Not TypeOf x Is frmAccionesDetalle, Sub(m)
+        Cuando(Function(x) x.GetType().Namespace = "System.Windows.Forms", Sub(m)
                                                                     cerrado = True
                                                                     m.Close()
                                                                 End Sub)
@@ -155,7 +158,7 @@ Public Class AccionesTests
         EjecutaBD("insert into Robinson (TELEFONO1, Fecha, Deleted) values ('" & telefono & "', GETDATE(), 0)")
         f = Abrir(id)
         Dim avisado As Boolean = False
-        Cuando(Function(x) Not TypeOf x Is frmAccionesDetalle, Sub(m)
+        Cuando(Function(x) x.GetType().Namespace = "System.Windows.Forms", Sub(m)
                                                                     avisado = True
                                                                     m.Close()
                                                                 End Sub)
@@ -180,13 +183,13 @@ Public Class AccionesTests
         l.Show() : Application.DoEvents()
         Assert.Equal(2, l.Grid.Rows.Count)
         l.btnLimpiarCombos.PerformClick()
-        l.chkSR.Checked = False
+        l.chkSR.Checked = True : l.chkSR.Checked = False
         Assert.Equal(1, l.Grid.Rows.Count)
         Cuando(Function(x) TypeOf x Is frmAccionesDetalle, Sub(f) CType(f, frmAccionesDetalle).btnNoInteresa.PerformClick())
         l.btnLlamar.PerformClick()
         Assert.True(CBool(Lista(otro)("NoInteresa")))
         Assert.Equal("NI", AccionesDe(otro).Rows(0)("Resultado"))
-        l.Close()
+        l.Dispose()
     End Sub
 
     <Fact>
