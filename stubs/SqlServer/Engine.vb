@@ -135,7 +135,8 @@ Class Engine
                     For i = 0 To r.FieldCount - 1
                         ' SQL Server names an unaliased column as the select list writes it (t0.ID gives ID); SQLite gives the declared name.
                         Dim nm = r.GetName(i), mt = Regex.Match(sel, "(?<=(^|[\s.,\[]))" & Regex.Escape(nm) & "(?=[\s,\]]|$)", RegexOptions.IgnoreCase)
-                        o.RS.Cols.Add(If(mt.Success, mt.Value, nm))
+                        Dim esAlias = Regex.IsMatch(sel, "(?i:\bas)\s+\[?" & Regex.Escape(nm) & "(?=[\s,\]]|$)")
+                        o.RS.Cols.Add(If(mt.Success And Not esAlias, mt.Value, nm))
                         o.RS.Decl.Add(If(st Is Nothing, Nothing, SQLitePCL.raw.sqlite3_column_decltype(st, i).utf8_to_string()))
                     Next
                     If st IsNot Nothing Then st.Dispose()
@@ -379,6 +380,8 @@ Class Engine
             Dim pos = decl.Count, sup = ps.FirstOrDefault(Function(p) p.Name.Equals(pn, StringComparison.OrdinalIgnoreCase))
             If sup Is Nothing AndAlso pos < ps.Count AndAlso ps(pos).Name = "" Then sup = ps(pos)
             If sup IsNot Nothing AndAlso (sup.Status And 2) = 0 Then v = sup.Value
+            ' As SQL Server, a DATE/DATETIME parameter takes text such as '2026.12.14' (year first, any separator).
+            If TypeOf v Is String AndAlso cx.Ty(pn).ToUpperInvariant().StartsWith("DATE") AndAlso Regex.IsMatch(CStr(v), "^\d{4}[.\-/]\d{2}[.\-/]\d{2}") Then v = Date.Parse(Regex.Replace(CStr(v), "^(\d{4})[.\-/](\d{2})[.\-/](\d{2})", "$1-$2-$3"), Globalization.CultureInfo.InvariantCulture)
             cx.V(pn) = v : decl.Add(pn) : j = k
         End While
         j += 1
