@@ -2519,6 +2519,7 @@ Partial Module modFunciones
             vLogFile = MiRutaAplicacion & "Auditoria\"
         Else
             vLogFile = "c:\norvinor\Auditoria\"
+            If Environment.SystemDirectory = "" Then vLogFile = GetCarpetaConfiguracion() & "Auditoria/"
         End If
         If Not compruebaDirectorio(vLogFile) Then
             MkDir(vLogFile)
@@ -2634,6 +2635,7 @@ Partial Module modFunciones
             vLogFile = MiRutaAplicacion & "Auditoria\"
         Else
             vLogFile = "c:\norvinor\Auditoria\"
+            If Environment.SystemDirectory = "" Then vLogFile = GetCarpetaConfiguracion() & "Auditoria/"
         End If
         vLogFile &= Format(Now, "yyyyMMdd") & "\"
         If Not compruebaDirectorio(vLogFile) Then
