@@ -81,7 +81,7 @@ Public Class AccionesTests
         Callback(Abrir(id), Now.AddMinutes(-5))
         Dim ag As New frmLlamadasAgendadas With {.Operador = vvvUsu}
         ag.Show() : Application.DoEvents()
-        Dim pendiente As Long = ag.Grid.Rows.Cast(Of DataGridViewRow)().Where(Function(r) CLng(r.Cells("ContactoID").Value) = id).Single().Cells("Id").Value
+        Dim pendiente As Long = ag.Grid.Rows.Cast(Of DataGridViewRow)().Where(Function(r) NoNulosN(r.Cells("ContactoID").Value) = id).Single().Cells("Id").Value
         ag.Close()
         Acciones.clsAccion.EditarAgendada(pendiente, vvvAplicacion, isModal:=False)
         Application.DoEvents()
