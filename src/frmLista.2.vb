@@ -150,6 +150,7 @@ Partial Public Class frmLista
         ' The form Tag stays "." until ProcesoInicial clears it just before CargarGrid.
         Tag = "."
         FlagMostrarVencidas = True
+        Telefono = New Clases.clsPhoner
         ProcesoInicial()
         btnEditar.Visible = vvvAgenteEditor
 

@@ -162,6 +162,9 @@ Partial Public Class frmLista
         ImprimirLista()
     End Sub
 
+    ''' <summary>The operator's softphone: its incoming calls show frmEntrante and open the call screen (Clases.clsPhoner).</summary>
+    Public Telefono As Clases.clsPhoner
+
     Private Sub btnRecibidas_Click_1(sender As Object, e As EventArgs) Handles btnRecibidas.Click
         Dim f As New frmPanelLlamadas
         f.Show()

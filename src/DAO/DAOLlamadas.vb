@@ -13,8 +13,8 @@ Namespace DAO
                                                campana As String, lista As String, operador As String, accion As String, resultado As String) As DTOResult
             Dim r As New DTOResult
             If funcion = "NC" Then
-                r.IDLLamadaNueva = NoNulosN(SqlEscalar("INSERT INTO Llamadas (Direccion,Status,Telefono,Nombre,ContactoID,ContactoTipo,Inicio,Campana,Lista,Operador,Accion,Resultado) " &
-                                                       "VALUES (@d,@s,@t,@n,@cid,@ct,GETDATE(),@c,@l,@o,@a,@r); SELECT SCOPE_IDENTITY()",
+                r.IDLLamadaNueva = NoNulosN(SqlEscalar("INSERT INTO Llamadas (Direccion,Status,Telefono,Nombre,ContactoID,ContactoTipo,Ring,Inicio,Campana,Lista,Operador,Accion,Resultado) " &
+                                                       "VALUES (@d,@s,@t,@n,@cid,@ct,GETDATE(),GETDATE(),@c,@l,@o,@a,@r); SELECT SCOPE_IDENTITY()",
                                                        Prm("@d", direccion), Prm("@s", status), Prm("@t", telefono), Prm("@n", nombre), Prm("@cid", contactoID), Prm("@ct", contactoTipo),
                                                        Prm("@c", campana), Prm("@l", lista), Prm("@o", operador), Prm("@a", accion), Prm("@r", resultado)))
             Else
@@ -24,6 +24,13 @@ Namespace DAO
             End If
             r.Result = If(r.IDLLamadaNueva > 0, "OK", "KO")
             Return r
+        End Function
+        ''' <summary>The action of an answered call, from its Llamadas row (campaign, list, operator, action, result, contact); returns its ID.</summary>
+        Public Shared Function NuevaAccion(idLlamada As Long, idLista As Long) As Long
+            Dim id As Long = NoNulosN(SqlEscalar("INSERT INTO Acciones (Fecha,Campana,Lista,Operador,Accion,Resultado,ContactoID,ContactoTipo,IdLista) " &
+                                                "SELECT GETDATE(),Campana,Lista,Operador,Accion,Resultado,ContactoID,ContactoTipo,@l FROM Llamadas WHERE ID=@id; SELECT SCOPE_IDENTITY()", Prm("@l", idLista), Prm("@id", idLlamada)))
+            SqlEjecuta("UPDATE Llamadas SET IDAccion=@a,IDLista=@l WHERE ID=@id", Prm("@a", id), Prm("@l", idLista), Prm("@id", idLlamada))
+            Return id
         End Function
         Public Shared Function Llamadas_UpdateStatus(llamada As DTOLlamada) As DTOResult
             Dim n = SqlEjecuta("UPDATE Llamadas SET Status=@s WHERE ID=@id", Prm("@s", llamada.operacion), Prm("@id", llamada.idllamada))
