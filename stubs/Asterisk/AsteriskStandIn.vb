@@ -3,7 +3,7 @@
 ' where softphones (stubs/Phoner) register an extension and dial, answer and hang up, and where a user or a test asks
 ' it to place a call: "CALL <number> [<ext>]" (the customer answers, joins the queue, and a registered, unpaused
 ' agent - or <ext> - is rung), "END <number>" (the customer hangs up). Outgoing calls from a phone are answered after
-' a second. Phone lines: REGISTER ext, DIAL number, ANSWER id, HANGUP id; to the phone: STATE id state dir caller called text.
+' a second, but for numbers marked "BUSY <number>", which answer busy (486). Phone lines: REGISTER ext, DIAL number, ANSWER id, HANGUP id; to the phone: STATE id state dir caller called text.
 Imports System.IO
 Imports System.Net
 Imports System.Net.Sockets
@@ -21,6 +21,7 @@ Public Class AsteriskStandIn
     Private ReadOnly telefonos As New Dictionary(Of String, StreamWriter)
     Private ReadOnly pausados As New HashSet(Of String)
     Private ReadOnly llamadas As New List(Of Llamada)
+    Private ReadOnly ocupados As New HashSet(Of String)
     Private sec As Integer
 
     Public Sub New(puertoAmi As Integer, puertoFonos As Integer, usuario As String, clave As String, cola As String)
@@ -147,6 +148,7 @@ Public Class AsteriskStandIn
                             If l IsNot Nothing Then Terminar(l, "agent")
                         Case "CALL" : w.WriteLine(Llamar(a(1), If(a.Length > 2, a(2), "")))
                         Case "END" : Colgar(a(1)) : w.WriteLine("OK")
+                        Case "BUSY" : ocupados.Add(a(1)) : w.WriteLine("OK")
                     End Select
                 End SyncLock
             Loop
@@ -180,7 +182,11 @@ Public Class AsteriskStandIn
         Dim t As Timer = Nothing
         t = New Timer(Sub()
                           SyncLock Me
-                              If llamadas.Contains(l) Then
+                              If llamadas.Contains(l) AndAlso ocupados.Contains(numero) Then
+                                  llamadas.Remove(l)
+                                  Emitir("DialEnd", "Channel", "SIP/" & ext & "-" & l.Id.ToString("x8"), "DestChannel", l.Canal, "DestUniqueid", l.UniqueId, "DialStatus", "BUSY")
+                                  Estado(l, FinSaliente, "486:Busy Here") : Estado(l, Idle, "486:Busy Here")
+                              ElseIf llamadas.Contains(l) Then
                                   l.Contestada = True : l.Respuesta = Now
                                   Emitir("DialEnd", "Channel", "SIP/" & ext & "-" & l.Id.ToString("x8"), "DestChannel", l.Canal, "DestCallerIDNum", numero, "DestUniqueid", l.UniqueId, "Linkedid", l.UniqueId, "DialStatus", "ANSWER")
                                   Estado(l, Connected, "200:OK")
