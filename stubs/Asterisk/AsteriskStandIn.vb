@@ -148,7 +148,7 @@ Public Class AsteriskStandIn
                             If l IsNot Nothing Then Terminar(l, "agent")
                         Case "CALL" : w.WriteLine(Llamar(a(1), If(a.Length > 2, a(2), "")))
                         Case "END" : Colgar(a(1)) : w.WriteLine("OK")
-                        Case "BUSY" : ocupados.Add(a(1)) : w.WriteLine("OK")
+                        Case "BUSY" : Ocupar(a(1)) : w.WriteLine("OK")
                     End Select
                 End SyncLock
             Loop
@@ -207,6 +207,12 @@ Public Class AsteriskStandIn
             Return l.UniqueId
         End SyncLock
     End Function
+    ''' <summary>Calls to number answer busy from now on.</summary>
+    Public Sub Ocupar(numero As String)
+        SyncLock Me
+            ocupados.Add(numero)
+        End SyncLock
+    End Sub
     ''' <summary>The customer on number hangs up.</summary>
     Public Sub Colgar(numero As String)
         SyncLock Me
