@@ -32,6 +32,11 @@ Class Ctx
     Sub SetVar(n As String, x As Object)
         V(If(n.StartsWith("@"), n, "@" & n)) = x
     End Sub
+    Sub Put(n As String, x As Object) ' a DATE/DATETIME variable holds the stored date text
+        Dim t As String = Nothing
+        If TypeOf x Is String AndAlso Ty.TryGetValue(n, t) AndAlso (t.StartsWith("DATE") OrElse t = "SMALLDATETIME") Then x = TSql.NormDate(x, False, True)
+        V(n) = x
+    End Sub
     Function IsStr(n As String) As Boolean
         Dim t As String = Nothing, x As Object = Nothing
         If Ty.TryGetValue(n, t) Then Return t.Contains("CHAR") OrElse t.Contains("TEXT")
@@ -52,6 +57,7 @@ Class Engine
         Cn.CreateFunction("upper", Function(x As Object) If(TypeOf x Is String, CStr(x).ToUpperInvariant(), x))
         Cn.CreateFunction("lower", Function(x As Object) If(TypeOf x Is String, CStr(x).ToLowerInvariant(), x))
         Cn.CreateFunction("like", Function(p As String, x As String) If(p Is Nothing OrElse x Is Nothing, CType(Nothing, Object), If(LikeRx(p).IsMatch(x), 1L, 0L)))
+        Cn.CreateFunction("todate", Function(x As Object, st As Object) If(TypeOf x Is String, TSql.NormDate(x, Convert.ToString(st) = "101", True), x))
         Cn.CreateFunction("isnumeric", Function(x As Object) If(x IsNot Nothing AndAlso Double.TryParse(Convert.ToString(x, Globalization.CultureInfo.InvariantCulture), Globalization.NumberStyles.Any, Globalization.CultureInfo.InvariantCulture, Nothing), 1L, 0L))
         Raw("PRAGMA busy_timeout=20000")
         Raw("ATTACH ':memory:' AS information_schema")
@@ -136,7 +142,7 @@ Class Engine
                         ' SQL Server names an unaliased column as the select list writes it (t0.ID gives ID); SQLite gives the declared name.
                         Dim nm = r.GetName(i), mt = Regex.Match(sel, "(?<=(^|[\s.,\[]))" & Regex.Escape(nm) & "(?=[\s,\]]|$)", RegexOptions.IgnoreCase)
                         o.RS.Cols.Add(If(mt.Success, mt.Value, nm))
-                        o.RS.Decl.Add(If(st Is Nothing, Nothing, SQLitePCL.raw.sqlite3_column_decltype(st, i).utf8_to_string()))
+                        o.RS.Decl.Add(If(If(st Is Nothing, Nothing, SQLitePCL.raw.sqlite3_column_decltype(st, i).utf8_to_string()), Infer(sql, nm, 0)))
                     Next
                     If st IsNot Nothing Then st.Dispose()
                     While r.Read()
@@ -157,8 +163,63 @@ Class Engine
         End Using
     End Function
 
+    Function ColsOf(tb As String) As List(Of String)
+        Return Exec("SELECT name FROM pragma_table_info('" & tb.Trim(""""c).Replace("'", "''") & "')", Nothing).RS.Rows.Select(Function(r) CStr(r(0))).ToList()
+    End Function
+
+    ' declared type of result column nm when SQLite gives none: from its select-list expression, or the views the query reads
+    Function Infer(sql As String, nm As String, dp As Integer) As String
+        Dim its As New List(Of String), d = 0, q = False, a = -1, fr = 0
+        For j = 0 To sql.Length - 1
+            Dim c = sql(j)
+            If c = "'"c Then q = Not q
+            If q Then Continue For
+            If c = "("c Then d += 1
+            If c = ")"c Then d -= 1
+            If d <> 0 OrElse Not Char.IsLetter(c) OrElse (j > 0 AndAlso (Char.IsLetterOrDigit(sql(j - 1)) OrElse sql(j - 1) = "_"c)) Then Continue For
+            If a < 0 AndAlso String.Compare(sql, j, "SELECT ", 0, 7, True) = 0 Then a = j + 7
+            If a >= 0 AndAlso String.Compare(sql, j, "FROM", 0, 4, True) = 0 AndAlso (j + 4 >= sql.Length OrElse Not Char.IsLetterOrDigit(sql(j + 4))) Then its.Add(sql.Substring(a, j - a)) : fr = j : Exit For
+        Next
+        If its.Count = 0 Then Return Nothing
+        Dim all = Regex.Replace(its(0), "^\s*DISTINCT\s+", "", RegexOptions.IgnoreCase), b = 0 : its.Clear() : d = 0 : q = False
+        For j = 0 To all.Length
+            If j < all.Length AndAlso all(j) = "'"c Then q = Not q
+            If j < all.Length AndAlso Not q AndAlso all(j) = "("c Then d += 1
+            If j < all.Length AndAlso Not q AndAlso all(j) = ")"c Then d -= 1
+            If j = all.Length OrElse (Not q AndAlso d = 0 AndAlso all(j) = ","c) Then its.Add(all.Substring(b, j - b).Trim()) : b = j + 1
+        Next
+        For Each it In its
+            Dim m = Regex.Match(it, "^(.*?)\s+(?:AS\s+)?""?(\w+)""?$", RegexOptions.IgnoreCase Or RegexOptions.Singleline)
+            Dim ex = If(m.Success, m.Groups(1).Value, it)
+            If Not (If(m.Success, m.Groups(2).Value, Regex.Match(it, "\w+(?=""?$)").Value)).Equals(nm, StringComparison.OrdinalIgnoreCase) Then Continue For
+            Do
+                Dim f = Regex.Match(ex, "^(?:IFNULL|COALESCE|ISNULL|MAX|MIN)\(\s*([^,()]+?)\s*[,)]", RegexOptions.IgnoreCase)
+                If Not f.Success Then Exit Do
+                ex = f.Groups(1).Value
+            Loop
+            If Regex.IsMatch(ex, "^strftime\('%Y-%m-%d (%H:%M:%f|00:00:00\.000)'") Then Return "DATETIME"
+            If Regex.IsMatch(ex, "^CAST\(.* AS BIT\)$", RegexOptions.IgnoreCase Or RegexOptions.Singleline) Then Return "BIT"
+            If Not Regex.IsMatch(ex, "^[\w"".]+$") Then Continue For
+            For Each fp In {sql.Substring(fr), Regex.Replace(sql.Substring(fr), "\s+ORDER\s+BY\s+[^()]*$", "", RegexOptions.IgnoreCase)}
+                Dim st As SQLitePCL.sqlite3_stmt = Nothing, tl As String = Nothing
+                If SQLitePCL.raw.sqlite3_prepare_v2(Cn.Handle, "SELECT " & ex & " " & fp, st, tl) <> 0 OrElse st Is Nothing Then Continue For
+                Dim dt = SQLitePCL.raw.sqlite3_column_decltype(st, 0).utf8_to_string()
+                st.Dispose()
+                If dt IsNot Nothing Then Return dt
+            Next
+            nm = ex.Split("."c).Last().Trim(""""c) : Exit For
+        Next
+        If dp > 2 Then Return Nothing
+        For Each r In Exec("SELECT name, sql FROM sqlite_master WHERE type='view'", Nothing).RS.Rows
+            If Not Regex.IsMatch(sql, "\b" & Regex.Escape(CStr(r(0))) & "\b", RegexOptions.IgnoreCase) Then Continue For
+            Dim ty = Infer(Regex.Replace(CStr(r(1)), "^\s*CREATE\s+VIEW\s+\S+\s+AS\s+", "", RegexOptions.IgnoreCase), nm, dp + 1)
+            If ty IsNot Nothing Then Return ty
+        Next
+        Return Nothing
+    End Function
+
     Function Eval(t As List(Of Tk), a As Integer, b As Integer, cx As Ctx, Optional pre As String = "", Optional post As String = "") As Object
-        Dim tr As New TSql With {.StrCols = StrCols, .Cx = cx}
+        Dim tr As New TSql With {.StrCols = StrCols, .Cx = cx, .Eng = Me}
         Dim o = Exec("SELECT " & pre & tr.Tr(t, a, b) & post, cx)
         Return If(o.RS.Rows.Count > 0, o.RS.Rows(0)(0), Nothing)
     End Function
@@ -219,7 +280,7 @@ Class Engine
     End Function
 
     Sub Simple(t As List(Of Tk), a As Integer, e As Integer, cx As Ctx)
-        Dim tr As New TSql With {.StrCols = StrCols, .Cx = cx}
+        Dim tr As New TSql With {.StrCols = StrCols, .Cx = cx, .Eng = Me}
         Dim f = t(a).U, f2 = If(a + 1 < e, t(a + 1).U, "")
         Select Case f
             Case "DECLARE"
@@ -231,13 +292,13 @@ Class Engine
                     Dim q = j
                     While q < k AndAlso Not TSql.IsO(t, q, "=") : q += 1 : End While
                     cx.Ty(vn) = TSql.Raw(t, j, q)
-                    cx.V(vn) = If(q < k, Eval(t, q + 1, k, cx), Nothing)
+                    cx.Put(vn, If(q < k, Eval(t, q + 1, k, cx), Nothing))
                     j = k + 1
                 End While
             Case "SET"
                 If t(a + 1).K = "v"c Then
                     Dim op = t(a + 2).S
-                    If op = "=" Then cx.V(t(a + 1).S) = Eval(t, a + 3, e, cx) Else cx.V(t(a + 1).S) = Eval(t, a + 4, e, cx, t(a + 1).S.ToLowerInvariant() & op & "(", ")")
+                    cx.Put(t(a + 1).S, If(op = "=", Eval(t, a + 3, e, cx), Eval(t, a + 4, e, cx, t(a + 1).S.ToLowerInvariant() & op & "(", ")")))
                 ElseIf f2 = "NOCOUNT" Then
                     cx.NoCount = t(a + 2).U = "ON"
                 End If
@@ -275,7 +336,7 @@ Class Engine
                     Loop
                     Dim o = Exec("SELECT " & String.Join(", ", ex) & " " & tr.Tr(t, j, e), cx)
                     If o.RS.Rows.Count > 0 Then
-                        For q = 0 To vars.Count - 1 : cx.V(vars(q)) = o.RS.Rows(o.RS.Rows.Count - 1)(q) : Next
+                        For q = 0 To vars.Count - 1 : cx.Put(vars(q), o.RS.Rows(o.RS.Rows.Count - 1)(q)) : Next
                     End If
                     Return
                 End If
@@ -379,7 +440,7 @@ Class Engine
             Dim pos = decl.Count, sup = ps.FirstOrDefault(Function(p) p.Name.Equals(pn, StringComparison.OrdinalIgnoreCase))
             If sup Is Nothing AndAlso pos < ps.Count AndAlso ps(pos).Name = "" Then sup = ps(pos)
             If sup IsNot Nothing AndAlso (sup.Status And 2) = 0 Then v = sup.Value
-            cx.V(pn) = v : decl.Add(pn) : j = k
+            cx.Put(pn, v) : decl.Add(pn) : j = k
         End While
         j += 1
         While j < n AndAlso Not cx.Done : j = Blk(t, j, n, cx, True) : End While

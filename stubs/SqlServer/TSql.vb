@@ -22,7 +22,7 @@ End Class
 Class TSql
     Public Const NowX = "strftime('%Y-%m-%d %H:%M:%f','now','localtime')"
     Shared ReadOnly StmtKw As New HashSet(Of String)({"BEGIN", "SELECT", "INSERT", "UPDATE", "DELETE", "SET", "DECLARE", "RETURN", "EXEC", "EXECUTE", "PRINT", "RAISERROR", "THROW", "IF", "WHILE", "COMMIT", "ROLLBACK", "TRUNCATE"})
-    Public StrCols As HashSet(Of String), Cx As Ctx
+    Public StrCols As HashSet(Of String), Cx As Ctx, Eng As Engine
 
     Shared Function Tokenize(s As String) As List(Of Tk)
         Dim r As New List(Of Tk), i = 0, n = s.Length
@@ -72,7 +72,8 @@ Class TSql
         Return r
     End Function
 
-    Shared Function NormDate(s As String, mdy As Boolean) As String
+    Shared Function NormDate(s As String, mdy As Boolean, Optional ymd As Boolean = False) As String
+        If ymd AndAlso Regex.IsMatch(s, "^\d{8}$") Then s = s.Substring(0, 4) & "-" & s.Substring(4, 2) & "-" & s.Substring(6)
         Dim m = Regex.Match(s, "^(\d{1,2})[/.-](\d{1,2})[/.-](\d{4})(?:\s+(\d{1,2}):(\d{2})(?::(\d{2})(?:\.(\d{1,3}))?)?)?$")
         Dim y, mo, d As Integer, tm As String = "00:00:00.000"
         If m.Success Then
@@ -115,7 +116,7 @@ Class TSql
     End Function
 
     Class Pc
-        Public X As String, Str As Boolean, Plus As Boolean
+        Public X As String, Str As Boolean, Plus As Boolean, Lit As Tk
     End Class
 
     Function Tr(t As List(Of Tk), a As Integer, b As Integer, Optional ByRef isStr As Boolean = False) As String
@@ -127,6 +128,14 @@ Class TSql
                 If i + 1 < b AndAlso t(i + 1).U = "NOLOCK" Then i = j + 1 : Continue While
                 Dim st As Boolean
                 pc.X = "(" & Tr(t, i + 1, j, st) & ")" : pc.Str = st : i = j + 1
+            ElseIf k.U = "PIVOT" AndAlso IsO(t, i + 1, "(") AndAlso P.Count > 0 Then ' src PIVOT (AGG(v) FOR c IN ([x], ...)) -> grouped subquery
+                Dim j = Match(t, i + 1), f = i + 2
+                While t(f).U <> "FOR" : f += 1 : End While
+                Dim v = t(i + 4).S, c = t(f + 1).S, src = P(P.Count - 1).X
+                Dim rest = Eng.ColsOf(src).Where(Function(x) Not x.Equals(v, StringComparison.OrdinalIgnoreCase) AndAlso Not x.Equals(c, StringComparison.OrdinalIgnoreCase)).Select(Function(x) """" & x & """").ToList()
+                Dim pv = Args(t, f + 4, Match(t, f + 3)).Select(Function(x) t(i + 2).S & "(CASE WHEN """ & c & """='" & t(x(0)).S.Replace("'", "''") & "' THEN " & Tr(t, i + 4, f - 1) & " END) AS """ & t(x(0)).S & """")
+                P(P.Count - 1).X = "(SELECT " & String.Join(",", rest.Concat(pv)) & " FROM " & src & " GROUP BY " & String.Join(",", rest) & ")"
+                i = j + 1 : Continue While
             ElseIf k.K = "i"c AndAlso k.U <> "TOP" AndAlso IsO(t, i + 1, "(") AndAlso i + 1 < b AndAlso Not (k.U <> "WITH" AndAlso i + 2 < b AndAlso t(i + 2).U = "NOLOCK") Then
                 Dim j = Math.Min(Match(t, i + 1), b)
                 If k.U = "WITH" AndAlso i + 2 < t.Count AndAlso t(i + 2).U = "NOLOCK" Then i = j + 1 : Continue While
@@ -171,10 +180,15 @@ Class TSql
                 Loop
                 pc.X = String.Join(".", parts) : pc.Str = StrCols IsNot Nothing AndAlso StrCols.Contains(last)
             Else
-                pc.X = k.Txt() : pc.Str = k.K = "s"c OrElse k.K = "d"c : pc.Plus = k.K = "o"c AndAlso k.S = "+" : i += 1
+                pc.X = k.Txt() : pc.Str = k.K = "s"c OrElse k.K = "d"c : pc.Plus = k.K = "o"c AndAlso k.S = "+" : pc.Lit = If(k.K = "s"c, k, Nothing) : i += 1
             End If
             P.Add(pc)
         End While
+        ' a date-looking literal compared with a text expression stays text (as SQL Server compares it)
+        Dim cmp = Function(q As Integer, o As Integer) q + 2 * o >= 0 AndAlso q + 2 * o < P.Count AndAlso {"=", "<>", "!=", "<", ">", "<=", ">="}.Contains(P(q + o).X) AndAlso P(q + 2 * o).Str AndAlso P(q + 2 * o).Lit Is Nothing
+        For q = 0 To P.Count - 1
+            If P(q).Lit IsNot Nothing AndAlso (cmp(q, -1) OrElse cmp(q, 1)) Then P(q).X = "'" & P(q).Lit.S.Replace("'", "''") & "'"
+        Next
         ' + between strings -> ||
         isStr = P.Count = 1 AndAlso P(0).Str
         Dim s0 = 0
@@ -270,7 +284,7 @@ Class TSql
                     End Select
                     r = "strftime('" & f & "'," & A(1) & ")"
                 Else
-                    r = CastX(A(1), Ar0)
+                    r = CastX(A(1), Ar0, If(A.Count > 2, A(2).Trim(), "0"))
                 End If
                 isStr = Ar0.Contains("CHAR") OrElse Ar0.Contains("TEXT")
                 Dim m = Regex.Match(Ar0, "CHAR\((\d+)\)")
@@ -300,12 +314,13 @@ Class TSql
         Return k.Txt() & "(" & String.Join(",", A) & ")"
     End Function
 
-    Shared Function CastX(e As String, ty As String) As String
-        If ty = "DATE" Then Return "strftime('%Y-%m-%d 00:00:00.000'," & e & ")"
-        If ty.StartsWith("DATETIME") OrElse ty = "SMALLDATETIME" Then Return "strftime('%Y-%m-%d %H:%M:%f'," & e & ")"
+    Shared Function CastX(e As String, ty As String, Optional st As String = "0") As String
+        If ty = "DATE" Then Return "strftime('%Y-%m-%d 00:00:00.000',todate(" & e & "," & st & "))"
+        If ty.StartsWith("DATETIME") OrElse ty = "SMALLDATETIME" Then Return "strftime('%Y-%m-%d %H:%M:%f',todate(" & e & "," & st & "))"
         If ty.StartsWith("TIME") Then Return "strftime('%H:%M:%S'," & e & ")"
         If ty.Contains("CHAR") OrElse ty.Contains("TEXT") OrElse ty = "UNIQUEIDENTIFIER" Then Return "CAST(" & e & " AS TEXT)"
-        If ty.Contains("INT") OrElse ty = "BIT" Then Return "CAST(" & e & " AS INTEGER)"
+        If ty = "BIT" Then Return "CAST(" & e & " AS BIT)"
+        If ty.Contains("INT") Then Return "CAST(" & e & " AS INTEGER)"
         If ty.StartsWith("DEC") OrElse ty.StartsWith("NUM") OrElse ty.Contains("MONEY") OrElse ty = "FLOAT" OrElse ty = "REAL" Then Return "CAST(" & e & " AS REAL)"
         Return e
     End Function
@@ -337,7 +352,7 @@ Class TSql
                     If first = "CREATE" OrElse first = "ALTER" Then Continue For
                     Dim pv = t(j - 1).U
                     If pv = "UNION" OrElse pv = "ALL" OrElse pv = "EXCEPT" OrElse pv = "INTERSECT" Then Continue For
-                    If first = "INSERT" AndAlso Not vals Then vals = True : Continue For
+                    If (first = "INSERT" OrElse first = "WITH") AndAlso Not vals Then vals = True : Continue For
                     Return j
                 Case "SET"
                     sets += 1

@@ -277,6 +277,7 @@ Class TW ' token writer
     End Function
     Shared Function ToDate(v As Object) As DateTime
         If TypeOf v Is DateTime Then Return v
+        If v.ToString() = "" Then Return New DateTime(1900, 1, 1)
         Return DateTime.Parse(v.ToString().Replace("T", " "), Globalization.CultureInfo.InvariantCulture)
     End Function
     Sub Result(rs As ResultSet)
