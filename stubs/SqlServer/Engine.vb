@@ -10,7 +10,7 @@
 '   Not supported: WHILE, cursors, #temp tables, table variables, TRY/CATCH, dynamic SQL (other than sp_executesql).
 ' Scripts: CREATE TABLE (IDENTITY -> INTEGER PRIMARY KEY AUTOINCREMENT, declared type names kept for result typing),
 '   CREATE VIEW / INDEX, ALTER TABLE ADD, DROP, INSERT; SET IDENTITY_INSERT and other SET options are ignored.
-' Gaps: no CTEs, UPDATE/DELETE with joins, MERGE, STUFF; '+' is string concatenation only when an operand is a literal,
+' Gaps: no UPDATE/DELETE with joins, MERGE, STUFF (CTEs go to SQLite as they are); '+' is string concatenation only when an operand is a literal,
 '   a string function/variable or a column that is text in every table; RAISERROR text is not formatted; text-batch
 '   BEGIN TRAN/COMMIT send no ENVCHANGE (use SqlTransaction); DATEADD(month) past month end rolls over like SQLite.
 Imports System.IO

@@ -1,6 +1,6 @@
 ' Stand-in for Microsoft SQL Server: T-SQL tokenizer and the rewrite to SQLite of the forms the program sends
 ' (TOP, OFFSET/FETCH, ISNULL, GETDATE, + on strings, CONVERT/CAST styles 101-126, DATEADD/DATEDIFF/DATEPART/YEAR/MONTH/DAY,
-' LEN, CHARINDEX, SUBSTRING, LEFT/RIGHT, (NOLOCK), SCOPE_IDENTITY, @@IDENTITY, [names], N'..', date literals).
+' LEN, CHARINDEX, SUBSTRING, LEFT/RIGHT, (NOLOCK), SCOPE_IDENTITY, @@IDENTITY, [names], N'..', date literals, PIVOT).
 Imports System.Text
 Imports System.Text.RegularExpressions
 
