@@ -1,6 +1,7 @@
 ' Points the program's connection (strConexion, built by its own ComponeConexion) at the SQL Server stand-in that .ci/run starts.
 Public Module Db
     <ThreadStatic> Private Guardia As System.Windows.Forms.Timer
+    <ThreadStatic> Private Vistas As List(Of System.Windows.Forms.Form)
 
     Public Sub Conectar()
         Dim puerto As String = If(Environment.GetEnvironmentVariable("NORVINOR_SQL_PORT"), "14330")
@@ -8,13 +9,15 @@ Public Module Db
         Vigilar()
     End Sub
 
-    ' A message box that no test answers would stop the whole run: after three seconds it is closed and named on the console.
+    ' A message box that no test answers would stop the whole run: one still open at two ticks (3 to 6 seconds) is closed and named on the console.
     Private Sub Vigilar()
         If Guardia IsNot Nothing Then Return
-        Guardia = New System.Windows.Forms.Timer With {.Interval = 3000}
+        Guardia = New System.Windows.Forms.Timer With {.Interval = 3000} : Vistas = New List(Of System.Windows.Forms.Form)
         AddHandler Guardia.Tick, Sub()
                                      For Each f As System.Windows.Forms.Form In System.Windows.Forms.Application.OpenForms.Cast(Of System.Windows.Forms.Form).ToArray()
-                                         If f.Modal AndAlso f.GetType().Name.Contains("MessageBox") Then
+                                         If f.Modal AndAlso f.GetType().Name.Contains("MessageBox") AndAlso Not Vistas.Contains(f) Then
+                                             Vistas.Add(f)
+                                         ElseIf f.Modal AndAlso f.GetType().Name.Contains("MessageBox") Then
                                              Console.Error.WriteLine("message box closed: " & f.Text & " " & String.Join(" ", f.Controls.Cast(Of System.Windows.Forms.Control).Select(Function(c) c.Text)))
                                              f.DialogResult = System.Windows.Forms.DialogResult.OK
                                          End If
