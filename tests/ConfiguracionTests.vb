@@ -5,19 +5,27 @@ Public Class ConfiguracionTests
     End Function
 
     <Fact>
-    Public Sub A_setting_saved_in_the_configuration_window_is_read_back_when_it_opens_again()
+    Public Sub In_demo_mode_the_configuration_window_saves_nothing_without_its_key()
         Db.Conectar()
-        vvvEntorno = "1" : vvvTrue = "1" : vAnd = "+" : vvvModoDemo = False : MiLicencia = ""
+        vvvEntorno = "1" : vvvTrue = "1" : vAnd = "+" : vvvModoDemo = True : MiLicencia = ""
         Dim m As String = Marca()
         Dim F As New frmConfiguracion
         F.Show()
-        F.usNombreCial.Text = "Empresa " & m : F.usCIF.Text = "B" & m
-        F.btnGrabar.PerformClick()
-        Dim G As New frmConfiguracion
-        G.Show()
-        Assert.Equal("Empresa " & m, G.usNombreCial.Text)
-        Assert.Equal("B" & m, G.usCIF.Text)
-        Assert.False(G.usEmpresas.Enabled)
+        Assert.False(F.usEmpresas.Enabled)
+        F.usNombreCial.Text = "Empresa " & m
+        ' The key prompt gets a wrong key and the refusal is closed.
+        Dim t As New System.Windows.Forms.Timer With {.Interval = 200}
+        AddHandler t.Tick, Sub()
+                               For Each w As System.Windows.Forms.Form In System.Windows.Forms.Application.OpenForms.Cast(Of System.Windows.Forms.Form).ToArray()
+                                   If w.Modal Then
+                                       For Each c In w.Controls.OfType(Of System.Windows.Forms.TextBox)() : c.Text = "mal" : Next
+                                       w.DialogResult = System.Windows.Forms.DialogResult.OK
+                                   End If
+                               Next
+                           End Sub
+        t.Start() : F.btnGrabar.PerformClick() : t.Stop()
+        Assert.Equal(0, ObtenerDatos("select * from Configuracion where usNombreCial='Empresa " & m & "'").Rows.Count)
+        F.Close()
     End Sub
 
     <Fact>
