@@ -104,6 +104,7 @@ Public Class CampanasTests
         ContestarSi(Sub() F.btnCerrarCampana.PerformClick())
         Assert.Equal(1, Cuenta("select * from Campanas where Codigo='" & c & "' and Cerrada=1"))
         Assert.Equal(2, Cuenta("select * from Acciones where Campana='" & c & "'"))
+        Elegir(F, c) : Assert.Equal(c, F.txtCodigoC.Text)
         F.btnActivar.PerformClick()
         Assert.Equal(1, Cuenta("select * from Campanas where Codigo='" & c & "' and Cerrada=0"))
         F.Close()
