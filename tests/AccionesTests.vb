@@ -21,7 +21,7 @@ Public Class AccionesTests
         For Each b As String In {"1|Sin Rpta.|No contesta|SR", "4|No interesa|No le interesa|NI", "5|Robinson|No desea ser llamado|RB"}
             EjecutaBD("insert into Parametrica (Clave, Valor) values ('AccBtn" & b.Substring(0, 1) & "|" & k & "', '" & b.Substring(2) & "')")
         Next
-        Dim id As Long = ObtenerDatos("select max(n) + 1 from (select max(ID) as n from Clientes union all select max(ContactoID) from Acciones union all select max(ContactoID) from ListaTrabajo) as x").Rows(0)(0)
+        Dim id As Long = ObtenerDatos("select isnull(max(n), 0) + 1 from (select max(ID) as n from Clientes union all select max(ContactoID) from Acciones union all select max(ContactoID) from ListaTrabajo) as x").Rows(0)(0)
         EjecutaBD("insert into Clientes (ID, Nombre, Telefono1, Robinson) values (" & id & ", 'Cliente " & k & "', '600" & n & "', " & robinson & ")")
         Return id
     End Function
