@@ -154,7 +154,7 @@ Partial Public Class frmFicha2
     End Function
 
     Private Sub CerrarCaracteristicas()
-        nc.Visible = False
+        nc.DroppedDown = False : nc.Visible = False
         nc.Abierto = False
     End Sub
 #End Region
@@ -163,6 +163,7 @@ Partial Public Class frmFicha2
     Private Sub MostrarPestanas()
         If ContactoID <> 0 Then chkLOPD.Checked = CompruebaEnlaceLOPD(ContactoID, ContactoTipo)
         Select Case Pestanas.SelectedTab.Name
+            Case "Notas" : MostrarFotoTomador()
             Case "Grabaciones" : lblT.Text = txt_Telefono.Text
             Case "Historico" : MostrarHistorico()
             Case "Ventas" : MostrarVentas()
@@ -317,7 +318,7 @@ Partial Public Class frmFicha2
     End Sub
 
     Private Sub CargarOpcion(grid As DataGridView, cbo As ComboBox, cuestionario As String, localizador As TextBox)
-        If cbo.DataSource Is Nothing Then Lista(cbo, "select distinct Codigo, Descripcion from Situaciones where Tipo=" & preTexto(cuestionario), "Descripcion")
+        If cbo.DataSource Is Nothing Then Lista(cbo, "select distinct Codigo, Descripcion from Situaciones where Grupo=" & preTexto(cuestionario), "Descripcion")
         grid.DataSource = CuestionariosC(vContactoID, vContactoTipo, cuestionario, localizador.Text)
         If grid.Columns.Contains("ID") Then grid.Columns("ID").Visible = False
     End Sub

@@ -177,4 +177,137 @@ Partial Public Class frmFicha2
         Ayuda.Text = "Ficha de " & vTabla & " (" & vContactoID & ")"
     End Sub
 #End Region
+#Region "Grabaciones, cargos, características, ERP, correo, fotos"
+    ' The recordings of the number in lblT: the .wav files under Configuracion.bdRutaGrabaciones whose name holds it (as frmGrabaciones lists them).
+    Private Sub PresentaGrabaciones()
+        ListaT.Items.Clear() : lblGrabacion.Text = ""
+        Dim ruta = NoNulos(LeeCampo("ID=1", "Configuracion", "bdRutaGrabaciones"))
+        If lblT.Text = "" OrElse Not compruebaDirectorio(ruta) Then Exit Sub
+        For Each f In IO.Directory.GetFiles(ruta, "*" & lblT.Text & "*.wav", IO.SearchOption.AllDirectories) : ListaT.Items.Add(f) : Next
+    End Sub
+    Private Sub lblT_TextChanged(sender As Object, e As EventArgs) Handles lblT.TextChanged
+        PresentaGrabaciones()
+    End Sub
+    Private Sub btnT1_Click(sender As Object, e As EventArgs) Handles btnT1.Click, btnT2.Click, btnM.Click
+        lblT.Text = If(sender Is btnT1, txt_Telefono.Text, If(sender Is btnT2, txt_Telefono1.Text, txtMovil.Text))
+    End Sub
+    Private Sub ListaT_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ListaT.SelectedIndexChanged
+        lblGrabacion.Text = If(ListaT.SelectedIndex < 0, "", IO.Path.GetFileName(ListaT.SelectedItem.ToString))
+    End Sub
+    ' Oír opens the recording in the system's player; Oír 2 plays it in the program.
+    Private Sub btnOir_Click(sender As Object, e As EventArgs) Handles btnOir.Click, btnOir2.Click
+        If ListaT.SelectedIndex < 0 Then Exit Sub
+        If sender Is btnOir Then Process.Start(ListaT.SelectedItem.ToString) Else My.Computer.Audio.Play(ListaT.SelectedItem.ToString)
+    End Sub
+    Private Sub btnRutaDescarga_Click(sender As Object, e As EventArgs) Handles btnRutaDescarga.Click
+        If FolderBrowserDialog1.ShowDialog() = DialogResult.OK Then txtRutaDescarga.Text = FolderBrowserDialog1.SelectedPath
+    End Sub
+    Private Sub btnDescargar_Click(sender As Object, e As EventArgs) Handles btnDescargar.Click
+        If ListaT.SelectedIndex < 0 OrElse Not compruebaDirectorio(txtRutaDescarga.Text) Then Exit Sub
+        IO.File.Copy(ListaT.SelectedItem.ToString, IO.Path.Combine(txtRutaDescarga.Text, IO.Path.GetFileName(ListaT.SelectedItem.ToString)), True)
+    End Sub
+
+    ' The grids keep the column widths the user gives them (Tag "." while the program rebinds them).
+    Private Sub Grids_DataBindingComplete(sender As Object, e As DataGridViewBindingCompleteEventArgs) Handles GridH.DataBindingComplete, GridHV.DataBindingComplete, GridR.DataBindingComplete
+        NorviNor.CRM.BC.Base.SetWidthColumnsGrid(Name, sender)
+    End Sub
+    Private Sub Grids_ColumnWidthChanged(sender As Object, e As DataGridViewColumnEventArgs) Handles GridH.ColumnWidthChanged, GridHV.ColumnWidthChanged, GridR.ColumnWidthChanged
+        If NoNulos(sender.Tag) <> "." Then NorviNor.CRM.BC.Base.SaveWidthColumnsGrid(Name, sender)
+    End Sub
+
+    ' Recurring charges: totals of the recurring ones, the extras and both; ticking Dormido puts a charge to sleep or wakes it.
+    Private Sub GridCargos_DataBindingComplete(sender As Object, e As DataGridViewBindingCompleteEventArgs) Handles GridR.DataBindingComplete
+        For Each c In {"ID", "IDCliente", "indiceIVA", "tIVA"}
+            If GridR.Columns.Contains(c) Then GridR.Columns(c).Visible = False
+        Next
+        Dim rec = 0.0, ext = 0.0
+        For Each r As DataGridViewRow In GridR.Rows
+            If NoNulosBool(r.Cells("Recurrente").Value) Then rec += NoNulosN(r.Cells("Importe").Value) Else ext += NoNulosN(r.Cells("Importe").Value)
+        Next
+        lblRecuRente.Text = Format(rec, "C2") : lblExtras.Text = Format(ext, "C2") : lblTotalR.Text = Format(rec + ext, "C2")
+    End Sub
+    Private Sub GridR_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles GridR.CellContentClick
+        If e.RowIndex < 0 OrElse GridR.Columns(e.ColumnIndex).Name <> "Dormido" Then Exit Sub
+        Dim id = NoNulosN(GridR.Rows(e.RowIndex).Cells("ID").Value)
+        If NoNulosBool(GridR.Rows(e.RowIndex).Cells("Dormido").Value) Then NorviNor.CRM.DAO.DAOClientesCargos.Wake(id) Else NorviNor.CRM.DAO.DAOClientesCargos.Sleep(id, "")
+        LeerCargos()
+    End Sub
+    ' A new charge is an article picked in the articles window, one unit at its sale price, recurring.
+    Private Sub btnNuevoCargo_Click(sender As Object, e As EventArgs) Handles btnNuevoCargo.Click
+        If vContactoID = 0 Then Exit Sub
+        Dim art = New clsMantenimientos().ArticulosModal(vvvAplicacion)
+        If art <> "" Then EjecutaP("INSERT INTO ClientesCargos (Linea, IDCliente, Cargo, Concepto, Cantidad, Precio, Bruto, Base, Importe, Recurrente) " &
+            "SELECT (SELECT ISNULL(MAX(Linea), 0) + 1 FROM ClientesCargos WHERE IDCliente=@p0), @p0, Codigo, Descripcion, 1, Venta, Venta, Venta, Venta, 1 FROM Articulos WHERE Codigo=@p1", vContactoID, art)
+        LeerCargos()
+    End Sub
+
+    ' The characteristics list: each one shows whether the contact has it; picking one marks or unmarks it
+    ' and keeps the contact's summary row (codes and names of those marked).
+    Private Sub btnCaracteristicas_Click(sender As Object, e As EventArgs) Handles btnCaracteristicas.Click
+        If nc.Abierto Then CerrarCaracteristicas() : Exit Sub
+        If nc.Parent Is Nothing Then
+            Controls.Add(nc) : nc.FormattingEnabled = True : nc.DropDownStyle = ComboBoxStyle.DropDownList
+            AddHandler nc.Format, Sub(s, a) a.Value = If(NoNulosN(CType(a.ListItem, DataRowView)("Marcado")) = 1, "[X] ", "[  ] ") & a.Value
+            AddHandler nc.SelectionChangeCommitted, AddressOf MarcarCaracteristica
+        End If
+        nc.DisplayMember = "Descripcion" : nc.ValueMember = "Codigo"
+        nc.DataSource = CaracteristicaControler.GetAllCaracteristicasByContacts("", vContactoTipo, vContactoID)
+        nc.Location = PointToClient(btnCaracteristicas.Parent.PointToScreen(New Point(btnCaracteristicas.Left, btnCaracteristicas.Bottom)))
+        nc.Width = 260 : nc.Visible = True : nc.BringToFront() : nc.Abierto = True : nc.DroppedDown = True
+    End Sub
+    Private Sub MarcarCaracteristica(sender As Object, e As EventArgs)
+        Dim r = CType(nc.SelectedItem, DataRowView)
+        If NoNulosN(r("Marcado")) = 1 Then
+            CaracteristicaControler.DeleteCaracteristicasbyContac(vContactoTipo, vContactoID, NoNulos(r("Codigo")))
+        Else
+            CaracteristicaControler.InsertCaracteristicasByContac(vContactoTipo, vContactoID, NoNulos(r("Codigo")))
+        End If
+        Dim dt = CaracteristicaControler.GetAllCaracteristicasByContacts("", vContactoTipo, vContactoID)
+        Dim m = dt.Select("Marcado=1")
+        CaracteristicaControler.UpdateCaracteristicasInContac(vContactoTipo, vContactoID, String.Join(";", m.Select(Function(x) NoNulos(x("Codigo")))), String.Join(";", m.Select(Function(x) NoNulos(x("Descripcion")))))
+        nc.DataSource = dt
+    End Sub
+
+    ' ERP: its history of the customer's order lines (Histórico ERP) or of what it bought per article (ERP), in the sales-lines grid.
+    Private Sub btnCHWS_Click(sender As Object, e As EventArgs) Handles btnCHWS.Click, btnWS.Click
+        If txtNemonico.Text = "" Then Exit Sub
+        Dim dt = If(sender Is btnCHWS, BCClientWSManager.GetHistorico(txtNemonico.Text), BCClientWSManager.GetHistoricoAcumulado(txtNemonico.Text))
+        AvisoEspera("")
+        Pestanas.SelectedTab = Ventas : TabControl1.SelectedTab = TabPage2
+        GridHV.Tag = "." : GridHV.DataSource = dt : GridHV.Visible = dt IsNot Nothing : GridHV.Tag = ""
+        If dt Is Nothing Then MsgBox("No hay datos en el histórico")
+    End Sub
+
+    Private Sub btnVerVenta_Click(sender As Object, e As EventArgs) Handles btnVerVenta.Click
+        If GridV.CurrentRow IsNot Nothing Then NorviNor.CRM.Acciones.clsAccion.EditarSoloLectura(NoNulosN(GridV.CurrentRow.DataBoundItem("IdAccion")), vvvAplicacion)
+    End Sub
+
+    ' The mail of the history's action, in frmVistaEmail (an HTML body goes through a temporary file the window deletes on closing).
+    Private Sub btnVerMail_Click(sender As Object, e As EventArgs) Handles btnVerMail.Click
+        If GridH.CurrentRow Is Nothing Then Exit Sub
+        Dim t = TablaP("SELECT * FROM Emails WHERE ID=@p0", NoNulosN(GridH.CurrentRow.Cells("IDMail").Value))
+        If t.Rows.Count = 0 Then Exit Sub
+        Dim m = t.Rows(0), f As New frmVistaEmail
+        f.Email.Text = NoNulos(m("Remitente")) : f.Destinatario.Text = NoNulos(m("Destinatario")) : f.CC.Text = NoNulos(m("CC")) : f.CCO.Text = NoNulos(m("CCO"))
+        f.Asunto.Text = NoNulos(m("Asunto")) : f.Adjuntos.Text = NoNulos(m("Adjuntos")) : f.lblFecha.Text = NoNulos(m("Fecha")) : f.lblPrioridad.Text = NoNulos(m("Prioridad"))
+        f.lblHtml.Text = If(NoNulosBool(m("Html")), "S", "N")
+        If f.lblHtml.Text = "S" Then
+            f.Tag = IO.Path.GetTempFileName() : IO.File.WriteAllText(f.Tag, NoNulos(m("Cuerpo"))) : f.WB.Navigate(f.Tag)
+        Else
+            f.Texto.Text = NoNulos(m("Cuerpo"))
+        End If
+        f.Show()
+    End Sub
+
+    ' The Notas tab shows the holder's photo or, with NIF, the front of the ID card, kept under MiRutaFotos by CIF (as frmFicha1 keeps them).
+    Private Sub MostrarFotoTomador()
+        btnFotoTomador.Tag = MiRutaFotos & "Tomador\" & txt_CIF.Text & vvvExtFotos
+        btnDNIR.Tag = MiRutaFotos & "DNI\" & txt_CIF.Text & "A" & vvvExtFotos : chkENIF1.Tag = MiRutaFotos & "DNI\" & txt_CIF.Text & "R" & vvvExtFotos
+        Dim f = If(chkENIF1.Checked, btnDNIR.Tag, btnFotoTomador.Tag)
+        If compruebaFichero(f) Then FotoTomador.Load(f) Else FotoTomador.Image = Nothing
+    End Sub
+    Private Sub btnFotoTomador_CheckedChanged(sender As Object, e As EventArgs) Handles btnFotoTomador.CheckedChanged, chkENIF1.CheckedChanged
+        MostrarFotoTomador()
+    End Sub
+#End Region
 End Class

@@ -219,7 +219,7 @@ Partial Public Class frmFicha2
 	''' contact, C for any other type. The PDF is named after the type and the ID padded to seven
 	''' digits, so ID 42 of type X becomes "X-0000042".
 	''' </summary>
-	Private Sub btnImprimeLOPD_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnImprimeLOPD.Click
+	Private Sub btnImprimeLOPD_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnImprimeLOPD.Click, btnImprimir.Click
 		Dim oImpre As New Imprimir
 		Dim sScriptRPT As String
 
@@ -313,7 +313,7 @@ Partial Public Class frmFicha2
         End If
     End Sub
 
-    Private Sub FotoTomador_Click(sender As System.Object, e As System.EventArgs) Handles FotoTomador.Click
+    Private Sub FotoTomador_Click(sender As System.Object, e As System.EventArgs) Handles FotoTomador.Click, Button3.Click
         ' With chkENIF1 checked, the images held in btnDNIR.Tag and chkENIF1.Tag are each opened,
         ' but only if that file exists.
         If Me.chkENIF1.Checked Then

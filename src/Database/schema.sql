@@ -4206,7 +4206,7 @@ CREATE PROCEDURE Ventas_GetCabecerasxCliente
 AS
 BEGIN
 SET NOCOUNT ON;
-SELECT v.Id, v.PedidoFe AS Fecha, v.PedidoSr AS Serie, v.PedidoNr AS Numero, v.Campana, v.Colaborador, v.Base, v.Importe, v.Fp, v.Nota FROM Ventas v WHERE v.IDCliente = @ContactoID AND ISNULL(@ContactoTipo, 'C') = 'C' ORDER BY v.PedidoFe DESC
+SELECT v.Id, v.IdAccion, v.PedidoFe AS Fecha, v.PedidoSr AS Serie, v.PedidoNr AS [Número], v.Campana, c.Provincia, v.Colaborador, v.Base, v.Importe, v.Fp, v.Nota FROM Ventas v LEFT JOIN Clientes c ON c.ID = v.IDCliente WHERE v.IDCliente = @ContactoID AND ISNULL(@ContactoTipo, 'C') = 'C' ORDER BY v.PedidoFe DESC
 SET @Result = 'OK|'
 RETURN 0
 END
