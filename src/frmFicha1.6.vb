@@ -342,7 +342,7 @@ Partial Public Class frmFicha1
 
     End Sub
 
-    Private Sub btnImprimeLOPD_Click(sender As Object, e As EventArgs) Handles btnImprimeLOPD.Click
+    Private Sub btnImprimeLOPD_Click(sender As Object, e As EventArgs) Handles btnImprimeLOPD.Click, btnImprimir.Click
         Dim suImpresion As New NorviNor.CRM.Impresion.Imprimir
 
         Dim vFiltro As String = ""

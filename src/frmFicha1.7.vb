@@ -13,7 +13,7 @@ Partial Public Class frmFicha1
     ''' the one in chkENIF1.Tag. Otherwise only btnFotoTomador.Tag is shown. Each is opened only if
     ''' compruebaFichero accepts its path.
     ''' </summary>
-    Private Sub FotoTomador_Click(sender As Object, e As EventArgs) Handles FotoTomador.Click
+    Private Sub FotoTomador_Click(sender As Object, e As EventArgs) Handles FotoTomador.Click, Button3.Click
 
         If Me.chkENIF1.Checked Then
             If compruebaFichero(Me.btnDNIR.Tag) Then

@@ -24,8 +24,78 @@ Partial Public Class frmFicha1
         If compruebaFichero(btnFotoTomador.Tag) Then FotoTomador.Load(btnFotoTomador.Tag) Else FotoTomador.Image = Nothing
     End Sub
 
+    ' The recordings of the number in lblT: the .wav files under Configuracion.bdRutaGrabaciones whose name holds it (as frmGrabaciones lists them).
     Private Sub PresentaGrabaciones()
         ListaT.Items.Clear()
+        Dim ruta = NoNulos(LeeCampo("ID=1", "Configuracion", "bdRutaGrabaciones"))
+        If lblT.Text = "" OrElse Not compruebaDirectorio(ruta) Then Exit Sub
+        For Each f In IO.Directory.GetFiles(ruta, "*" & lblT.Text & "*.wav", IO.SearchOption.AllDirectories) : ListaT.Items.Add(f) : Next
+    End Sub
+    Private Sub lblT_TextChanged(sender As Object, e As EventArgs) Handles lblT.TextChanged
+        PresentaGrabaciones()
+    End Sub
+    Private Sub btnT1_Click(sender As Object, e As EventArgs) Handles btnT1.Click, btnT2.Click, btnM.Click
+        lblT.Text = If(sender Is btnT1, txt_Telefono.Text, If(sender Is btnT2, txt_Telefono1.Text, txtMovil.Text))
+    End Sub
+
+    Private Sub btnFotoTomador_CheckedChanged(sender As Object, e As EventArgs) Handles btnFotoTomador.CheckedChanged, chkENIF1.CheckedChanged
+        ComprobarDNITomador() : ComprobarFotosTomador()
+        If chkENIF1.Checked AndAlso compruebaFichero(btnDNIR.Tag) Then FotoTomador.Load(btnDNIR.Tag)
+    End Sub
+
+    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
+        Alta.Text = Format(Now, "dd/MM/yyyy HH:mm")
+    End Sub
+    Private Sub Button4_Click(sender As Object, e As EventArgs) Handles Button4.Click, Button5.Click
+        Dim s = New NorviNor.CRM.Mantenimientos.clsMantenimientos().Mantenimiento(If(sender Is Button4, "CNAE", "SPS"), vvvAplicacion)
+        If sender Is Button4 Then CargarCNAE() : cboCNAE.SelectedValue = s Else CargarSPS() : cboSIC.SelectedValue = s
+    End Sub
+    Private Sub btnEditar_Click(sender As Object, e As EventArgs) Handles btnEditar.Click
+        If GridCue.CurrentRow Is Nothing Then Exit Sub
+        Call New NorviNor.CRM.Cuestionarios.clsCuestionarios().AbrirCuestionario(txtLocalizadorC.Tag, GridCue.CurrentRow.DataBoundItem("Código"), ContactoID, ContactoTipo, 0, vvvAplicacion, "", False, False, txt_CIF.Text)
+        btnVerC.PerformClick()
+    End Sub
+
+    Private Sub btnVerVenta_Click(sender As Object, e As EventArgs) Handles btnVerVenta.Click
+        If GridV.CurrentRow IsNot Nothing Then NorviNor.CRM.Acciones.clsAccion.EditarSoloLectura(NoNulosN(GridV.CurrentRow.DataBoundItem("IdAccion")), vvvAplicacion)
+    End Sub
+
+    ' The mail of the history's action, in frmVistaEmail.
+    Private Sub btnVerMail_Click(sender As Object, e As EventArgs) Handles btnVerMail.Click
+        If GridH.CurrentRow Is Nothing Then Exit Sub
+        Dim t = TablaP("SELECT * FROM Emails WHERE ID=@p0", NoNulosN(GridH.CurrentRow.Cells("IDMail").Value))
+        If t.Rows.Count = 0 Then Exit Sub
+        Dim m = t.Rows(0), f As New frmVistaEmail
+        f.Email.Text = NoNulos(m("Remitente")) : f.Destinatario.Text = NoNulos(m("Destinatario")) : f.CC.Text = NoNulos(m("CC")) : f.CCO.Text = NoNulos(m("CCO"))
+        f.Asunto.Text = NoNulos(m("Asunto")) : f.Adjuntos.Text = NoNulos(m("Adjuntos")) : f.lblFecha.Text = NoNulos(m("Fecha")) : f.Texto.Text = NoNulos(m("Cuerpo"))
+        f.Show()
+    End Sub
+
+    ' Grid widths kept per user; recurring charges: totals, Dormido puts a charge to sleep or wakes it, a new one is an article at its price.
+    Private Sub Grids_DataBindingComplete(sender As Object, e As DataGridViewBindingCompleteEventArgs) Handles Grid.DataBindingComplete, GridH.DataBindingComplete, GridR.DataBindingComplete
+        NorviNor.CRM.BC.Base.SetWidthColumnsGrid(Name, sender)
+        If sender IsNot GridR Then Exit Sub
+        Dim rec = 0.0, ext = 0.0
+        For Each r As DataGridViewRow In GridR.Rows
+            If NoNulosBool(r.Cells("Recurrente").Value) Then rec += NoNulosN(r.Cells("Importe").Value) Else ext += NoNulosN(r.Cells("Importe").Value)
+        Next
+        lblRecuRente.Text = Format(rec, "C2") : lblExtras.Text = Format(ext, "C2") : lblTotalR.Text = Format(rec + ext, "C2")
+    End Sub
+    Private Sub Grids_ColumnWidthChanged(sender As Object, e As DataGridViewColumnEventArgs) Handles GridH.ColumnWidthChanged, GridR.ColumnWidthChanged
+        If NoNulos(sender.Tag) <> "." Then NorviNor.CRM.BC.Base.SaveWidthColumnsGrid(Name, sender)
+    End Sub
+    Private Sub GridR_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles GridR.CellContentClick
+        If e.RowIndex < 0 OrElse GridR.Columns(e.ColumnIndex).Name <> "Dormido" Then Exit Sub
+        Dim id = NoNulosN(GridR.Rows(e.RowIndex).Cells("ID").Value)
+        If NoNulosBool(GridR.Rows(e.RowIndex).Cells("Dormido").Value) Then NorviNor.CRM.DAO.DAOClientesCargos.Wake(id) Else NorviNor.CRM.DAO.DAOClientesCargos.Sleep(id, "")
+        LeerCargos()
+    End Sub
+    Private Sub btnNuevoCargo_Click(sender As Object, e As EventArgs) Handles btnNuevoCargo.Click
+        If vContactoID = 0 Then Exit Sub
+        Dim art = New NorviNor.CRM.Mantenimientos.clsMantenimientos().ArticulosModal(vvvAplicacion)
+        If art <> "" Then EjecutaP("INSERT INTO ClientesCargos (Linea, IDCliente, Cargo, Concepto, Cantidad, Precio, Bruto, Base, Importe, Recurrente) " &
+            "SELECT (SELECT ISNULL(MAX(Linea), 0) + 1 FROM ClientesCargos WHERE IDCliente=@p0), @p0, Codigo, Descripcion, 1, Venta, Venta, Venta, Venta, 1 FROM Articulos WHERE Codigo=@p1", vContactoID, art)
+        LeerCargos()
     End Sub
 
     ' Contacts linked to this one (Vinculos, either side).
