@@ -109,4 +109,59 @@ Public Class FichaTests
         Assert.Equal(1, f.TreeCon.Nodes(0).Nodes.Count)
         f.Close()
     End Sub
+
+    ' Raises an event the program only gets from the user (a pick in a list, a click in a grid cell).
+    Private Shared Sub Usuario(c As Control, evento As String, e As EventArgs)
+        c.GetType().GetMethod("On" & evento, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {e})
+    End Sub
+
+    <Fact>
+    Public Sub A_characteristic_picked_is_marked_and_picked_again_unmarked()
+        Preparar()
+        Dim cod = "K" & Now.Ticks Mod 100000000
+        EjecutaP("INSERT INTO Caracteristicas (Codigo, Descripcion, Orden) VALUES (@p0, @p0, '0')", cod)
+        Dim f = Nueva("C", "Con características")
+        f.btnCaracteristicas.PerformClick()
+        Dim nc = f.Controls.OfType(Of UserCheckCombo)().First()
+        Dim Pick = Sub()
+                       nc.SelectedValue = cod : Usuario(nc, "SelectionChangeCommitted", EventArgs.Empty)
+                   End Sub
+        Pick()
+        Assert.Equal(1, TablaP("SELECT 1 FROM CARACTERISTICAS_CONTACTOS WHERE CONTACTO_TIPO='C' AND CONTACTO_ID=@p0 AND CARACTERISTICA_CODIGO=@p1", f.ContactoID, cod).Rows.Count)
+        Assert.Contains(cod, NoNulos(TablaP("SELECT CARACTERISTICAS_CODIGOS FROM CARACTERISTICAS_CONTACTOS_LIT WHERE CONTACTO_TIPO='C' AND CONTACTO_ID=@p0", f.ContactoID).Rows(0)(0)))
+        Pick()
+        Assert.Equal(0, TablaP("SELECT 1 FROM CARACTERISTICAS_CONTACTOS WHERE CONTACTO_TIPO='C' AND CONTACTO_ID=@p0", f.ContactoID).Rows.Count)
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub Recurring_charges_are_totalled_apart_from_extras_and_one_can_be_put_to_sleep()
+        Preparar()
+        Dim f = Nueva("C", "Con cargos")
+        EjecutaP("INSERT INTO ClientesCargos (Linea, IDCliente, Concepto, Importe, Recurrente) VALUES (1, @p0, 'Cuota', 30, 1); INSERT INTO ClientesCargos (Linea, IDCliente, Concepto, Importe, Recurrente) VALUES (2, @p0, 'Extra', 10, 0)", f.ContactoID)
+        f.Pestanas.SelectedTab = f.Recurrente
+        Assert.Equal(Format(30.0, "C2"), f.lblRecuRente.Text) : Assert.Equal(Format(10.0, "C2"), f.lblExtras.Text) : Assert.Equal(Format(40.0, "C2"), f.lblTotalR.Text)
+        Usuario(f.GridR, "CellContentClick", New DataGridViewCellEventArgs(f.GridR.Columns("Dormido").Index, 0))
+        Assert.True(NoNulosBool(TablaP("SELECT SLEEPING FROM ClientesCargos WHERE IDCliente=@p0 AND Linea=1", f.ContactoID).Rows(0)(0)))
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub The_recordings_tab_lists_the_chosen_phone_s_recordings_and_downloads_one()
+        Preparar()
+        Dim antes = NoNulos(LeeCampo("ID=1", "Configuracion", "bdRutaGrabaciones")), dir = IO.Path.Combine(IO.Path.GetTempPath(), "grab" & Now.Ticks) & "/"
+        Dim tel = "6" & Now.Ticks Mod 100000000
+        IO.Directory.CreateDirectory(dir & "sub") : IO.File.WriteAllText(dir & "sub/2026_01_02_101010_" & tel & ".wav", "")
+        EjecutaP("UPDATE Configuracion SET bdRutaGrabaciones=@p0 WHERE ID=1", dir)
+        Try
+            Dim f = Nueva("C", "Con grabaciones")
+            f.txt_Telefono.Text = tel : f.Pestanas.SelectedTab = f.Grabaciones : f.btnT1.PerformClick()
+            Assert.Equal(1, f.ListaT.Items.Count)
+            f.ListaT.SelectedIndex = 0 : f.txtRutaDescarga.Text = dir : f.btnDescargar.PerformClick()
+            Assert.True(IO.File.Exists(dir & "2026_01_02_101010_" & tel & ".wav"))
+            f.Close()
+        Finally
+            EjecutaP("UPDATE Configuracion SET bdRutaGrabaciones=@p0 WHERE ID=1", antes)
+        End Try
+    End Sub
 End Class
