@@ -6,8 +6,8 @@ Partial Public Class frmMailMasivo
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' Handles the received message in GridR row iMsg, one at a time. ids(iMsg) must hold the
-    ''' server id of the message in that same row, because one index serves both.
+    ''' Handles the received message in GridR row iMsg, one at a time. The grid is filled from the last
+    ''' id down, so row iMsg holds the message ids(ids.Length - 1 - iMsg).
     ''' </summary>
     Private Sub UpdateMsg(ByVal iMsg As Long)
 
@@ -92,7 +92,7 @@ Partial Public Class frmMailMasivo
                                 ' txtLocalizador, for example "INBOX" gives "INBOX/Devueltos/".
                                 vDestino = Me.txtLocalizador.Text & "/Devueltos/"
                                 'lo aprovecho para moverlo:
-                                inbox.MoveMessage(Me.ids(iMsg), vDestino)
+                                inbox.MoveMessage(Me.ids(Me.ids.Length - 1 - iMsg), vDestino)
 
                             Case "Ro"
                                 DAO.DAOListasTrabajo.UpdateResultadoEmailByIdLista(listaID, Me.cbo3Rob.SelectedValue, "R")
@@ -102,7 +102,7 @@ Partial Public Class frmMailMasivo
                                 Dim vDestino As String
                                 vDestino = Me.txtLocalizador.Text & "/Robinson/"
                                 'lo aprovecho para moverlo:
-                                inbox.MoveMessage(Me.ids(iMsg), vDestino)
+                                inbox.MoveMessage(Me.ids(Me.ids.Length - 1 - iMsg), vDestino)
 
                             Case "Re"
                                 DAO.DAOListasTrabajo.UpdateResultadoEmailByIdLista(listaID, Me.cbo6Res.SelectedValue, "O")
@@ -112,13 +112,12 @@ Partial Public Class frmMailMasivo
                                 Dim vDestino As String
                                 vDestino = Me.txtLocalizador.Text & "/Respuestas/"
                                 'lo aprovecho para moverlo:
-                                inbox.UidMoveMessage(Me.ids(iMsg), vDestino)
+                                inbox.MoveMessage(Me.ids(Me.ids.Length - 1 - iMsg), vDestino)
                             Case Else
                                 q = ""
                         End Select
-                        ' This runs for every matched list entry, including messages with no
-                        ' recognised outcome.
-                        Call DAO.DAOContactos.UpdateErrorEmail(Tipologia, Replica)
+                        ' Only a bounce marks the contact's address as wrong (a reply or another mail does not).
+                        If Mid(msgError, 1, 2) = "De" Then Call DAO.DAOContactos.UpdateErrorEmail(Tipologia, Replica)
 
                     Catch ex As Exception
                         MsgBox(ex.Message)

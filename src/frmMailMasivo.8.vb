@@ -38,9 +38,11 @@ Partial Public Class frmMailMasivo
         Next
     End Sub
 
-    ' Every loaded recipient is selected for sending; the header shows how many.
+    ' Every loaded recipient is selected for sending; the header shows how many. (Mono's SelectAll selects cells, not rows, here.)
     Private Sub PonerEmails()
-        Grid.SelectAll()
+        For Each r As DataGridViewRow In Grid.Rows
+            r.Selected = Not r.IsNewRow
+        Next
         lblCabecera.Text = Grid.SelectedRows.Count.ToString
     End Sub
 
@@ -54,8 +56,10 @@ Partial Public Class frmMailMasivo
         Progreso.Value = 0
     End Sub
 
-    Private Sub MostrarProgreso(ByVal n As Long)
-        Progreso.Value = CInt(Math.Min(n, Progreso.Maximum))
+    ' Shows the step text of the received mails and moves the bar one step.
+    Private Sub MostrarProgreso(ByVal texto As String)
+        lblAyudaRecibidos.Text = texto
+        If Progreso.Value < Progreso.Maximum Then Progreso.Value += 1
         Refresca()
     End Sub
 

@@ -23,12 +23,70 @@ Public Class MailTests
     End Function
 
     Private Function Recibido(asunto As String) As String
+        Return Recibidos(asunto).FirstOrDefault()
+    End Function
+
+    ' "To: address|body" of every message with the subject.
+    Private Function Recibidos(asunto As String) As List(Of String)
+        Dim l As New List(Of String)
         For Each f As String In Directory.GetFiles(Maildir, "*", SearchOption.AllDirectories)
             Dim t As String = File.ReadAllText(f)
-            If t.Contains("Subject: " & asunto) Then Return System.Text.Encoding.UTF8.GetString(Convert.FromBase64String(t.Substring(t.IndexOf(vbLf & vbLf)).Trim()))
+            If t.Contains("Subject: " & asunto) Then l.Add(System.Text.Encoding.UTF8.GetString(Convert.FromBase64String(t.Substring(t.IndexOf(vbLf & vbLf)).Trim())) & "|" & t.Split({vbLf}, StringSplitOptions.None).First(Function(x) x.StartsWith("To: ")).Trim())
         Next
-        Return Nothing
+        Return l
     End Function
+
+    ' A campaign with list L1 holding one client per address (e-mails allowed); returns the campaign code.
+    Private Function Campana(ParamArray emails() As String) As String
+        Dim c As String = "M" & Guid.NewGuid().ToString("N").Substring(0, 8)
+        EjecutaBD("INSERT INTO Campanas (Codigo,Descripcion,Cerrada) VALUES ('" & c & "','" & c & "',0)")
+        EjecutaBD("INSERT INTO CampanasLT (Campana,ListaT) VALUES ('" & c & "','L1')")
+        If EjecutaBDEscalar("select count(*) from ListasT where Codigo='L1'") = 0 Then EjecutaBD("INSERT INTO ListasT (Codigo,Descripcion) VALUES ('L1','L1')")
+        For Each e As String In emails
+            Dim id As Long = NuevoCliente(e.Split("@"c)(0))
+            EjecutaBD("UPDATE Clientes SET Email='" & e & "',Emails=1 WHERE ID=" & id)
+            EjecutaBD("INSERT INTO ListaTrabajo (Campana,Lista,ContactoID,ContactoTipo,Nombre,Email) VALUES ('" & c & "','L1'," & id & ",'C','" & e.Split("@"c)(0) & "','" & e & "')")
+        Next
+        Return c
+    End Function
+
+    Private Function Masivo(c As String) As frmMailMasivo
+        Dim f As New frmMailMasivo
+        f.Show()
+        f.cboCampana.SelectedValue = c : f.cboLista.SelectedValue = "L1"
+        f.txtLocalizador.Text = c
+        Return f
+    End Function
+
+    <Fact>
+    Public Sub MailMasivo_SendsMergedTextToTheList_SkipsTheRobinsonAddress_RecordsEachSend()
+        Dim k As String = Guid.NewGuid().ToString("N").Substring(0, 6)
+        Dim c As String = Campana("ana" & k & "@test.local", "rob" & k & "@test.local", "eva" & k & "@test.local")
+        EjecutaBD("INSERT INTO Robinson (Email,Alta) VALUES ('rob" & k & "@test.local',GETDATE())")
+        Dim f As frmMailMasivo = Masivo(c)
+        f.TabControl1.SelectTab("tabDestinatarios") : f.btnListaT.PerformClick()
+        f.TabControl1.SelectTab("tabEnvio") : f.Button12.PerformClick()
+        f.EmailCta.Text = MiEmailDireccion : f.Retardo.Value = 0
+        f.Asunto.Text = "Oferta " & c : f.Texto.Text = "Hola <Nombre>"
+        Dim t As New Timer With {.Interval = 200}
+        Dim caja As String = Nothing
+        AddHandler t.Tick, Sub()
+                               Dim m = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(x) x.GetType().Name.Contains("MessageBox"))
+                               If m IsNot Nothing Then t.Stop() : caja = CStr(m.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)?.GetValue(m)) : m.DialogResult = DialogResult.OK
+                           End Sub
+        t.Start()
+        f.btnEnviar.PerformClick()
+        f.Close()
+        Assert.Contains("Proceso Terminado", caja)
+        Dim l As List(Of String) = Recibidos("Oferta " & c)
+        l.Sort()
+        Assert.Equal(2, l.Count)
+        Assert.Matches("^Hola +ana" & k & "\|To: .*ana" & k & "@test.local", l(0))
+        Assert.Matches("^Hola +eva" & k & "\|To: .*eva" & k & "@test.local", l(1))
+        Assert.Equal("ana,EC,E|eva,EC,E|rob,,", String.Join("|", ObtenerDatos("select Nombre,Resultado,TA from ListaTrabajo where Campana='" & c & "' order by Nombre").Rows.Cast(Of DataRow).Select(Function(r) NoNulos(r(0)).Replace(k, "") & "," & NoNulos(r(1)) & "," & NoNulos(r(2)))))
+        Assert.Equal(2, EjecutaBDEscalar("select count(*) from Acciones a join Emails e on e.ID=a.IDMail where a.Localizador='" & c & "' and a.Resultado='EC'"))
+        Assert.Equal(2, EjecutaBDEscalar("select CEnviados from Emailings where Localizador='" & c & "'"))
+    End Sub
 
     <Fact>
     Public Sub EnviarEmail_MergesTheTemplate_SendsAndRecordsTheAction()
@@ -43,6 +101,39 @@ Public Class MailTests
         Assert.Equal(1, dt.Rows.Count)
         Assert.Equal("EC", dt.Rows(0)("Resultado"))
         Assert.Equal("ana@test.local", dt.Rows(0)("Destinatario"))
+    End Sub
+
+    ' Dovecot from .ci/run (NORVINOR_IMAP host:port, user crm@test.local, password x): a bounce, a reply and another mail
+    ' put in the inbox are downloaded, classified, marked on the list rows and moved under the mailing's locator.
+    <Fact>
+    Public Sub MailMasivo_Recibidos_ClassifiesBounceAndReply_MarksTheListAndMovesThem()
+        Dim k As String = Guid.NewGuid().ToString("N").Substring(0, 6)
+        Dim c As String = Campana("ana" & k & "@test.local", "eva" & k & "@test.local", "leo" & k & "@test.local")
+        Dim srv() As String = Environment.GetEnvironmentVariable("NORVINOR_IMAP").Split(":"c)
+        Using imap As New MailKit.Net.Imap.ImapClient
+            imap.Connect(srv(0), CInt(srv(1)), MailKit.Security.SecureSocketOptions.None) : imap.Authenticate("crm@test.local", "x")
+            For Each m As String() In {({"MAILER-DAEMON", "Undelivered Mail Returned to Sender", "To: ana" & k & "@test.local"}), ({"eva" & k, "Re: Oferta " & c, "Me interesa"}), ({"leo" & k, "Hola " & c, "Hola"})}
+                imap.Inbox.Append(New MailKit.AppendRequest(MimeKit.MimeMessage.Load(New MemoryStream(Text.Encoding.UTF8.GetBytes("Date: " & MimeKit.Utils.DateUtils.FormatDate(DateTimeOffset.Now) & vbCrLf & "From: " & m(0) & "@test.local" & vbCrLf & "Subject: " & m(1) & vbCrLf & vbCrLf & m(2) & vbCrLf)))))
+            Next
+            Dim f As frmMailMasivo = Masivo(c)
+            f.TabControl1.SelectTab("tabEnvio")
+            f.ServidorIMAP.Text = srv(0) : f.PuertoIMAP.Text = srv(1) : f.EmailCta.Text = "crm@test.local" : f.EmailPwd.Text = "x"
+            f.cbo2Dev.SelectedValue = "EN" : f.cbo6Res.SelectedValue = "NI"
+            f.TabControl1.SelectTab("tabRecibidos") : f.btnDescargar.PerformClick()
+            Dim clase As String = String.Join("|", f.GridR.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells("Contenido").Value & " " & NoNulos(r.Cells("De").Value).Replace(k, "")))
+            f.Close()
+            Assert.Contains("Devolución ana@test.local", clase) : Assert.Contains("Respuesta eva@test.local", clase) : Assert.Contains("Ordinario leo@test.local", clase)
+            Assert.Equal("ana,EN,1,0|eva,NI,0,1|leo,,0,0", String.Join("|", ObtenerDatos("select Nombre,Resultado,isnull(ErrorNumero,0),isnull(Agenda,0) from ListaTrabajo where Campana='" & c & "' order by Nombre").Rows.Cast(Of DataRow).Select(Function(r) NoNulos(r(0)).Replace(k, "") & "," & NoNulos(r(1)) & "," & NoNulosN(r(2)) & "," & NoNulosN(r(3)))))
+            Assert.Equal("ERROR|ana@test.local|ERROR eva@test.local", String.Join(" ", ObtenerDatos("select Email from Clientes where Nombre in ('ana" & k & "','eva" & k & "') order by Nombre").Rows.Cast(Of DataRow).Select(Function(r) NoNulos(r(0)).Replace(k, ""))))
+            Assert.Equal(3, EjecutaBDEscalar("select count(*) from EmailRecibidos where Localizador='" & c & "'"))
+            Dim carpeta = Function(n As String)
+                              Dim d As MailKit.IMailFolder = imap.GetFolder(c).GetSubfolder(n) : d.Open(MailKit.FolderAccess.ReadOnly)
+                              Return String.Join("|", d.Fetch(0, -1, New MailKit.FetchRequest(MailKit.MessageSummaryItems.Envelope)).Select(Function(x) x.Envelope.Subject))
+                          End Function
+            Assert.Equal("Undelivered Mail Returned to Sender", carpeta("Devueltos"))
+            Assert.Equal("Re: Oferta " & c, carpeta("Respuestas"))
+            Assert.Equal("Hola " & c, carpeta("SinClasificar"))
+        End Using
     End Sub
 
     <Fact>

@@ -80,7 +80,7 @@ Public Class EMAIL
 
     ''' <summary>Records a sent mail: an Emails row and the action (AccionesTipo marked Email) pointing at it.
     ''' Returns the action id.</summary>
-    Public Shared Function InsertarAccion(ByRef vLocalizador As String, ByRef vIdLista As Long, ByRef vCampana As String, ByRef vLista As String, ByRef vMotivo As String, ByRef vExtension As String, ByRef vContactoID As Long, ByRef vContactoTipo As String, ByRef vAsunto As String, ByRef vNombre As String, ByRef vEmail As String, ByRef vTexto As String, ByRef vAdjuntos As String, ByRef vHTML As Boolean, ByRef vLectura As Boolean, ByRef vResultado As String) As Long
+    Public Shared Function InsertarAccion(ByVal vLocalizador As String, ByVal vIdLista As Long, ByVal vCampana As String, ByVal vLista As String, ByVal vMotivo As String, ByVal vExtension As String, ByVal vContactoID As Long, ByVal vContactoTipo As String, ByVal vAsunto As String, ByVal vNombre As String, ByVal vEmail As String, ByVal vTexto As String, ByVal vAdjuntos As String, ByVal vHTML As Boolean, ByVal vLectura As Boolean, ByVal vResultado As String) As Long
         Dim idMail As Long = Insertar("INSERT INTO Emails (Fecha,Remitente,RemitenteNombre,Destinatario,DestinatarioNombre,Asunto,Cuerpo,Adjuntos,Html,Acuse) VALUES (GETDATE(),@p0,@p1,@p2,@p3,@p4,@p5,@p6,@p7,@p8)",
                                       MiEmailDireccion, MiEmailUsu, vEmail, vNombre, vAsunto, vTexto, vAdjuntos, vHTML, vLectura)
         Dim vAccion As String = BC.Base.LeeCampo("Email=1", "AccionesTipo", "Codigo")
@@ -91,7 +91,7 @@ Public Class EMAIL
     End Function
 
     ''' <summary>Records a received mail (bounce, unsubscribe or reply) of a mailing in EmailRecibidos.</summary>
-    Public Shared Sub InsertarEMailRecibido(ByRef vLocalizador As String, ByRef vIdLista As Long, ByRef vFecha As Object, ByRef vCampana As String, ByRef vLista As String, ByRef vMotivo As String, ByRef vExtension As String, ByRef vContactoID As Long, ByRef vContactoTipo As String, ByRef vAsunto As String, ByRef vRemitente As String, ByRef vDe As String, ByRef vTexto As String, ByRef vAdjuntos As String, ByRef vLeido As Boolean, ByRef vCarpeta As String, ByRef vDestino As String)
+    Public Shared Sub InsertarEMailRecibido(ByVal vLocalizador As String, ByVal vIdLista As Long, ByVal vFecha As Object, ByVal vCampana As String, ByVal vLista As String, ByVal vMotivo As String, ByVal vExtension As String, ByVal vContactoID As Long, ByVal vContactoTipo As String, ByVal vAsunto As String, ByVal vRemitente As String, ByVal vDe As String, ByVal vTexto As String, ByVal vAdjuntos As String, ByVal vLeido As Boolean, ByVal vCarpeta As String, ByVal vDestino As String)
         Insertar("INSERT INTO EmailRecibidos (Localizador,IdLista,Fecha,Campana,Lista,Motivo,Operador,Extension,ContactoID,ContactoTipo,Asunto,Remitente,De,Texto,Adjuntos,Leido,Carpeta,Destino) VALUES (@p0,@p1,@p2,@p3,@p4,@p5,@p6,@p7,@p8,@p9,@p10,@p11,@p12,@p13,@p14,@p15,@p16,@p17)",
                  vLocalizador, vIdLista, If(IsDate(vFecha), CDate(vFecha), Now), vCampana, vLista, vMotivo, vvvUsu, vExtension, vContactoID, vContactoTipo, vAsunto, vRemitente, vDe, vTexto, vAdjuntos, vLeido, vCarpeta, vDestino)
     End Sub

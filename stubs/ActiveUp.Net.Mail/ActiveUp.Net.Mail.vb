@@ -94,8 +94,10 @@ Namespace Global.ActiveUp.Net.Mail
             Dim uids = New HashSet(Of UniqueId)(Folder.Search(q))
             Return Folder.Fetch(0, -1, MessageSummaryItems.UniqueId).Where(Function(m) uids.Contains(m.UniqueId)).Select(Function(m) m.Index + 1).ToArray()
         End Function
-        ' Copies the message and marks it deleted here; positions stay valid until the mailbox closes.
+        ' Copies the message and marks it deleted here; positions stay valid until the mailbox closes. A message
+        ' already moved (marked deleted) is not copied again.
         Public Sub MoveMessage(messageOrdinal As Integer, destinationMailboxName As String)
+            If Folder.Fetch({messageOrdinal - 1}, MessageSummaryItems.Flags)(0).Flags.Value.HasFlag(MessageFlags.Deleted) Then Return
             Folder.CopyTo(messageOrdinal - 1, imap.FindFolder(destinationMailboxName))
             Folder.AddFlags(messageOrdinal - 1, MessageFlags.Deleted, True)
         End Sub

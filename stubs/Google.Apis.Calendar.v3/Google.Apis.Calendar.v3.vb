@@ -1,5 +1,6 @@
 ' Stand-in for Google.Apis.Calendar.v3 (Google Calendar service): the remote calendar is not to
-' be had here, so building events works and executing a request throws "not available here".
+' be had here, so an inserted event is kept as a text file under the user's profile
+' (GoogleCalendar/<calendar id>/<event id>.txt) and comes back with its new id.
 Imports Google.Apis.Services
 
 Namespace Global.Google.Apis.Calendar.v3
@@ -15,11 +16,18 @@ Namespace Global.Google.Apis.Calendar.v3
 
     Public Class EventsResource
         Public Function Insert(body As Data.Event, calendarId As String) As InsertRequest
-            Return New InsertRequest()
+            Return New InsertRequest With {.Body = body, .CalendarId = calendarId}
         End Function
         Public Class InsertRequest
+            Friend Body As Data.Event, CalendarId As String
             Public Function Execute() As Data.Event
-                Throw New NotSupportedException("Google Calendar is not available here.")
+                Body.Id = Guid.NewGuid().ToString("N")
+                Dim d As String = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "GoogleCalendar", CalendarId)
+                IO.Directory.CreateDirectory(d)
+                IO.File.WriteAllText(IO.Path.Combine(d, Body.Id & ".txt"), "Summary: " & Body.Summary & vbCrLf & "Start: " & Body.Start?.DateTime?.ToString("s") & " " & Body.Start?.TimeZone & vbCrLf &
+                                     "End: " & Body.End?.DateTime?.ToString("s") & vbCrLf & "Location: " & Body.Location & vbCrLf & "Organizer: " & Body.Organizer?.DisplayName & " <" & Body.Organizer?.Email & ">" & vbCrLf &
+                                     "Reminders: " & If(Body.Reminders?.UseDefault, "") & vbCrLf & vbCrLf & Body.Description)
+                Return Body
             End Function
         End Class
     End Class

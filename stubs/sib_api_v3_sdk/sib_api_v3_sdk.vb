@@ -1,5 +1,5 @@
 ' Stand-in for sib_api_v3_sdk (Sendinblue/Brevo email service): the remote service is not to be
-' had here, so template and account look-ups come back empty and sending throws "not available here".
+' had here: no templates, an account with 0 credits, and sending refused for want of credits, as the service answers an unpaid account.
 Imports sib_api_v3_sdk.Model
 
 Namespace Global.sib_api_v3_sdk.Client
@@ -15,12 +15,12 @@ Namespace Global.sib_api_v3_sdk.Api
             Return New GetSmtpTemplates()
         End Function
         Public Function SendTransacEmail(sendSmtpEmail As SendSmtpEmail) As CreateSmtpEmail
-            Throw New NotSupportedException("Sendinblue is not available here.")
+            Throw New Exception("Error calling SendTransacEmail: not enough credits")
         End Function
     End Class
     Public Class AccountApi
         Public Function GetAccount() As GetAccount
-            Return New GetAccount()
+            Return New GetAccount With {.Plan = New List(Of GetAccountPlan) From {New GetAccountPlan With {.Type = "free", .Credits = 0}}}
         End Function
     End Class
 End Namespace
