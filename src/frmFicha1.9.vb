@@ -168,6 +168,11 @@ Partial Public Class frmFicha1
         vCuestionarioH = NoNulos(GridH.CurrentRow.Cells("Cuestionario").Value)
     End Sub
 
+    Private Sub btnVerMail_Click(sender As Object, e As EventArgs) Handles btnVerMail.Click
+        If GridH.CurrentRow Is Nothing OrElse Not GridH.Columns.Contains("IDMail") Then Exit Sub
+        frmVistaEmail.Ver(NoNulosN(GridH.CurrentRow.Cells("IDMail").Value))
+    End Sub
+
     Private Sub GridCue_SelectionChanged(sender As Object, e As EventArgs) Handles GridCue.SelectionChanged
         If GridCue.CurrentRow Is Nothing Then Exit Sub
         txtLocalizadorC.Tag = NoNulos(GridCue.CurrentRow.DataBoundItem("Localizador"))

@@ -515,6 +515,11 @@ Partial Public Class frmFicha2
         vLocalizadorH = If(GridH.Columns.Contains("Localizador"), NoNulos(GridH.CurrentRow.Cells("Localizador").Value), "")
     End Sub
 
+    Private Sub btnVerMail_Click(sender As Object, e As EventArgs) Handles btnVerMail.Click
+        If GridH.CurrentRow Is Nothing OrElse Not GridH.Columns.Contains("IDMail") Then Exit Sub
+        frmVistaEmail.Ver(NoNulosN(GridH.CurrentRow.Cells("IDMail").Value))
+    End Sub
+
     Private Sub MenuC_ItemClicked(sender As Object, e As ToolStripItemClickedEventArgs) Handles MenuC.ItemClicked
         If GridH.CurrentRow Is Nothing Then Exit Sub
         Dim IdReg = NoNulosN(GridH.CurrentRow.DataBoundItem("ID"))

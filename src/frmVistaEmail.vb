@@ -1,4 +1,22 @@
 Public Class frmVistaEmail
+    ' Shows a sent mail (Emails row) with the campaign, list and reason of its action.
+    Public Shared Sub Ver(idMail As Long)
+        Dim dt As DataTable = MailSMS.EMAIL.Datos("select e.*,a.Campana,a.Lista,a.Articulo from Emails e left join Acciones a on a.ID=e.IdAccion where e.ID=@p0", idMail)
+        If dt.Rows.Count = 0 Then Exit Sub
+        Dim r As DataRow = dt.Rows(0), f As New frmVistaEmail
+        f.Destinatario.Text = NoNulos(r("DestinatarioNombre")) : f.Email.Text = NoNulos(r("Destinatario")) : f.CC.Text = NoNulos(r("CC")) : f.CCO.Text = NoNulos(r("CCO"))
+        f.Asunto.Text = NoNulos(r("Asunto")) : f.Adjuntos.Text = NoNulos(r("Adjuntos")) : f.lblFecha.Text = NoNulos(r("Fecha")) : f.lblPrioridad.Text = NoNulos(r("Prioridad"))
+        f.lblCampana.Text = NoNulos(r("Campana")) : f.lblLista.Text = NoNulos(r("Lista")) : f.lblMotivo.Text = NoNulos(r("Articulo")) : f.lblAcuse.Visible = NoNulosBool(r("Acuse"))
+        f.lblHtml.Text = If(NoNulosBool(r("Html")), "S", "N")
+        If f.lblHtml.Text = "S" Then
+            f.Tag = IO.Path.Combine(IO.Path.GetTempPath(), "email" & idMail & ".html")
+            IO.File.WriteAllText(f.Tag, NoNulos(r("Cuerpo")))
+            f.WB.Navigate(f.Tag)
+        Else
+            f.Texto.Text = NoNulos(r("Cuerpo"))
+        End If
+        f.Show()
+    End Sub
     Private Sub frmVistaEmail_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
     End Sub
     Private Sub frmVistaEmail_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
