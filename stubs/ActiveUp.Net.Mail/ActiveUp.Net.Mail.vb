@@ -101,11 +101,6 @@ Namespace Global.ActiveUp.Net.Mail
             Folder.CopyTo(messageOrdinal - 1, imap.FindFolder(destinationMailboxName))
             Folder.AddFlags(messageOrdinal - 1, MessageFlags.Deleted, True)
         End Sub
-        Public Sub UidMoveMessage(uid As Integer, destinationMailboxName As String)
-            Dim id As New UniqueId(CUInt(uid))
-            Folder.CopyTo(id, imap.FindFolder(destinationMailboxName))
-            Folder.AddFlags(id, MessageFlags.Deleted, True)
-        End Sub
     End Class
 
     Public Class Fetch
