@@ -25,7 +25,7 @@ Public Class ConfiguracionTests
                            End Sub
         t.Start() : F.btnGrabar.PerformClick() : t.Stop()
         Assert.Equal(0, ObtenerDatos("select * from Configuracion where usNombreCial='Empresa " & m & "'").Rows.Count)
-        F.Close()
+        F.Hide() ' closing it ends the program (its FormClosed calls Application.Exit), which would leave later tests' windows disabled
     End Sub
 
     <Fact>
