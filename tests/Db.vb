@@ -1,4 +1,6 @@
 ' Points the program's connection (strConexion, built by its own ComponeConexion) at the SQL Server stand-in that .ci/run starts.
+<Assembly: Xunit.TestCollectionOrderer("NorviNor.CRM.Tests.PorNombre", "NorviNorCRM.Tests")>
+<Assembly: Xunit.TestCaseOrderer("NorviNor.CRM.Tests.PorNombre", "NorviNorCRM.Tests")>
 Public Module Db
     <ThreadStatic> Private Guardia As System.Windows.Forms.Timer
     <ThreadStatic> Private Vistas As List(Of System.Windows.Forms.Form)
@@ -26,3 +28,13 @@ Public Module Db
         Guardia.Start()
     End Sub
 End Module
+' xunit's default order follows a hash of the assembly's path, so a clean clone elsewhere ran the tests in another order: classes and their tests run by name instead.
+Public Class PorNombre
+    Implements Xunit.ITestCollectionOrderer, Xunit.Sdk.ITestCaseOrderer
+    Public Function OrderTestCollections(c As IEnumerable(Of Xunit.Abstractions.ITestCollection)) As IEnumerable(Of Xunit.Abstractions.ITestCollection) Implements Xunit.ITestCollectionOrderer.OrderTestCollections
+        Return c.OrderBy(Function(x) x.DisplayName, StringComparer.Ordinal)
+    End Function
+    Public Function OrderTestCases(Of T As Xunit.Abstractions.ITestCase)(c As IEnumerable(Of T)) As IEnumerable(Of T) Implements Xunit.Sdk.ITestCaseOrderer.OrderTestCases
+        Return c.OrderBy(Function(x) x.TestMethod.Method.Name, StringComparer.Ordinal)
+    End Function
+End Class
