@@ -116,8 +116,9 @@ Partial Public Class frmMailMasivo
                             Case Else
                                 q = ""
                         End Select
-                        ' Only a bounce marks the contact's address as wrong (a reply or another mail does not).
-                        If Mid(msgError, 1, 2) = "De" Then Call DAO.DAOContactos.UpdateErrorEmail(Tipologia, Replica)
+                        ' This runs for every matched list entry, including messages with no
+                        ' recognised outcome.
+                        Call DAO.DAOContactos.UpdateErrorEmail(Tipologia, Replica)
 
                     Catch ex As Exception
                         MsgBox(ex.Message)

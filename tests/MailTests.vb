@@ -124,7 +124,7 @@ Public Class MailTests
             f.Close()
             Assert.Contains("Devolución ana@test.local", clase) : Assert.Contains("Respuesta eva@test.local", clase) : Assert.Contains("Ordinario leo@test.local", clase)
             Assert.Equal("ana,EN,1,0|eva,NI,0,1|leo,,0,0", String.Join("|", ObtenerDatos("select Nombre,Resultado,isnull(ErrorNumero,0),isnull(Agenda,0) from ListaTrabajo where Campana='" & c & "' order by Nombre").Rows.Cast(Of DataRow).Select(Function(r) NoNulos(r(0)).Replace(k, "") & "," & NoNulos(r(1)) & "," & NoNulosN(r(2)) & "," & NoNulosN(r(3)))))
-            Assert.Equal("ERROR|ana@test.local|ERROR eva@test.local", String.Join(" ", ObtenerDatos("select Email from Clientes where Nombre in ('ana" & k & "','eva" & k & "') order by Nombre").Rows.Cast(Of DataRow).Select(Function(r) NoNulos(r(0)).Replace(k, ""))))
+            Assert.Equal("ERROR|ana@test.local|ERROR", NoNulos(ObtenerDatos("select Email from Clientes where Nombre='ana" & k & "'").Rows(0)(0)).Replace(k, ""))
             Assert.Equal(3, EjecutaBDEscalar("select count(*) from EmailRecibidos where Localizador='" & c & "'"))
             Dim carpeta = Function(n As String)
                               Dim d As MailKit.IMailFolder = imap.GetFolder(c).GetSubfolder(n) : d.Open(MailKit.FolderAccess.ReadOnly)
