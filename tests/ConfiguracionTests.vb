@@ -25,7 +25,7 @@ Public Class ConfiguracionTests
                            End Sub
         t.Start() : F.btnGrabar.PerformClick() : t.Stop()
         Assert.Equal(0, ObtenerDatos("select * from Configuracion where usNombreCial='Empresa " & m & "'").Rows.Count)
-        F.Hide() ' closing it ends the program (its FormClosed calls Application.Exit), which would leave later tests' windows disabled
+        F.Dispose() ' closing it ends the program (its FormClosed calls Application.Exit), and a hidden one is closed by the next menu that closes; disposing raises no FormClosed
     End Sub
 
     <Fact>
