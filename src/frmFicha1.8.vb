@@ -60,17 +60,6 @@ Partial Public Class frmFicha1
         If GridV.CurrentRow IsNot Nothing Then NorviNor.CRM.Acciones.clsAccion.EditarSoloLectura(NoNulosN(GridV.CurrentRow.DataBoundItem("IdAccion")), vvvAplicacion)
     End Sub
 
-    ' The mail of the history's action, in frmVistaEmail.
-    Private Sub btnVerMail_Click(sender As Object, e As EventArgs) Handles btnVerMail.Click
-        If GridH.CurrentRow Is Nothing Then Exit Sub
-        Dim t = TablaP("SELECT * FROM Emails WHERE ID=@p0", NoNulosN(GridH.CurrentRow.Cells("IDMail").Value))
-        If t.Rows.Count = 0 Then Exit Sub
-        Dim m = t.Rows(0), f As New frmVistaEmail
-        f.Email.Text = NoNulos(m("Remitente")) : f.Destinatario.Text = NoNulos(m("Destinatario")) : f.CC.Text = NoNulos(m("CC")) : f.CCO.Text = NoNulos(m("CCO"))
-        f.Asunto.Text = NoNulos(m("Asunto")) : f.Adjuntos.Text = NoNulos(m("Adjuntos")) : f.lblFecha.Text = NoNulos(m("Fecha")) : f.Texto.Text = NoNulos(m("Cuerpo"))
-        f.Show()
-    End Sub
-
     ' Grid widths kept per user; recurring charges: totals, Dormido puts a charge to sleep or wakes it, a new one is an article at its price.
     Private Sub Grids_DataBindingComplete(sender As Object, e As DataGridViewBindingCompleteEventArgs) Handles Grid.DataBindingComplete, GridH.DataBindingComplete, GridR.DataBindingComplete
         NorviNor.CRM.BC.Base.SetWidthColumnsGrid(Name, sender)

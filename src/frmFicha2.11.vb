@@ -177,7 +177,7 @@ Partial Public Class frmFicha2
         Ayuda.Text = "Ficha de " & vTabla & " (" & vContactoID & ")"
     End Sub
 #End Region
-#Region "Grabaciones, cargos, características, ERP, correo, fotos"
+#Region "Grabaciones, cargos, características, ERP, fotos"
     ' The recordings of the number in lblT: the .wav files under Configuracion.bdRutaGrabaciones whose name holds it (as frmGrabaciones lists them).
     Private Sub PresentaGrabaciones()
         ListaT.Items.Clear() : lblGrabacion.Text = ""
@@ -280,23 +280,6 @@ Partial Public Class frmFicha2
 
     Private Sub btnVerVenta_Click(sender As Object, e As EventArgs) Handles btnVerVenta.Click
         If GridV.CurrentRow IsNot Nothing Then NorviNor.CRM.Acciones.clsAccion.EditarSoloLectura(NoNulosN(GridV.CurrentRow.DataBoundItem("IdAccion")), vvvAplicacion)
-    End Sub
-
-    ' The mail of the history's action, in frmVistaEmail (an HTML body goes through a temporary file the window deletes on closing).
-    Private Sub btnVerMail_Click(sender As Object, e As EventArgs) Handles btnVerMail.Click
-        If GridH.CurrentRow Is Nothing Then Exit Sub
-        Dim t = TablaP("SELECT * FROM Emails WHERE ID=@p0", NoNulosN(GridH.CurrentRow.Cells("IDMail").Value))
-        If t.Rows.Count = 0 Then Exit Sub
-        Dim m = t.Rows(0), f As New frmVistaEmail
-        f.Email.Text = NoNulos(m("Remitente")) : f.Destinatario.Text = NoNulos(m("Destinatario")) : f.CC.Text = NoNulos(m("CC")) : f.CCO.Text = NoNulos(m("CCO"))
-        f.Asunto.Text = NoNulos(m("Asunto")) : f.Adjuntos.Text = NoNulos(m("Adjuntos")) : f.lblFecha.Text = NoNulos(m("Fecha")) : f.lblPrioridad.Text = NoNulos(m("Prioridad"))
-        f.lblHtml.Text = If(NoNulosBool(m("Html")), "S", "N")
-        If f.lblHtml.Text = "S" Then
-            f.Tag = IO.Path.GetTempFileName() : IO.File.WriteAllText(f.Tag, NoNulos(m("Cuerpo"))) : f.WB.Navigate(f.Tag)
-        Else
-            f.Texto.Text = NoNulos(m("Cuerpo"))
-        End If
-        f.Show()
     End Sub
 
     ' The Notas tab shows the holder's photo or, with NIF, the front of the ID card, kept under MiRutaFotos by CIF (as frmFicha1 keeps them).
