@@ -236,8 +236,7 @@ Partial Public Class frmFicha2
     Private Sub btnNuevoCargo_Click(sender As Object, e As EventArgs) Handles btnNuevoCargo.Click
         If vContactoID = 0 Then Exit Sub
         Dim art = New clsMantenimientos().ArticulosModal(vvvAplicacion)
-        If art <> "" Then EjecutaP("INSERT INTO ClientesCargos (Linea, IDCliente, Cargo, Concepto, Cantidad, Precio, Bruto, Base, Importe, Recurrente) " &
-            "SELECT (SELECT ISNULL(MAX(Linea), 0) + 1 FROM ClientesCargos WHERE IDCliente=@p0), @p0, Codigo, Descripcion, 1, Venta, Venta, Venta, Venta, 1 FROM Articulos WHERE Codigo=@p1", vContactoID, art)
+        If art <> "" Then NorviNor.CRM.DAO.DAOClientesCargos.InsertArticulo(vContactoID, art)
         LeerCargos()
     End Sub
 

@@ -63,6 +63,12 @@ Namespace DAO
 
         End Function
 
+        ' A new recurring charge for the client: one unit of the article at its sale price, on the next line.
+        Public Shared Sub InsertArticulo(IdCliente As Long, articulo As String)
+            EjecutaP("INSERT INTO ClientesCargos (Linea, IDCliente, Cargo, Concepto, Cantidad, Precio, Bruto, Base, Importe, Recurrente) " &
+                "SELECT (SELECT ISNULL(MAX(Linea), 0) + 1 FROM ClientesCargos WHERE IDCliente=@p0), @p0, Codigo, Descripcion, 1, Venta, Venta, Venta, Venta, 1 FROM Articulos WHERE Codigo=@p1", IdCliente, articulo)
+        End Sub
+
         Public Shared Function FindByClienteID(Id As Long) As DataTable
             Try
 
