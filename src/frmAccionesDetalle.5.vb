@@ -591,7 +591,7 @@ Partial Public Class frmAccionesDetalle
         If sender Is btnEmailaTienda Then
             BCAcciones.ShowEmailToShop(txtCif.Text, NoNulos(cboTienda.SelectedValue), vTipoContacto, vIDContacto, vIDLista, NoNulos(cboArticulo.Text))
         Else
-            Process.Start("mailto:" & txtMail.Text)
+            NorviNor.CRM.MailSMS.EMAIL.EnviarEmail(vvvAplicacion, vvvUsuCampana, vvvUsuLista, "", vvvUsuExt, vIDContacto, vTipoContacto, txtNombre.Text, txtMail.Text)
         End If
     End Sub
 
@@ -655,6 +655,7 @@ Partial Public Class frmAccionesDetalle
 
     Private Sub btnCopiarGrabacion_Click(sender As Object, e As EventArgs) Handles btnCopiarGrabacion.Click
         If Not compruebaFichero(GrabacionSel()) Then Exit Sub
+        If lblDestino.Text = "" Then MsgBox("No hay ruta de acreditaciones (Paramétrica PathAccreditationsSale)", MsgBoxStyle.Exclamation, Text) : Exit Sub
         If Not IO.Directory.Exists(lblDestino.Text) Then IO.Directory.CreateDirectory(lblDestino.Text)
         IO.File.Copy(GrabacionSel(), IO.Path.Combine(lblDestino.Text, IO.Path.GetFileName(GrabacionSel())), True)
         MostrarAcreditaciones()
@@ -670,14 +671,16 @@ Partial Public Class frmAccionesDetalle
 
     Private Sub btnEmailAcreditacion_Click(sender As Object, e As EventArgs) Handles btnEmailAcreditacion.Click
         If gridG.CurrentRow Is Nothing Then Exit Sub
-        Process.Start("mailto:" & txtMail.Text & "?subject=" & Uri.EscapeDataString("Acreditación " & txtNombre.Text) & "&attachment=" & Uri.EscapeDataString(gridG.CurrentRow.Cells("Fichero").Value))
+        NorviNor.CRM.MailSMS.EMAIL.EnviarEmail(vvvAplicacion, vvvUsuCampana, vvvUsuLista, "", vvvUsuExt, vIDContacto, vTipoContacto, "", vvvEmailAccreditationsSale, "", "", "Acreditación " & txtNombre.Text, "", False, NoNulos(gridG.CurrentRow.Cells("Fichero").Value))
     End Sub
 
     Private Sub btnSubirFTP_Click(sender As Object, e As EventArgs) Handles btnSubirFTP.Click
         If gridG.CurrentRow Is Nothing Then Exit Sub
         Dim fichero As String = gridG.CurrentRow.Cells("Fichero").Value
-        Dim host As String = GetSetting("NorviNor", "Configuracion", "FTPServidor", "")
-        Dim ftp As New ClsFTP(host, GetSetting("NorviNor", "Configuracion", "FTPUsuario", ""), GetSetting("NorviNor", "Configuracion", "FTPPwd", ""))
+        ' Paramétrica SalesFTPConfig: servidor[:puerto]|usuario|contraseña
+        Dim cfg() As String = (vvvSalesFTPConfig & "||").Split("|"c), host As String = cfg(0)
+        If host = "" Then MsgBox("No hay servidor FTP (Paramétrica SalesFTPConfig)", MsgBoxStyle.Exclamation, Text) : Exit Sub
+        Dim ftp As New ClsFTP(host, cfg(1), cfg(2))
         lblFTPConfig.Text = ftp.subirFichero(fichero, "ftp://" & host & "/" & vIDContacto & "/" & IO.Path.GetFileName(fichero), "ftp://" & host & "/" & vIDContacto & "/")
     End Sub
 #End Region

@@ -208,13 +208,12 @@ Partial Public Class frmCltesBuscar
     Private Sub btnEmail_Click(sender As Object, e As EventArgs) Handles btnEmail.Click
         If GridS.CurrentRow Is Nothing Then Exit Sub
         Dim m = NoNulos(GridS.CurrentRow.Cells("Email").Value)
-        If m <> "" Then Process.Start("mailto:" & m)
+        If m <> "" Then MailSMS.EMAIL.EnviarEmail(vvvAplicacion, vvvUsuCampana, vvvUsuLista, "", vvvUsuExt, vContactoID, vContactoTipo, NoNulos(GridS.CurrentRow.Cells("Nombre").Value), m)
     End Sub
 
     Private Sub btnSMS_Click(sender As Object, e As EventArgs) Handles btnSMS.Click
         If GridS.CurrentRow Is Nothing Then Exit Sub
-        Dim f As New frmMsgSend
-        f.Show()
+        MailSMS.SMS.EnviarSMS(vvvAplicacion, NoNulos(GridS.CurrentRow.Cells("Nombre").Value), vContactoID, vContactoTipo, NoNulos(GridS.CurrentRow.Cells("Móvil").Value), "", False, True)
     End Sub
 
     Private Sub btnImprimir_Click(sender As Object, e As EventArgs) Handles btnImprimir.Click

@@ -17,6 +17,18 @@ Partial Public Class frmMailMasivo
         For Each c As ComboBox In {cbo1NoEnv, cbo2Dev, cbo3Rob, cbo4Entregado, cbo5Leido, cbo6Res, cbo7No, cbo8Lead, cbo9Venta}
             Llenar(c, "Resultados")
         Next
+        If IO.Directory.Exists(MiRutaAplicacion & "PlantillasEmails\") Then
+            For Each f As String In IO.Directory.GetFiles(MiRutaAplicacion & "PlantillasEmails\")
+                cboPlantilla.Items.Add(IO.Path.GetFileName(f))
+            Next
+        End If
+    End Sub
+
+    ' The chosen template (the folder single mails use) is the text; the text panel shows it.
+    Private Sub cboPlantilla_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cboPlantilla.SelectedIndexChanged
+        Dim f As String = MiRutaAplicacion & "PlantillasEmails\" & cboPlantilla.Text
+        If cboPlantilla.Text <> "" AndAlso IO.File.Exists(f) Then Texto.Text = IO.File.ReadAllText(f) : HTML.Checked = f.EndsWith(".html", StringComparison.OrdinalIgnoreCase)
+        MostrarTexto()
     End Sub
 
     Private Sub Llenar(c As ComboBox, tabla As String)

@@ -276,7 +276,14 @@ Partial Public Class frmMenuEmpresa
     End Sub
 
     Private Sub btnSMS_Click(sender As Object, e As EventArgs) Handles btnSMS.Click
-        NorviNor.CRM.MailSMS.SMS.EnviarSMS(Application.ProductName, "", 0, "", "", "", False, True)
+        ' The grid's selected rows are the recipients.
+        Dim f As New frmSMS
+        ComponerGrid(f.Grid)
+        For Each r As DataGridViewRow In Lista.SelectedRows
+            f.Grid.Rows.Add(r.DataBoundItem("ID"), If(Lista.Columns.Contains("ContactoTipo"), r.DataBoundItem("ContactoTipo"), ""), r.DataBoundItem("Nombre"), r.DataBoundItem("Móvil"))
+        Next
+        f.ShowDialog()
+        f.Dispose()
     End Sub
 
     Private Sub ConfigurarSMS_Click(sender As Object, e As EventArgs) Handles ConfigurarSMS.Click
@@ -317,7 +324,7 @@ Partial Public Class frmMenuEmpresa
             Case "ListasDeTrabajo" : Cargarmantenimiento("ListasT")
             Case "AccionesTipos" : Cargarmantenimiento("AccionesTipo")
             Case "MotivosArtículos" : Cargarmantenimiento("Motivos")
-            Case "ExpedientesCuestionarios" : Cargarmantenimiento3C("Cuestionarios")
+            Case "ExpedientesCuestionarios" : NorviNor.CRM.Cuestionarios.clsCuestionarios.Configurador(Application.ProductName)
             Case "C1Actividades" : Cargarmantenimiento("Actividades")
             Case "C2Origenes" : Cargarmantenimiento("Origenes")
             Case "C3Tipos" : Cargarmantenimiento("TiposCltes")
