@@ -192,6 +192,24 @@ Public Class AccionesTests
         l.Dispose()
     End Sub
 
+    ' The FTP server, user and password saved in Paramétrica (SalesFTPConfig, loaded at login) receive the accreditation.
+    <Fact>
+    Public Sub Recording_goes_up_to_the_FTP_server_set_in_Parametrica()
+        Dim id As Long = Preparar()
+        Dim p As New frmParametrica
+        p.Show() : p.txtClave.Text = "SalesFTPConfig" : p.txtValor.Text = Environment.GetEnvironmentVariable("NORVINOR_FTP") & "|u" & id & "|x"
+        p.btnGrabar.PerformClick() : p.Close()
+        vvvSalesFTPConfig = NoNulos(BC.Base.LeeParametro("SalesFTPConfig", "S"))
+        vvvPathAccreditationsSale = IO.Path.Combine(IO.Path.GetTempPath(), "acred" & id)
+        IO.Directory.CreateDirectory(vvvPathAccreditationsSale)
+        IO.File.WriteAllText(IO.Path.Combine(vvvPathAccreditationsSale, "venta.wav"), "grabación " & id)
+        Dim f As frmAccionesDetalle = Abrir(id)
+        f.Pestanas.SelectedTab = f.tabGrabaciones
+        f.btnSubirFTP.PerformClick()
+        f.Close()
+        Assert.Equal("grabación " & id, IO.File.ReadAllText(IO.Path.Combine(Environment.GetEnvironmentVariable("NORVINOR_FTP_ROOT"), id.ToString(), "venta.wav")))
+    End Sub
+
     <Fact>
     Public Sub Questionnaire_answers_given_during_the_call_are_stored_and_read_back()
         Dim id As Long = Preparar()

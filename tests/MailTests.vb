@@ -68,6 +68,19 @@ Public Class MailTests
         f.TabControl1.SelectTab("tabEnvio") : f.Button12.PerformClick()
         f.EmailCta.Text = MiEmailDireccion : f.Retardo.Value = 0
         f.Asunto.Text = "Oferta " & c : f.Texto.Text = "Hola <Nombre>"
+        Assert.Contains("Proceso Terminado", Enviar(f))
+        Dim l As List(Of String) = Recibidos("Oferta " & c)
+        l.Sort()
+        Assert.Equal(2, l.Count)
+        Assert.Matches("^Hola +ana" & k & "\|To: .*ana" & k & "@test.local", l(0))
+        Assert.Matches("^Hola +eva" & k & "\|To: .*eva" & k & "@test.local", l(1))
+        Assert.Equal("ana,EC,E|eva,EC,E|rob,,", String.Join("|", ObtenerDatos("select Nombre,Resultado,TA from ListaTrabajo where Campana='" & c & "' order by Nombre").Rows.Cast(Of DataRow).Select(Function(r) NoNulos(r(0)).Replace(k, "") & "," & NoNulos(r(1)) & "," & NoNulos(r(2)))))
+        Assert.Equal(2, EjecutaBDEscalar("select count(*) from Acciones a join Emails e on e.ID=a.IDMail where a.Localizador='" & c & "' and a.Resultado='EC'"))
+        Assert.Equal(2, EjecutaBDEscalar("select CEnviados from Emailings where Localizador='" & c & "'"))
+    End Sub
+
+    ' Sends the mailing and answers its closing message box; returns the box's text.
+    Private Function Enviar(f As frmMailMasivo) As String
         Dim t As New Timer With {.Interval = 200}
         Dim caja As String = Nothing
         AddHandler t.Tick, Sub()
@@ -77,15 +90,23 @@ Public Class MailTests
         t.Start()
         f.btnEnviar.PerformClick()
         f.Close()
-        Assert.Contains("Proceso Terminado", caja)
-        Dim l As List(Of String) = Recibidos("Oferta " & c)
-        l.Sort()
-        Assert.Equal(2, l.Count)
-        Assert.Matches("^Hola +ana" & k & "\|To: .*ana" & k & "@test.local", l(0))
-        Assert.Matches("^Hola +eva" & k & "\|To: .*eva" & k & "@test.local", l(1))
-        Assert.Equal("ana,EC,E|eva,EC,E|rob,,", String.Join("|", ObtenerDatos("select Nombre,Resultado,TA from ListaTrabajo where Campana='" & c & "' order by Nombre").Rows.Cast(Of DataRow).Select(Function(r) NoNulos(r(0)).Replace(k, "") & "," & NoNulos(r(1)) & "," & NoNulos(r(2)))))
-        Assert.Equal(2, EjecutaBDEscalar("select count(*) from Acciones a join Emails e on e.ID=a.IDMail where a.Localizador='" & c & "' and a.Resultado='EC'"))
-        Assert.Equal(2, EjecutaBDEscalar("select CEnviados from Emailings where Localizador='" & c & "'"))
+        Return caja
+    End Function
+
+    ' The template chosen from the folder single mails use is the body, shown in the text panel and merged per contact.
+    <Fact>
+    Public Sub MailMasivo_TemplateChosen_IsTheMergedBody()
+        Dim k As String = Guid.NewGuid().ToString("N").Substring(0, 6)
+        File.WriteAllText(MiRutaAplicacion & "PlantillasEmails" & Path.DirectorySeparatorChar & "Masivo" & k & ".txt", "Buenas <Nombre>, plantilla " & k)
+        Dim c As String = Campana("leo" & k & "@test.local")
+        Dim f As frmMailMasivo = Masivo(c)
+        f.TabControl1.SelectTab("tabContenido") : f.cboPlantilla.SelectedItem = "Masivo" & k & ".txt"
+        Assert.True(f.PanelTexto.Visible)
+        f.TabControl1.SelectTab("tabDestinatarios") : f.btnListaT.PerformClick()
+        f.TabControl1.SelectTab("tabEnvio") : f.Button12.PerformClick()
+        f.EmailCta.Text = MiEmailDireccion : f.Retardo.Value = 0 : f.Asunto.Text = "Plantilla " & c
+        Assert.Contains("Proceso Terminado", Enviar(f))
+        Assert.Matches("^Buenas +leo" & k & ", plantilla " & k & "\|To: .*leo" & k & "@test.local", Recibido("Plantilla " & c))
     End Sub
 
     <Fact>
