@@ -87,6 +87,9 @@ Partial Public Class frmConfiguracion
             '----------------------------------------------------------------
             usClave.Text = NoNulos(RsT.Rows(0)("usNSerie").ToString)
             usLicencia.Text = NoNulos(RsT.Rows(0)("usIDSerie").ToString)
+            usEmpresas.Value = NoNulosN(RsT.Rows(0)("usEmpresas"))
+            usSupervisores.Value = NoNulosN(RsT.Rows(0)("usSupervisores"))
+            usUsuarios.Value = NoNulosN(RsT.Rows(0)("usUsuarios"))
             usFecCompra.Text = NoNulos(RsT.Rows(0)("usFecActivacion").ToString)
             usFecValidacionL.Text = NoNulos(RsT.Rows(0)("usFecCompra").ToString)
             usFecContrato.Text = NoNulos(RsT.Rows(0)("usFecContrato").ToString)

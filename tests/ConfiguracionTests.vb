@@ -29,6 +29,21 @@ Public Class ConfiguracionTests
     End Sub
 
     <Fact>
+    Public Sub Leaving_a_configuration_field_saves_it_and_keeps_the_licence_counts()
+        Db.Conectar()
+        vvvEntorno = "1" : vvvTrue = "1" : vAnd = "+" : vvvModoDemo = True : MiLicencia = ""
+        Dim Cuentas As String = "select usEmpresas, usSupervisores, usUsuarios from Configuracion where id=1"
+        Dim antes As Object() = ObtenerDatos(Cuentas).Rows(0).ItemArray
+        Dim F As New frmConfiguracion
+        F.Show()
+        F.usWeb.Focus() : F.usWeb.Text = "www." & Marca() & ".es"
+        F.usMail.Focus() ' leaving the field saves the row
+        Assert.Equal(F.usWeb.Text, ObtenerDatos("select usWeb from Configuracion where id=1").Rows(0)(0))
+        Assert.Equal(antes, ObtenerDatos(Cuentas).Rows(0).ItemArray)
+        F.Dispose()
+    End Sub
+
+    <Fact>
     Public Sub A_maintenance_adds_changes_deletes_and_returns_the_chosen_code()
         Db.Conectar()
         Dim m As String = Marca()

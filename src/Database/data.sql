@@ -1,6 +1,6 @@
 -- Rows the program needs to start: company settings (demo mode, no licence key), profiles, one office, one VAT type and the administrator (user admin, password admin).
-INSERT INTO dbo.Configuracion (usCIF, usNombreCial, usRazonSocial, usDireccion1, usCPostal, usPoblacion, usProvincia, usTelefono1, usMail, usNSerie, usIDSerie, usEmpresas, usSupervisores, usUsuarios, usEmpresasA, usSupervisoresA, usUsuariosA, bdRutaAplicacion, bdRutaBD, bdRutaInformes, bdRutaFotos, bdRutaDNI, bdRutaLOPD, bdRutaContratosRH, bdRutaCuestionarios, bdRutaFacturas, bdRutaGD, bdRutaGrabaciones, bdExtDNI, bdExtCuestionarios, bdExtFotos, bdDNIAmbasCaras, cfIRPF, EmailSSL, MinutosSR, DecPrecio, decCant, Categoria1, Categoria2, Categoria3, Categoria4, AgendarSR, AgendarLEAD, NuevaAccion, AdminLlamadas, MostrarVencidas, MostrarHVencidas, Avisos, AgenteEditor, TipoIvaPortes)
-VALUES ('B00000000', 'Empresa', 'Empresa S.L.', 'Calle Mayor 1', '28001', 'Madrid', 'Madrid', '910000000', 'info@example.com', '', '', 1, 1, 1, 0, 0, 0, '/tmp/', '/tmp/', 'Informes\', '/tmp/', '/tmp/', '/tmp/', '/tmp/', '/tmp/', '/tmp/', '/tmp/', '/tmp/', '.jpg', '.pdf', '.jpg', 0, 0, 0, 5, 2, 2, 'Actividad', 'Origen', 'Tipo Clte', 'Zona', 0, 0, 0, 0, 0, 0, 0, 0, 'G')
+INSERT INTO dbo.Configuracion (usCIF, usNombreCial, usRazonSocial, usDireccion1, usCPostal, usPoblacion, usProvincia, usTelefono1, usMail, usNSerie, usIDSerie, usEmpresas, usSupervisores, usUsuarios, usEmpresasA, usSupervisoresA, usUsuariosA, bdRutaAplicacion, bdRutaBD, bdRutaInformes, bdRutaFotos, bdRutaDNI, bdRutaLOPD, bdRutaContratosRH, bdRutaCuestionarios, bdRutaFacturas, bdRutaGD, bdRutaGrabaciones, bdExtDNI, bdExtCuestionarios, bdExtFotos, bdDNIAmbasCaras, cfIRPF, EmailSSL, MinutosSR, DecPrecio, decCant, Categoria1, Categoria2, Categoria3, Categoria4, AgendarSR, AgendarLEAD, NuevaAccion, AdminLlamadas, MostrarVencidas, MostrarHVencidas, Avisos, AgenteEditor, TipoIvaPortes, cfComodin, CarroCompra, ArgImport)
+VALUES ('B00000000', 'Empresa', 'Empresa S.L.', 'Calle Mayor 1', '28001', 'Madrid', 'Madrid', '910000000', 'info@example.com', '', '', 1, 1, 1, 0, 0, 0, '/tmp/', '/tmp/', 'Informes\', '/tmp/', '/tmp/', '/tmp/', '/tmp/', '/tmp/', '/tmp/', '/tmp/', '/tmp/', '.jpg', '.pdf', '.jpg', 0, 0, 0, 5, 2, 2, 'Actividad', 'Origen', 'Tipo Clte', 'Zona', 0, 0, 0, 0, 0, 0, 0, 0, 'G', '%', '1', '/BGR')
 GO
 INSERT INTO dbo.Perfiles (Codigo, Descripcion, Orden, Empresa, Supervisor, Operador, Comercial, Cliente, Potencial, Contacto, Centralita) VALUES ('E', 'Empresa (administrador)', '1', 1, 0, 0, 0, 0, 0, 0, 0)
 GO
@@ -22,12 +22,13 @@ INSERT INTO dbo.Oficinas (Codigo, Nombre, Orden) VALUES ('01', 'Central', '1')
 GO
 INSERT INTO dbo.TiposIva (Codigo, Descripcion, Iva, Recargo, Incluido) VALUES ('G', 'General', 21, 5.2, 0)
 GO
-INSERT INTO dbo.Colaboradores (ID, Codigo, PWD, PIN, Oficina, Perfil, Nombre, Alta, Activo, EmailSSL, AgendaExterna, FindAllContacts, Recordar, ALLOW_ADDING_CONTACTS, AVISOS) VALUES (1, 'admin', 'admin', '', '01', 'E', 'Administrador', GETDATE(), 0, 0, 0, 1, 0, 1, 0)
+INSERT INTO dbo.Colaboradores (ID, Codigo, PWD, PIN, Oficina, Perfil, Nombre, Alta, Activo, EmailSSL, AgendaExterna, FindAllContacts, Recordar, ALLOW_ADDING_CONTACTS, AVISOS, Email, EmailCta, EmailPwd, EmailCalendario) VALUES (1, 'admin', 'admin', '', '01', 'E', 'Administrador', GETDATE(), 0, 0, 0, 1, 0, 1, 0, 'crm@norvinor.local', '7Vty6qS+hndwOEAH9aHGClhTIYchh4rnSrqTpJg39k8=', 'KDtS1P9zV+CPhXyd2R2cgw==', 'crm@norvinor.local')
 GO
 INSERT INTO dbo.Operaciones (Codigo, Descripcion, Serie, Numero) VALUES ('PV', 'Pedido de venta', 'PV', 0)
 GO
--- E-mail and SMS for runs on this machine: the SMTP server and the SMS gateway stand-in that start.sh starts
-UPDATE dbo.Configuracion SET EmailServidor = '127.0.0.1', EmailPuerto = '2525', EmailDireccion = 'crm@norvinor.local', EmailUsu = 'NorviNor CRM', EmailsCC = '', ExploradorDefecto = 0, cfColorFondo = -1, cfColorFoco = -32
+-- E-mail and SMS for runs on this machine: the SMTP server and the SMS gateway stand-in that start.sh starts. The company's
+-- account and the administrator's (EmailCta, EmailPwd: crm@norvinor.local, password x) are kept encrypted as the program keeps them (Utils.CriptoUtil).
+UPDATE dbo.Configuracion SET EmailServidor = '127.0.0.1', EmailPuerto = '2525', EmailDireccion = 'crm@norvinor.local', EmailUsu = 'NorviNor CRM', EmailsCC = '', ExploradorDefecto = 0, cfColorFondo = -1, cfColorFoco = -32, EmailCta = '7Vty6qS+hndwOEAH9aHGClhTIYchh4rnSrqTpJg39k8=', EmailPwd = 'KDtS1P9zV+CPhXyd2R2cgw=='
 GO
 INSERT INTO dbo.SMSConfigWS (Codigo, Activo, Proveedor, Servidor, Enviar, Usuario, Remitente, LimiteCaracteres) VALUES ('MENSATEK', 1, 'MENSATEK', 'http://127.0.0.1:18090/', 'mensatek/enviar', 'crm', 'NorviNor', 160)
 GO
