@@ -11,10 +11,11 @@ Partial Public Class frmConfiguracion
 
     ''' <summary>
     ''' Application.Exit ends the whole application, so closing this screen also closes every other
-    ''' open form, not just this one.
+    ''' open form, not just this one. Mono's Application.Exit raises no FormClosed, so the user is
+    ''' logged out first (CerrarAplicacion), as the company menu does on closing.
     ''' </summary>
     Private Sub frmConfiguracion_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
-        Windows.Forms.Application.Exit()
+        BC.Base.CerrarAplicacion(Me.Name)
     End Sub
 
     Private Sub frmConfiguracion_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
