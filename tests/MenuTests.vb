@@ -86,4 +86,19 @@ Public Class MenuTests
         Assert.Contains(m, R.txtChat.Text)
         R.Close() : F.Close()
     End Sub
+
+    <Fact>
+    Public Sub A_click_on_the_arrow_of_each_menu_button_opens_its_list()
+        Dim F = AbrirMenu()
+        For Each b As ToolStripSplitButton In {F.btnConfiguracionGeneral, F.btnColaboradores, F.btnImportaciones, F.btnListaT, F.btnComboAyuda}
+            ' The mouse moves onto the arrow where the button draws it (the right end of its width), presses and lets go
+            Dim e As New MouseEventArgs(MouseButtons.Left, 1, b.Bounds.X + b.Width - b.DropDownButtonWidth \ 2, b.Bounds.Y + b.Height \ 2, 0)
+            For Each paso In {"OnMouseMove", "OnMouseDown", "OnMouseUp"}
+                GetType(ToolStrip).GetMethod(paso, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(b.Owner, {e})
+            Next
+            Assert.True(b.DropDown.Visible, b.Name)
+            b.HideDropDown()
+        Next
+        F.Close()
+    End Sub
 End Class
