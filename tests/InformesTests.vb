@@ -49,11 +49,13 @@ Public Class InformesTests
         Cerrar()
     End Sub
 
-    ''' <summary>The grid's PrintPage, driven page by page as PrintDocument does (Mono prints nothing without an installed printer).</summary>
+    ''' <summary>The grid's PrintPage, driven page by page as PrintDocument does, on pages 45.5 lines of the grid's font high
+    ''' (36 rows under the 10 heading lines) whatever font stands in for Arial Narrow on the machine.</summary>
     Private Shared Function Paginas(f As frmImprimirGrid) As Integer
         Dim n As Integer, e As PrintPageEventArgs
         Do
-            e = New PrintPageEventArgs(Graphics.FromImage(New Bitmap(850, 1100)), New Rectangle(50, 50, 750, 1000), New Rectangle(0, 0, 850, 1100), Nothing)
+            Dim g = Graphics.FromImage(New Bitmap(850, 1100))
+            e = New PrintPageEventArgs(g, New Rectangle(50, 50, 750, CInt(New Font("Arial Narrow", 8).GetHeight(g) * 45.5)), New Rectangle(0, 0, 850, 1100), Nothing)
             GetType(PrintDocument).GetMethod("OnPrintPage", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.PrintDocument1, {e})
             n += 1
         Loop While e.HasMorePages
