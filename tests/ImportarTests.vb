@@ -2,7 +2,7 @@ Imports System.Windows.Forms
 Imports OfficeOpenXml
 
 ' Import and export: contacts into a campaign list from an Excel file (frmImportar), televenta articles
-' (frmImportTeleventa), activity export to Excel (frmExportarActividad) and query export (frmExportarConsulta).
+' and tariffs (frmImportTeleventa), activity export to Excel (frmExportarActividad) and query export (frmExportarConsulta).
 Public Class ImportarTests
     Private Shared ReadOnly M As String = "I" & DateTime.Now.Ticks.ToString().Substring(9)
     Private Shared Aviso As String
@@ -38,6 +38,7 @@ Public Class ImportarTests
             For f = 0 To filas.Length - 1
                 For c = 0 To filas(f).Length - 1
                     w.Cells(f + 1, c + 1).Value = filas(f)(c)
+                    If TypeOf filas(f)(c) Is Date Then w.Cells(f + 1, c + 1).Style.Numberformat.Format = "dd/mm/yyyy"
                 Next
             Next
             p.Save()
@@ -87,7 +88,7 @@ Public Class ImportarTests
     End Sub
 
     <Fact>
-    Public Sub ImportaArticulosDeTeleventa()
+    Public Sub ImportaArticulosYTarifasDeTeleventa()
         Preparar()
         Dim c = "C" & M & "T"
         CampanaLista(c, "LT" & M)
@@ -99,7 +100,10 @@ Public Class ImportarTests
         f.btnVerFichero.PerformClick()
         f.opcInsertar.Checked = True
         f.btnImportar.PerformClick()
+        Hoja(MiRutaAplicacion & "FicherosImport/Tarifas.xlsx", {New Object() {"Cliente", "Articulo", "Precio", "Desde", "Hasta"}, New Object() {"C" & M, "A" & M, 11.0, #1/1/2026#, #12/31/2026#}})
+        f.cboFicheros.SelectedIndex = 1 : f.btnVerFichero.PerformClick() : f.btnImportar.PerformClick()
         t.Stop() : f.Close()
+        Assert.Equal(#12/31/2026#, CDate(ObtenerDatos("select Hasta from Tarifas where Articulo='A" & M & "'").Rows(0)(0)))
         Assert.Contains("Terminada la importación de 2", Aviso)
         Assert.Equal(12.5, CDbl(ObtenerDatos("select Venta from Articulos where Codigo='A" & M & "'").Rows(0)(0)))
         Assert.Equal(2, N("select count(*) from Articulos where Codigo like '_" & M & "'"))

@@ -148,13 +148,18 @@ Namespace Global.System.Data.OleDb
                     Dim filas As New List(Of Object())
                     If w.Dimension IsNot Nothing Then
                         For f = 1 To w.Dimension.End.Row
-                            filas.Add(Enumerable.Range(1, w.Dimension.End.Column).Select(Function(c) w.Cells(f, c).Value).ToArray())
+                            filas.Add(Enumerable.Range(1, w.Dimension.End.Column).Select(Function(c) Celda(w.Cells(f, c))).ToArray())
                         Next
                     End If
                     l.Add(New KeyValuePair(Of String, List(Of Object()))(w.Name, filas))
                 Next
             End Using
             Return l
+        End Function
+        ''' <summary>A cell as ACE gives it: a number under a date format (d or y outside quotes and brackets) is a DateTime.</summary>
+        Function Celda(c As ExcelRange) As Object
+            If TypeOf c.Value Is Double AndAlso Regex.IsMatch(Regex.Replace(c.Style.Numberformat.Format, "\[[^\]]*\]|""[^""]*""", ""), "[dy]", RegexOptions.IgnoreCase) Then Return DateTime.FromOADate(CDbl(c.Value))
+            Return c.Value
         End Function
         Function Hojas(ruta As String) As List(Of String)
             Return Libro(ruta).Select(Function(h) h.Key).ToList()
