@@ -90,6 +90,8 @@ Namespace Global.CrystalDecisions.CrystalReports.Engine
         Public Property FileName As String
 
         Public Sub Load(filename As String, Optional openMethod As CrystalDecisions.Shared.OpenReportMethod = 0)
+            ' As Windows takes it: \ is a separator and a relative path starts at the program's folder.
+            filename = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, filename.Replace("\"c, IO.Path.DirectorySeparatorChar))
             If Not IO.File.Exists(filename) Then Throw New IO.FileNotFoundException("Load report failed.", filename)
             Me.FileName = filename
         End Sub
