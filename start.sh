@@ -9,6 +9,13 @@ if ! command -v mono >/dev/null || ! command -v xvfb-run >/dev/null; then
 fi
 command -v dovecot >/dev/null && /usr/bin/python3 -c 'import aiosmtpd' 2>/dev/null ||
   DEBIAN_FRONTEND=noninteractive apt-get install -y -qq python3-aiosmtpd dovecot-imapd >/dev/null
+# Printer: Debian's CUPS with its cups-pdf queue PDF as the default printer when the machine has none (the PDFs go to
+# ~/PDF of the user printing, /root/PDF under root). One cupsd serves the machine; it is started when none runs.
+[ -x /usr/sbin/cupsd ] && [ -e /usr/lib/cups/backend/cups-pdf ] ||
+  { apt-get update -qq; DEBIAN_FRONTEND=noninteractive apt-get install -y -qq cups printer-driver-cups-pdf >/dev/null; }
+LC_ALL=C lpstat -r 2>/dev/null | grep -q 'is running' || { /usr/sbin/cupsd; for i in $(seq 10); do LC_ALL=C lpstat -r 2>/dev/null | grep -q 'is running' && break; sleep 1; done; }
+LC_ALL=C lpstat -d 2>/dev/null | grep -q '^system default destination' ||
+  { lpstat -p PDF >/dev/null 2>&1 || /usr/sbin/lpadmin -p PDF -v cups-pdf:/ -m lsb/usr/cups-pdf/CUPS-PDF_opt.ppd -E 2>/dev/null; /usr/sbin/lpadmin -d PDF; }
 dotnet build src/NorviNorCRM.vbproj -c Release -v q -nologo
 dotnet build stubs/SqlServer/SqlServerStandIn.vbproj -c Release -v q -nologo
 PORT=${NORVINOR_SQL_PORT:-14330}
