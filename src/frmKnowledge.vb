@@ -19,7 +19,7 @@ Public Class frmKnowledge
     End Sub
 
     Private Sub btnBuscar_Click(sender As Object, e As EventArgs) Handles btnBuscar.Click, Me.Load
-        Encontrados = BC.BCKnowledge.FindByText(txtFiltro.Text, chkBorrados.Checked)
+        Encontrados = If(BC.BCKnowledge.FindByText(txtFiltro.Text, chkBorrados.Checked), New List(Of DTO.DTOKnowlEdge))
         Lista.Items.Clear()
         For Each k In Encontrados : Lista.Items.Add(k.DescriptionSmall) : Next
     End Sub

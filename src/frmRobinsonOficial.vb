@@ -282,9 +282,7 @@ Public Class frmRobinsonOficial
             idlista = NoNulosN(dt.Rows(r).Item("ID"))
 
 
-            ' The branch follows the type loaded from the saved configuration, while the check and
-            ' the line use the current cboTipo selection.
-            Select Case tipo.Substring(0, 1)
+            Select Case cboTipo.Text.Substring(0, 1)
                 Case "T", "S" 'Teléfono , SMS
                     ' Each of the four phone columns is checked on its own. One contact can give
                     ' up to four lines, all with the same list ID.

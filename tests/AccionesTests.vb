@@ -76,7 +76,7 @@ Public Class AccionesTests
     End Sub
 
     <Fact>
-    Public Sub An_overdue_callback_is_listed_in_the_agenda_and_editing_it_records_its_result()
+    Public Sub An_overdue_callback_is_listed_in_the_agenda_and_its_result_is_one_attempt_a_later_correction_none()
         Dim id As Long = Preparar()
         Callback(Abrir(id), Now.AddMinutes(-5))
         Dim ag As New frmLlamadasAgendadas With {.Operador = vvvUsu}
@@ -91,6 +91,14 @@ Public Class AccionesTests
         Dim a As DataTable = AccionesDe(id)
         Assert.Equal(2, a.Rows.Count)
         Assert.Equal("SR", a.Rows(1)("Resultado"))
+        Assert.Equal(2, CInt(Lista(id)("Intentos")))
+        ' Correcting that saved action later, from the history's Editar, is no new attempt.
+        Cuando(Function(x) TypeOf x Is frmAccionesDetalle AndAlso x IsNot f, Sub(e)
+                                                                              CType(e, frmAccionesDetalle).txtNota.Text = "Corregida"
+                                                                              CType(e, frmAccionesDetalle).btnGrabaOperacion.PerformClick()
+                                                                          End Sub)
+        Acciones.clsAccion.Editar(pendiente)
+        Assert.Equal("Corregida", AccionesDe(id).Rows(1)("Nota"))
         Assert.Equal(2, CInt(Lista(id)("Intentos")))
     End Sub
 

@@ -34,10 +34,10 @@ Public Class ColaboradoresTests
         Return F
     End Function
 
-    ' A collaborator (operator) with sales made for the test: commissions 100, 50.50 and a cancelled -20.
-    Private Shared Function ConVentas(perfil As String) As String
+    ' A collaborator (operator) with sales made for the test: commissions 100, 50.50 and a cancelled -20; supervisor commission 1 each.
+    Private Shared Function ConVentas(perfil As String, Optional supervisor As String = "") As String
         Dim c As String = Marca(), id As Long = CLng(c.Substring(1))
-        EjecutaBD("insert into Colaboradores (ID, Codigo, Nombre, Perfil, IRPF) values (" & id & ", '" & c & "', 'Col " & c & "', '" & perfil & "', 0)")
+        EjecutaBD("insert into Colaboradores (ID, Codigo, Nombre, Perfil, IRPF, Inspector) values (" & id & ", '" & c & "', 'Col " & c & "', '" & perfil & "', 0, '" & supervisor & "')")
         For Each v In {"1000|100", "500|50.5", "200|-20"}
             Dim p = v.Split("|"c)
             Dim a As Long = EjecutaBDEscalar("insert into Acciones (Fecha, Operador, Campana) values (DATEADD(day, -2, GETDATE()), '" & c & "', 'X'); select SCOPE_IDENTITY()")
@@ -121,10 +121,12 @@ Public Class ColaboradoresTests
     End Sub
 
     <Fact>
-    Public Sub A_supervisor_is_liquidated_on_the_supervisor_commission_only()
+    Public Sub A_supervisor_is_liquidated_on_the_supervisor_commission_of_the_sales_of_the_operators_he_supervises()
         Preparar()
-        Dim c As String = ConVentas("S")
-        Dim L = Liquidar(c)
+        Dim s As String = Marca()
+        EjecutaBD("insert into Colaboradores (ID, Codigo, Nombre, Perfil, IRPF) values (" & s.Substring(1) & ", '" & s & "', 'Sup " & s & "', 'S', 0)")
+        Dim c As String = ConVentas("O", s)
+        Dim L = Liquidar(s)
         Assert.Equal(Fmt2D(3), L.VentasI.Text)
         Assert.Equal(Fmt2D(3 + 10 - 5 - 1.2), L.Total.Text)
         L.Close()

@@ -46,6 +46,37 @@ Public Class PanelTests
     End Sub
 
     <Fact>
+    Public Sub A_break_is_session_time_apart_from_the_calls_and_no_action_in_the_activity_panel()
+        Db.Conectar()
+        vvvTrue = "1"
+        Dim o As String = "B" & DateTime.Now.Ticks.ToString().Substring(10)
+        EjecutaBD(String.Format("INSERT INTO Colaboradores (ID,Codigo,Nombre,Activo) SELECT MAX(ID)+1,'{0}','Operador {0}',1 FROM Colaboradores", o), False)
+        EjecutaBD(String.Format("INSERT INTO Resultados (Codigo,Descripcion,Venta,SINRespuesta) VALUES ('V{0}','Venta',1,0),('S{0}','SR',0,1)", o), False)
+        EjecutaBD(String.Format("INSERT INTO SESIONES (USER_CODE,FECHA) VALUES ('{0}','2026-05-04 09:00'),('{0}','2026-05-04 10:00')", o), False)
+        ' Calls of 2.5 and 3.5 minutes (a sale, an unanswered one) and a 15-minute break as frmDescanso writes it.
+        EjecutaBD(String.Format("INSERT INTO Acciones (Fecha,Operador,Accion,Resultado,Duracion) VALUES ('2026-05-04 09:10','{0}','LL','V{0}',2.5),('2026-05-04 09:20','{0}','LL','S{0}',3.5),('2026-05-04 09:30','{0}','PNA','-',15)", o), False)
+        Dim s As New frmPanelSesiones
+        s.Show()
+        s.cboColaborador.SelectedValue = o
+        s.Desde.Value = #5/4/2026# : s.Hasta.Value = #5/4/2026#
+        s.btnAplicarFiltro.PerformClick()
+        ' 60 minutes: 6 in calls, 15 in breaks, 39 unrecorded; two calls of 3 minutes on average.
+        Dim r = s.Grid.Rows(0)
+        Assert.Equal({60.0, 6.0, 15.0, 39.0, 2.0, 3.0}, {"Tiempo", "En Llamadas", "En Descansos", "Sin Registrar", "Nº Llamadas", "Media Llamada"}.Select(Function(c) CDbl(r.Cells(c).Value)))
+        s.Dispose()
+        Dim f As New frmPanel
+        f.Show()
+        f.cboOperador.SelectedValue = o
+        f.cboAno.Text = "2026"
+        f.Button2.PerformClick()
+        Clic(f.May)
+        f.Timer1.Stop()
+        ' Two actions, one unanswered: half contacted, half sold.
+        Assert.Equal({"2", Format(50, "0.00") & "%", Format(50, "0.00") & "%"}, {f.lblC.Text, f.lblCp.Text, f.lblVp.Text})
+        f.Dispose()
+    End Sub
+
+    <Fact>
     Public Sub Productivity_opens_from_the_menu_groups_by_operator_and_prints()
         Dim c = Campana()
         Dim f As New frmProductividad

@@ -6,12 +6,12 @@ Namespace DAO
             Return If(supervisor, "S", "O")
         End Function
 
-        ''' <summary>The collaborator's sales not yet liquidated up to hasta (Nothing: all), or, with sr, those of liquidation sr-numero.</summary>
+        ''' <summary>The collaborator's sales (a supervisor's: those of the operators he supervises) not yet liquidated up to hasta (Nothing: all), or, with sr, those of liquidation sr-numero.</summary>
         Public Shared Function VentasLiquidacion(colaborador As String, supervisor As Boolean, hasta As Date?, Optional sr As String = Nothing, Optional numero As Integer = 0) As DataTable
             Dim c As String = K(supervisor)
             Dim sql As String = "SELECT t0.Id, ta.Fecha, t1.Descripcion as [Campaña], t2.Nombre as Cliente, t0.Importe as Vendido, t0.Com" & c & "Imp as [Comisión]" &
                 " FROM Ventas as t0 LEFT JOIN Acciones as ta ON t0.IDAccion=ta.ID LEFT JOIN Campanas as t1 ON ta.Campana=t1.Codigo" &
-                " LEFT JOIN Clientes as t2 ON ta.ContactoID=t2.ID WHERE ta.Operador=@c AND "
+                " LEFT JOIN Clientes as t2 ON ta.ContactoID=t2.ID WHERE " & If(supervisor, "ta.Operador IN (SELECT Codigo FROM Colaboradores WHERE Inspector=@c)", "ta.Operador=@c") & " AND "
             If sr Is Nothing Then
                 sql &= "ISNULL(t0.Liq" & c & ",0)=0" & If(hasta.HasValue, " AND ta.Fecha<@h", "")
             Else

@@ -83,7 +83,7 @@ Namespace WS
             Dim r = Leer(Of EstadosFacturas)(vvvURIWSEF, cliente)
             If r Is Nothing OrElse r.cartera Is Nothing Then Return Nothing
             Dim dt As New DataTable
-            For Each c In {"Factura", "Fecha", "Vencimiento", "FP"} : dt.Columns.Add(c) : Next
+            For Each c In {"Factura", "Fecha Fact.", "Fecha Venc.", "FP"} : dt.Columns.Add(c) : Next
             For Each c In {"Importe", "Gastos", "Cobrado", "Deuda"} : dt.Columns.Add(c, GetType(Double)) : Next
             For Each f In r.cartera.Where(Function(x) x.deuda <> 0)
                 dt.Rows.Add(f.fact, f.fFact, f.fVenc, f.fpg, f.imp, f.gastos, f.cob, f.deuda)
