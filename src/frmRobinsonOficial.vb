@@ -455,7 +455,7 @@ Public Class frmRobinsonOficial
         Dim r1 As String = txtRutaDestino.Text
         Dim r2 As String = System.IO.Path.GetFileNameWithoutExtension(o)
 
-        Dim r3 As String = r1 + "\" + r2 + "\"
+        Dim r3 As String = IO.Path.Combine(r1, r2) + IO.Path.DirectorySeparatorChar
         Return r3
     End Function
     Private Sub btnLRIniciarComprobacion_Click(sender As Object, e As EventArgs) Handles btnLRIniciarComprobacion.Click
