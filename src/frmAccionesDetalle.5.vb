@@ -485,7 +485,7 @@ Partial Public Class frmAccionesDetalle
     End Sub
 
     Private Sub Fechas_ValueChanged(sender As Object, e As EventArgs) Handles FechaAccion.ValueChanged, FechaPA.ValueChanged, FechaEnvio.ValueChanged
-        If sender Is FechaPA Then FechaP.Text = FechaPA.Value.ToString("g")
+        If sender Is FechaPA AndAlso Not (IsDate(FechaP.Text) AndAlso CDate(FechaP.Text) = FechaPA.Value) Then FechaP.Text = FechaPA.Value.ToString("g")
     End Sub
 
     Private Sub Fechas_VisibleChanged(sender As Object, e As EventArgs) Handles FechaAccion.VisibleChanged, FechaPA.VisibleChanged

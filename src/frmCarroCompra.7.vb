@@ -261,13 +261,12 @@ Partial Public Class frmCarroCompra
         Dim impTotal As Double = 0
         Dim filtro As String = dv.RowFilter
         Dim dvAux As DataView = New DataView()
-        ' dvAux points at the same DataView as dv, so clearing its filter makes the loop below
-        ' walk every row, including rows hidden by the category filter. The saved filter is put
-        ' back at the end.
-        dvAux = dv
+        ' dvAux is a second view of dv's table: with no filter the loop below walks every row,
+        ' including rows hidden by the category filter, and the view bound to GV is not touched.
+        dvAux = New DataView(dv.Table)
         dvAux.RowFilter = ""
 
-        For Each fila As DataRowView In dv
+        For Each fila As DataRowView In dvAux
             If NoNulosBool(fila("(_)")) Then
                 nLineas += 1
                 cant = NoNulosN(fila("VENTA_HOY"))

@@ -380,7 +380,7 @@ Partial Public Class frmColaboradores
     Private Sub cboInspector_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboInspector.SelectedIndexChanged
 
         If cboInspector.SelectedIndex > -1 Then
-            cboInspector.SelectedItem = cboInspector.SelectedIndex
+            cboInspector.SelectedItem = cboInspector.SelectedItem
         Else
         End If
 

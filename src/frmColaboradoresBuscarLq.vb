@@ -227,7 +227,7 @@ Public Class frmColaboradoresBuscarLq
         lblID.Text = ""
         lblSr.Text = ""
         lblNumero.Text = ""
-        If Grid.RowCount > 0 Then
+        If Grid.RowCount > 0 AndAlso Grid.CurrentRow IsNot Nothing Then
             If Not Grid.CurrentRow.DataBoundItem("ID").ToString Is Nothing Then
                 lblID.Text = fsqEntero(NoNulosN(Grid.CurrentRow.DataBoundItem("ID")))
                 lblSr.Text = NoNulos(Grid.CurrentRow.DataBoundItem("Sr"))

@@ -33,7 +33,7 @@ Public Class Base
         With c
             .DisplayMember = display : .ValueMember = "Codigo"
             .DataSource = dt
-            .ResetText() : .Tag = "."
+            .SelectedIndex = -1 : .ResetText() : .Tag = "."
         End With
     End Sub
     Private Shared Function Codigos(tabla As String) As DataTable

@@ -103,35 +103,48 @@ Public Class frmMantenimiento
         Dim k As String = Clave()
         Using cn As New SqlConnection(strConexion)
             cn.Open()
+            ' One transaction: a save that fails writes nothing, so the next Grabar writes every row once.
+            Dim t As SqlTransaction = cn.BeginTransaction()
             For Each r As DataRow In Datos.Rows
-                Dim cmd As New SqlCommand("", cn)
+                Dim cmd As New SqlCommand("", cn, t)
                 Dim campos As New List(Of String), valores As New List(Of String)
                 If r.RowState = DataRowState.Added OrElse r.RowState = DataRowState.Modified Then
                     For Each c As DataColumn In Datos.Columns
-                        If c.ColumnName = k Then Continue For
+                        ' An empty cell of a new row is left out, so the column takes its default.
+                        If c.ColumnName = k OrElse (r.RowState = DataRowState.Added AndAlso IsDBNull(r(c))) Then Continue For
                         cmd.Parameters.AddWithValue("@p" & campos.Count, r(c))
                         valores.Add("@p" & campos.Count) : campos.Add("[" & c.ColumnName & "]")
                     Next
                 End If
                 Select Case r.RowState
                     Case DataRowState.Added
+                        ' A row left empty is not written (Mono's grid adds one each time the new-row line is left).
+                        If campos.Count = 0 Then Continue For
                         ' An ID_ key is no identity: a new row takes the next number.
                         If k.ToUpper.StartsWith("ID_") Then campos.Add("[" & k & "]") : valores.Add("(select isnull(max([" & k & "]),0)+1 from " & Tabla & ")")
                         cmd.CommandText = "INSERT INTO " & Tabla & " (" & String.Join(",", campos) & ") VALUES (" & String.Join(",", valores) & ")"
                     Case DataRowState.Modified
-                        cmd.CommandText = "UPDATE " & Tabla & " SET " & String.Join(",", campos.Select(Function(c, i) c & "=" & valores(i))) & " WHERE [" & k & "]=@k"
-                        cmd.Parameters.AddWithValue("@k", r(k))
+                        cmd.CommandText = "UPDATE " & Tabla & " SET " & String.Join(",", campos.Select(Function(c, i) c & "=" & valores(i))) & " WHERE " & Donde(cmd, r, k)
                     Case DataRowState.Deleted
-                        cmd.CommandText = "DELETE FROM " & Tabla & " WHERE [" & k & "]=@k"
-                        cmd.Parameters.AddWithValue("@k", r(k, DataRowVersion.Original))
+                        cmd.CommandText = "DELETE FROM " & Tabla & " WHERE " & Donde(cmd, r, k)
                     Case Else
                         Continue For
                 End Select
                 cmd.ExecuteNonQuery()
             Next
+            t.Commit()
         End Using
         Cargar()
     End Sub
+
+    ''' <summary>The row's key as it was read: its key column, or every column where the table has none.</summary>
+    Private Function Donde(cmd As SqlCommand, r As DataRow, k As String) As String
+        If k <> "" Then cmd.Parameters.AddWithValue("@k", r(k, DataRowVersion.Original)) : Return "[" & k & "]=@k"
+        For Each c As DataColumn In Datos.Columns
+            cmd.Parameters.AddWithValue("@o" & c.Ordinal, r(c, DataRowVersion.Original))
+        Next
+        Return String.Join(" AND ", Datos.Columns.Cast(Of DataColumn).Select(Function(c) "([" & c.ColumnName & "]=@o" & c.Ordinal & " OR [" & c.ColumnName & "] IS NULL AND @o" & c.Ordinal & " IS NULL)"))
+    End Function
 
     Private Sub btnGrabar_Click(sender As Object, e As EventArgs) Handles btnGrabar.Click
         Try
@@ -144,7 +157,7 @@ Public Class frmMantenimiento
     Private Sub btnBorrar_Click(sender As Object, e As EventArgs) Handles btnBorrar.Click
         If Grid.CurrentRow Is Nothing OrElse Grid.CurrentRow.IsNewRow Then Exit Sub
         If MsgBox("¿Borrar el registro?", vbQuestion + vbYesNo, Tabla) = vbNo Then Exit Sub
-        Grid.Rows.Remove(Grid.CurrentRow)
+        CType(Grid.CurrentRow.DataBoundItem, DataRowView).Delete()
         btnGrabar.PerformClick()
     End Sub
 
