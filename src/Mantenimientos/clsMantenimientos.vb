@@ -57,7 +57,7 @@ Public Class frmMantenimiento
     Friend Datos As DataTable
     Friend Elegida As DataRow
     Private ReadOnly ConColor As Boolean
-    Friend WithEvents Grid As New DataGridView With {.Dock = DockStyle.Fill, .AllowUserToAddRows = True, .SelectionMode = DataGridViewSelectionMode.RowHeaderSelect}
+    Friend WithEvents Grid As New DataGridView With {.Dock = DockStyle.Fill, .AllowUserToAddRows = False, .SelectionMode = DataGridViewSelectionMode.RowHeaderSelect}
     Friend WithEvents btnGrabar As New Button With {.Text = "Grabar", .Dock = DockStyle.Left}
     Friend WithEvents btnBorrar As New Button With {.Text = "Borrar", .Dock = DockStyle.Left}
     Friend WithEvents btnElegir As New Button With {.Text = "Elegir", .Dock = DockStyle.Left}
@@ -73,8 +73,10 @@ Public Class frmMantenimiento
     End Sub
 
     Friend Sub Cargar()
-        ' Rows are reloaded into the bound table: Mono's grid fails when rebound after a deletion.
-        If Datos Is Nothing Then Datos = ObtenerDatos("select * from " & Tabla) Else Datos.Clear() : For Each r As DataRow In ObtenerDatos("select * from " & Tabla).Rows : Datos.Rows.Add(r.ItemArray) : Next : Datos.AcceptChanges()
+        ' Rows are reloaded into the same table, rebound below: Mono's grid otherwise keeps its current cell on rows the reload removed.
+        If Datos Is Nothing Then Datos = ObtenerDatos("select * from " & Tabla) Else Grid.CurrentCell = Nothing : Grid.DataSource = Nothing : Datos.Clear() : For Each r As DataRow In ObtenerDatos("select * from " & Tabla).Rows : Datos.Rows.Add(r.ItemArray) : Next : Datos.AcceptChanges()
+        ' A blank row stands for the grid's new-row line, which Mono's grid can't add to a bound view; Grabar leaves it out while it stays empty.
+        Datos.Rows.Add()
         Dim dv As DataView = Datos.DefaultView
         If Datos.Columns.Contains("Orden") Then dv.Sort = "Orden"
         If Filtro <> "" AndAlso Datos.Columns.Contains("Codigo") Then dv.RowFilter = "Codigo like '" & Replace(Filtro, "'", "''") & "*'"
@@ -118,7 +120,7 @@ Public Class frmMantenimiento
                 End If
                 Select Case r.RowState
                     Case DataRowState.Added
-                        ' A row left empty is not written (Mono's grid adds one each time the new-row line is left).
+                        ' A row left empty is not written.
                         If campos.Count = 0 Then Continue For
                         ' An ID_ key is no identity: a new row takes the next number.
                         If k.ToUpper.StartsWith("ID_") Then campos.Add("[" & k & "]") : valores.Add("(select isnull(max([" & k & "]),0)+1 from " & Tabla & ")")
@@ -157,7 +159,8 @@ Public Class frmMantenimiento
     Private Sub btnBorrar_Click(sender As Object, e As EventArgs) Handles btnBorrar.Click
         If Grid.CurrentRow Is Nothing OrElse Grid.CurrentRow.IsNewRow Then Exit Sub
         If MsgBox("¿Borrar el registro?", vbQuestion + vbYesNo, Tabla) = vbNo Then Exit Sub
-        CType(Grid.CurrentRow.DataBoundItem, DataRowView).Delete()
+        ' The data row is deleted (Mono's Rows.Remove leaves it), with no current cell left on it.
+        Dim v As DataRowView = CType(Grid.CurrentRow.DataBoundItem, DataRowView) : Grid.CurrentCell = Nothing : v.Delete()
         btnGrabar.PerformClick()
     End Sub
 
