@@ -50,6 +50,27 @@ Public Class ConfiguracionTests
     End Sub
 
     <Fact>
+    Public Sub Borrar_deletes_the_maintenance_row_and_Grabar_writes_no_blank_row()
+        Db.Conectar()
+        Dim m As String = Marca()
+        EjecutaBD("insert into TiposVia (Codigo, Descripcion) values ('A" & m & "', 'Uno')") : EjecutaBD("insert into TiposVia (Codigo, Descripcion) values ('B" & m & "', 'Dos')")
+        Dim n As Integer = ObtenerDatos("select * from TiposVia").Rows.Count
+        Dim F As New Mantenimientos.frmMantenimiento("TiposVia", "B" & m, False)
+        F.Show()
+        ' The confirmation is answered Yes.
+        Dim t As New System.Windows.Forms.Timer With {.Interval = 200}
+        AddHandler t.Tick, Sub()
+                               For Each w In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Modal).ToArray() : w.DialogResult = DialogResult.Yes : Next
+                           End Sub
+        t.Start() : F.btnBorrar.PerformClick() : t.Stop()
+        F.Grid.CurrentCell = F.Grid.Rows(F.Grid.RowCount - 1).Cells("Codigo")
+        F.btnGrabar.PerformClick()
+        Assert.Equal(0, ObtenerDatos("select * from TiposVia where Codigo='B" & m & "'").Rows.Count)
+        Assert.Equal(n - 1, ObtenerDatos("select * from TiposVia").Rows.Count)
+        F.Dispose()
+    End Sub
+
+    <Fact>
     Public Sub New_routes_take_the_next_route_number()
         Db.Conectar()
         Dim m As String = Marca()

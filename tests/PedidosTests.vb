@@ -111,4 +111,23 @@ Public Class PedidosTests
             vvvWSemp = "" : s.Stop()
         End Try
     End Sub
+    <Fact>
+    Public Sub Three_quantities_typed_in_the_cart_give_the_total()
+        EjecutaBD("INSERT INTO Campanas (Codigo, Descripcion, Cerrada) VALUES ('" & vvvUsuCampana & "', 'Carro', 0)", False)
+        For Each a In {"1", "2", "3"}
+            EjecutaBD("INSERT INTO Articulos (Codigo, Descripcion, Venta, TipoUni) VALUES ('K" & lista & a & "', 'Artículo " & a & "', " & a & ", 'U')", False)
+            EjecutaBD("INSERT INTO CampanasAr (Campana, Articulo, Precio) VALUES ('" & vvvUsuCampana & "', 'K" & lista & a & "', " & a & ")", False)
+        Next
+        Dim f As New frmCarroCompra With {.IDLista = lista, .ContactoID = cliente, .ContactoTipo = "C", .Nemonico = "C" & cliente, .NombreCliente = "Cliente", .Accion = "C", .OrigenAcceso = "A"}
+        f.Show() : f.btnVPArticulos.PerformClick()
+        ' Each quantity is typed and left by moving to the next line, as a user does.
+        f.GV.CurrentCell = f.GV.Rows(0).Cells("VENTA_HOY")
+        For i As Integer = 1 To 3
+            f.GV.BeginEdit(True) : f.GV.EditingControl.Text = "2"
+            f.GV.CurrentCell = f.GV.Rows(i Mod 3).Cells("VENTA_HOY")
+        Next
+        Assert.Equal("(3)", f.lblFooterL.Text)
+        Assert.Equal(FormatCurrency(12, vvvDecimales), f.lblFooterIT.Text)
+        f.Dispose()
+    End Sub
 End Class
