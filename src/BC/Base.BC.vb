@@ -33,7 +33,9 @@ Public Class Base
         With c
             .DisplayMember = display : .ValueMember = "Codigo"
             .DataSource = dt
-            .SelectedIndex = -1 : .ResetText() : .Tag = "."
+            ' On .NET ResetText leaves a combo that has its window with nothing chosen; Mono keeps item 0.
+            If .IsHandleCreated Then .SelectedIndex = -1
+            .ResetText() : .Tag = "."
         End With
     End Sub
     Private Shared Function Codigos(tabla As String) As DataTable
