@@ -493,7 +493,7 @@ Partial Public Class frmAccionesDetalle
     End Sub
 
     Private Sub FechaP_TextChanged(sender As Object, e As EventArgs) Handles FechaP.TextChanged
-        If IsDate(FechaP.Text) AndAlso FechaPA.Value <> CDate(FechaP.Text) Then FechaPA.Value = CDate(FechaP.Text)
+        If IsDate(FechaP.Text) AndAlso CDate(FechaP.Text) >= FechaPA.MinDate AndAlso FechaPA.Value <> CDate(FechaP.Text) Then FechaPA.Value = CDate(FechaP.Text)
     End Sub
 #End Region
 
