@@ -485,7 +485,7 @@ Partial Public Class frmAccionesDetalle
     End Sub
 
     Private Sub Fechas_ValueChanged(sender As Object, e As EventArgs) Handles FechaAccion.ValueChanged, FechaPA.ValueChanged, FechaEnvio.ValueChanged
-        If sender Is FechaPA Then FechaP.Text = FechaPA.Value.ToString("g")
+        If sender Is FechaPA AndAlso Not (IsDate(FechaP.Text) AndAlso CDate(FechaP.Text) = FechaPA.Value) Then FechaP.Text = FechaPA.Value.ToString("g")
     End Sub
 
     Private Sub Fechas_VisibleChanged(sender As Object, e As EventArgs) Handles FechaAccion.VisibleChanged, FechaPA.VisibleChanged
@@ -493,7 +493,7 @@ Partial Public Class frmAccionesDetalle
     End Sub
 
     Private Sub FechaP_TextChanged(sender As Object, e As EventArgs) Handles FechaP.TextChanged
-        If IsDate(FechaP.Text) AndAlso FechaPA.Value <> CDate(FechaP.Text) Then FechaPA.Value = CDate(FechaP.Text)
+        If IsDate(FechaP.Text) AndAlso CDate(FechaP.Text) >= FechaPA.MinDate AndAlso FechaPA.Value <> CDate(FechaP.Text) Then FechaPA.Value = CDate(FechaP.Text)
     End Sub
 #End Region
 
