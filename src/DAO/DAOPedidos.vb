@@ -175,7 +175,7 @@ Namespace DAO
         End Function
 
         Public Shared Function Reservas_GetbyKey(idLista As Long, accion As String, contactoID As Long, contactoTipo As String, carro As String, sr As String, nr As Long) As DataTable
-            Return Datos(LineasCarro.Replace("ISNULL(t.Descripcion, a.Descripcion)", "a.Descripcion").Replace("t.", "t0.") & "FROM Reservas t0 LEFT JOIN Articulos a ON t0.Articulo=a.Codigo LEFT JOIN Lotes l ON t0.Lote=l.Codigo" & FiltroReservas(nr) & " ORDER BY t0.Id",
+            Return Datos(LineasCarro.Replace("ISNULL(t.Descripcion, a.Descripcion)", "a.Descripcion").Replace("t.", "t0.") & ", ISNULL(t0.pIva,0) AS [%IVA], ISNULL(ti.Indice,0) AS [GIVA] FROM Reservas t0 LEFT JOIN Articulos a ON t0.Articulo=a.Codigo LEFT JOIN Lotes l ON t0.Lote=l.Codigo LEFT JOIN TiposIva ti ON t0.tIva=ti.Codigo" & FiltroReservas(nr) & " ORDER BY t0.Id",
                          "@IdLista", idLista, "@ContactoID", contactoID, "@ContactoTipo", contactoTipo, "@Sr", NoNulos(sr), "@Nr", nr)
         End Function
 
