@@ -84,8 +84,9 @@ Public Class frmImprimirGrid
         p.Width = 1
 
 
-        ' Calculate the number of lines per page.
-        linesPerPage = e.MarginBounds.Height() / _
+        ' Calculate the number of lines per page: the paper's height as turned, less the top and bottom
+        ' margins (Mono's MarginBounds takes the margins off the unturned paper in landscape).
+        linesPerPage = (IIf(e.PageSettings.Landscape, e.PageSettings.PaperSize.Width, e.PageSettings.PaperSize.Height) - e.PageSettings.Margins.Top - e.PageSettings.Margins.Bottom) / _
         fontGrid.GetHeight(e.Graphics)
         Dim row As DataGridViewRow
 

@@ -49,16 +49,20 @@ Public Class InformesTests
         Cerrar()
     End Sub
 
-    ''' <summary>The grid's PrintPage, driven page by page as PrintDocument does, on pages 45.5 lines of the grid's font high
-    ''' (36 rows under the 10 heading lines) whatever font stands in for Arial Narrow on the machine.</summary>
+    ''' <summary>The grid's pages as PrintDocument lays them out, in landscape with the print window's margins, on paper turned
+    ''' 45.5 lines of the grid's font high (36 rows under the 10 heading lines) whatever font stands in for Arial Narrow.
+    ''' More than 9 pages stop the print.</summary>
     Private Shared Function Paginas(f As frmImprimirGrid) As Integer
-        Dim n As Integer, e As PrintPageEventArgs
-        Do
-            Dim g = Graphics.FromImage(New Bitmap(850, 1100))
-            e = New PrintPageEventArgs(g, New Rectangle(50, 50, 750, CInt(New Font("Arial Narrow", 8).GetHeight(g) * 45.5)), New Rectangle(0, 0, 850, 1100), Nothing)
-            GetType(PrintDocument).GetMethod("OnPrintPage", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.PrintDocument1, {e})
-            n += 1
-        Loop While e.HasMorePages
+        Dim n As Integer, ps = f.PrintDocument1.DefaultPageSettings
+        ps.PaperSize = New PaperSize("Prueba", CInt(New Font("Arial Narrow", 8).GetHeight(Graphics.FromImage(New Bitmap(1, 1))) * 45.5) + 50, 1100)
+        ps.Margins = New Margins(400, 400, 25, 25) : ps.Landscape = True
+        Dim contar As PrintPageEventHandler = Sub(s, e)
+                                                  n += 1 : e.Cancel = n > 9
+                                              End Sub
+        AddHandler f.PrintDocument1.PrintPage, contar
+        f.PrintDocument1.PrintController = New PreviewPrintController
+        f.PrintDocument1.Print()
+        RemoveHandler f.PrintDocument1.PrintPage, contar
         Return n
     End Function
 
