@@ -247,7 +247,9 @@ Public Class frmImprimirGrid
     Private Sub btnImprimir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnImprimir.Click
 
         ' Prints with the document's current page settings. Landscape is set only by the preview
-        ' button.
+        ' button. Mono's preview leaves its own print controller on the document, so the printer's is
+        ' set again.
+        PrintDocument1.PrintController = New StandardPrintController
         PrintDocument1.Print()
 
     End Sub
