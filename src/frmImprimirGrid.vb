@@ -84,8 +84,9 @@ Public Class frmImprimirGrid
         p.Width = 1
 
 
-        ' Calculate the number of lines per page.
-        linesPerPage = e.MarginBounds.Height() / _
+        ' Calculate the number of lines per page: the paper's height as turned, less the top and bottom
+        ' margins (Mono's MarginBounds takes the margins off the unturned paper in landscape).
+        linesPerPage = (IIf(e.PageSettings.Landscape, e.PageSettings.PaperSize.Width, e.PageSettings.PaperSize.Height) - e.PageSettings.Margins.Top - e.PageSettings.Margins.Bottom) / _
         fontGrid.GetHeight(e.Graphics)
         Dim row As DataGridViewRow
 
@@ -246,7 +247,9 @@ Public Class frmImprimirGrid
     Private Sub btnImprimir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnImprimir.Click
 
         ' Prints with the document's current page settings. Landscape is set only by the preview
-        ' button.
+        ' button. Mono's preview leaves its own print controller on the document, so the printer's is
+        ' set again.
+        PrintDocument1.PrintController = New StandardPrintController
         PrintDocument1.Print()
 
     End Sub
