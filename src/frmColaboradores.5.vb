@@ -159,7 +159,7 @@ cboInspector.SelectionChangeCommitted, cboTratamiento.SelectionChangeCommitted, 
         ' grid the user may have re-sorted.
         vConsulta = Mc
         If GridV.RowCount > 0 Then
-            GridV.Columns("ID").Visible = False
+            GridV.Columns("id").Visible = False
             GridV.Columns("Fecha").DefaultCellStyle.Format = "d"
             GridV.Columns("Vendido").DefaultCellStyle.Format = "c2"
             GridV.Columns("Vendido").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight

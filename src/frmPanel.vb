@@ -123,8 +123,8 @@ Partial Public Class frmPanel
     End Sub
 
     Private Sub frmPanel_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Me.Closing
-        My.Application.OpenForms("FRMMENUEMPRESA").WindowState = FormWindowState.Maximized
-        My.Application.OpenForms("FRMMENUEMPRESA").BringToFront()
+        My.Application.OpenForms("frmMenuEmpresa").WindowState = FormWindowState.Maximized
+        My.Application.OpenForms("frmMenuEmpresa").BringToFront()
         ' SaveSetting stores the report type in the per-user registry under the product and form
         ' names.
         SaveSetting(Application.ProductName, Me.Name, "Informe", TiPoInforme.Value.ToString)

@@ -234,7 +234,7 @@ Public Class frmPredictivaMenu
                     miGrid.Columns("Hora").Visible = False
                 Case "C"
                     PoneFormatoHora(miGrid)
-                    miGrid.Columns("Fecha Hora").Visible = False
+                    miGrid.Columns("Fecha hora").Visible = False
                 Case Else
                     PoneFormatoHora(miGrid)
             End Select
@@ -250,9 +250,9 @@ Public Class frmPredictivaMenu
         Migrid.Columns("Hora").Visible = True
     End Sub
     Private Sub PoneFormatoFecha(ByRef Migrid As Object)
-        Migrid.Columns("Fecha Hora").DefaultCellStyle.Format = "dd/MM/yyyy HH:mm"
-        Migrid.Columns("Fecha Hora").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
-        Migrid.Columns("Fecha Hora").Visible = True
+        Migrid.Columns("Fecha hora").DefaultCellStyle.Format = "dd/MM/yyyy HH:mm"
+        Migrid.Columns("Fecha hora").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
+        Migrid.Columns("Fecha hora").Visible = True
     End Sub
     Private Sub PonerColumnaBoton()
         Dim c As New System.Windows.Forms.DataGridViewImageColumn
@@ -265,13 +265,13 @@ Public Class frmPredictivaMenu
         Grid.Columns.Add(c)
     End Sub
     Private Sub OcultarColumnas(ByRef miGrid As DataGridView)
-        miGrid.Columns("IdLista").Visible = False
-        miGrid.Columns("IdAccion").Visible = False
+        miGrid.Columns("IDLista").Visible = False
+        miGrid.Columns("IDAccion").Visible = False
         ' vTipoAccion must be set by the caller before LeerAcciones. Received calls keep the
         ' contact and operator columns visible.
         If vTipoAccion <> "R" Then
             miGrid.Columns("ContactoTipo").Visible = False
-            miGrid.Columns("ContactoId").Visible = False
+            miGrid.Columns("ContactoID").Visible = False
             miGrid.Columns("Operador").Visible = False
         End If
     End Sub
@@ -562,7 +562,7 @@ Public Class frmPredictivaMenu
         ' Only clicks on the "Acciones" image column of a data row open the action. The header row
         ' has index -1.
         If e.RowIndex < 0 Or e.ColumnIndex <> Grid.Columns("Acciones").Index Then Exit Sub
-        idAccion = Grid(Grid.Columns("IdAccion").Index, e.RowIndex).Value
+        idAccion = Grid(Grid.Columns("IDAccion").Index, e.RowIndex).Value
         If idAccion > 0 Then
             ' These three globals are saved before the editor opens and restored after it, so
             ' whatever the editor leaves in them is discarded.

@@ -6,8 +6,8 @@ Namespace DAO
             Return NoNulosN(SqlEscalar("SELECT COUNT(*)" & DelDia, Prm("@u", usu), Prm("@d", fecha.Date), Prm("@h", fecha.Date.AddDays(1))))
         End Function
         Public Shared Function FindCallsByDate(fecha As Date, usu As String) As DataTable
-            Return SqlTabla("SELECT o.PREDICTIVA_OPE_FECHA AS Hora, o.PREDICTIVA_OPE_TEL AS [Teléfono], l.Nombre AS Contacto, o.PREDICTIVA_OPE_STATUS AS Estado, o.PREDICTIVA_OPE_IDLISTA AS IdLista," &
-                            " o.PREDICTIVA_OPE_IDACCION AS IdAccion, l.ContactoTipo, l.ContactoID AS ContactoId, o.PREDICTIVA_OPE_USU AS Operador" &
+            Return SqlTabla("SELECT o.PREDICTIVA_OPE_FECHA AS Hora, o.PREDICTIVA_OPE_TEL AS [Teléfono], l.Nombre AS Contacto, o.PREDICTIVA_OPE_STATUS AS Estado, o.PREDICTIVA_OPE_IDLISTA AS IDLista," &
+                            " o.PREDICTIVA_OPE_IDACCION AS IDAccion, l.ContactoTipo, l.ContactoID AS ContactoID, o.PREDICTIVA_OPE_USU AS Operador" &
                             Replace(DelDia, " FROM PREDICTIVA_OPE o", " FROM PREDICTIVA_OPE o LEFT JOIN ListaTrabajo l ON l.Id=o.PREDICTIVA_OPE_IDLISTA") & " ORDER BY o.PREDICTIVA_OPE_FECHA DESC",
                             Prm("@u", usu), Prm("@d", fecha.Date), Prm("@h", fecha.Date.AddDays(1)))
         End Function
