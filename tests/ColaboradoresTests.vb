@@ -167,4 +167,15 @@ Public Class ColaboradoresTests
         Assert.Equal(3, DAO.DAOColaboradores.VentasLiquidacion(c, False, Nothing).Rows.Count)
         Assert.Equal(0, DAO.DAOColaboradores.GetCuenta(c).Rows.Count)
     End Sub
+
+    <Fact>
+    Public Sub The_sales_tab_lists_the_collaborators_sales()
+        Preparar()
+        Dim c As String = ConVentas("O")
+        Dim F = Ficha(c)
+        F.Pestanas.SelectedTab = F.Ventas
+        Assert.Equal(3, F.GridV.RowCount)
+        Assert.False(F.GridV.Columns("id").Visible)
+        F.Close()
+    End Sub
 End Class

@@ -182,4 +182,19 @@ Public Class DialerTests
         Assert.Equal("00:00", p.Cells("Tiempo Total").Value)
         F.Close()
     End Sub
+
+    <Fact>
+    Public Sub Agent_desk_lists_the_overdue_actions_with_their_keys_hidden()
+        Dim u = "V" & Numero()
+        EjecutaBD("insert into ListaTrabajo (Campana, Lista, Nombre, Telefono1, ContactoTipo, ContactoID) values ('X', 'X', 'Vencida', '" & u & "', 'C', 0)")
+        EjecutaBD("insert into Acciones (Fecha, Operador, Campana, IdLista, ContactoTipo, ContactoID) select DATEADD(day, -1, GETDATE()), '" & u & "', 'X', max(Id), 'C', 0 from ListaTrabajo where Telefono1='" & u & "'")
+        vvvUsu = u
+        Dim F As New frmPredictivaMenu
+        F.Show() : Application.DoEvents()
+        GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(F.lblVencidas, {EventArgs.Empty})
+        Assert.Equal(1, F.Grid.Rows.Count)
+        Assert.False(F.Grid.Columns("IDLista").Visible Or F.Grid.Columns("ContactoID").Visible)
+        Assert.Equal(u, F.Grid.Rows(0).Cells("Teléfono").Value)
+        F.Close()
+    End Sub
 End Class

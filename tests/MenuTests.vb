@@ -86,4 +86,25 @@ Public Class MenuTests
         Assert.Contains(m, R.txtChat.Text)
         R.Close() : F.Close()
     End Sub
+
+    <Fact>
+    Public Sub The_SMS_button_of_a_found_row_opens_the_SMS_window_on_its_mobile()
+        Dim F = AbrirMenu()
+        Dim m As String = Marca(), id As Long = CLng(m.Substring(1))
+        EjecutaBD("insert into Clientes (ID, Codigo, Nombre, Movil) values (" & id & ", 'C" & m & "', 'ZZ " & m & "', '6" & id & "')")
+        F.cboNivel.Text = "NOMBRE" : F.cboEntidad.Text = "TODO" : F.cboREsultados.Text = "TODO"
+        F.txtBuscar.Text = m
+        F.btnBuscarN.PerformClick()
+        Dim movil As Object = Nothing
+        Dim t As New System.Windows.Forms.Timer With {.Interval = 200}
+        AddHandler t.Tick, Sub()
+                               Dim s = System.Windows.Forms.Application.OpenForms.OfType(Of frmSMS)().FirstOrDefault()
+                               If s Is Nothing Then Exit Sub
+                               t.Stop() : movil = s.Grid.Rows(0).Cells(3).Value : s.Close()
+                           End Sub
+        t.Start()
+        F.btnEnvianUnSMS.PerformClick()
+        Assert.Equal("6" & id, movil)
+        F.Close()
+    End Sub
 End Class

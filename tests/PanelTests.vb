@@ -82,4 +82,17 @@ Public Class PanelTests
         Assert.False(DAO.DAORobinson.IsTelefonoRobinson(t, "*"))
         f.Close()
     End Sub
+
+    <Fact>
+    Public Sub Leaving_the_dashboard_returns_to_the_main_menu()
+        Db.Conectar()
+        vvvPerfilComercial = "M" : vvvUsu = "admin" : vvvUsuNombre = "Administrador" : vvvUsuPerfil = "E"
+        Dim m As New frmMenuEmpresa
+        m.Show()
+        Dim f As New frmPanel
+        f.Show()
+        f.btnSalir.PerformClick()
+        Assert.True(f.IsDisposed)
+        m.Close()
+    End Sub
 End Class
