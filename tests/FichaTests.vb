@@ -110,6 +110,25 @@ Public Class FichaTests
         f.Close()
     End Sub
 
+    <Fact>
+    Public Sub A_worker_is_added_in_the_training_contract_window()
+        Preparar()
+        EjecutaBD("INSERT INTO Cargos (Codigo, Descripcion, Orden) SELECT 'TF', 'Trabajador', '1' WHERE NOT EXISTS (SELECT 1 FROM Cargos WHERE Codigo='TF')")
+        Dim c = Nueva("T", "Empresa con trabajadores")
+        Dim f As New frmContactos3 With {.ContactoID = c.ContactoID, .ContactoTipo = "T"}
+        f.Show() : Application.DoEvents()
+        Dim t As New Timer With {.Interval = 200}
+        AddHandler t.Tick, Sub()
+                               Dim p = Application.OpenForms.OfType(Of frmPersonas)().FirstOrDefault()
+                               If p Is Nothing Then Return
+                               t.Stop() : p.cboCargoC.SelectedValue = "TF" : p.txtNombreC.Text = "Luis" : p.btnGrabarCon.Focus() : p.btnGrabarCon.PerformClick()
+                           End Sub
+        t.Start()
+        f.btnNuevoTrabajador.PerformClick()
+        Assert.Equal("Luis", f.Grid.Rows(0).Cells("NOMBRE").Value)
+        f.Close() : c.Close()
+    End Sub
+
     ' Raises an event the program only gets from the user (a pick in a list, a click in a grid cell).
     Private Shared Sub Usuario(c As Control, evento As String, e As EventArgs)
         c.GetType().GetMethod("On" & evento, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {e})

@@ -140,8 +140,8 @@ Class Engine
                     Dim sel = Regex.Match(sql, "\bselect\b(.*?)\bfrom\b", RegexOptions.IgnoreCase Or RegexOptions.Singleline).Groups(1).Value
                     For i = 0 To r.FieldCount - 1
                         ' SQL Server names an unaliased column as the select list writes it (t0.ID gives ID); SQLite gives the declared name.
-                        Dim nm = r.GetName(i), mt = Regex.Match(sel, "(?<=(^|[\s.,\[]))" & Regex.Escape(nm) & "(?=[\s,\]]|$)", RegexOptions.IgnoreCase)
-                        Dim esAlias = Regex.IsMatch(sel, "(?i:\bas)\s+\[?" & Regex.Escape(nm) & "(?=[\s,\]]|$)")
+                        Dim nm = r.GetName(i), mt = Regex.Match(sel, "(?<=(^|[\s.,\[""]))" & Regex.Escape(nm) & "(?=[\s,\]""]|$)", RegexOptions.IgnoreCase)
+                        Dim esAlias = Regex.IsMatch(sel, "(?i:\bas)\s+[\[""]?" & Regex.Escape(nm) & "(?=[\s,\]""]|$)")
                         o.RS.Cols.Add(If(mt.Success And Not esAlias, mt.Value, nm))
                         o.RS.Decl.Add(If(If(st Is Nothing, Nothing, SQLitePCL.raw.sqlite3_column_decltype(st, i).utf8_to_string()), Infer(sql, nm, 0)))
                     Next
