@@ -23,8 +23,14 @@ Partial Public Class frmMenuEmpresa
         If Not IsNothing(cboLista.DataSource) Then cboLista.SelectedValue = NoNulos(vvvUsuLista)
         If Not IsNothing(cboOperador.DataSource) Then cboOperador.SelectedValue = NoNulos(vvvUsu)
         vMostrar = True
+        For Each b As ToolStripSplitButton In {btnConfiguracionGeneral, btnColaboradores, btnImportaciones, btnListaT, btnComboAyuda} : b.Width = b.Owner.DisplayRectangle.Width : Next ' Mono draws a split button's arrow at its own Width but hit-tests it at the right edge of the strip that stretches it
         If NorviNor.CRM.DAO.DAOConfiguracion.MostrarVencidas() Then frmRobotAgenda.Show() : frmRobotAgenda.Hide() ' the tray robot that checks overdue actions (its Load hides it too soon to hold)
         WindowState = FormWindowState.Maximized
+    End Sub
+
+    ' Mono tests a click on a split button's arrow as if the button stood at the top of its strip: the lower ones open their list here
+    Private Sub Desplegables_MouseUp(sender As Object, e As MouseEventArgs) Handles btnConfiguracionGeneral.MouseUp, btnColaboradores.MouseUp, btnImportaciones.MouseUp, btnListaT.MouseUp, btnComboAyuda.MouseUp
+        If e.X >= sender.DropDownButtonBounds.X AndAlso Not sender.DropDownButtonBounds.Contains(e.Location) Then sender.ShowDropDown()
     End Sub
 
     Private Sub frmMenuEmpresa_Shown(sender As Object, e As EventArgs) Handles Me.Shown
