@@ -2031,6 +2031,7 @@ Partial Class frmColaboradores
         Me.GridCta.Location = New System.Drawing.Point(3, 3)
         Me.GridCta.Name = "GridCta"
         Me.GridCta.RowHeadersVisible = False
+        Me.GridCta.RowTemplate.Height = 24 ' Mono sizes the rows by the grid's font, and a sunken cell draws no line of the bold Saldo in less
         Me.GridCta.Size = New System.Drawing.Size(989, 285)
         Me.GridCta.TabIndex = 209
         '
