@@ -1602,6 +1602,7 @@ Partial Class frmEmpresas
         Me.GridCamp.Name = "GridCamp"
         Me.GridCamp.ReadOnly = True
         Me.GridCamp.RowHeadersVisible = False
+        Me.GridCamp.RowTemplate.Height = 26 ' Mono sizes the rows by the grid's font, and a sunken cell draws no line of the 12 pt text in less
         Me.GridCamp.RowHeadersWidthSizeMode = System.Windows.Forms.DataGridViewRowHeadersWidthSizeMode.AutoSizeToAllHeaders
         Me.GridCamp.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
         Me.GridCamp.Size = New System.Drawing.Size(988, 442)
