@@ -24,7 +24,7 @@ Public Class frmConfiguracionInbound
         Dim v() As String = NoNulos(BC.Base.LeeParametro("CONFIG-INBOUND", "S")).Split("|"c)
         Dim cs() As ComboBox = {cboCampana, cboLista, cboOperador, cboAccion, cboResultado}
         For i As Integer = 0 To Math.Min(v.Length, 5) - 1
-            cs(i).SelectedValue = v(i)
+            cs(i).SelectedIndex = -1 : cs(i).SelectedValue = v(i) ' Mono keeps item 0 selected behind a reset combo, so item 0's value would not show
             If cs(i).SelectedIndex < 0 Then cs(i).Text = v(i)
         Next
     End Sub
