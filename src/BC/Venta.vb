@@ -662,10 +662,10 @@ Public Class Venta
             grid.Columns("IDTO").DefaultCellStyle.Format = "C" & vvvDecimales.ToString
             grid.Columns("Base").DefaultCellStyle.Format = "C" & vvvDecimales.ToString
             grid.Columns("IIVA").DefaultCellStyle.Format = "C" & vvvDecimales.ToString
-            grid.Columns("Ireq").DefaultCellStyle.Format = "C" & vvvDecimales.ToString
+            grid.Columns("IREQ").DefaultCellStyle.Format = "C" & vvvDecimales.ToString
             grid.Columns("Importe").DefaultCellStyle.Format = "C" & vvvDecimales.ToString
 
-            grid.Columns("cMinima").DefaultCellStyle.Format = "N" & vvvDecimalesC.ToString
+            grid.Columns("CMinima").DefaultCellStyle.Format = "N" & vvvDecimalesC.ToString
 
         Catch ex As Exception
 
