@@ -238,4 +238,18 @@ Public Class AccionesTests
         Assert.Equal("Sí", BC.BCCuestionarios.GetAnswersByLocator("E1").Rows(0)("Respuesta"))
         f.Close()
     End Sub
+
+    ' Start-up rows' cart type 1; the order line's totals read its VAT group (GIVA)
+    <Fact>
+    Public Sub Sale_result_shows_the_saved_order_lines_on_the_sales_tab()
+        Dim id = Preparar()
+        vvvTipoCarroCompra = "1"
+        EjecutaBD("insert into Resultados (Codigo, Descripcion, Orden, Accion, Venta) select 'VT', 'Venta', '2', '*', 1 where not exists (select 1 from Resultados where Codigo='VT')")
+        EjecutaBD("insert into CampanasRE (Campana, ResultadoT) values ('" & vvvUsuCampana & "', 'VT')")
+        Dim f = Abrir(id)
+        EjecutaBD("insert into Reservas (IdLista, Articulo, ContactoID, ContactoTipo, CantidadV, Venta, Base, pIva, IIva, Total) values (" & Lista(id)("Id").ToString & ", 'K1', " & id & ", 'C', 2, 1, 2, 21, 0.42, 2.42)")
+        f.cboResultado.SelectedValue = "VT" : f.Pestanas.SelectedTab = f.tabVentas : Application.DoEvents()
+        Assert.Equal(1, f.GridI.Rows.Count)
+        f.Close()
+    End Sub
 End Class
