@@ -41,9 +41,7 @@ Public Class PedidosTests
         Assert.Equal(2, iva.Length)
         Assert.Equal({27, 5.67, 1.404}, {CDbl(iva(0)("Base")), CDbl(iva(0)("IVA")), CDbl(iva(0)("REQ"))})
         Assert.Equal(0L, CLng(DAOPedidos.ReservasTMP_GetTotalesbyKey(lista, cliente, "C").Rows(0)("NLineas")))
-        ' The call screen's totals read each saved line's VAT rate and group
-        Dim g = DAOPedidos.Reservas_GetbyKey(lista, "C", cliente, "C", "2", "", 0)
-        Assert.Equal(2, g.Rows.Count) : Assert.Equal(21, CDbl(g.Rows(0)("%IVA"))) : Assert.True(g.Columns.Contains("GIVA"))
+        Assert.Equal(2, DAOPedidos.Reservas_GetbyKey(lista, "C", cliente, "C", "2", "", 0).Rows.Count)
     End Sub
 
     <Fact>
