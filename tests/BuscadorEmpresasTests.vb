@@ -69,24 +69,13 @@ Public Class BuscadorEmpresasTests
         Dim f As New frmContactosAddtoListWork With {.ContactoID = id, .ContactoTipo = "T"}
         f.Show() : Application.DoEvents()
         Assert.Equal("Para lista", f.lblNombre.Text)
+        ' With no campaign chosen it refuses and adds nothing
+        f.Button1.PerformClick()
+        Assert.Equal(0, ObtenerDatos("select * from ListaTrabajo where ContactoTipo='T' and ContactoID=" & id).Rows.Count)
         f.cboCampana.SelectedValue = c
         f.cboLista.SelectedValue = "L" & c
         f.Button1.PerformClick()
         Dim dt = ObtenerDatos("select Nombre, Telefono1 from ListaTrabajo where Campana='" & c & "' and ContactoTipo='T' and ContactoID=" & id)
         Assert.Equal("600000001", dt.Rows(0)("Telefono1"))
-    End Sub
-    <Fact>
-    Public Sub Add_to_list_with_no_campaign_chosen_adds_nothing()
-        Preparar()
-        Dim c = "CV" & Now.Ticks Mod 10000, id = NuevoId("Contactos")
-        EjecutaBD("insert into Campanas (Codigo, Descripcion, Cerrada) values ('" & c & "', 'Campaña " & c & "', 0)", False)
-        EjecutaBD("insert into ListasT (Codigo, Descripcion) values ('L" & c & "', 'Lista')", False)
-        EjecutaBD("insert into CampanasLT (Campana, ListaT) values ('" & c & "', 'L" & c & "')", False)
-        EjecutaBD("insert into Contactos (ID, Nombre, Telefono1, Alta) values (" & id & ", 'Sin elegir', '600000002', getdate())", False)
-        Dim f As New frmContactosAddtoListWork With {.ContactoID = id, .ContactoTipo = "T"}
-        f.Show() : Application.DoEvents()
-        f.Button1.PerformClick()
-        Assert.Equal(0, ObtenerDatos("select * from ListaTrabajo where ContactoTipo='T' and ContactoID=" & id).Rows.Count)
-        f.Close()
     End Sub
 End Class
