@@ -252,4 +252,15 @@ Public Class AccionesTests
         Assert.Equal(1, f.GridI.Rows.Count)
         f.Close()
     End Sub
+
+    ' Google's sign-in is the stand-in stubs/Google.Apis.Auth: no browser consent, the event is filed at once.
+    <Fact>
+    Public Sub A_callback_with_Calendar_ticked_is_filed_in_Google_Calendar()
+        Dim id = Preparar()
+        Dim f = Abrir(id)
+        f.chkCalendar.Checked = True
+        Callback(f, Now.AddDays(3))
+        Dim ev = IO.Directory.GetFiles(IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "GoogleCalendar"), "*.txt", IO.SearchOption.AllDirectories).Select(AddressOf IO.File.ReadAllText).Single(Function(x) x.Contains("Summary: Cliente " & vvvUsuCampana & vbCrLf))
+        Assert.Contains("Start: " & CDate(Now.AddDays(3).ToString("g")).ToString("s"), ev)
+    End Sub
 End Class
