@@ -59,10 +59,16 @@ Public Class frmImprimirGrid
     ''' </summary>
     Dim i As Integer
     Private Sub PrintDocument1_PrintPage(ByVal sender As System.Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument1.PrintPage
-        Dim fontTitulo As New Font("Arial", 14, FontStyle.Bold)
-        Dim fontSubtitulo As New Font("Arial", 12, FontStyle.Italic)
-        Dim fontGrid As New Font("Arial Narrow", 8, FontStyle.Regular)
-        Dim fontGridBold As New Font("Arial Narrow", 8, FontStyle.Bold)
+        ' Mono's printer Graphics puts text in points but lines in hundredths of an inch, and draws no
+        ' text in a rectangle: printing in points scaled to hundredths both agree, with the fonts
+        ' enlarged by as much to keep their size. The preview and .NET keep k = 1.
+        Dim k As Single = If(Type.GetType("Mono.Runtime") IsNot Nothing AndAlso Not PrintDocument1.PrintController.IsPreview, 0.72F, 1.0F)
+        Dim fontTitulo As New Font("Arial", 14 / k, FontStyle.Bold)
+        Dim fontSubtitulo As New Font("Arial", 12 / k, FontStyle.Italic)
+        Dim fontGrid As New Font("Arial Narrow", 8 / k, FontStyle.Regular)
+        Dim fontGridBold As New Font("Arial Narrow", 8 / k, FontStyle.Bold)
+        Dim fontDir As New Font(Grid.Font.FontFamily, Grid.Font.Size / k, Grid.Font.Style, Grid.Font.Unit)
+        If k <> 1 Then e.Graphics.PageUnit = GraphicsUnit.Point : e.Graphics.ScaleTransform(k, k)
 
         Dim iTopMargin As Double = e.MarginBounds.Top()
         Dim yPos As Long = 0
@@ -110,19 +116,19 @@ Public Class frmImprimirGrid
         yPos = iTopMargin + (count * fontGrid.GetHeight(e.Graphics))
         ' The address lines use the grid's screen font, but their spacing uses the height of
         ' fontGrid.
-        e.Graphics.DrawString(MiDireccion1, Grid.Font, Brushes.Black, dftLeft, yPos)
+        e.Graphics.DrawString(MiDireccion1, fontDir, Brushes.Black, dftLeft, yPos)
 
         count += 1
         yPos = iTopMargin + (count * fontGrid.GetHeight(e.Graphics))
-        e.Graphics.DrawString(MiDireccion2, Grid.Font, Brushes.Black, dftLeft, yPos)
+        e.Graphics.DrawString(MiDireccion2, fontDir, Brushes.Black, dftLeft, yPos)
         e.Graphics.DrawString(Subtitulo.Text, fontSubtitulo, Brushes.Black, e.PageBounds.Width - e.Graphics.MeasureString(Subtitulo.Text, fontSubtitulo).Width - 20, yPos)
 
         count += 1
         yPos = iTopMargin + (count * fontGrid.GetHeight(e.Graphics))
-        e.Graphics.DrawString(MiPoblacion, Grid.Font, Brushes.Black, dftLeft, yPos)
+        e.Graphics.DrawString(MiPoblacion, fontDir, Brushes.Black, dftLeft, yPos)
         count += 1
         yPos = iTopMargin + (count * fontGrid.GetHeight(e.Graphics))
-        e.Graphics.DrawString(MiEmail, Grid.Font, Brushes.Black, dftLeft, yPos)
+        e.Graphics.DrawString(MiEmail, fontDir, Brushes.Black, dftLeft, yPos)
 
         count += 1
         yPos = iTopMargin + (count * fontGrid.GetHeight(e.Graphics))
