@@ -37,7 +37,8 @@ Public Class frmKnowledge
 
     Private Sub btnGrabar_Click(sender As Object, e As EventArgs) Handles btnGrabar.Click
         Actual.DescriptionSmall = txtCorta.Text : Actual.DescriptionLarge = txtLarga.Text : Actual.Tags = txtTags.Text
-        BC.BCKnowledge.InsertUpdate(Actual)
+        Dim r As String = BC.BCKnowledge.InsertUpdate(Actual)
+        If r.StartsWith("OKI|") Then Actual.KnowledgeId = CLng(r.Substring(4))
         btnBuscar.PerformClick()
     End Sub
 

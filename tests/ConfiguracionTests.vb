@@ -112,4 +112,18 @@ Public Class ConfiguracionTests
         BC.BCParametrica.Parametrica_CRUD("D", k, "", False, 0)
         Assert.Equal("", BC.Base.LeeParametro(k, "S"))
     End Sub
+
+    <Fact>
+    Public Sub A_new_knowledge_entry_saved_twice_is_changed_not_repeated()
+        Db.Conectar()
+        Dim m As String = Marca()
+        Dim F As New frmKnowledge
+        F.Show()
+        F.btnNuevo.PerformClick()
+        F.txtCorta.Text = "Uno " & m : F.btnGrabar.PerformClick()
+        F.txtCorta.Text = "Dos " & m : F.btnGrabar.PerformClick()
+        Dim t As DataTable = ObtenerDatos("select DESCRIPTION_SMALL from KNOWLEDGE where DESCRIPTION_SMALL like '% " & m & "'")
+        Assert.Equal({"Dos " & m}, t.Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString).ToArray)
+        F.Dispose()
+    End Sub
 End Class
