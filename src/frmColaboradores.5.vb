@@ -221,9 +221,9 @@ cboInspector.SelectionChangeCommitted, cboTratamiento.SelectionChangeCommitted, 
         Mc = Mc & " from Ventas as t0 left join Acciones as ta ON T0.IDAccion=ta.id "
         Mc = Mc & Fc
         If cboPerfil.SelectedValue = PerfilSupervisor() Then
-            Mc = Mc & " and t0.LiqS=" & vvvTrue
+            Mc = Mc & " and isnull(t0.LiqS,0)<>" & vvvTrue
         Else
-            Mc = Mc & " and t0.LiqO=" & vvvTrue
+            Mc = Mc & " and isnull(t0.LiqO,0)<>" & vvvTrue
         End If
         rc = ObtenerDatos(Mc)
         If rc.Rows.Count > 0 Then

@@ -171,13 +171,16 @@ Public Class ColaboradoresTests
     End Sub
 
     <Fact>
-    Public Sub The_sales_tab_lists_the_collaborators_sales()
+    Public Sub The_sales_tab_lists_the_collaborators_sales_and_counts_liquidated_and_pending_apart()
         Preparar()
         Dim c As String = ConVentas("O")
+        ' One sale liquidated, one pending with LiqO 0 and one with none: Liquidadas and Pendientes count apart.
+        EjecutaBD("update Ventas set LiqO=CASE WHEN ComOImp=100 THEN 1 WHEN ComOImp=-20 THEN NULL ELSE 0 END where IDAccion in (select ID from Acciones where Operador='" & c & "')")
         Dim F = Ficha(c)
         F.Pestanas.SelectedTab = F.Ventas
         Assert.Equal(3, F.GridV.RowCount)
         Assert.False(F.GridV.Columns("id").Visible)
+        Assert.Equal({"1", Fmt2D(100), "2", Fmt2D(30.5)}, {F.numPLqEn.Text, F.numPLqEI.Text, F.numPLqN.Text, F.numPLiqI.Text})
         F.Close()
     End Sub
 End Class
