@@ -196,7 +196,7 @@ Partial Public Class frmColaboradores
             cboPerfil.SelectedValue = NoNulos(dt.Rows(0).Item("Perfil").ToString)
             cboFP.SelectedValue = NoNulos(dt.Rows(0).Item("FP").ToString)
             CboTipoVia.SelectedValue = NoNulos(dt.Rows(0).Item("TipoVia"))
-            cboInspector.SelectedValue = NoNulos(dt.Rows(0).Item("Inspector"))
+            cboInspector.SelectedIndex = -1 : cboInspector.SelectedValue = NoNulos(dt.Rows(0).Item("Inspector")) ' Mono keeps the previous card's supervisor selected for a value not in the list
 
             cboCampanaA.SelectedValue = NoNulos(dt.Rows(0).Item("ACampana").ToString)
             Application.DoEvents()
