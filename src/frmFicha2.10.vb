@@ -120,6 +120,7 @@ Partial Public Class frmFicha2
         LimpiarFP()
         CargarCuentas()
         MostrarPestanas()
+        If nc.Abierto Then nc.DataSource = CaracteristicaControler.GetAllCaracteristicasByContacts("", vContactoTipo, vContactoID)
     End Sub
 
     Private Sub Limpiar(c As Control)
