@@ -130,4 +130,16 @@ Public Class PedidosTests
         Assert.Equal(FormatCurrency(12, vvvDecimales), f.lblFooterIT.Text)
         f.Dispose()
     End Sub
+
+    <Fact>
+    Public Sub The_order_editor_shows_the_totals_of_its_lines_after_a_quantity_is_changed()
+        Grabar()
+        Dim f As New frmEditorPedidos
+        f.Show() : f.txtBuscarPed.Text = "Cliente " & cliente : f.btnBuscarPed.PerformClick()
+        f.grid.CurrentCell = f.grid.Rows(0).Cells("Cantidad")
+        f.grid.BeginEdit(True) : f.grid.EditingControl.Text = "6"
+        f.grid.CurrentCell = f.grid.Rows(1).Cells("Cantidad")
+        Assert.Equal(FormatCurrency(f.grid.Rows.Cast(Of DataGridViewRow).Sum(Function(r) CDbl(r.Cells("Importe").Value)), 2), f.lblImporteP.Text)
+        f.Dispose()
+    End Sub
 End Class
