@@ -86,6 +86,26 @@ Public Class ConfiguracionTests
     End Sub
 
     <Fact>
+    Public Sub An_Orden_typed_in_a_maintenance_stays_on_its_row_and_a_new_row_keeps_its_own()
+        Db.Conectar()
+        Dim m As String = Marca()
+        For Each c In {"1", "2", "3"} : EjecutaBD("insert into TiposFP (Codigo, Orden) values ('" & c & m & "', '" & m & c & "')") : Next
+        Dim F As New Mantenimientos.frmMantenimiento("TiposFP", "", False)
+        F.Show()
+        ' As typed: a cell chosen, its text typed, then another cell chosen.
+        Dim Teclea = Sub(r As DataGridViewRow, col As String, v As String)
+                         F.Grid.CurrentCell = r.Cells(col) : F.Grid.BeginEdit(True) : F.Grid.EditingControl.Text = v : F.Grid.CurrentCell = r.Cells("Descripcion")
+                     End Sub
+        Teclea(F.Grid.Rows.Cast(Of DataGridViewRow).First(Function(r) NoNulos(r.Cells("Codigo").Value) = "1" & m), "Orden", m & "5")
+        Dim n As DataGridViewRow = F.Grid.Rows.Cast(Of DataGridViewRow).First(Function(r) NoNulos(r.Cells("Codigo").Value) = "")
+        Teclea(n, "Codigo", "4" & m) : Teclea(n, "Orden", m & "4")
+        F.btnGrabar.PerformClick()
+        Dim t As DataTable = ObtenerDatos("select Codigo + '=' + Orden from TiposFP where Codigo like '%" & m & "' or Orden like '" & m & "%' order by Codigo")
+        Assert.Equal({"1" & m & "=" & m & "5", "2" & m & "=" & m & "2", "3" & m & "=" & m & "3", "4" & m & "=" & m & "4"}, t.Rows.Cast(Of DataRow).Select(Function(r) NoNulos(r(0))))
+        F.Dispose()
+    End Sub
+
+    <Fact>
     Public Sub New_routes_take_the_next_route_number()
         Db.Conectar()
         Dim m As String = Marca()

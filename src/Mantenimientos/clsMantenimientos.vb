@@ -74,11 +74,13 @@ Public Class frmMantenimiento
 
     Friend Sub Cargar()
         ' Rows are reloaded into the same table, rebound below: Mono's grid otherwise keeps its current cell on rows the reload removed.
-        If Datos Is Nothing Then Datos = ObtenerDatos("select * from " & Tabla) Else Grid.CurrentCell = Nothing : Grid.DataSource = Nothing : Datos.Clear() : For Each r As DataRow In ObtenerDatos("select * from " & Tabla).Rows : Datos.Rows.Add(r.ItemArray) : Next : Datos.AcceptChanges()
+        Dim t As DataTable = ObtenerDatos("select * from " & Tabla)
+        If Datos Is Nothing Then Datos = t.Clone() Else Grid.CurrentCell = Nothing : Grid.DataSource = Nothing : Datos.Clear()
+        ' The rows come in Orden order and the view stays unsorted: Mono's grid puts an edit on whatever row a live sort moves into the edited line.
+        For Each r As DataRow In t.Select("", If(t.Columns.Contains("Orden"), "Orden", "")) : Datos.Rows.Add(r.ItemArray) : Next : Datos.AcceptChanges()
         ' A blank row stands for the grid's new-row line, which Mono's grid can't add to a bound view; Grabar leaves it out while it stays empty.
         Datos.Rows.Add()
         Dim dv As DataView = Datos.DefaultView
-        If Datos.Columns.Contains("Orden") Then dv.Sort = "Orden"
         If Filtro <> "" AndAlso Datos.Columns.Contains("Codigo") Then dv.RowFilter = "Codigo like '" & Replace(Filtro, "'", "''") & "*'"
         If Grid.DataSource Is Nothing Then Grid.DataSource = dv
         Dim k As String = Clave()
