@@ -12,21 +12,26 @@ Public Class frmCuestionarioDefinir
     End Function
 
     Public Sub New()
-        GridC = New DataGridView With {.Dock = DockStyle.Left, .Width = 420, .RowHeadersVisible = False}
-        GridL = New DataGridView With {.Dock = DockStyle.Fill, .AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.Fill}
+        GridC = New DataGridView With {.Dock = DockStyle.Left, .Width = 420, .RowHeadersVisible = False, .AllowUserToAddRows = False}
+        GridL = New DataGridView With {.Dock = DockStyle.Fill, .AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.Fill, .AllowUserToAddRows = False}
         btnGrabar = New Button With {.Text = "Grabar", .Dock = DockStyle.Bottom}
         Controls.Add(GridL) : Controls.Add(GridC) : Controls.Add(btnGrabar)
         Name = "frmCuestionarioDefinir" : Text = "Cuestionarios" : ClientSize = New Size(980, 480) : StartPosition = FormStartPosition.CenterScreen
     End Sub
 
+    ' A blank row stands for the grid's new-row line, which Mono's grid can't add to a bound table; Grabar leaves it out while it stays empty.
+    Private Shared Function ConFilaNueva(t As DataTable) As DataTable
+        t.Rows.Add() : Return t
+    End Function
+
     Private Sub frmCuestionarioDefinir_Load(sender As Object, e As EventArgs) Handles Me.Load
-        GridC.DataSource = Datos("select Id, Codigo, Descripcion, Orden, Serie, Numero from Cuestionarios order by Orden")
+        GridC.DataSource = ConFilaNueva(Datos("select Id, Codigo, Descripcion, Orden, Serie, Numero from Cuestionarios order by Orden"))
         GridC.Columns("Id").Visible = False
     End Sub
 
     Private Sub GridC_SelectionChanged(sender As Object, e As EventArgs) Handles GridC.SelectionChanged
         If GridC.CurrentRow Is Nothing OrElse GridC.CurrentRow.IsNewRow Then GridL.DataSource = Nothing : Exit Sub
-        GridL.DataSource = Datos("select Id, Codigo, Orden, Pregunta, Tipo from CuestionariosLineas where Codigo=@p0 order by Orden, Id", NoNulos(GridC.CurrentRow.Cells("Codigo").Value))
+        GridL.DataSource = ConFilaNueva(Datos("select Id, Codigo, Orden, Pregunta, Tipo from CuestionariosLineas where Codigo=@p0 order by Orden, Id", NoNulos(GridC.CurrentRow.Cells("Codigo").Value)))
         GridL.Columns("Id").Visible = False : GridL.Columns("Codigo").Visible = False
     End Sub
 
@@ -38,6 +43,7 @@ Public Class frmCuestionarioDefinir
                     Datos("delete from " & tabla & " where Id=@p0", r("Id", DataRowVersion.Original))
                 Case DataRowState.Added, DataRowState.Modified
                     Dim v As Object() = cols.Select(Function(c) r(c)).ToArray()
+                    If r.RowState = DataRowState.Added AndAlso v.All(Function(x) IsDBNull(x)) Then Continue For
                     If r.RowState = DataRowState.Added Then
                         Datos("insert into " & tabla & " (" & String.Join(",", cols) & ") values (" & String.Join(",", cols.Select(Function(c, i) "@p" & i)) & ")", v)
                     Else
@@ -53,7 +59,7 @@ Public Class frmCuestionarioDefinir
         Dim l As DataTable = TryCast(GridL.DataSource, DataTable)
         If l IsNot Nothing AndAlso GridC.CurrentRow IsNot Nothing Then
             For Each r As DataRow In l.Rows
-                If r.RowState = DataRowState.Added Then r("Codigo") = GridC.CurrentRow.Cells("Codigo").Value
+                If r.RowState = DataRowState.Added AndAlso Not r.ItemArray.All(Function(x) IsDBNull(x)) Then r("Codigo") = GridC.CurrentRow.Cells("Codigo").Value
             Next
         End If
         Grabar(GridC.DataSource, "Cuestionarios", {"Codigo", "Descripcion", "Orden", "Serie", "Numero"})

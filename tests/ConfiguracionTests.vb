@@ -1,4 +1,4 @@
-' Configuration window, table maintenance (clsMantenimientos) and Parametrica keys.
+' Configuration window, table maintenance (clsMantenimientos), questionnaire definition and Parametrica keys.
 Public Class ConfiguracionTests
     Private Shared Function Marca() As String
         Return "Q" & DateTime.Now.Ticks.ToString().Substring(10)
@@ -102,6 +102,28 @@ Public Class ConfiguracionTests
         F.btnGrabar.PerformClick()
         Dim t As DataTable = ObtenerDatos("select Codigo + '=' + Orden from TiposFP where Codigo like '%" & m & "' or Orden like '" & m & "%' order by Codigo")
         Assert.Equal({"1" & m & "=" & m & "5", "2" & m & "=" & m & "2", "3" & m & "=" & m & "3", "4" & m & "=" & m & "4"}, t.Rows.Cast(Of DataRow).Select(Function(r) NoNulos(r(0))))
+        F.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub A_questionnaire_and_its_question_typed_in_the_new_lines_are_saved_with_no_empty_row()
+        Db.Conectar()
+        Dim m As String = Marca()
+        Dim Vacias = Function() ObtenerDatos("select * from Cuestionarios where Codigo is null union all select Codigo, Id, Pregunta, Tipo, Orden, null, null from CuestionariosLineas where Pregunta is null").Rows.Count
+        Dim n As Integer = Vacias()
+        Dim F As New frmCuestionarioDefinir
+        F.Show()
+        Dim Teclea = Sub(g As DataGridView, i As Integer, col As String, v As String)
+                         g.CurrentCell = g.Rows(i).Cells(col) : g.BeginEdit(True) : g.EditingControl.Text = v : g.CurrentCell = g.Rows(i).Cells("Orden")
+                     End Sub
+        Dim c As Integer = F.GridC.RowCount - 1
+        Teclea(F.GridC, c, "Codigo", m) : Teclea(F.GridC, c, "Descripcion", "Encuesta " & m)
+        Teclea(F.GridL, F.GridL.RowCount - 1, "Pregunta", "¿" & m & "?")
+        F.btnGrabar.PerformClick()
+        F.GridL.CurrentCell = F.GridL.Rows(F.GridL.RowCount - 1).Cells("Pregunta")
+        Assert.Equal("Encuesta " & m, ObtenerDatos("select Descripcion from Cuestionarios where Codigo='" & m & "'").Rows(0)(0))
+        Assert.Equal("¿" & m & "?", ObtenerDatos("select Pregunta from CuestionariosLineas where Codigo='" & m & "'").Rows.Cast(Of DataRow).Single()(0))
+        Assert.Equal(n, Vacias())
         F.Dispose()
     End Sub
 
