@@ -120,9 +120,9 @@ Public Class ConfiguracionTests
         Teclea(F.GridC, c, "Codigo", m) : Teclea(F.GridC, c, "Descripcion", "Encuesta " & m)
         Teclea(F.GridL, F.GridL.RowCount - 1, "Pregunta", "¿" & m & "?")
         F.btnGrabar.PerformClick()
-        F.GridL.CurrentCell = F.GridL.Rows(F.GridL.RowCount - 1).Cells("Pregunta")
+        Teclea(F.GridL, F.GridL.RowCount - 1, "Pregunta", "¿2" & m & "?") : F.btnGrabar.PerformClick()
         Assert.Equal("Encuesta " & m, ObtenerDatos("select Descripcion from Cuestionarios where Codigo='" & m & "'").Rows(0)(0))
-        Assert.Equal("¿" & m & "?", ObtenerDatos("select Pregunta from CuestionariosLineas where Codigo='" & m & "'").Rows.Cast(Of DataRow).Single()(0))
+        Assert.Equal({"¿" & m & "?", "¿2" & m & "?"}, ObtenerDatos("select Pregunta from CuestionariosLineas where Codigo='" & m & "' order by Id").Rows.Cast(Of DataRow).Select(Function(r) NoNulos(r(0))))
         Assert.Equal(n, Vacias())
         F.Dispose()
     End Sub
