@@ -1,4 +1,4 @@
-' Configuration window, table maintenance (clsMantenimientos) and Parametrica keys.
+' Configuration window, table maintenance (clsMantenimientos), questionnaire definition and Parametrica keys.
 Public Class ConfiguracionTests
     Private Shared Function Marca() As String
         Return "Q" & DateTime.Now.Ticks.ToString().Substring(10)
@@ -82,6 +82,48 @@ Public Class ConfiguracionTests
         F.btnGrabar.PerformClick()
         Assert.Equal(0, ObtenerDatos("select * from TiposVia where Codigo='B" & m & "'").Rows.Count)
         Assert.Equal(n - 1, ObtenerDatos("select * from TiposVia").Rows.Count)
+        F.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub An_Orden_typed_in_a_maintenance_stays_on_its_row_and_a_new_row_keeps_its_own()
+        Db.Conectar()
+        Dim m As String = Marca()
+        For Each c In {"1", "2", "3"} : EjecutaBD("insert into TiposFP (Codigo, Orden) values ('" & c & m & "', '" & m & c & "')") : Next
+        Dim F As New Mantenimientos.frmMantenimiento("TiposFP", "", False)
+        F.Show()
+        ' As typed: a cell chosen, its text typed, then another cell chosen.
+        Dim Teclea = Sub(r As DataGridViewRow, col As String, v As String)
+                         F.Grid.CurrentCell = r.Cells(col) : F.Grid.BeginEdit(True) : F.Grid.EditingControl.Text = v : F.Grid.CurrentCell = r.Cells("Descripcion")
+                     End Sub
+        Teclea(F.Grid.Rows.Cast(Of DataGridViewRow).First(Function(r) NoNulos(r.Cells("Codigo").Value) = "1" & m), "Orden", m & "5")
+        Dim n As DataGridViewRow = F.Grid.Rows.Cast(Of DataGridViewRow).First(Function(r) NoNulos(r.Cells("Codigo").Value) = "")
+        Teclea(n, "Codigo", "4" & m) : Teclea(n, "Orden", m & "4")
+        F.btnGrabar.PerformClick()
+        Dim t As DataTable = ObtenerDatos("select Codigo + '=' + Orden from TiposFP where Codigo like '%" & m & "' or Orden like '" & m & "%' order by Codigo")
+        Assert.Equal({"1" & m & "=" & m & "5", "2" & m & "=" & m & "2", "3" & m & "=" & m & "3", "4" & m & "=" & m & "4"}, t.Rows.Cast(Of DataRow).Select(Function(r) NoNulos(r(0))))
+        F.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub A_questionnaire_and_its_question_typed_in_the_new_lines_are_saved_with_no_empty_row()
+        Db.Conectar()
+        Dim m As String = Marca()
+        Dim Vacias = Function() ObtenerDatos("select * from Cuestionarios where Codigo is null union all select Codigo, Id, Pregunta, Tipo, Orden, null, null from CuestionariosLineas where Pregunta is null").Rows.Count
+        Dim n As Integer = Vacias()
+        Dim F As New frmCuestionarioDefinir
+        F.Show()
+        Dim Teclea = Sub(g As DataGridView, i As Integer, col As String, v As String)
+                         g.CurrentCell = g.Rows(i).Cells(col) : g.BeginEdit(True) : g.EditingControl.Text = v : g.CurrentCell = g.Rows(i).Cells("Orden")
+                     End Sub
+        Dim c As Integer = F.GridC.RowCount - 1
+        Teclea(F.GridC, c, "Codigo", m) : Teclea(F.GridC, c, "Descripcion", "Encuesta " & m)
+        Teclea(F.GridL, F.GridL.RowCount - 1, "Pregunta", "¿" & m & "?")
+        F.btnGrabar.PerformClick()
+        Teclea(F.GridL, F.GridL.RowCount - 1, "Pregunta", "¿2" & m & "?") : F.btnGrabar.PerformClick()
+        Assert.Equal("Encuesta " & m, ObtenerDatos("select Descripcion from Cuestionarios where Codigo='" & m & "'").Rows(0)(0))
+        Assert.Equal({"¿" & m & "?", "¿2" & m & "?"}, ObtenerDatos("select Pregunta from CuestionariosLineas where Codigo='" & m & "' order by Id").Rows.Cast(Of DataRow).Select(Function(r) NoNulos(r(0))))
+        Assert.Equal(n, Vacias())
         F.Dispose()
     End Sub
 
