@@ -98,7 +98,7 @@ Partial Class frmAccionesDetalle
         Me.FConfirmacion = New MaskedTextBox() : Me.FConfirmacion.Name = "FConfirmacion"
         Me.SuspendLayout()
         Me.Pestanas.Dock = DockStyle.Fill : Me.Controls.Add(Me.Pestanas)
-        Me.PanelOpciones.Dock = DockStyle.Top : Me.PanelOpciones.Height = 30 : Me.Controls.Add(Me.PanelOpciones)
+        Me.PanelOpciones.Dock = DockStyle.Top : Me.PanelOpciones.Height = 48 : Me.Controls.Add(Me.PanelOpciones)
         Me.PanelAccion.Dock = DockStyle.Top : Me.PanelAccion.Height = 236 : Me.Controls.Add(Me.PanelAccion)
         Me.TabControl1.Dock = DockStyle.Left : Me.TabControl1.Width = 500 : Me.Controls.Add(Me.TabControl1)
         Me.PanelCampana.Dock = DockStyle.Top : Me.PanelCampana.Height = 26 : Me.Controls.Add(Me.PanelCampana)
@@ -265,10 +265,10 @@ Partial Class frmAccionesDetalle
         Me.opcLista.Location = New Point(468, 6) : Me.opcLista.Size = New Size(64, 22) : Me.PanelAccion.Controls.Add(Me.opcLista)
         Me.opcAccion.Location = New Point(538, 6) : Me.opcAccion.Size = New Size(72, 22) : Me.PanelAccion.Controls.Add(Me.opcAccion)
         Me.txtQAccion.Location = New Point(96, 36) : Me.txtQAccion.Size = New Size(40, 20) : Me.PanelAccion.Controls.Add(Me.txtQAccion)
-        Me.cboTA.Location = New Point(142, 36) : Me.cboTA.Size = New Size(180, 21) : Me.PanelAccion.Controls.Add(Me.cboTA)
-        Me.btnAccion.Location = New Point(328, 36) : Me.btnAccion.Size = New Size(40, 26) : Me.PanelAccion.Controls.Add(Me.btnAccion)
-        Me.cboResultado.Location = New Point(464, 36) : Me.cboResultado.Size = New Size(180, 21) : Me.PanelAccion.Controls.Add(Me.cboResultado)
-        Me.btnResultado.Location = New Point(650, 36) : Me.btnResultado.Size = New Size(40, 26) : Me.PanelAccion.Controls.Add(Me.btnResultado)
+        Me.cboTA.Location = New Point(142, 36) : Me.cboTA.Size = New Size(120, 21) : Me.PanelAccion.Controls.Add(Me.cboTA)
+        Me.btnAccion.Location = New Point(268, 36) : Me.btnAccion.Size = New Size(30, 26) : Me.PanelAccion.Controls.Add(Me.btnAccion)
+        Me.cboResultado.Location = New Point(364, 36) : Me.cboResultado.Size = New Size(110, 21) : Me.PanelAccion.Controls.Add(Me.cboResultado)
+        Me.btnResultado.Location = New Point(478, 36) : Me.btnResultado.Size = New Size(30, 26) : Me.PanelAccion.Controls.Add(Me.btnResultado)
         Me.txtQArt.Location = New Point(96, 68) : Me.txtQArt.Size = New Size(40, 20) : Me.PanelAccion.Controls.Add(Me.txtQArt)
         Me.cboArticulo.Location = New Point(142, 68) : Me.cboArticulo.Size = New Size(180, 21) : Me.PanelAccion.Controls.Add(Me.cboArticulo)
         Me.btnArticulo.Location = New Point(328, 68) : Me.btnArticulo.Size = New Size(40, 26) : Me.PanelAccion.Controls.Add(Me.btnArticulo)
@@ -293,7 +293,7 @@ Partial Class frmAccionesDetalle
         L(Me.PanelAccion, "Fecha", 6, 9)
         L(Me.PanelAccion, "Duración", 242, 9)
         L(Me.PanelAccion, "Acción", 6, 39)
-        L(Me.PanelAccion, "Resultado", 374, 39)
+        L(Me.PanelAccion, "Resultado", 302, 39)
         L(Me.PanelAccion, "Motivo", 6, 71)
         Me.chkLOPD.Location = New Point(6, 6) : Me.chkLOPD.Size = New Size(56, 22) : Me.PanelOpciones.Controls.Add(Me.chkLOPD)
         Me.btnImprimeLOPD.Location = New Point(68, 6) : Me.btnImprimeLOPD.Size = New Size(120, 26) : Me.PanelOpciones.Controls.Add(Me.btnImprimeLOPD)
@@ -389,13 +389,13 @@ Partial Class frmAccionesDetalle
         Me.btnLimpiarHV.Size = New Size(72, 26) : Me.tblHV.Controls.Add(Me.btnLimpiarHV)
         Me.btnHVMeses.Size = New Size(56, 26) : Me.tblHV.Controls.Add(Me.btnHVMeses)
         Me.TableLayoutPanel1.ColumnCount = 3
-        Me.Label8.Size = New Size(200, 20) : Me.TableLayoutPanel1.Controls.Add(Me.Label8)
-        Me.lblRutaGrabaciones.Size = New Size(400, 20) : Me.TableLayoutPanel1.Controls.Add(Me.lblRutaGrabaciones)
+        Me.Label8.Size = New Size(150, 20) : Me.TableLayoutPanel1.Controls.Add(Me.Label8)
+        Me.lblRutaGrabaciones.Size = New Size(200, 20) : Me.TableLayoutPanel1.Controls.Add(Me.lblRutaGrabaciones)
         Me.btnGrabarRutas.Size = New Size(112, 26) : Me.TableLayoutPanel1.Controls.Add(Me.btnGrabarRutas)
-        Me.lblTextoDestino.Size = New Size(200, 20) : Me.TableLayoutPanel1.Controls.Add(Me.lblTextoDestino)
-        Me.lblDestino.Size = New Size(400, 20) : Me.TableLayoutPanel1.Controls.Add(Me.lblDestino)
+        Me.lblTextoDestino.Size = New Size(150, 20) : Me.TableLayoutPanel1.Controls.Add(Me.lblTextoDestino)
+        Me.lblDestino.Size = New Size(200, 20) : Me.TableLayoutPanel1.Controls.Add(Me.lblDestino)
         Me.btnAplicar.Size = New Size(72, 26) : Me.TableLayoutPanel1.Controls.Add(Me.btnAplicar)
-        Me.Label11.Size = New Size(200, 20) : Me.TableLayoutPanel1.Controls.Add(Me.Label11)
+        Me.Label11.Size = New Size(150, 20) : Me.TableLayoutPanel1.Controls.Add(Me.Label11)
         Me.txtIDSMS.Size = New Size(100, 20) : Me.TableLayoutPanel1.Controls.Add(Me.txtIDSMS)
         Me.PanelDetalleNotas.ColumnCount = 1
         Me.txtNota.Dock = DockStyle.Fill : Me.PanelDetalleNotas.Controls.Add(Me.txtNota)
@@ -450,7 +450,7 @@ Partial Class frmAccionesDetalle
         Me.GridH.ContextMenuStrip = Me.MenuC
         Me.Timer1.Interval = 1000 : Me.TimerVencidas.Interval = 60000 : Me.TimerParpadeo.Interval = 500
         Me.PanelInbound.Visible = False : Me.PanelAviso.Visible = False : Me.panelBloqueo.Visible = False : Me.btnImprimeLOPD.Visible = False : Me.btnEnviarSMS.Visible = False : Me.btnColgar.Visible = False
-        Me.PanelA.AutoScroll = True : Me.PanelAccion.AutoScroll = True : Me.PanelVenta.AutoScroll = True
+        Me.PanelA.AutoScroll = True : Me.PanelAccion.AutoScroll = True : Me.PanelVenta.AutoScroll = True : Me.PanelVenta.AutoScrollMinSize = New Size(0, 560) : Me.PanelOpciones.AutoScroll = True
         Me.lblMenosDetalle.Visible = False : Me.opcLista.Checked = True : Me.btnVencidas.Visible = False
         Me.FechaAccion.Format = DateTimePickerFormat.Custom : Me.FechaAccion.CustomFormat = "dd/MM/yyyy HH:mm"
         Me.FechaPA.Format = DateTimePickerFormat.Custom : Me.FechaPA.CustomFormat = "dd/MM/yyyy HH:mm" : Me.FechaEnvio.Format = DateTimePickerFormat.Short

@@ -250,6 +250,7 @@ Public Class AccionesTests
         EjecutaBD("insert into Reservas (IdLista, Articulo, ContactoID, ContactoTipo, CantidadV, Venta, Base, pIva, IIva, Total) values (" & Lista(id)("Id").ToString & ", 'K1', " & id & ", 'C', 2, 1, 2, 21, 0.42, 2.42)")
         f.cboResultado.SelectedValue = "VT" : f.Pestanas.SelectedTab = f.tabVentas : Application.DoEvents()
         Assert.Equal(1, f.GridI.Rows.Count)
+        Assert.Equal(1, f.GridI.DisplayedRowCount(False))
         f.Close()
     End Sub
 End Class
