@@ -8,6 +8,7 @@ Partial Public Class frmLista
         Dim dt As DataTable = TryCast(Grid.DataSource, DataTable)
         If dt Is Nothing Then Exit Sub
         dt.DefaultView.RowFilter = String.Join(" AND ", {chkC, chkSR, chkNO, chkR, chkV, chkL, chkA}.Where(Function(c) Not c.Checked).Select(Function(c) "ISNULL([" & c.Name.Substring(3) & "], false) = false"))
+        Grids_DataBindingComplete(Grid, Nothing) ' Mono raises no DataBindingComplete when the filter rebuilds the rows: colour and number them again
         If Grid.Rows.Count > 0 Then Posicionar()
     End Sub
 

@@ -193,6 +193,7 @@ Public Class AccionesTests
         l.btnLimpiarCombos.PerformClick()
         l.chkSR.Checked = True : l.chkSR.Checked = False
         Assert.Equal(1, l.Grid.Rows.Count)
+        Assert.Equal("1", l.Grid.Rows(0).HeaderCell.Value) : Assert.Equal(Color.White, l.Grid.Rows(0).DefaultCellStyle.BackColor)
         Cuando(Function(x) TypeOf x Is frmAccionesDetalle, Sub(f) CType(f, frmAccionesDetalle).btnNoInteresa.PerformClick())
         l.btnLlamar.PerformClick()
         Assert.True(CBool(Lista(otro)("NoInteresa")))
