@@ -62,6 +62,7 @@ Public Class AccionesTests
     Public Sub Saving_records_the_result_the_note_and_the_callback()
         Dim id As Long = Preparar()
         Dim f As frmAccionesDetalle = Abrir(id)
+        f.chkOutLook.Checked = True
         Callback(f, Now.AddDays(1))
         Dim a As DataTable = AccionesDe(id)
         Assert.Equal(2, a.Rows.Count)
@@ -73,6 +74,8 @@ Public Class AccionesTests
         Assert.Equal(1, CInt(Lista(id)("Intentos")))
         Assert.True(CBool(Lista(id)("Agenda")))
         Assert.False(f.Visible)
+        ' Outlook ticked files the callback once
+        Assert.Single(IO.Directory.GetFiles(IO.Path.Combine(IO.Path.GetTempPath(), "Outlook", "Calendar")), Function(x) IO.File.ReadAllText(x).Contains("Subject: " & f.txtNombre.Text & vbCrLf))
     End Sub
 
     <Fact>

@@ -27,10 +27,10 @@ Namespace Global.Microsoft.Office.Interop.Outlook
             If type = OlItemType.olMailItem Then Return New MailItem
             Return New AppointmentItem
         End Function
-        Friend Shared Sub Archivar(carpeta As String, texto As String)
+        Friend Shared Sub Archivar(carpeta As String, texto As String, Optional nombre As String = Nothing)
             Dim d As String = IO.Path.Combine(IO.Path.GetTempPath(), "Outlook", carpeta)
             IO.Directory.CreateDirectory(d)
-            IO.File.WriteAllText(IO.Path.Combine(d, Guid.NewGuid().ToString() & ".txt"), texto)
+            IO.File.WriteAllText(IO.Path.Combine(d, If(nombre, Guid.NewGuid().ToString()) & ".txt"), texto)
         End Sub
     End Class
     Public Class Explorer
@@ -102,12 +102,13 @@ Namespace Global.Microsoft.Office.Interop.Outlook
         Public Property IsOnlineMeeting As Boolean
         Public Property ForceUpdateToAllAttendees As Boolean
         Public ReadOnly Property Recipients As New Recipients
+        Private ReadOnly Id As String = Guid.NewGuid().ToString() ' one item, one file: a later Send or Save rewrites it
         Public Sub Send()
             Save()
         End Sub
         Public Sub Save()
             Application.Archivar("Calendar", "Subject: " & Subject & vbCrLf & "Start: " & Start.ToString("s") & vbCrLf & "End: " & [End].ToString("s") & vbCrLf &
-                                 "Location: " & Location & vbCrLf & "Recipients: " & String.Join(";", Recipients) & vbCrLf & vbCrLf & Body)
+                                 "Location: " & Location & vbCrLf & "Recipients: " & String.Join(";", Recipients) & vbCrLf & vbCrLf & Body, Id)
         End Sub
     End Class
 End Namespace
