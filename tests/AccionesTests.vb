@@ -62,6 +62,7 @@ Public Class AccionesTests
     Public Sub Saving_records_the_result_the_note_and_the_callback()
         Dim id As Long = Preparar()
         Dim f As frmAccionesDetalle = Abrir(id)
+        f.chkOutLook.Checked = True
         Callback(f, Now.AddDays(1))
         Dim a As DataTable = AccionesDe(id)
         Assert.Equal(2, a.Rows.Count)
@@ -73,6 +74,8 @@ Public Class AccionesTests
         Assert.Equal(1, CInt(Lista(id)("Intentos")))
         Assert.True(CBool(Lista(id)("Agenda")))
         Assert.False(f.Visible)
+        ' Outlook ticked files the callback once
+        Assert.Single(IO.Directory.GetFiles(IO.Path.Combine(IO.Path.GetTempPath(), "Outlook", "Calendar")), Function(x) IO.File.ReadAllText(x).Contains("Subject: " & f.txtNombre.Text & vbCrLf))
     End Sub
 
     <Fact>
@@ -193,6 +196,7 @@ Public Class AccionesTests
         l.btnLimpiarCombos.PerformClick()
         l.chkSR.Checked = True : l.chkSR.Checked = False
         Assert.Equal(1, l.Grid.Rows.Count)
+        Assert.Equal("1", l.Grid.Rows(0).HeaderCell.Value) : Assert.Equal(Color.White, l.Grid.Rows(0).DefaultCellStyle.BackColor)
         Cuando(Function(x) TypeOf x Is frmAccionesDetalle, Sub(f) CType(f, frmAccionesDetalle).btnNoInteresa.PerformClick())
         l.btnLlamar.PerformClick()
         Assert.True(CBool(Lista(otro)("NoInteresa")))
@@ -250,6 +254,7 @@ Public Class AccionesTests
         EjecutaBD("insert into Reservas (IdLista, Articulo, ContactoID, ContactoTipo, CantidadV, Venta, Base, pIva, IIva, Total) values (" & Lista(id)("Id").ToString & ", 'K1', " & id & ", 'C', 2, 1, 2, 21, 0.42, 2.42)")
         f.cboResultado.SelectedValue = "VT" : f.Pestanas.SelectedTab = f.tabVentas : Application.DoEvents()
         Assert.Equal(1, f.GridI.Rows.Count)
+        Assert.Equal(1, f.GridI.DisplayedRowCount(False))
         f.Close()
     End Sub
 
