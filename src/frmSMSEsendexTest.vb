@@ -6,7 +6,11 @@ Public Class frmSMSEsendexTest
 
     Private Sub btnEnviar_Click(sender As Object, e As EventArgs) Handles btnEnviar.Click
         DAO.DAOSms.GetSmsEsendexConfig()
-        Respuesta.Text = BC.BCEsendex.SmsEsendexSend(Telefono.Text, Texto.Text)
+        Try
+            Respuesta.Text = BC.BCEsendex.SmsEsendexSend(Telefono.Text, Texto.Text)
+        Catch ex As Exception
+            MsgBox(ex.Message)
+        End Try
     End Sub
 
     Private Sub btnVer_Click(sender As Object, e As EventArgs) Handles btnVer.Click

@@ -82,7 +82,7 @@ Public Class MailTests
     ' Sends the mailing and answers its closing message box; returns the box's text.
     Private Function Enviar(f As frmMailMasivo) As String
         Dim t As New Timer With {.Interval = 200}
-        Dim caja As String = Nothing
+        Dim caja As Boolean = False
         AddHandler t.Tick, Sub()
                                Dim m = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(x) x.GetType().Name.Contains("MessageBox"))
                                If m IsNot Nothing Then t.Stop() : caja = CStr(m.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)?.GetValue(m)) : m.DialogResult = DialogResult.OK
@@ -205,5 +205,20 @@ Public Class MailTests
         DAO.DAOSms.GetSmsEsendexConfig()
         Dim dt As DataTable = BC.BCEsendex.GetSmsEnviadosAll(100, 1, ts, "", "")
         Assert.Single(dt.Select("Texto='" & texto & "' and [Teléfono]='600999888'"))
+    End Sub
+    <Fact>
+    Public Sub SmsEsendexTest_EmptyPhone_ShowsTheRefusalInABox()
+        Dim f As New frmSMSEsendexTest
+        f.Show() : f.Texto.Text = "Prueba"
+        Dim caja As Boolean = False
+        Dim t As New System.Windows.Forms.Timer With {.Interval = 200}
+        AddHandler t.Tick, Sub()
+                               Dim m = System.Windows.Forms.Application.OpenForms.Cast(Of System.Windows.Forms.Form)().FirstOrDefault(Function(x) x.GetType().Name.Contains("MessageBox"))
+                               If m IsNot Nothing Then t.Stop() : caja = True : m.DialogResult = System.Windows.Forms.DialogResult.OK
+                           End Sub
+        t.Start()
+        f.btnEnviar.PerformClick()
+        f.Close()
+        Assert.True(caja)
     End Sub
 End Class
