@@ -221,4 +221,22 @@ Public Class MailTests
         f.Close()
         Assert.True(caja)
     End Sub
+
+    ' Saves through the window and opens it again; the file in the config folder is put back as it was.
+    <Fact>
+    Public Sub ServicioEmails_Grabar_ComesBackOnOpening()
+        Dim fichero As String = GetCarpetaConfiguracion() & "ctmk.emailservice"
+        Dim antes() As Byte = If(File.Exists(fichero), File.ReadAllBytes(fichero), Nothing)
+        Try
+            Dim a As New frmEmailsIntegracion
+            a.Show() : a.Minutos.Value = 17 : a.Proceso.Text = "svc" : a.Inicio.Checked = False : a.Minimizar.Checked = True : a.DiasArchivo.Value = 45
+            a.btnGrabar.PerformClick() : a.Close()
+            Dim b As New frmEmailsIntegracion
+            b.Show()
+            Assert.Equal({"17", "svc", "False", "True", "45"}, {b.Minutos.Value.ToString(), b.Proceso.Text, b.Inicio.Checked.ToString(), b.Minimizar.Checked.ToString(), b.DiasArchivo.Value.ToString()})
+            b.Close()
+        Finally
+            If antes Is Nothing Then File.Delete(fichero) Else File.WriteAllBytes(fichero, antes)
+        End Try
+    End Sub
 End Class
