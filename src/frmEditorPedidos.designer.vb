@@ -179,9 +179,9 @@ Partial Class frmEditorPedidos
         Me.pREC.Name = "pREC" : Me.pREC.HeaderText = "% Rec"
         Me.TotalconIVA.Name = "TotalconIVA" : Me.TotalconIVA.HeaderText = "Total con IVA"
         Me.Ayuda.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.lblAyuda, Me.pgrPie})
-        Me.SplitContainer1.SplitterDistance = 420
         Me.ToolTip1.SetToolTip(Me.chkValidar, "Pedidos aún no enviados al ERP")
-        Me.ClientSize = New System.Drawing.Size(1280, 780)
+        Me.ClientSize = New System.Drawing.Size(1430, 780)
+        Me.SplitContainer1.SplitterDistance = 420
         Me.Name = "frmEditorPedidos"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Text = "Editor de Pedidos"
