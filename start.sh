@@ -74,3 +74,5 @@ trap 'kill $SQLPID $SMTPPID $SMSPID $PBXPID 2>/dev/null; dovecot -c $M/imap/dove
 for i in $(seq 60); do grep -q listening ~/.norvinor/sql.log && break; sleep 1; done
 cd src/bin/Release/net48
 if [ -n "${DISPLAY:-}" ]; then mono NorviNorCRM.exe; else xvfb-run -a mono NorviNorCRM.exe; fi
+# Configuración › Salir restarts the program as a new process of this exe: the stand-ins stay until it ends too
+while pgrep -f "$PWD/NorviNorCRM.exe" >/dev/null; do sleep 2; done
