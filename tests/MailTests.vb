@@ -68,7 +68,7 @@ Public Class MailTests
         f.TabControl1.SelectTab("tabEnvio") : f.Button12.PerformClick()
         f.EmailCta.Text = MiEmailDireccion : f.Retardo.Value = 0
         f.Asunto.Text = "Oferta " & c : f.Texto.Text = "Hola <Nombre>"
-        Assert.Contains("Proceso Terminado", Enviar(f))
+        Assert.Contains("Proceso Terminado", Enviar(f, f.btnEnviar))
         Dim l As List(Of String) = Recibidos("Oferta " & c)
         l.Sort()
         Assert.Equal(2, l.Count)
@@ -79,16 +79,16 @@ Public Class MailTests
         Assert.Equal(2, EjecutaBDEscalar("select CEnviados from Emailings where Localizador='" & c & "'"))
     End Sub
 
-    ' Sends the mailing and answers its closing message box; returns the box's text.
-    Private Function Enviar(f As frmMailMasivo) As String
+    ' Clicks the window's Enviar (the mailing, the Esendex test) and answers the message box it ends with; returns the box's text.
+    Private Function Enviar(f As Form, boton As Button) As String
         Dim t As New Timer With {.Interval = 200}
-        Dim caja As Boolean = False
+        Dim caja As String = Nothing
         AddHandler t.Tick, Sub()
                                Dim m = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(x) x.GetType().Name.Contains("MessageBox"))
                                If m IsNot Nothing Then t.Stop() : caja = CStr(m.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)?.GetValue(m)) : m.DialogResult = DialogResult.OK
                            End Sub
         t.Start()
-        f.btnEnviar.PerformClick()
+        boton.PerformClick()
         f.Close()
         Return caja
     End Function
@@ -105,7 +105,7 @@ Public Class MailTests
         f.TabControl1.SelectTab("tabDestinatarios") : f.btnListaT.PerformClick()
         f.TabControl1.SelectTab("tabEnvio") : f.Button12.PerformClick()
         f.EmailCta.Text = MiEmailDireccion : f.Retardo.Value = 0 : f.Asunto.Text = "Plantilla " & c
-        Assert.Contains("Proceso Terminado", Enviar(f))
+        Assert.Contains("Proceso Terminado", Enviar(f, f.btnEnviar))
         Assert.Matches("^Buenas +leo" & k & ", plantilla " & k & "\|To: .*leo" & k & "@test.local", Recibido("Plantilla " & c))
     End Sub
 
@@ -206,20 +206,12 @@ Public Class MailTests
         Dim dt As DataTable = BC.BCEsendex.GetSmsEnviadosAll(100, 1, ts, "", "")
         Assert.Single(dt.Select("Texto='" & texto & "' and [Teléfono]='600999888'"))
     End Sub
+
     <Fact>
     Public Sub SmsEsendexTest_EmptyPhone_ShowsTheRefusalInABox()
         Dim f As New frmSMSEsendexTest
         f.Show() : f.Texto.Text = "Prueba"
-        Dim caja As Boolean = False
-        Dim t As New System.Windows.Forms.Timer With {.Interval = 200}
-        AddHandler t.Tick, Sub()
-                               Dim m = System.Windows.Forms.Application.OpenForms.Cast(Of System.Windows.Forms.Form)().FirstOrDefault(Function(x) x.GetType().Name.Contains("MessageBox"))
-                               If m IsNot Nothing Then t.Stop() : caja = True : m.DialogResult = System.Windows.Forms.DialogResult.OK
-                           End Sub
-        t.Start()
-        f.btnEnviar.PerformClick()
-        f.Close()
-        Assert.True(caja)
+        Assert.Contains("400", Enviar(f, f.btnEnviar))
     End Sub
 
     ' Saves through the window and opens it again; the file in the config folder is put back as it was.
