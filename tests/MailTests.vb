@@ -68,7 +68,7 @@ Public Class MailTests
         f.TabControl1.SelectTab("tabEnvio") : f.Button12.PerformClick()
         f.EmailCta.Text = MiEmailDireccion : f.Retardo.Value = 0
         f.Asunto.Text = "Oferta " & c : f.Texto.Text = "Hola <Nombre>"
-        Assert.Contains("Proceso Terminado", Enviar(f))
+        Assert.Contains("Proceso Terminado", Enviar(f, f.btnEnviar))
         Dim l As List(Of String) = Recibidos("Oferta " & c)
         l.Sort()
         Assert.Equal(2, l.Count)
@@ -79,8 +79,8 @@ Public Class MailTests
         Assert.Equal(2, EjecutaBDEscalar("select CEnviados from Emailings where Localizador='" & c & "'"))
     End Sub
 
-    ' Sends the mailing and answers its closing message box; returns the box's text.
-    Private Function Enviar(f As frmMailMasivo) As String
+    ' Clicks the window's Enviar (the mailing, the Esendex test) and answers the message box it ends with; returns the box's text.
+    Private Function Enviar(f As Form, boton As Button) As String
         Dim t As New Timer With {.Interval = 200}
         Dim caja As String = Nothing
         AddHandler t.Tick, Sub()
@@ -88,7 +88,7 @@ Public Class MailTests
                                If m IsNot Nothing Then t.Stop() : caja = CStr(m.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)?.GetValue(m)) : m.DialogResult = DialogResult.OK
                            End Sub
         t.Start()
-        f.btnEnviar.PerformClick()
+        boton.PerformClick()
         f.Close()
         Return caja
     End Function
@@ -105,7 +105,7 @@ Public Class MailTests
         f.TabControl1.SelectTab("tabDestinatarios") : f.btnListaT.PerformClick()
         f.TabControl1.SelectTab("tabEnvio") : f.Button12.PerformClick()
         f.EmailCta.Text = MiEmailDireccion : f.Retardo.Value = 0 : f.Asunto.Text = "Plantilla " & c
-        Assert.Contains("Proceso Terminado", Enviar(f))
+        Assert.Contains("Proceso Terminado", Enviar(f, f.btnEnviar))
         Assert.Matches("^Buenas +leo" & k & ", plantilla " & k & "\|To: .*leo" & k & "@test.local", Recibido("Plantilla " & c))
     End Sub
 
@@ -205,5 +205,30 @@ Public Class MailTests
         DAO.DAOSms.GetSmsEsendexConfig()
         Dim dt As DataTable = BC.BCEsendex.GetSmsEnviadosAll(100, 1, ts, "", "")
         Assert.Single(dt.Select("Texto='" & texto & "' and [Teléfono]='600999888'"))
+    End Sub
+
+    <Fact>
+    Public Sub SmsEsendexTest_EmptyPhone_ShowsTheRefusalInABox()
+        Dim f As New frmSMSEsendexTest
+        f.Show() : f.Texto.Text = "Prueba"
+        Assert.Contains("400", Enviar(f, f.btnEnviar))
+    End Sub
+
+    ' Saves through the window and opens it again; the file in the config folder is put back as it was.
+    <Fact>
+    Public Sub ServicioEmails_Grabar_ComesBackOnOpening()
+        Dim fichero As String = GetCarpetaConfiguracion() & "ctmk.emailservice"
+        Dim antes() As Byte = If(File.Exists(fichero), File.ReadAllBytes(fichero), Nothing)
+        Try
+            Dim a As New frmEmailsIntegracion
+            a.Show() : a.Minutos.Value = 17 : a.Proceso.Text = "svc" : a.Inicio.Checked = False : a.Minimizar.Checked = True : a.DiasArchivo.Value = 45
+            a.btnGrabar.PerformClick() : a.Close()
+            Dim b As New frmEmailsIntegracion
+            b.Show()
+            Assert.Equal({"17", "svc", "False", "True", "45"}, {b.Minutos.Value.ToString(), b.Proceso.Text, b.Inicio.Checked.ToString(), b.Minimizar.Checked.ToString(), b.DiasArchivo.Value.ToString()})
+            b.Close()
+        Finally
+            If antes Is Nothing Then File.Delete(fichero) Else File.WriteAllBytes(fichero, antes)
+        End Try
     End Sub
 End Class
