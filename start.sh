@@ -73,6 +73,6 @@ export NORVINOR_IMAP=127.0.0.1:1143
 trap 'kill $SQLPID $SMTPPID $SMSPID $PBXPID 2>/dev/null; dovecot -c $M/imap/dovecot.conf stop 2>/dev/null' EXIT
 for i in $(seq 60); do grep -q listening ~/.norvinor/sql.log && break; sleep 1; done
 cd src/bin/Release/net48
-if [ -n "${DISPLAY:-}" ]; then mono NorviNorCRM.exe; else xvfb-run -a mono NorviNorCRM.exe; fi
-# Configuración › Salir restarts the program as a new process of this exe: the stand-ins stay until it ends too
-while pgrep -f "$PWD/NorviNorCRM.exe" >/dev/null; do sleep 2; done
+# Configuración › Salir restarts the program as a new process of this exe: the stand-ins (and xvfb-run's display) stay until it ends too
+RUN='mono NorviNorCRM.exe; while pgrep -f "$PWD/NorviNorCRM.exe" >/dev/null; do sleep 2; done'
+if [ -n "${DISPLAY:-}" ]; then bash -c "$RUN"; else xvfb-run -a bash -c "$RUN"; fi

@@ -646,7 +646,8 @@ Partial Public Class frmAccionesDetalle
     End Function
 
     Private Sub btnRepoducir_Click(sender As Object, e As EventArgs) Handles btnRepoducir.Click, lstGrabaciones.DoubleClick
-        If compruebaFichero(GrabacionSel()) Then Process.Start(GrabacionSel())
+        ' Mono hands no document to a player or file manager (the start fails): the reason is shown and the window stays.
+        If compruebaFichero(GrabacionSel()) Then Try : Process.Start(GrabacionSel()) : Catch ex As Exception : MsgBox(ex.Message, MsgBoxStyle.Exclamation, Text) : End Try
     End Sub
 
     Private Sub lstGrabaciones_SelectedIndexChanged(sender As Object, e As EventArgs) Handles lstGrabaciones.SelectedIndexChanged
@@ -666,7 +667,7 @@ Partial Public Class frmAccionesDetalle
     End Sub
 
     Private Sub btnAbrir_Click(sender As Object, e As EventArgs) Handles btnAbrir.Click
-        If IO.Directory.Exists(lblDestino.Text) Then Process.Start(lblDestino.Text)
+        If IO.Directory.Exists(lblDestino.Text) Then Try : Process.Start(lblDestino.Text) : Catch ex As Exception : MsgBox(ex.Message, MsgBoxStyle.Exclamation, Text) : End Try
     End Sub
 
     Private Sub btnEmailAcreditacion_Click(sender As Object, e As EventArgs) Handles btnEmailAcreditacion.Click
