@@ -81,9 +81,9 @@ Partial Public Class frmEditorPedidos
     ''' <summary>Writes line _l back to the order and its totals to the header.</summary>
     Private Sub grabaLinea(_l As Long)
         Dim c = grid.Rows(_l).Cells
-        DAOPedidos.Ejecuta("UPDATE Reservas SET CantidadV=@V, CantidadB=@B, Venta=@P, Precio=@P, PrecioNeto=@PN, Descuento=@D, pDto=@pD, IDto=@ID, Bruto=@Br, IPV=@IPV, IBA=@IBA, Base=@Ba, IIva=@IV, IReq=@IR, Total=@T WHERE Id=@Id",
+        DAOPedidos.Ejecuta("UPDATE Reservas SET CantidadV=@V, CantidadB=@B, Venta=@P, Precio=@P, PrecioNeto=@PN, Descuento=@D, pDto=@pD, IDto=@IDto, Bruto=@Br, IPV=@IPV, IBA=@IBA, Base=@Ba, IIva=@IV, IReq=@IR, Total=@T WHERE Id=@Id",
             "@V", NoNulosN(c("Cantidad").Value), "@B", NoNulosN(c("CBonif").Value), "@P", NoNulosN(c("Precio").Value), "@PN", NoNulosN(c("Precio_Hoy").Value), "@D", NoNulos(c("Descuento").Value),
-            "@pD", NoNulosN(c("%DTO").Value), "@ID", NoNulosN(c("IDTO").Value), "@Br", NoNulosN(c("Bruto").Value), "@IPV", NoNulosN(c("IPV").Value), "@IBA", NoNulosN(c("IBA").Value),
+            "@pD", NoNulosN(c("%DTO").Value), "@IDto", NoNulosN(c("IDTO").Value), "@Br", NoNulosN(c("Bruto").Value), "@IPV", NoNulosN(c("IPV").Value), "@IBA", NoNulosN(c("IBA").Value),
             "@Ba", NoNulosN(c("Base").Value), "@IV", NoNulosN(c("I_IVA").Value), "@IR", NoNulosN(c("I_REQ").Value), "@T", NoNulosN(c("Importe").Value), "@Id", NoNulosN(c("ID").Value))
         DAOPedidos.TotalesVenta(txtSr.Text, NoNulosN(txtNumero.Text))
     End Sub
@@ -134,6 +134,7 @@ Partial Public Class frmEditorPedidos
 
     Private Sub gridP_SelectionChanged(sender As Object, e As EventArgs) Handles gridP.SelectionChanged
         If gridP.Tag = "." OrElse gridP.CurrentRow Is Nothing Then Exit Sub
+        If vCambios Then GrabarCabecera()
         Dim r As DataGridViewRow = gridP.CurrentRow
         Fecha.Text = If(IsDate(r.Cells("Fecha").Value), CDate(r.Cells("Fecha").Value).ToString("dd/MM/yyyy"), "")
         txtSr.Text = NoNulos(r.Cells("SR").Value) : txtNumero.Text = NoNulosN(r.Cells("Nº").Value).ToString

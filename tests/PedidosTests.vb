@@ -131,15 +131,41 @@ Public Class PedidosTests
         f.Dispose()
     End Sub
 
+    ' The order editor on this client's orders (the newest shown), a cell of line fila typed and left by moving to the other line, as a user does.
+    Private Function Editor(fila As Integer, columna As String, texto As String) As frmEditorPedidos
+        Dim f As New frmEditorPedidos
+        f.Show() : f.txtBuscarPed.Text = "Cliente " & cliente : f.btnBuscarPed.PerformClick()
+        f.grid.CurrentCell = f.grid.Rows(fila).Cells(columna)
+        f.grid.BeginEdit(True) : f.grid.EditingControl.Text = texto
+        f.grid.CurrentCell = f.grid.Rows(1 - fila).Cells(columna)
+        Return f
+    End Function
+
     <Fact>
     Public Sub The_order_editor_shows_the_totals_of_its_lines_after_a_quantity_is_changed()
         Grabar()
-        Dim f As New frmEditorPedidos
-        f.Show() : f.txtBuscarPed.Text = "Cliente " & cliente : f.btnBuscarPed.PerformClick()
-        f.grid.CurrentCell = f.grid.Rows(0).Cells("Cantidad")
-        f.grid.BeginEdit(True) : f.grid.EditingControl.Text = "6"
-        f.grid.CurrentCell = f.grid.Rows(1).Cells("Cantidad")
+        Dim f = Editor(0, "Cantidad", "6")
         Assert.Equal(FormatCurrency(f.grid.Rows.Cast(Of DataGridViewRow).Sum(Function(r) CDbl(r.Cells("Importe").Value)), 2), f.lblImporteP.Text)
+        f.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub The_order_editor_writes_the_line_discount_amount()
+        Dim p = Grabar()
+        Dim f = Editor(0, "Descuento", "15")
+        ' 15 % off 3 x 10 is 4,50 (not the line's row id)
+        Assert.Equal(4.5, CDbl(DAOPedidos.Datos("SELECT IDto FROM Reservas WHERE PedidoSr=@Sr AND PedidoNr=@Nr AND Articulo='A1'", "@Sr", p(0), "@Nr", CLng(p(1))).Rows(0)(0)), 3)
+        f.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub Switching_orders_after_a_line_edit_keeps_each_order_header()
+        Dim p = Grabar(), q = Grabar()
+        DAOPedidos.Ejecuta("UPDATE Ventas SET Nota='Otra' WHERE PedidoSr=@Sr AND PedidoNr=@Nr", "@Sr", q(0), "@Nr", CLng(q(1)))
+        Dim f = Editor(0, "Cantidad", "6")
+        f.gridP.CurrentCell = f.gridP.Rows(1).Cells("Nº")
+        Assert.Equal(p(1), f.txtNumero.Text)
+        Assert.Equal("", DAOPedidos.Datos("SELECT ISNULL(Nota,'') FROM Ventas WHERE PedidoSr=@Sr AND PedidoNr=@Nr", "@Sr", p(0), "@Nr", CLng(p(1))).Rows(0)(0).ToString)
         f.Dispose()
     End Sub
 End Class
