@@ -45,7 +45,7 @@ Partial Public Class frmLista
         m_IDTipoContacto.ID = NoNulosN(Grid.CurrentRow.DataBoundItem("ContactoID"))
         m_IDTipoContacto.Tipo = NoNulos(Grid.CurrentRow.DataBoundItem("ContactoTipo"))
         m_IDTipoContacto = m_Contactos.AbrirContactoNotNew(m_IDTipoContacto.ID, m_IDTipoContacto.Tipo, "", "")
-        CargarGrid()
+        Mostrar(vPantalla)
     End Sub
     Private Sub lblNCampana_MouseEnter(sender As Object, e As EventArgs) Handles lblNCampana.MouseEnter
         ToolTip1.SetToolTip(Me.StatusStrip1, lblNCampana.Tag)

@@ -1,9 +1,9 @@
 Partial Public Class frmLista
     Inherits System.Windows.Forms.Form
 
-    ''' <summary>Reloads the list from the first page and leaves out the rows whose state box is unticked.</summary>
-    Private Sub Mostrar()
-        vPantalla = 0 : cboPagina.Tag = ""
+    ''' <summary>Reloads the list from the given page (the first by default) and leaves out the rows whose state box is unticked.</summary>
+    Private Sub Mostrar(Optional vPagina As Long = 0)
+        vPantalla = vPagina : cboPagina.Tag = ""
         CargarGrid()
         Dim dt As DataTable = TryCast(Grid.DataSource, DataTable)
         If dt Is Nothing Then Exit Sub
@@ -57,7 +57,7 @@ Partial Public Class frmLista
         Dim a As New Acciones.clsAccion
         a.NuevaAccion(NoNulosN(Grid.CurrentRow.DataBoundItem("ContactoID")), NoNulos(Grid.CurrentRow.DataBoundItem("ContactoTipo")), vIDLista, 0, True, vvvAplicacion)
         vComprobarAcciones = True
-        CargarGrid()
+        Mostrar(vPantalla)
     End Sub
 
     Private Sub btnAgenda_Click(sender As Object, e As EventArgs) Handles btnAgenda.Click

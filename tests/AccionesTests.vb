@@ -181,7 +181,7 @@ Public Class AccionesTests
     End Sub
 
     <Fact>
-    Public Sub The_work_list_filters_by_state_and_Accion_records_a_result_for_the_selected_row()
+    Public Sub The_work_list_filters_by_state_and_Accion_records_a_result_for_the_selected_row_and_the_list_stays_filtered()
         Dim id As Long = Preparar()
         Abrir(id).btnSinRpta.PerformClick()
         Dim otro As Long = Preparar()
@@ -194,13 +194,14 @@ Public Class AccionesTests
         l.Show() : Application.DoEvents()
         Assert.Equal(2, l.Grid.Rows.Count)
         l.btnLimpiarCombos.PerformClick()
-        l.chkSR.Checked = True : l.chkSR.Checked = False
+        l.cboTodos.SelectedIndex = 1 : l.chkSR.Checked = True : l.chkSR.Checked = False
         Assert.Equal(1, l.Grid.Rows.Count)
         Assert.Equal("1", l.Grid.Rows(0).HeaderCell.Value) : Assert.Equal(Color.White, l.Grid.Rows(0).DefaultCellStyle.BackColor)
         Cuando(Function(x) TypeOf x Is frmAccionesDetalle, Sub(f) CType(f, frmAccionesDetalle).btnNoInteresa.PerformClick())
         l.btnLlamar.PerformClick()
         Assert.True(CBool(Lista(otro)("NoInteresa")))
         Assert.Equal("NI", AccionesDe(otro).Rows(0)("Resultado"))
+        Assert.Equal(1, l.Grid.Rows.Count) : Assert.Equal(Color.Silver, l.Grid.Rows(0).DefaultCellStyle.BackColor)
         l.Dispose()
     End Sub
 
