@@ -295,7 +295,7 @@ Partial Public Class frmColaboradores
         chkFindAllContacts.Checked = False
         cboTratamiento.SelectedValue = ""
         cboTratamiento.SelectedItem = -1
-        cboPerfil.SelectedValue = ""
+        cboPerfil.SelectedValue = "" : cboPerfil.SelectedIndex = -1 ' Mono leaves item 0 selected for a value not in the list
 
 
         numIRPF.Clear()

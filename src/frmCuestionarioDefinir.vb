@@ -29,8 +29,12 @@ Public Class frmCuestionarioDefinir
         GridC.Columns("Id").Visible = False
     End Sub
 
+    Private Cargado As DataRow ' the questionnaire whose questions GridL holds: another cell of its row reloads nothing
+
     Private Sub GridC_SelectionChanged(sender As Object, e As EventArgs) Handles GridC.SelectionChanged
-        If GridC.CurrentRow Is Nothing OrElse GridC.CurrentRow.IsNewRow Then GridL.DataSource = Nothing : Exit Sub
+        If GridC.CurrentRow Is Nothing OrElse GridC.CurrentRow.IsNewRow Then GridL.DataSource = Nothing : Cargado = Nothing : Exit Sub
+        If GridC.CurrentRow.DataBoundItem.Row Is Cargado Then Exit Sub
+        Cargado = GridC.CurrentRow.DataBoundItem.Row
         GridL.DataSource = ConFilaNueva(Datos("select Id, Codigo, Orden, Pregunta, Tipo from CuestionariosLineas where Codigo=@p0 order by Orden, Id", NoNulos(GridC.CurrentRow.Cells("Codigo").Value)))
         GridL.Columns("Id").Visible = False : GridL.Columns("Codigo").Visible = False
     End Sub

@@ -79,6 +79,21 @@ Public Class ColaboradoresTests
     End Sub
 
     <Fact>
+    Public Sub Nuevo_on_a_card_shows_no_profile_and_Grabar_without_one_asks_for_it()
+        Preparar()
+        Dim o As String = Marca(), c As String = Marca() & "N"
+        EjecutaBD("insert into Colaboradores (ID, Codigo, Nombre, Perfil) values (" & o.Substring(1) & ", '" & o & "', 'Ope " & o & "', 'O')")
+        Dim F = Ficha(o)
+        F.btnNuevo.PerformClick()
+        F.txtCodigo.Text = c : F.txtNombre.Text = "Nuevo " & c
+        Responder(DialogResult.OK)
+        F.btnGrabar.PerformClick()
+        F.Close()
+        Assert.NotNull(Aviso)
+        Assert.Equal("", LeeCampo("Codigo='" & c & "'", "Colaboradores", "Perfil"))
+    End Sub
+
+    <Fact>
     Public Sub Deleting_ones_own_record_is_refused()
         Preparar()
         Dim F = Ficha("admin")

@@ -128,6 +128,22 @@ Public Class ConfiguracionTests
     End Sub
 
     <Fact>
+    Public Sub A_question_typed_stays_when_another_cell_of_its_questionnaires_row_is_chosen()
+        Db.Conectar()
+        Dim m As String = Marca()
+        EjecutaBD("insert into Cuestionarios (Codigo, Descripcion, Orden) values ('" & m & "', 'Encuesta " & m & "', '" & m & "')")
+        Dim F As New frmCuestionarioDefinir
+        F.Show()
+        Dim q As DataGridViewRow = F.GridC.Rows.Cast(Of DataGridViewRow).First(Function(r) NoNulos(r.Cells("Codigo").Value) = m)
+        F.GridC.CurrentCell = q.Cells("Codigo")
+        F.GridL.CurrentCell = F.GridL.Rows(F.GridL.RowCount - 1).Cells("Pregunta") : F.GridL.BeginEdit(True) : F.GridL.EditingControl.Text = "¿" & m & "?" : F.GridL.EndEdit()
+        F.GridC.CurrentCell = q.Cells("Descripcion")
+        F.btnGrabar.PerformClick()
+        Assert.Equal("¿" & m & "?", LeeCampo("Codigo='" & m & "'", "CuestionariosLineas", "Pregunta"))
+        F.Dispose()
+    End Sub
+
+    <Fact>
     Public Sub New_routes_take_the_next_route_number()
         Db.Conectar()
         Dim m As String = Marca()
