@@ -124,6 +124,18 @@ Public Class ConfiguracionTests
         Assert.Equal("Encuesta " & m, ObtenerDatos("select Descripcion from Cuestionarios where Codigo='" & m & "'").Rows(0)(0))
         Assert.Equal({"¿" & m & "?", "¿2" & m & "?"}, ObtenerDatos("select Pregunta from CuestionariosLineas where Codigo='" & m & "' order by Id").Rows.Cast(Of DataRow).Select(Function(r) NoNulos(r(0))))
         Assert.Equal(n, Vacias())
+        ' Chosen as the last, then deleted by a click on its row header, Delete and Grabar; the other questionnaire stays
+        EjecutaBD("insert into Cuestionarios (Codigo, Descripcion) values ('Z" & m & "', 'Otra')")
+        EjecutaBD("update Cuestionarios set Orden='~" & m & "' where Codigo='" & m & "'") : F.btnGrabar.PerformClick()
+        Dim q As DataGridViewRow = F.GridC.Rows.Cast(Of DataGridViewRow).First(Function(r) NoNulos(r.Cells("Codigo").Value) = m)
+        F.GridC.FirstDisplayedScrollingRowIndex = q.Index : F.GridC.CurrentCell = q.Cells("Descripcion")
+        Dim h As Rectangle = F.GridC.GetCellDisplayRectangle(-1, q.Index, False)
+        Dim Llama = Sub(paso As String, e As EventArgs) GetType(DataGridView).GetMethod(paso, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(F.GridC, {e})
+        For Each paso In {"OnMouseDown", "OnMouseUp"}
+            Llama(paso, New MouseEventArgs(MouseButtons.Left, 1, h.X + h.Width \ 2, h.Y + h.Height \ 2, 0))
+        Next
+        Llama("OnKeyDown", New KeyEventArgs(Keys.Delete)) : F.btnGrabar.PerformClick()
+        Assert.Equal({"Z" & m}, ObtenerDatos("select Codigo from Cuestionarios where Codigo like '%" & m & "'").Rows.Cast(Of DataRow).Select(Function(r) r(0)))
         F.Dispose()
     End Sub
 
