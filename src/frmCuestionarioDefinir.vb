@@ -32,7 +32,7 @@ Public Class frmCuestionarioDefinir
     Private Cargado As DataRow ' the questionnaire whose questions GridL holds: another cell of its row reloads nothing
 
     Private Sub GridC_SelectionChanged(sender As Object, e As EventArgs) Handles GridC.SelectionChanged
-        If GridC.CurrentRow Is Nothing OrElse GridC.CurrentRow.IsNewRow OrElse GridC.CurrentRow.DataBoundItem Is Nothing Then GridL.DataSource = Nothing : Cargado = Nothing : Exit Sub
+        If GridC.CurrentRow Is Nothing OrElse GridC.CurrentRow.DataBoundItem Is Nothing Then GridL.DataSource = Nothing : Cargado = Nothing : Exit Sub
         If GridC.CurrentRow.DataBoundItem.Row Is Cargado Then Exit Sub
         Cargado = GridC.CurrentRow.DataBoundItem.Row
         GridL.DataSource = ConFilaNueva(Datos("select Id, Codigo, Orden, Pregunta, Tipo from CuestionariosLineas where Codigo=@p0 order by Orden, Id", NoNulos(GridC.CurrentRow.Cells("Codigo").Value)))

@@ -95,8 +95,8 @@ Partial Public Class frmEditorPedidos
                     If ty = "CBonif" Then lblCBonif.Tag = "." Else lblCBonif.Tag = ""
                     vCambios = True
                     CalcularLinea()
-                    calcularTotales()
                     grabaLinea(vLinea)
+                    calcularTotales()
             End Select
         Catch ex As Exception
             ' This is cleared on failure so that a thrown calculation does not block every later

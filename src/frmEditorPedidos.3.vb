@@ -69,13 +69,12 @@ Partial Public Class frmEditorPedidos
         vNombre = lblNombre.Text : vEmail = lblEmail.Text : _TipoRE = If(NoNulos(r("TipoRE")) = "", "N", NoNulos(r("TipoRE")))
     End Sub
 
-    ''' <summary>Reprices line vLinea: today's price is the price less the discount, then BC.Venta works out gross, base, VAT and surcharge; the line is written back, so the totals read it.</summary>
+    ''' <summary>Reprices line vLinea: today's price is the price less the discount, then BC.Venta works out gross, base, VAT and surcharge.</summary>
     Private Sub CalcularLinea()
         _Calculando = True
         grid.Rows(vLinea).Cells("Precio_Hoy").Value = Venta.NetoDesdepDto(NoNulosN(grid.Rows(vLinea).Cells("Precio").Value), Venta.pDtoDesdeDescuento(Replace(NoNulos(grid.Rows(vLinea).Cells("Descuento").Value), ".", ",")))
         Venta.CalcularLinea(grid, vLinea)
         _Calculando = False
-        grabaLinea(vLinea)
     End Sub
 
     ''' <summary>Writes line _l back to the order and its totals to the header.</summary>
@@ -158,6 +157,7 @@ Partial Public Class frmEditorPedidos
         LeerPedido()
         vLinea = grid.Rows.Count - 1
         CalcularLinea()
+        grabaLinea(vLinea)
         calcularTotales()
     End Sub
 
