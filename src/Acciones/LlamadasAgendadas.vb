@@ -40,6 +40,7 @@ Public Class LlamadasAgendadas
             Dim f As New frmLlamadasAgendadas
             f.Operador = vvvUsu
             f.ShowDialog()
+            f.Dispose()
         Else
             rs.Dispose()
         End If
