@@ -86,7 +86,9 @@ Public Class clsAccion
         f.IsPredictiva = isPredictiva
         f.IsModal = isModal
         f.EditarAccionSoloLectura()
-        f.Dispose() ' Desde la función llamadora hay que liberar los recursos
+        If isModal Then
+            f.Dispose() ' Desde la función llamadora hay que liberar los recursos
+        End If
         Cursor.Current = Cursors.Default
         EditarSoloLectura = True
 	End Function
