@@ -173,7 +173,7 @@ Public Class BCAcciones
 
         ' StreamWriter(path) overwrites an existing file, so two calls by the same user that
         ' produce the same timestamp text keep only the last one.
-        XRuta += vvvUsu & "_" & Format(Now, "yyyyMMdd hhmmss") & ".ics"
+        XRuta += vvvUsu & "_" & Format(Now, "yyyyMMdd HHmmss") & ".ics"
 
         Dim ics As New System.IO.StreamWriter(XRuta)
 
@@ -183,8 +183,8 @@ Public Class BCAcciones
         Dim hastaFecha As Date = DateAdd(DateInterval.Hour, 1, desdeFecha)
 
         ' A start at 10:30 gives the time part 103000, and the end gives 113000.
-        Dim desdeFechaCadena As String = Format(desdeFecha, "yyyyMMdd") & "T" & Format(desdeFecha, "HHmmss") & "Z"
-        Dim hastaFechaCadena As String = Format(hastaFecha, "yyyyMMdd") & "T" & Format(hastaFecha, "HHmmss") & "Z"
+        Dim desdeFechaCadena As String = Format(desdeFecha, "yyyyMMdd") & "T" & Format(desdeFecha, "HHmmss")
+        Dim hastaFechaCadena As String = Format(hastaFecha, "yyyyMMdd") & "T" & Format(hastaFecha, "HHmmss")
 
         Dim FechaCadena As String = Format(Now(), "yyyyMMdd") & "T" & Format(Now(), "HHmmss") & "Z"
 
