@@ -14,9 +14,10 @@ Public Class BCAgenda
 
         If compruebaDirectorio(XRuta) = False Then MkDir(XRuta)
 
-        XRuta += usuario & "_" & Format(Now(), "yyyyMMdd hhmmss") & ".ics"
+        XRuta += usuario & "_" & Format(Now(), "yyyyMMdd HHmmss") & ".ics"
 
         Dim ics As New System.IO.StreamWriter(XRuta)
+        Try
 
         ' CDate gives an unspecified-kind date, which ToUniversalTime treats as local. With a
         ' +01:00 offset, 10:30 local becomes 093000Z, and that matches the "Z" suffix and the UTC
@@ -28,7 +29,7 @@ Public Class BCAgenda
         Dim desdeFechaCadena As String = Format(desdeFecha, "yyyyMMdd") & "T" & Format(desdeFecha, "HHmmss") & "Z"
         Dim hastaFechaCadena As String = Format(hastaFecha, "yyyyMMdd") & "T" & Format(hastaFecha, "HHmmss") & "Z"
 
-        Dim FechaCadena As String = Format(Now, "yyyyMMdd") & "T" & Format(Now, "HHmmss") & "Z"
+        Dim FechaCadena As String = Format(Date.UtcNow, "yyyyMMdd") & "T" & Format(Date.UtcNow, "HHmmss") & "Z"
 
         Dim vAsunto As String
         Dim vCuerpo As String
@@ -71,7 +72,9 @@ Public Class BCAgenda
         ics.WriteLine("END:VCALENDAR")
 
         ics.Close()
-        ics.Dispose()
+        Finally
+            ics.Dispose()
+        End Try
 
         Return XRuta
     End Function
