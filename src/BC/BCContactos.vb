@@ -79,7 +79,7 @@ Public Class BCContactos
         If ContactoTipo = "" Then Return ""
         ' Only the first two letters are compared, ignoring case, so "clientes" and "CLIENTE" both
         ' give "C". An empty code returns "" while other unknown text returns Nothing.
-        Select Case ContactoTipo.ToUpper.Substring(0, 2)
+        Select Case Strings.Left(ContactoTipo.ToUpper, 2)
             Case "CL"
                 Return "C"
             Case "PO"
