@@ -205,6 +205,11 @@ Public Class MailTests
         DAO.DAOSms.GetSmsEsendexConfig()
         Dim dt As DataTable = BC.BCEsendex.GetSmsEnviadosAll(100, 1, ts, "", "")
         Assert.Single(dt.Select("Texto='" & texto & "' and [Teléfono]='600999888'"))
+        ' Paging through every page also fetches the last, partial one.
+        SMS.EnviarSMS("t", "Eva Gil", 0, "C", "600999888", texto, False, False)
+        SMS.EnviarSMS("t", "Eva Gil", 0, "C", "600999888", texto, False, False)
+        Dim total As Long
+        Assert.Equal(CInt(ts) + 2, BC.BCEsendex.GetSmsEnviadosAll(CInt(ts) + 1, -1, total, "", "").Rows.Count)
     End Sub
 
     <Fact>

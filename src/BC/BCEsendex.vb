@@ -38,7 +38,7 @@ Public Class BCEsendex
         ' was not requested.
         If ts <= registros Or Not bucle Then Exit Function
 
-        total = ts / registros
+        total = Math.Ceiling(ts / registros)
 
         ' Each later page costs one more provider call, and its rows are appended to the same
         ' table.
@@ -64,10 +64,10 @@ Public Class BCEsendex
         For Each s In sentMessages.Messages
             ' The dates are compared as "yyyy/MM/dd" text, so desde and hasta must use that same
             ' form for the ordering to hold.
-            If ValidateFecha(desde, hasta, s.DeliveredAt.Value.ToString("yyyy/MM/dd")) Then
+            If ValidateFecha(desde, hasta, If(s.DeliveredAt.HasValue, s.DeliveredAt.Value.ToString("yyyy/MM/dd"), "")) Then
                 Dim r As DataRow = t.NewRow
                 r("ID") = s.Id.ToString
-                r("Fecha") = IIf(IsDate(s.DeliveredAt.Value.ToString), s.DeliveredAt.Value.ToString("dd/MM/yyyy HH:mm:ss"), "")
+                r("Fecha") = If(s.DeliveredAt.HasValue, s.DeliveredAt.Value.ToString("dd/MM/yyyy HH:mm:ss"), "")
                 r("Texto") = s.Summary
                 r("Teléfono") = s.Recipient.PhoneNumber
                 r("Resultado") = s.Status.ToString
