@@ -10,7 +10,7 @@ Public Class BCPedidos
                 Return Nothing
             End If
         End If
-        Return DAO.DAOPedidos.Pedidos_GetForEditor(CDate(fecha), controlfecha, filtro)
+        Return DAO.DAOPedidos.Pedidos_GetForEditor(If(IsDate(fecha), CDate(fecha), Date.MinValue), controlfecha, filtro)
     End Function
     '
     Public Shared Function Pedidos_GetForEditorVerify(ByVal fecha As String, ByVal controlfecha As Boolean, ByVal filtro As String) As DataTable
@@ -20,7 +20,7 @@ Public Class BCPedidos
                 Return Nothing
             End If
         End If
-        Return DAO.DAOPedidos.Pedidos_GetForEditorVerify(CDate(fecha), controlfecha, filtro)
+        Return DAO.DAOPedidos.Pedidos_GetForEditorVerify(If(IsDate(fecha), CDate(fecha), Date.MinValue), controlfecha, filtro)
     End Function
     '
     Public Shared Sub ShowStockShopingCart(ByRef gv As DataGridView)
