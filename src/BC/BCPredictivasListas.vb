@@ -13,10 +13,9 @@ Public Class BCPredictivasListas
         i.RONDA = 1
         i.CAMPANA = vcampana
         i.LISTA = vlista
-        ' The text round trip drops the time of day, so DESDE and HASTA both hold today; CDate
-        ' reads the text back in the current culture.
-        i.DESDE = CDate(Now.ToString("dd/MM/yyyy"))
-        i.HASTA = CDate(Now.ToString("dd/MM/yyyy"))
+        ' Taking the date part drops the time of day, so DESDE and HASTA both hold today.
+        i.DESDE = Now.Date
+        i.HASTA = Now.Date
         i.INTENTOS = 4
         i.T1_DESDE = ""
         i.T1_HASTA = ""
