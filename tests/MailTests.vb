@@ -195,6 +195,22 @@ Public Class MailTests
         End Using
     End Sub
     <Fact>
+    Public Sub SmsMensatek_TextWithAmpersandPlusAndPercent_ReachesTheGatewayWhole()
+        Dim url As String = "http://127.0.0.1:18082/"
+        Using gw As New Net.HttpListener
+            gw.Prefixes.Add(url) : gw.Start()
+            vvvSMSConfigWS = New Model.SMSConfigWS With {.Servidor = url, .Enviar = "enviar", .Usuario = "u", .PWD = "p", .Remitente = "CRM"}
+            Dim mensaje As String = Nothing
+            Dim t = Threading.Tasks.Task.Run(Sub()
+                                                 Dim c = gw.GetContext() : mensaje = c.Request.QueryString("Mensaje")
+                                                 c.Response.Close()
+                                             End Sub)
+            BC.BCSMS.MensatekEnviarSMS("600111222", "Pan & vino + 10% dto.")
+            Assert.True(t.Wait(5000))
+            Assert.Equal("Pan & vino + 10% dto.", mensaje)
+        End Using
+    End Sub
+    <Fact>
     Public Sub SmsEsendex_SentThroughTheGateway_IsInTheSentList()
         EjecutaBD("UPDATE SMSConfigWS SET Activo=0")
         EjecutaBD("INSERT INTO SMSConfigWS (Codigo,LimiteCaracteres,Activo,Proveedor,Usuario,PWD,Licencia,Remitente) VALUES ('E',160,1,'ESENDEX','u','" &

@@ -44,20 +44,20 @@ Public Class BCSMS
     'mensatek medio
     Public Shared Function MensatekEnviarSMS(ByVal telefono As String, ByVal texto As String) As String
         Try
-            Dim _GetHtml As New System.Net.WebClient
+            Using _GetHtml As New System.Net.WebClient
             _GetHtml.Headers.Add("user-agent", "Mozilla/4.0 (compatible; MSIE 6.0; Windows NT 5.2; .NET CLR 1.0.3705;)")
             _GetHtml.QueryString.Add("Correo", vvvSMSConfigWS.Usuario)      'add keys after url
             _GetHtml.QueryString.Add("Passwd", vvvSMSConfigWS.PWD)
             _GetHtml.QueryString.Add("Remitente", vvvSMSConfigWS.Remitente)
             _GetHtml.QueryString.Add("Destinatarios", telefono)
-            _GetHtml.QueryString.Add("Mensaje", texto)
+            _GetHtml.QueryString.Add("Mensaje", Uri.EscapeDataString(texto))
             _GetHtml.QueryString.Add("Descuento", "0")
             _GetHtml.QueryString.Add("Resp", "JSON")                        'JSON - XML - TXT
 
             ' Servidor and Enviar are joined as they stand, so their slashes must line up.
             Dim _Url As String = vvvSMSConfigWS.Servidor & vvvSMSConfigWS.Enviar
 
-            Dim _OpenUrl As IO.Stream = _GetHtml.OpenRead(_Url)             'prepares to open the designated URL
+            Using _OpenUrl As IO.Stream = _GetHtml.OpenRead(_Url)           'prepares to open the designated URL
             Dim _SReader As New IO.StreamReader(_OpenUrl)                   'reads data in the stream
             Dim _DownloadedHtml As String = _SReader.ReadToEnd              'dumps all the read data to _DownloadedHtml
             _OpenUrl.Close()                                                'close all the open stuff
@@ -65,6 +65,8 @@ Public Class BCSMS
             _SReader.Dispose()
 
             Return _DownloadedHtml
+            End Using
+            End Using
         Catch ex As Exception
             MsgBox(ex.Message)
             Return ""
@@ -75,13 +77,13 @@ Public Class BCSMS
     Public Shared Function MensatekEnviarSMSCertificado(ByVal telefono As String, ByVal texto As String) As String
         Try
             Dim c As SMSConfigWS = vvvSMSConfigWS
-            Dim _GetHtml As New System.Net.WebClient
+            Using _GetHtml As New System.Net.WebClient
             _GetHtml.Headers.Add("user-agent", "Mozilla/5.0")
             _GetHtml.QueryString.Add("Correo", c.Usuario)      'add keys after url
             _GetHtml.QueryString.Add("Passwd", c.PWD)
             _GetHtml.QueryString.Add("Remitente", c.Remitente)
             _GetHtml.QueryString.Add("Destinatarios", telefono)
-            _GetHtml.QueryString.Add("Mensaje", texto)
+            _GetHtml.QueryString.Add("Mensaje", Uri.EscapeDataString(texto))
             _GetHtml.QueryString.Add("Descuento", "0")
             _GetHtml.QueryString.Add("Resp", "JSON")                        'JSON - XML - TXT
             ' Report fields are sent only when REPORT_TYPE is "1" and REPORT_EMAIL is not empty;
@@ -116,7 +118,7 @@ Public Class BCSMS
 
             Dim _Url As String = vvvSMSConfigWS.Servidor & vvvSMSConfigWS.EnviarVerbo
 
-            Dim _OpenUrl As IO.Stream = _GetHtml.OpenRead(_Url)             'prepares to open the designated URL
+            Using _OpenUrl As IO.Stream = _GetHtml.OpenRead(_Url)           'prepares to open the designated URL
             Dim _SReader As New IO.StreamReader(_OpenUrl)                   'reads data in the stream
             Dim _DownloadedHtml As String = _SReader.ReadToEnd              'dumps all the read data to _DownloadedHtml
             _OpenUrl.Close()                                                'close all the open stuff
@@ -124,6 +126,8 @@ Public Class BCSMS
             _SReader.Dispose()
 
             Return _DownloadedHtml
+            End Using
+            End Using
         Catch ex As Exception
             MsgBox(ex.Message)
             Return ""
