@@ -24,7 +24,7 @@ Public Class BCSendinBlue
         SetApliKey()
 
         Dim apiInstance As New TransactionalEmailsApi
-        Dim templateStatus As Boolean = False
+        Dim templateStatus As Boolean? = Nothing
         Dim limit As Long = 50
         Dim offset As Long = 0
         Dim sort As String = "asc"      ' String | Sort the results in the ascending/descending order of record creation. Default order is descending if `sort` is not passed | (optional)  (default to desc)
@@ -171,7 +171,8 @@ Public Class BCSendinBlue
             Dim vCC() As String = cc.Split(";")
             If vCC.Length > 0 Then
                 For Idx As Integer = 0 To vCC.Length - 1
-                    Dim ccDest As New SendSmtpEmailCc(vCC(Idx)) 'SendSmtpEmailCc (string Required, name Optional)
+                    If String.IsNullOrWhiteSpace(vCC(Idx)) Then Continue For
+                    Dim ccDest As New SendSmtpEmailCc(vCC(Idx).Trim()) 'SendSmtpEmailCc (string Required, name Optional)
                     vCCs.Add(ccDest)
                 Next
             End If
@@ -183,7 +184,8 @@ Public Class BCSendinBlue
             Dim vBCC() As String = bcc.Split(";")
             If vBCC.Length > 0 Then
                 For Idx As Integer = 0 To vBCC.Length - 1
-                    Dim bccDest As New SendSmtpEmailBcc(vBCC(Idx)) 'SendSmtpEmailBcc (string Required, name Optional)
+                    If String.IsNullOrWhiteSpace(vBCC(Idx)) Then Continue For
+                    Dim bccDest As New SendSmtpEmailBcc(vBCC(Idx).Trim()) 'SendSmtpEmailBcc (string Required, name Optional)
                     vBCCs.Add(bccDest)
                 Next
             End If
