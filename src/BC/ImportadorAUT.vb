@@ -119,7 +119,7 @@ Public Class ImportadorAUT
 
                     GrabarLogAUT(_lb, "I", "ImportadorAUT", "CompruebaFicheros", String.Format("Va a leer Fichero ({0}) ", FichImp))
                     tb = DAOImportTeleventa.GetFileXLSAUT(FichImp, _lb)
-                    GrabarLogAUT(_lb, "I", "ImportadorAUT", "CompruebaFicheros", String.Format("Fichero ({0}) tiene ({1}) registros", FichImp, tb.Rows.Count.ToString))
+                    GrabarLogAUT(_lb, "I", "ImportadorAUT", "CompruebaFicheros", String.Format("Fichero ({0}) tiene ({1}) registros", FichImp, If(tb Is Nothing, 0, tb.Rows.Count).ToString))
 
                     'MOVER FICHERO DE IMPORTACION A LOG
                     Dim DirectorioLog As String = CompruebaDirectorioLog()
@@ -455,8 +455,9 @@ Public Class ImportadorAUT
 
         Catch ex As Exception
             GrabarLogAUT(_lb, "C", "ImportadorAUT", "TeleventaImportAUT.BorrarInsertar", ex.Message)
-            mTransa.Rollback()
+            If mTransa IsNot Nothing AndAlso mTransa.Connection IsNot Nothing Then mTransa.Rollback()
             Progreso.Ocultar()
+            BorrarInsertar = -1
         End Try
 
 
@@ -536,6 +537,8 @@ Public Class ImportadorAUT
                                     Else
                                         posClient = i_Dias(c) + 7
                                     End If
+                                Else
+                                    Continue For
                                 End If
 
                                 If i_Orden.Count - 1 >= c Then
@@ -688,7 +691,7 @@ Public Class ImportadorAUT
                 Dim ListaFestivos_Cp_Mas_A As New List(Of DTOInhabil)
 
                 'RECOJO LOS FESTIVOS DE HOY POR SI LOS HAY
-                SQL = String.Format("select ID,CP from Inhabiles where fecha='{0:dd/MM/yyyy}'", Date.Today.ToString.Substring(0, 10))
+                SQL = String.Format(Globalization.CultureInfo.InvariantCulture, "select ID,CP from Inhabiles where fecha='{0:dd/MM/yyyy}'", Date.Today)
                 dt = ObtenerDatos(SQL)
                 If dt.Rows.Count > 0 Then
                     For Each r As DataRow In dt.Rows
@@ -710,8 +713,8 @@ Public Class ImportadorAUT
 
                 'RECOJO LOS FESTIVOS DEL DIA QUE VIENE A VER SI MAÑANA HAY FESTIVOS GENERALES
                 Dim Festivo_CPNulo_A As Boolean = False
-                SQL = String.Format("select * from Inhabiles where fecha='{0:dd/MM/yyyy}'",
-                                    DateAdd("d", auxDia, Date.Today).ToString("dd/MM/yyyy").Substring(0, 10))
+                SQL = String.Format(Globalization.CultureInfo.InvariantCulture, "select * from Inhabiles where fecha='{0:dd/MM/yyyy}'",
+                                    DateAdd("d", auxDia, Date.Today))
                 dt = ObtenerDatos(SQL)
                 If dt.Rows.Count > 0 Then
                     For Each r As DataRow In dt.Rows
@@ -762,7 +765,7 @@ Public Class ImportadorAUT
                         If NoNulos(listaCPinhabiles.CP) <> "" Then
                             Dim posFestivo As Integer = listaCPinhabiles.CP.Length
                             If posFestivo > 0 Then
-                                ContactosDia.RemoveAll(Function(p) p.CP.IndexOfAny(listaCPinhabiles.CP) <> 0)
+                                ContactosDia.RemoveAll(Function(p) p.CP.StartsWith(listaCPinhabiles.CP))
                             End If
                         End If
                     Next
@@ -776,7 +779,7 @@ Public Class ImportadorAUT
                             If NoNulos(listaCPinhabiles.CP) <> "" Then
                                 Dim posFestivo As Integer = listaCPinhabiles.CP.Length
                                 If posFestivo > 0 Then
-                                    ContactosDia_A.RemoveAll(Function(p) p.CP.IndexOfAny(listaCPinhabiles.CP) <> 0)
+                                    ContactosDia_A.RemoveAll(Function(p) Not p.CP.StartsWith(listaCPinhabiles.CP))
                                 End If
                             End If
                         Next
@@ -820,7 +823,10 @@ Public Class ImportadorAUT
                 End If
             End If
 
-            BorrarInsertar(_tb, _campana, _borraranteriores, _tf, _lb, _vvvArgServiceImport)
+            If BorrarInsertar(_tb, _campana, _borraranteriores, _tf, _lb, _vvvArgServiceImport) <> 0 Then
+                ImportAUT_BGR = -1
+                Exit Try
+            End If
 
             ImportAUT_BGR = 0
         Catch ex As Exception
@@ -849,7 +855,10 @@ Public Class ImportadorAUT
                 End If
             End If
 
-            BorrarInsertar(_tb, _campana, _borraranteriores, _tf, _lb, _vvvArgServiceImport)
+            If BorrarInsertar(_tb, _campana, _borraranteriores, _tf, _lb, _vvvArgServiceImport) <> 0 Then
+                ImportAUT_GALVOVEL = -1
+                Exit Try
+            End If
 
             ImportAUT_GALVOVEL = 0
         Catch ex As Exception
@@ -866,7 +875,7 @@ Public Class ImportadorAUT
     Private Shared Function ContactosDia_GALVOVEL(ByRef _dia As Long) As List(Of DTORLCOrdenAccion)
         ' Returns one entry per occurrence of _dia in each client's ContactoDia, so a client
         ' listing the day twice gets two entries. LIKE only narrows the rows. The exact test is
-        ' the CDbl comparison below, so "2,3" is read for day 2 and day 3 but "23" for neither.
+        ' the numeric comparison below, so "2,3" is read for day 2 and day 3 but "23" for neither.
         Try
             Dim sSql As String
             Dim dt As DataTable
@@ -897,7 +906,8 @@ Public Class ImportadorAUT
                         contList_Orden = Split(contactoOrden, ",")
 
                         For x As Long = 0 To itm_contactoDia.Count - 1
-                            If CDbl(itm_contactoDia(x)) = _dia Then
+                            Dim diaLeido As Double
+                            If Double.TryParse(itm_contactoDia(x), diaLeido) AndAlso diaLeido = _dia Then
                                 ' The order text is copied as it is; CreaAcciones reads it as a
                                 ' time of day.
                                 If contList_Orden.Count - 1 >= x Then
@@ -1118,7 +1128,7 @@ Public Class ImportadorAUT
                 If InStr(campos, "MODULO") = 0 Then SalidaCampos += "Modulo (Código promoción) "
                 If InStr(campos, "ARTICULO") = 0 Then SalidaCampos += "Articulo (Código artículo) "
                 If InStr(campos, "LOTE") = 0 Then SalidaCampos += "Lote (A1,B1 ...) "
-                If InStr(campos, "TIPO") = 0 Then SalidaCampos += "Tipo (F Facturable R Regalo) "
+                If InStr("|" + campos, "|TIPO|") = 0 Then SalidaCampos += "Tipo (F Facturable R Regalo) "
                 Return SalidaCampos
             Case "C"
                 If InStr(campos, "CODIGO") = 0 Then SalidaCampos += "Codigo (Código cliente) "
