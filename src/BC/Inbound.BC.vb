@@ -34,6 +34,7 @@ Public Class Inbound
     ''' </summary>
     Public Shared Function ChangeCallState(_Telefono As String, _function As String, _idllamada As Long, _idaccion As Long,
                                            _idLista As Long, _contactoid As Long, _contactotipo As String) As Long
+        Dim fileResume As IO.StreamWriter = Nothing
         Try
             Dim dirFile As String
             Dim elFichero As String
@@ -48,7 +49,7 @@ Public Class Inbound
             fileSummary = elFichero & String.Format("Calls.log")
             elFichero = elFichero & String.Format("{0}.log", _Telefono)
             ' Opened in append mode before the branch; each branch writes one line and closes it.
-            Dim fileResume As New IO.StreamWriter(fileSummary, True, System.Text.Encoding.Default)
+            fileResume = New IO.StreamWriter(fileSummary, True, System.Text.Encoding.Default)
             Dim fs As IO.StreamWriter
 
             Select Case _function
@@ -88,6 +89,7 @@ Public Class Inbound
             fileResume.Dispose()
             Return demoValue
         Catch ex As Exception
+            If fileResume IsNot Nothing Then fileResume.Dispose()
             GrabarLog("Inbound.BC", "ChangeCallState", ex.Message)
             Return 0
         End Try
@@ -171,7 +173,7 @@ Public Class Inbound
         ' Must come out at least 1; with 0, the division and Mod below throw.
         VerticalMax = (PantallaAltura - 100) / (FormAltura + 10)
         Division2 = (PantallaAnchura - 100) / (FormAnchura + 10)
-        Division = CallNumber / VerticalMax : horizontal = CallNumber Mod VerticalMax
+        Division = Math.Ceiling(CallNumber / VerticalMax) : horizontal = CallNumber Mod VerticalMax
         Dim vertical As Long
         vertical = CallNumber
         If (vertical > VerticalMax) Then
