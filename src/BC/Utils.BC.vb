@@ -131,8 +131,8 @@ Public Class Utils
                     arLlamada = Split(_diasllamada, ",")
                     arDiasEnvio = Split(_diasenvio, ",")
                 Else
-                    arLlamada(0) = _diasllamada
-                    arDiasEnvio(0) = _diasenvio
+                    arLlamada = Split(_diasllamada, ",")
+                    arDiasEnvio = Split(_diasenvio, ",")
                 End If
 
                 iDayEnvio = 0
@@ -151,7 +151,7 @@ Public Class Utils
                     Integer.TryParse(_diasenvio, iDayEnvio)
                 End If
                 ' When today isn't listed, this takes the first send day after today. If none is
-                ' later, the loop ends on the last entry.
+                ' later and the last one is before today, it takes the first entry, in the next week.
                 If iDayEnvio = 0 And arDiasEnvio.Length > 0 Then
                     For ie As Integer = 0 To arDiasEnvio.Length - 1
                         Integer.TryParse(arDiasEnvio(ie), iDayEnvio)
@@ -159,6 +159,7 @@ Public Class Utils
                             Exit For
                         End If
                     Next
+                    If iDayEnvio < numDiaSemana Then Integer.TryParse(arDiasEnvio(0), iDayEnvio)
                 End If
 
                 Dim sumarDiasEnvio As Integer
@@ -201,8 +202,9 @@ Public Class Utils
 
             End Select
         Catch ex As Exception
-            ' After the warning the function falls through and returns the default Date value.
+            ' After the warning the function returns the current date, as the argument checks do.
             Avisos.Exclamacion("Error Catch:" & ex.Message, "Obtener Siguiente hábil")
+            Return Now
         End Try
 
     End Function
@@ -302,7 +304,7 @@ Public Class Utils
             nStyle = Globalization.NumberStyles.AllowDecimalPoint Or Globalization.NumberStyles.AllowThousands
             Cultura = Globalization.CultureInfo.CreateSpecificCulture("es-ES")
             ' Parsed as es-ES, where comma is the decimal point and dot the thousands separator.
-            Double.TryParse(importe, nStyle, Cultura, iv)
+            Double.TryParse(importe.Replace(".", ","), nStyle, Cultura, iv)
 
             tbValidar.Text = Format(iv, formato)
             Return True
@@ -327,7 +329,7 @@ Public Class Utils
             separadorDecimal = System.Globalization.CultureInfo.CurrentCulture.NumberFormat.CurrencyDecimalSeparator
             'Quitar separadores decimales
             If separadorDecimal = "." Then
-                strValor = Replace(strValor, ",", ".")
+                strValor = Replace(Replace(strValor, ",", ""), ".", ",")
             Else
                 strValor = Replace(strValor, ".", ",")
             End If
@@ -372,7 +374,7 @@ Public Class Utils
         If total <> 0 And valor <> 0 Then
             valorporcentaje = (valor * 100) / total
         End If
-        l.Text = String.Format("{0} ({1})%", fmtEntero(valor), fmtEntero(valorporcentaje))
+        l.Text = String.Format("{0} ({1}%)", fmtEntero(valor), fmtEntero(valorporcentaje))
 
     End Sub
 
