@@ -36,7 +36,9 @@ Public Class Venta
                     End If
                     'Calculamos nº de veces que aplica la promoción a lo pedido
                     'Calculo nuevo 23/07/2019
-                    _AuxNumeroAplicaciones = Int(_cantidad / _AuxCantidadPromo)
+                    If _AuxCantidadPromo <> 0 Then
+                        _AuxNumeroAplicaciones = Int(_cantidad / _AuxCantidadPromo)
+                    End If
                     If _cantidad >= _AuxCantidadPromo Then
                         _AuxCantidadBonificada = _AuxNumeroAplicaciones * _AuxBonificacionPromo
                     End If
@@ -78,6 +80,10 @@ Public Class Venta
             _AuxCantidadPromo = Mid(_promo, 1, _AuxPos - 1)
         Else
             _AuxCantidadPromo = 0
+        End If
+
+        If _AuxCantidadPromo = 0 Then
+            Return _cantidad
         End If
 
         'Calculamos nº de veces que aplica la promoción a lo pedido
@@ -710,17 +716,17 @@ Public Class Venta
         End If
 
         'Revisamos si se ha indicado la campaña en la ubicación de los pedidos
-        If MiRutaArchivoPedidos.IndexOf("{campaña}") <> 0 Then
+        If MiRutaArchivoPedidos.IndexOf("{campaña}") <> -1 Then
             rutaArchivo = rutaArchivo.Replace("{campaña}", campana)
         End If
 
         'Revisamos si se ha indicado el nemonico en la ubicación de los pedidos
-        If MiRutaArchivoPedidos.IndexOf("{nemonico}") <> 0 Then
+        If MiRutaArchivoPedidos.IndexOf("{nemonico}") <> -1 Then
             rutaArchivo = rutaArchivo.Replace("{nemonico}", nemonico)
         End If
 
         'Revisamos si se ha indicado el mes en la ubicación de los pedidos
-        If MiRutaArchivoPedidos.IndexOf("{mes}") <> 0 Then
+        If MiRutaArchivoPedidos.IndexOf("{mes}") <> -1 Then
             rutaArchivo = rutaArchivo.Replace("{mes}", Format(Month(CDate(fecha)), "00"))
         End If
 
