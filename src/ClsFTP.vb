@@ -50,6 +50,8 @@ Public Class clsFTP
                 Dim response As FtpWebResponse = DirectCast(ftp.GetResponse, FtpWebResponse)
 
 
+                response.Close()
+
                 Return True
 
             Catch ex As Exception
@@ -114,9 +116,10 @@ Public Class clsFTP
             Dim dataRead As Integer
 
             Dim fs As FileStream = fiSource.OpenRead()
+            Dim stream As Stream = Nothing
 
             Try
-                Dim stream As Stream = ftp.GetRequestStream
+                stream = ftp.GetRequestStream
                 dataRead = fs.Read(content, 0, BufferSize)
                 Do While dataRead <> 0
                     ' The bar moves by a full buffer per chunk and is clamped at the end, so a
@@ -147,6 +150,8 @@ Public Class clsFTP
                 ' This runs on success and on failure, so the wait form never outlives the call.
                 frm.Close()
                 frm.Dispose()
+                If stream IsNot Nothing Then stream.Close()
+                fs.Close()
 
 
             End Try
