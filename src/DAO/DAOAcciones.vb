@@ -34,6 +34,7 @@ Namespace DAO
                     End If
 
                     Dim objResult As Integer = Convert.ToInt32(cmd.ExecuteScalar)
+                    Return objResult
                 End Using
 
             Catch ex As Exception
@@ -92,7 +93,8 @@ Namespace DAO
                 End With
 
             Catch ex As Exception
-
+                GrabarLog("DAOAcciones", "Acciones_UpdateResultado", ex.Message)
+                Return "KO|"
             End Try
         End Function
 
@@ -141,6 +143,7 @@ Namespace DAO
             a.Nota = "Llamada al " & c.Numero
 
             Dim v As String = Acciones_INSERT(a, "I")
+            If IsNothing(v) Then Return 0
             Dim arr() As String = v.Split("|")
             If arr.Length = 2 Then
                 If IsNumeric(arr(1)) Then
@@ -185,9 +188,10 @@ Namespace DAO
                 Case "QA"
                     sql = String.Format("UPDATE LISTATRABAJO SET sinrespuesta=1,QueueAbandon=1,RESULTADO='{0}' WHERE ID={1}", r, c.IdLista)
                 Case Else
+                    sql = ""
             End Select
 
-            n = n + EjecutaBD(sql, False)
+            If sql <> "" Then n = n + EjecutaBD(sql, False)
 
             ' para qualify
             sql = String.Format("UPDATE [QUALIFY_CALLS] SET RESULTADOS=ISNULL(RESULTADOS,'')+'{0}|' WHERE IDLISTA={1}", Replace(r, "'", "''"), c.IdLista)
@@ -1151,14 +1155,20 @@ Namespace DAO
 
             If NoNulos(campana) <> "" And NoNulos(campana) <> "*" Then
                 campana = " and campana='" & Replace(campana, "'", "''") & "' "
+            Else
+                campana = ""
             End If
 
             If NoNulos(lista) <> "" And NoNulos(lista) <> "*" Then
                 lista = " and lista='" & Replace(lista, "'", "''") & "' "
+            Else
+                lista = ""
             End If
 
             If NoNulos(operador) <> "" And NoNulos(operador) <> "*" Then
                 operador = " and operador='" & Replace(operador, "'", "''") & "' "
+            Else
+                operador = ""
             End If
 
             Dim fechaD As String
