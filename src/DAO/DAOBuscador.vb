@@ -51,7 +51,7 @@ FROM
                 Dim _lineasS As String = ""
                 If IsNumeric(_lineas) Then _lineasS = " TOP " + _lineas + " "
 
-                vSELECT = String.Format("SELECT {0} {1} where {2} ", _lineasS, vSELECT, _w)
+                vSELECT = String.Format("SELECT {0} {1} where {2} ", _lineasS, vSELECT, _w.Replace("{", "{{").Replace("}", "}}"))
 
                 If tipo = "*" Or tipo = "C" Then
                     Sql = String.Format(vSELECT, vvvCat1, vvvCat2, vvvCat3, vvvCat4, vvvContactC, vvvContactP, vvvContactS, vvvContactCL, "Cliente", "Clientes")
@@ -99,7 +99,7 @@ FROM
 	Provincia as [Provincia],
     Operador as [CColaborador],
     '' as [Operador],
-    false as [Bloqueado],
+    0 as [Bloqueado],
     '' as [Fecha Bloqueo],
 	'' as [Colaborador],
 	t0.Telefono1 as [Teléfono], 
