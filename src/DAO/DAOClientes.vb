@@ -111,9 +111,9 @@ Public Class DAOClientes
                     0 as [C_BONIF],
                     '' as [DTO_HOY], 
                     0 as [PRECIO_CAJA],
-                    0 as [PRECIO_HOY],
+                    cast(0 as float) as [PRECIO_HOY],
                     '' as [PROMO],
-                    0 as [DTO_MAX],
+                    cast(0 as float) as [DTO_MAX],
                     '' as [TUA], 
                     0 as [UD_CAJA],
                     --
@@ -196,17 +196,16 @@ Public Class DAOClientes
 
             Next
 
-            d.Dispose()
             dt.Dispose()
 
-            Return Nothing
+            Return d
 
         Catch ex As Exception
             GrabarLog("BCClientes", "GetHistorico", ex.Message)
             MsgBox(ex.Message)
             Return Nothing
         Finally
-            If Not IsNothing(d) Then d.Dispose()
+            If Not IsNothing(dt) Then dt.Dispose()
         End Try
 
     End Function
