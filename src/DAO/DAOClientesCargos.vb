@@ -109,6 +109,7 @@ Namespace DAO
                 Return ObtenerDatos(SQL)
 
             Catch ex As Exception
+                GrabarLog("DAOClientesCargos", "FindByClienteID", ex.Message)
                 Return Nothing
             End Try
         End Function
@@ -148,7 +149,8 @@ Namespace DAO
                 Return ObtenerDatos(sql)
 
             Catch ex As Exception
-
+                GrabarLog("DAOClientesCargos", "FindClientesCandidates", ex.Message)
+                Return Nothing
             End Try
         End Function
     End Class
