@@ -28,6 +28,8 @@ Public Class DAOContactos
                 GetNextId = id
             End If
         Catch ex As Exception
+            GrabarLog("DAOContactos", "Catch: GetNextId", ex.Message)
+            GetNextId = id
         Finally
             If Not IsNothing(rc) Then
                 rc.Dispose()
@@ -125,6 +127,7 @@ Public Class DAOContactos
                         Email={4}, 
                         Cif={5} where ID={6} ", t, preTexto(_r.Nombre), preTexto(_r.Telefono1), preTexto(_r.Movil), preTexto(_r.EMail), preTexto(_r.Cif), _r.ID)
             EjecutaBD(SQL, False)
+            UpdatePartialDataByTypeAndID = _r
         Catch ex As Exception
             GrabarLog("DAOContactos", "Catch: UpdatePartialDataByTypeAndID", ex.Message)
             UpdatePartialDataByTypeAndID = Nothing
@@ -160,10 +163,10 @@ Public Class DAOContactos
                         CNAE={17},
                         Empleados={18},IBAN1={20},IBAN2={21},IBAN3={22},IBAN4={23},IBAN5={24},IBAN6={25}{19}
                         where ID={1} ", t, c.ID, preTexto(c.Nombre), preTexto(c.AliasC), preTexto(c.CIF), preTexto(c.Contacto), preTexto(c.ContactoCargo), preTexto(c.Direccion), preTexto(c.Poblacion), preTexto(c.CP), preTexto(c.Provincia), preTexto(c.Telefono1), preTexto(c.Telefono2), preTexto(c.Movil), preTexto(c.Email), preTexto(c.Saldo), preTexto(c.CampoLibre), preTexto(c.CNAE), preTexto(c.Empleados), x, preTexto(c.IBAN1), preTexto(c.IBAN2), preTexto(c.IBAN3), preTexto(c.IBAN4), preTexto(c.IBAN5), preTexto(c.IBAN6))
-            EjecutaBD(SQL, False)
+            UpdatePartialDataByTypeAndID = "OK|" & EjecutaBD(SQL, False).ToString
         Catch ex As Exception
             GrabarLog("DAOContactos", "Catch: UpdatePartialDataByTypeAndID", ex.Message)
-            UpdatePartialDataByTypeAndID = Nothing
+            UpdatePartialDataByTypeAndID = "KO|" & 0 & "|" & ex.Message
         Finally
         End Try
     End Function
@@ -635,6 +638,8 @@ Public Class DAOContactos
 
             If EjecutaBD(msg, False) = 0 Then
                 MsgBox(LeeMSG("e001"))
+                c.Dispose()
+                Return -1
             End If
             Dim _c As String = "C"
             MoverHistorico(_id, _tipo, idNvoCliente, _c)
