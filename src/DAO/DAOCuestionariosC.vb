@@ -53,11 +53,11 @@ Public Class DAOCuestionariosC
                 IIf(IsNothing(cuestionarioc.Hasta), "null", FecHoraSqlymshms(cuestionarioc.Hasta)),
                 IIf(IsNothing(cuestionarioc.Situacion), "null", "'" & SqlTexto(cuestionarioc.Situacion) & "'"),
                 IIf(IsNothing(cuestionarioc.FecSituacion), "null", FecHoraSqlymshms(cuestionarioc.FecSituacion)),
-                IIf(IsNothing(cuestionarioc.Importe), "null", cuestionarioc.Importe),
+                IIf(IsNothing(cuestionarioc.Importe), "null", Convert.ToString(cuestionarioc.Importe, System.Globalization.CultureInfo.InvariantCulture)),
                 IIf(IsNothing(cuestionarioc.Nota), "null", "'" & SqlTexto(cuestionarioc.Nota) & "'"),
                 IIf(IsNothing(cuestionarioc.Archivo), "null", "'" & SqlTexto(cuestionarioc.Archivo) & "'"),
                 IIf(IsNothing(cuestionarioc.Prevision), "null", FecHoraSqlymshms(cuestionarioc.Prevision)),
-                IIf(IsNothing(cuestionarioc.Recurrente), "null", cuestionarioc.Recurrente))
+                IIf(IsNothing(cuestionarioc.Recurrente), "null", Convert.ToString(cuestionarioc.Recurrente, System.Globalization.CultureInfo.InvariantCulture)))
 
             idCuestionario = EjecutaBDEscalar(sSQL)
         Catch ex As Exception
