@@ -194,6 +194,8 @@ Public Class ConfiguracionTests
         F.txtCorta.Text = "Dos " & m : F.btnGrabar.PerformClick()
         Dim t As DataTable = ObtenerDatos("select DESCRIPTION_SMALL from KNOWLEDGE where DESCRIPTION_SMALL like '% " & m & "'")
         Assert.Equal({"Dos " & m}, t.Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString).ToArray)
+        F.txtCorta.Text = "Pulse <1> " & m : F.txtLarga.Text = "Larga" : F.btnGrabar.PerformClick()
+        Assert.Equal("Pulse <1> " & m, ObtenerDatos("select DESCRIPTION_SMALL from KNOWLEDGE where DESCRIPTION_SMALL like '% " & m & "'").Rows(0)(0))
         F.Dispose()
     End Sub
 End Class

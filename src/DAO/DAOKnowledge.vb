@@ -99,15 +99,13 @@ Namespace DAO
                         VALUES 
                         (
                         {0}
-                        ,<1>
-                        ,<2>,getdate(),'{1}'); 
-                        SELECT SCOPE_IDENTITY();", preTexto(conocimiento.DescriptionSmall), Replace(vvvUsu, "'", "''"))
+                        ,{2}
+                        ,{3},getdate(),'{1}'); 
+                        SELECT SCOPE_IDENTITY();", preTexto(conocimiento.DescriptionSmall), Replace(vvvUsu, "'", "''"), preTexto(conocimiento.DescriptionLarge), preTexto(conocimiento.Tags))
 
 
-                    ' The <1> and <2> markers are filled after String.Format, so they are plain
-                    ' text and not format items.
-                    sql = sql.Replace("<1>", preTexto(conocimiento.DescriptionLarge))
-                    sql = sql.Replace("<2>", preTexto(conocimiento.Tags))
+                    ' Every value is filled in one String.Format call, so text inside one value is
+                    ' never read as a slot for another.
 
                     ' The batch ends with SELECT SCOPE_IDENTITY(), so the first cell holds the new
                     ' id.
@@ -128,15 +126,12 @@ Namespace DAO
 
                     sql = String.Format("UPDATE [KNOWLEDGE] SET
                         [DESCRIPTION_SMALL] = {0}
-                        ,[DESCRIPTION_LARGE] = <1>
-                        ,[TAGS]=<2>                  
+                        ,[DESCRIPTION_LARGE] = {3}
+                        ,[TAGS]={4}                  
                         ,[UPDATE_DATE]=getdate()                   
                         ,[UPDATE_USER]='{2}'                   
-                        WHERE [KNOWLEDGE_ID]={1}", preTexto(conocimiento.DescriptionSmall), conocimiento.KnowledgeId, Replace(vvvUsu, "'", "''"))
+                        WHERE [KNOWLEDGE_ID]={1}", preTexto(conocimiento.DescriptionSmall), conocimiento.KnowledgeId, Replace(vvvUsu, "'", "''"), preTexto(conocimiento.DescriptionLarge), preTexto(conocimiento.Tags))
 
-
-                    sql = sql.Replace("<1>", preTexto(conocimiento.DescriptionLarge))
-                    sql = sql.Replace("<2>", preTexto(conocimiento.Tags))
 
                     sql = EjecutaBD(sql, False)
 
