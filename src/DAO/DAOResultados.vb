@@ -69,7 +69,7 @@ Namespace DAO
 
                 Return _Resultados
             Catch ex As Exception
-                Return Nothing
+                Throw
             End Try
 
 
