@@ -113,8 +113,8 @@ Public Class DAOSesiones
         End Try
     End Function
     Public Shared Function GetByColaboradorAndFecha(ByVal c As String, ByVal desde As String, ByVal hasta As String) As DataTable
-        ' Stops only when neither bound is a date, so one valid bound is enough to run the query.
-        If Not IsDate(desde) And Not IsDate(hasta) Then Return Nothing
+        ' Stops unless both bounds are dates, so the query only runs with a full range.
+        If Not IsDate(desde) Or Not IsDate(hasta) Then Return Nothing
         If String.IsNullOrEmpty(c) Then Return Nothing
         Dim SQL As String
         Dim dt As New DataTable
