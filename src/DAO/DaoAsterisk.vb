@@ -46,9 +46,9 @@ Public Class DaoAsterisk
         ' Queues. Pasamos la cadena ("queues1,queue2")  a List<string>
 
         If Not String.IsNullOrEmpty(ac.Queues) Then
-            ' The search starts at index 1, so QueuesList is set only when a comma appears after
-            ' the first character. A single queue leaves QueuesList unchanged.
-            If ac.Queues.IndexOf(",", 1) > 0 Then
+            ' QueuesList is set from every queue in the setting, a single queue included.
+            ' A single queue gives a list with one item.
+            If ac.Queues.Length > 0 Then
                 ac.QueuesList = ac.Queues.Split(",").ToList
             End If
         End If
@@ -96,24 +96,24 @@ Public Class DaoAsterisk
         ac.Extens4 = IIf(listParam.Length >= 17, listParam(16), "")
 
         If Not String.IsNullOrEmpty(ac.Extens1) Then
-            ' As with the queues, a list is built only when a comma appears after the first
-            ' character. The same applies to the three blocks below.
-            If ac.Extens1.IndexOf(",", 1) > 0 Then
+            ' As with the queues, a list is built from every extension, a single one
+            ' included. The same applies to the three blocks below.
+            If ac.Extens1.Length > 0 Then
                 ac.Extens1List = ac.Extens1.Split(",").ToList
             End If
         End If
         If Not String.IsNullOrEmpty(ac.Extens2) Then
-            If ac.Extens2.IndexOf(",", 1) > 0 Then
+            If ac.Extens2.Length > 0 Then
                 ac.Extens2List = ac.Extens2.Split(",").ToList
             End If
         End If
         If Not String.IsNullOrEmpty(ac.Extens3) Then
-            If ac.Extens3.IndexOf(",", 1) > 0 Then
+            If ac.Extens3.Length > 0 Then
                 ac.Extens3List = ac.Extens3.Split(",").ToList
             End If
         End If
         If Not String.IsNullOrEmpty(ac.Extens4) Then
-            If ac.Extens4.IndexOf(",", 1) > 0 Then
+            If ac.Extens4.Length > 0 Then
                 ac.Extens4List = ac.Extens4.Split(",").ToList
             End If
         End If
