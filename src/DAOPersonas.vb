@@ -66,18 +66,18 @@ Public Class DAOPersonas
       IIf(IsNothing(persona.Extension), "null", "'" & SqlTexto(persona.Extension) & "'"),
       IIf(IsNothing(persona.Telefono2), "null", "'" & SqlTexto(persona.Telefono2) & "'"),
       IIf(IsNothing(persona.Movil), "null", "'" & SqlTexto(persona.Movil) & "'"),
-      IIf(IsNothing(persona.Fax), "null", persona.Fax),
-      IIf(IsNothing(persona.NIF), "null", persona.NIF),
+      IIf(IsNothing(persona.Fax), "null", "'" & SqlTexto(persona.Fax) & "'"),
+      IIf(IsNothing(persona.NIF), "null", "'" & SqlTexto(persona.NIF) & "'"),
       IIf(IsNothing(persona.Robinson), "null", Convert.ToInt32(persona.Robinson).ToString()),
       IIf(IsNothing(persona.Emails), "null", Convert.ToInt32(persona.Emails).ToString()),
       IIf(IsNothing(persona.SMSs), "null", Convert.ToInt32(persona.SMSs).ToString()),
       IIf(IsNothing(persona.Faxes), "null", Convert.ToInt32(persona.Faxes).ToString()),
       IIf(IsNothing(persona.LOPD), "null", Convert.ToInt32(persona.LOPD).ToString()),
-      IIf(IsNothing(persona.AfiliacionSS), "null", persona.AfiliacionSS),
-              IIf(IsNothing(persona.GrupoCotizacion), "null", persona.GrupoCotizacion),
-              IIf(IsNothing(persona.CampoLibre), "null", persona.CampoLibre),
-              IIf(IsNothing(persona.SEXO), "null", persona.SEXO),
-              IIf(IsNothing(persona.DISCAPACIDAD), "null", persona.DISCAPACIDAD)
+      IIf(IsNothing(persona.AfiliacionSS), "null", "'" & SqlTexto(persona.AfiliacionSS) & "'"),
+              IIf(IsNothing(persona.GrupoCotizacion), "null", "'" & SqlTexto(persona.GrupoCotizacion) & "'"),
+              IIf(IsNothing(persona.CampoLibre), "null", "'" & SqlTexto(persona.CampoLibre) & "'"),
+              IIf(IsNothing(persona.SEXO), "null", "'" & SqlTexto(persona.SEXO) & "'"),
+              IIf(IsNothing(persona.DISCAPACIDAD), "null", "'" & SqlTexto(persona.DISCAPACIDAD) & "'")
                      )
             Return EjecutaBDEscalar(sql) 'Devuelve el id
         Catch ex As Exception
@@ -211,19 +211,19 @@ Public Class DAOPersonas
       IIf(IsNothing(persona.Extension), "null", "'" & SqlTexto(persona.Extension) & "'"),
       IIf(IsNothing(persona.Telefono2), "null", "'" & SqlTexto(persona.Telefono2) & "'"),
       IIf(IsNothing(persona.Movil), "null", "'" & SqlTexto(persona.Movil) & "'"),
-      IIf(IsNothing(persona.Fax), "null", persona.Fax),
-      IIf(IsNothing(persona.NIF), "null", persona.NIF),
+      IIf(IsNothing(persona.Fax), "null", "'" & SqlTexto(persona.Fax) & "'"),
+      IIf(IsNothing(persona.NIF), "null", "'" & SqlTexto(persona.NIF) & "'"),
       IIf(IsNothing(persona.Robinson), "null", Convert.ToInt32(persona.Robinson).ToString()),
       IIf(IsNothing(persona.Emails), "null", Convert.ToInt32(persona.Emails).ToString()),
       IIf(IsNothing(persona.SMSs), "null", Convert.ToInt32(persona.SMSs).ToString()),
       IIf(IsNothing(persona.Faxes), "null", Convert.ToInt32(persona.Faxes).ToString()),
       IIf(IsNothing(persona.LOPD), "null", Convert.ToInt32(persona.LOPD).ToString()),
       persona.ID,
-      IIf(IsNothing(persona.AfiliacionSS), "null", persona.AfiliacionSS),
-              IIf(IsNothing(persona.GrupoCotizacion), "null", persona.GrupoCotizacion),
-              IIf(IsNothing(persona.CampoLibre), "null", persona.CampoLibre),
-              IIf(IsNothing(persona.SEXO), "null", persona.SEXO),
-              IIf(IsNothing(persona.DISCAPACIDAD), "null", persona.DISCAPACIDAD)
+      IIf(IsNothing(persona.AfiliacionSS), "null", "'" & SqlTexto(persona.AfiliacionSS) & "'"),
+              IIf(IsNothing(persona.GrupoCotizacion), "null", "'" & SqlTexto(persona.GrupoCotizacion) & "'"),
+              IIf(IsNothing(persona.CampoLibre), "null", "'" & SqlTexto(persona.CampoLibre) & "'"),
+              IIf(IsNothing(persona.SEXO), "null", "'" & SqlTexto(persona.SEXO) & "'"),
+              IIf(IsNothing(persona.DISCAPACIDAD), "null", "'" & SqlTexto(persona.DISCAPACIDAD) & "'")
                      )
 
             Return EjecutaBD(sql, False) 'Devuelve el numero de registros afectados

@@ -48,4 +48,14 @@ Public Class DaoTests
         DAORobinson.DeleteByID(id)
         Assert.False(DAORobinson.IsTelefonoRobinson(t, "0"))
     End Sub
+
+    <Fact>
+    Public Sub A_person_s_text_fields_are_saved_as_typed()
+        Db.Conectar()
+        Dim n As String = "P" & DateTime.Now.Ticks.ToString().Substring(9)
+        Dim p As New Model.Personas With {.ContactoID = 1, .ContactoTipo = "C", .Nombre = n, .NIF = "12345678Z", .SEXO = "Mujer", .Fax = "91 555 12 12"}
+        Assert.True(DAOPersonas.Insert(p) > 0)
+        Dim l = DAOPersonas.FindPersona("WHERE Nombre='" & n & "'")
+        Assert.Equal({"12345678Z", "Mujer", "91 555 12 12"}, {l.NIF, l.SEXO, l.Fax})
+    End Sub
 End Class
