@@ -32,6 +32,11 @@ Public Class InformesTests
             Assert.Equal(c.Item1 = 1, t.Contains("pAgendadas: S"))
             Assert.Equal(c.Item1 = 2, t.Contains("Operacion: V"))
         Next
+        For Each v In Directory.GetFiles(gd & "Informes\Actividad") : File.Delete(v) : Next
+        BCInformes.CargaInforme(1, 0, "C1", "Campaña 1", "", "", "op", "Operador", "", "31/03/2026", "", "", "", "", True, True, " ")
+        Dim h = File.ReadAllText(Directory.GetFiles(gd & "Informes\Actividad", "* (admin).pdf").Single)
+        Assert.Contains("Hasta: 31/03/2026", h)
+        Assert.DoesNotContain("Desde: 31/03/2026", h)
         Cerrar()
     End Sub
 

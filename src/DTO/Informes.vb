@@ -295,7 +295,7 @@ Public Class BCInformes
                 desdeP = desde
             ElseIf IsDate(hasta) Then
                 mPeriodo = "Hasta (" & hasta & ")"
-                desdeP = hasta
+                hastaP = hasta
             Else
                 mPeriodo = "<Todas las fechas>"
             End If
@@ -380,9 +380,9 @@ Public Class BCInformes
                 MkDir(infPDF)              'Crea el directorio que quiramos.
             End If
 
-            ' hh is the 12-hour clock, so runs at 02:05:09 and 14:05:09 on the same day both give
-            ' "020509". Names are unique to the second only within each half-day.
-            infPDF = infPDF & Format(Now, "yyyyMMdd hhmmss ") & "(" & vvvUsu & ")"
+            ' HH is the 24-hour clock, so runs at 02:05:09 and 14:05:09 on the same day give
+            ' "020509" and "140509". Names are unique to the second within each day.
+            infPDF = infPDF & Format(Now, "yyyyMMdd HHmmss ") & "(" & vvvUsu & ")"
             infPDF = infPDF & ".pdf"
 
             Dim vvTitulo As String = ""
