@@ -60,7 +60,7 @@ Public Class clsDialer
                     Dim vPSD As New ProcessStartInfo(vRuta)
                     If vvvDialerHang <> "" Then
                         Dim vDialerHang$
-                        If vvvDialerHang.IndexOf("<Nº>") > 0 Then
+                        If vvvDialerHang.IndexOf("<Nº>") >= 0 Then
                             vDialerHang = vvvDialerHang.Replace("<Nº>", vNumero)
                         Else
                             vDialerHang = vvvDialerHang
@@ -79,6 +79,7 @@ Public Class clsDialer
             End Select
             vvvIDLLamada = 0
         Catch x As Exception
+            MsgBox(x.Message)
         End Try
 
     End Sub
@@ -190,7 +191,7 @@ Public Class clsDialer
             vvvIDLLamada = 0
             MsgBox(ex.Message)
         End Try
-        Exit Function
+        Return vvvIDLLamada
     End Function
     Private Function MarcarPhonerPortable(ByRef vNumero As String) As Int64
         Try
