@@ -131,4 +131,16 @@ Public Class CampanasTests
         Assert.True(P.Comprobar())
         F.Close()
     End Sub
+
+    <Fact>
+    Public Sub Opening_the_campaigns_by_name_lists_only_that_campaign()
+        Abrir().Close()
+        Dim c As String = Marca()
+        EjecutaBD("insert into Campanas (Codigo, Descripcion, Cerrada, Orden) values ('" & c & "', 'Campaña " & c & "', 0, '~')")
+        EjecutaBD("insert into Campanas (Codigo, Descripcion, Cerrada) values ('O" & c & "', 'Otra', 0)")
+        Empresas.clsEmpresas.AbreCampanas("Campaña " & c, "")
+        Dim F = System.Windows.Forms.Application.OpenForms.OfType(Of frmCampanas).Last
+        Assert.Equal({c}, F.GridC.Rows.Cast(Of System.Windows.Forms.DataGridViewRow).Select(Function(r) r.DataBoundItem("Código").ToString).ToArray)
+        F.Close()
+    End Sub
 End Class

@@ -9,11 +9,12 @@ Public Class clsEmpresas
     End Sub
     Public Shared Sub AbreCampanas(ByRef vNombre$, ByRef vAplicacion As String)
         Dim vQue As New frmCampanas
+        vQue.Show()
         If vNombre <> "" Then
+            vQue.btnNuevoC.PerformClick()
             vQue.txtNombreC.Text = vNombre
             vQue.btnBuscarC.PerformClick()
         End If
-        vQue.Show()
     End Sub
 
 End Class
