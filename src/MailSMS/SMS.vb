@@ -35,6 +35,7 @@ Public Class SMS
     Public Shared Sub Configurar(ByRef vAplicacion As String)
         Dim frm As New frmSMSConfig
         frm.ShowDialog()
+        frm.Dispose()
     End Sub
 End Class
 End Namespace
