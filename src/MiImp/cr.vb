@@ -34,7 +34,7 @@ Public Class cr
         ' (checked case-insensitively), and the user ID gets a server suffix.
         If vvvEntorno = "3" Then
             If UCase(Mid(servidor, 1, 4)) <> "TCP:" Then
-                loginfo.ServerName = "tcp:" + vvvServidor
+                loginfo.ServerName = "tcp:" + servidor
             Else
                 loginfo.ServerName = servidor
             End If
@@ -239,6 +239,9 @@ Public Class cr
             ' VP is only read here, never assigned.
             If VP = False Then
                 mivisor.PrintReport()
+                mireporte.Close()
+                mireporte.Dispose()
+                frmInforme.Dispose()
             Else
                 frmInforme.Text = custTitle
                 frmInforme.Mostrar()
@@ -262,6 +265,7 @@ Public Class cr
         Dim frmInforme As New frmInformeSAT
         Dim items(_MaxItem) As String
         Dim pos As Integer
+        Dim mireporte As New ReportDocument
         Try
             Cursor.Current = Cursors.WaitCursor
 
@@ -270,7 +274,6 @@ Public Class cr
             Dim c2 As String
             Dim ix2 As Integer
 
-            Dim mireporte As New ReportDocument
             Dim mivisor As CrystalDecisions.Windows.Forms.CrystalReportViewer = frmInforme.Informe
             If par.Length > 0 Then
                 mivisor.ParameterFieldInfo = genpar(par)
@@ -354,13 +357,14 @@ Public Class cr
             opciones.DestinationOptions = pagO
             opciones.ExportDestinationType = CrystalDecisions.Shared.ExportDestinationType.DiskFile
             mireporte.Export(opciones)
-            ' The report is closed and released here, since no viewer keeps it.
-            mireporte.Close()
-            mireporte.Dispose()
             mivisor = Nothing
             Cursor.Current = Cursors.Default
         Catch ex As Exception
             MsgBox(ex.Message, , "printPDF:" + nombrereporte)
+        Finally
+            ' The report is closed and released here, since no viewer keeps it.
+            mireporte.Close()
+            mireporte.Dispose()
         End Try
     End Sub
 
@@ -470,12 +474,18 @@ Public Class cr
         opciones.DestinationOptions = pagO
         opciones.ExportDestinationType = CrystalDecisions.Shared.ExportDestinationType.DiskFile
 
-        ' The wait notice is cleared after Export returns.
+        ' The wait notice is cleared once Export ends.
         AvisoEspera("Generando documento ...")
-        mireporte.Export(opciones)
-        AvisoEspera("")
+        Try
+            mireporte.Export(opciones)
+        Finally
+            AvisoEspera("")
+            Cursor.Current = Cursors.Default
+            mireporte.Close()
+            mireporte.Dispose()
+            frmInforme.Dispose()
+        End Try
         mivisor = Nothing
-        Cursor.Current = Cursors.Default
 
     End Sub
 
