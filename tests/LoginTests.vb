@@ -46,6 +46,9 @@ Public Class LoginTests
         Assert.False(LeerConfiguracionUSU(False))
         Assert.Equal("", vvvUsu)
         Assert.True(CompruebaFicheroConfiguracion(False))
+        GuardarConfiguracionUSU(CriptoUtil.Encriptar("admin"), CriptoUtil.Encriptar("contraseña"), CriptoUtil.Encriptar("1"), False)
+        Assert.True(LeerConfiguracionUSU(False))
+        Assert.Equal("contraseña", vvvPwd)
     End Sub
 
     <Fact>

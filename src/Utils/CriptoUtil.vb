@@ -38,7 +38,7 @@ Public Class CriptoUtil
     Public Shared Function Encriptar(ByRef inputText) As String
         Try
             Cargar()
-            Dim bytesToEncrypt As Byte() = System.Text.Encoding.ASCII.GetBytes(inputText)
+            Dim bytesToEncrypt As Byte() = System.Text.Encoding.UTF8.GetBytes(inputText)
             Dim encryptedBytes As Byte()
             Dim aesProvider = New RijndaelManaged()
             Dim memoryStream = New MemoryStream(bytesToEncrypt.Length)
