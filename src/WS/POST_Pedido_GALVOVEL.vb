@@ -33,7 +33,7 @@ Public Class POST_Pedido_GALVOVEL
 
             ' ***** DEBUG
             ' Guarda copia de lo que se envia
-            Dim NomFileJSON As String = MiRutaGD & "PedidosJSON\" & Format(Now, "yyyyMMddhhmmss") & "_" & MiPedido.Cabecera.PedidoSr & "_" & Format(MiPedido.Cabecera.PedidoNr, "000000000") & ".json"
+            Dim NomFileJSON As String = MiRutaGD & "PedidosJSON\" & Format(Now, "yyyyMMddHHmmss") & "_" & MiPedido.Cabecera.PedidoSr & "_" & Format(MiPedido.Cabecera.PedidoNr, "000000000") & ".json"
             ' The copy is named from a timestamp, the series and the number padded to nine digits
             ' (123 gives 000000123).
             If Not IO.Directory.Exists(MiRutaGD & "PedidosJSON\") Then IO.Directory.CreateDirectory(MiRutaGD & "PedidosJSON\")
@@ -54,9 +54,9 @@ Public Class POST_Pedido_GALVOVEL
 
             Dim MiResultado As NorviNor.CRM.WS.DTO.DTOPOSTPedidoResponseGALVOVEL = New JavaScriptSerializer().Deserialize(Of NorviNor.CRM.WS.DTO.DTOPOSTPedidoResponseGALVOVEL)(MiResult)
 
-            If Not IsNothing(MiResultado) Then
+            If Not IsNothing(MiResultado) AndAlso Not IsNothing(MiResultado.response) Then
 
-                ' Any non-zero codResultado counts as KO, but refPedido is still saved below.
+                ' Any non-zero codResultado counts as KO, but refPedido, when present, is still saved below.
                 If MiResultado.response.codResultado <> 0 Then
                     sResul2 = String.Format("KO codResultado:({0}) textoResultado:({1}) refPedido:({2}) ", MiResultado.response.codResultado, MiResultado.response.textoResultado, MiResultado.response.refPedido)
                 Else
@@ -65,8 +65,10 @@ Public Class POST_Pedido_GALVOVEL
 
                 ' Series and reference are quote-doubled, while PedidoNr goes in unquoted as a
                 ' number.
-                Dim sSql As String = String.Format("UPDATE VENTAS SET PedidoERP='{0}' WHERE PEDIDOSR='{1}' AND PEDIDONR={2}", Replace(MiResultado.response.refPedido.ToString, "'", "''"), Replace(MiPedido.Cabecera.PedidoSr, "'", "''"), MiPedido.Cabecera.PedidoNr.ToString)
-                EjecutaBD(sSql, False)
+                If Not IsNothing(MiResultado.response.refPedido) Then
+                    Dim sSql As String = String.Format("UPDATE VENTAS SET PedidoERP='{0}' WHERE PEDIDOSR='{1}' AND PEDIDONR={2}", Replace(MiResultado.response.refPedido.ToString, "'", "''"), Replace(MiPedido.Cabecera.PedidoSr, "'", "''"), MiPedido.Cabecera.PedidoNr.ToString)
+                    EjecutaBD(sSql, False)
+                End If
 
                 Return sResul2
             Else
