@@ -254,15 +254,17 @@ Partial Public Class frmAccionesDetalle
         sSql = sSql & "IBAN6,Tarjeta,Validez,CCCE"
         sSql = sSql & " from Ventas "
         sSql = sSql & " Where 1=1  "
-        ' Non-numeric input is replaced with 0 before it is concatenated, so the SQL always gets a
-        ' number. With 0 and an empty series, the isnull defaults match sales that have no order
-        ' number or series.
-        If Not IsNumeric(txtNumero.Text) Then
+        ' Input that is not a whole number is replaced with 0, and only the parsed value is
+        ' concatenated, so the SQL always gets a number. With 0 and an empty series, the isnull
+        ' defaults match sales that have no order number or series.
+        Dim nPedido As Long
+        If Not Long.TryParse(txtNumero.Text, nPedido) Then
+            nPedido = 0
             txtNumero.Text = "0"
         End If
         ' Single quotes in the series are doubled so the value stays inside its SQL string
         ' literal.
-        sSql = sSql & " and  (" & "isnull(pedidonr,0)=" & txtNumero.Text & " and isnull(PedidoSr,'')='" & Replace(txtSr.Text, "'", "''") & "')"
+        sSql = sSql & " and  (" & "isnull(pedidonr,0)=" & nPedido.ToString(System.Globalization.CultureInfo.InvariantCulture) & " and isnull(PedidoSr,'')='" & Replace(txtSr.Text, "'", "''") & "')"
 
         dt = ObtenerDatos(sSql)
 
