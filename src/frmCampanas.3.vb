@@ -32,9 +32,10 @@ Partial Public Class frmCampanas
 
         Dim vrg As Integer = 2
 
-        ' Layout and reselection run only when the reloaded list still has a row at the remembered
-        ' index. If rows dropped out, for example a campaign was closed, nothing is reselected.
-        If GridC.RowCount > reg Then
+        ' Layout runs whenever the reloaded list has columns. Reselection runs only when the list
+        ' still has a row at the remembered index. If rows dropped out, for example a campaign was
+        ' closed, nothing is reselected.
+        If GridC.Columns.Count > 0 Then
             GridC.Columns("ID").Visible = False
             ' Each column is as wide as its edit control plus 2 pixels, so the grid lines up with
             ' the edit fields. The column names must match the headers produced by
@@ -59,7 +60,7 @@ Partial Public Class frmCampanas
             GridC.Columns("Código").DefaultCellStyle.Alignment =
                           DataGridViewContentAlignment.MiddleLeft
 
-            If GridC.RowCount > 0 Then
+            If GridC.RowCount > reg Then
                 GridC.Rows(reg).Selected = True
                 ' Column 0 is the hidden ID. Windows Forms throws if the current cell is set to an
                 ' invisible column, so the first visible cell is used.
