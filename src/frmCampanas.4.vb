@@ -206,7 +206,7 @@ Partial Public Class frmCampanas
     Private Sub numDias_LostFocus(sender As Object, e As EventArgs) Handles numDias.LostFocus, numHorasDia.LostFocus, numPosiciones.LostFocus, numIntentos.LostFocus, MLL.LostFocus, PrecioM.LostFocus, PrecioH.LostFocus
         sender.BackColor = vvvColorE
         Select Case sender.name
-            Case LLM.Name, PrecioM.Name, PrecioH.Name
+            Case MLL.Name, PrecioM.Name, PrecioH.Name
                 Dim s As String = System.Globalization.CultureInfo.CurrentCulture.NumberFormat.CurrencyDecimalSeparator
                 Dim x As String
                 x = sender.text
@@ -230,7 +230,7 @@ Partial Public Class frmCampanas
         str = str & " WHERE id=id "
         ' The Cerrada condition is added only while chkCerradas is unchecked.
         If chkCerradas.Checked = False Then
-            str = str & " and Cerrada= " & vvvTrue
+            str = str & " and Cerrada<> " & vvvTrue
         End If
         If txtCodigoC.Text <> "" Then
             ' Single quotes are doubled before the text goes into the literal, and the trailing %

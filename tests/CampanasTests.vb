@@ -107,6 +107,10 @@ Public Class CampanasTests
         Elegir(F, c) : Assert.Equal(c, F.txtCodigoC.Text)
         F.btnActivar.PerformClick()
         Assert.Equal(1, Cuenta("select * from Campanas where Codigo='" & c & "' and Cerrada=0"))
+        ' Searching without the closed ones finds the reopened campaign.
+        F.chkCerradas.Checked = False : F.txtCodigoC.Text = c : F.txtNombreC.Text = "" : F.InicioC.Text = "" : F.FinalC.Text = ""
+        F.btnBuscarC.PerformClick()
+        Assert.Equal(1, F.GridC.Rows.Count)
         F.Close()
     End Sub
 
