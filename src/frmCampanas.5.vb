@@ -197,6 +197,7 @@ Partial Public Class frmCampanas
         jornadas = modFunciones.NoNulosN(Me.numHorasDia.Text)
         Dim vParcial As Single
         If IsNumeric(Me.MLL.Text) Then vParcial = CSng(Me.MLL.Text) Else vParcial = 0
+        Dim llamadasHora As Double = If(vParcial = 0, 0, 60 / vParcial)
         Dim cuantosdias As Long = CLng(modFunciones.NoNulosN(Me.numDias.Text))
         Dim Posiciones As Integer = CInt(modFunciones.NoNulosN(Me.numPosiciones.Text))
         Me.MD.Text = modFunciones.Fmt0D(60 * jornadas * Posiciones)
@@ -211,11 +212,11 @@ Partial Public Class frmCampanas
         Me.HC.Text = modFunciones.Fmt0D(jornadas * cuantosdias * Posiciones)
         ' Calls per hour come from the minutes per call in MLL. For example, MLL = 3 gives 60 / 3
         ' = 20 calls an hour, and with 8 hours and 2 positions LLD = 20 * 8 * 2 = 320.
-        Me.LLH.Text = modFunciones.Fmt0D(60 / vParcial)
-        Me.LLD.Text = modFunciones.Fmt0D(60 / vParcial * jornadas * Posiciones)
-        Me.LLS.Text = modFunciones.Fmt0D(60 / vParcial * jornadas * cuantasxSem * Posiciones)
-        Me.LLM.Text = modFunciones.Fmt0D(60 / vParcial * jornadas * cuantasxSem * 4 * Posiciones)
-        Me.LLC.Text = modFunciones.Fmt0D(60 / vParcial * jornadas * cuantosdias * Posiciones)
+        Me.LLH.Text = modFunciones.Fmt0D(llamadasHora)
+        Me.LLD.Text = modFunciones.Fmt0D(llamadasHora * jornadas * Posiciones)
+        Me.LLS.Text = modFunciones.Fmt0D(llamadasHora * jornadas * cuantasxSem * Posiciones)
+        Me.LLM.Text = modFunciones.Fmt0D(llamadasHora * jornadas * cuantasxSem * 4 * Posiciones)
+        Me.LLC.Text = modFunciones.Fmt0D(llamadasHora * jornadas * cuantosdias * Posiciones)
         'ImportesMinutos
         Me.IMd.Text = modFunciones.Fmt2D(modFunciones.Multiplicar2(Me.PrecioM.Text, Me.MD.Text))
         Me.IMS.Text = modFunciones.Fmt2D(modFunciones.Multiplicar2(Me.PrecioM.Text, Me.MS.Text))
@@ -319,6 +320,10 @@ Partial Public Class frmCampanas
                 Me.DF2.ReadOnly = True
                 Me.DH.ReadOnly = True
             Case "6"
+                Me.SI1.ReadOnly = False
+                Me.SI2.ReadOnly = False
+                Me.SF1.ReadOnly = False
+                Me.SF2.ReadOnly = False
                 Me.DI1.Clear()
                 Me.DI2.Clear()
                 Me.DF1.Clear()

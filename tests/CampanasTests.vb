@@ -84,6 +84,11 @@ Public Class CampanasTests
             Assert.Equal(1, Cuenta("select * from " & t & " where Campana='" & c & "B'"))
         Next
         Assert.Equal(2, Cuenta("select * from CampanasRE where Campana='" & c & "B'"))
+        ' With no minutes per call the call counts are 0, and going from 5 to 6 days a week opens Saturday.
+        F.MLL.Text = "3" : F.MLL.Text = ""
+        Assert.Equal(Fmt0D(0), F.LLD.Text)
+        F.cboXSemana.SelectedIndex = 0 : F.cboXSemana.SelectedIndex = 1
+        Assert.False(F.SI1.ReadOnly)
         F.Close()
     End Sub
 
