@@ -353,6 +353,7 @@ Partial Public Class frmCarroCompra
                     End If
                 Case "CANTIDAD"
                     _v = Convert.ToSingle(NoNulosN(e.Value.ToString))
+                    _tope = NoNulosN(grid.Rows(e.RowIndex).Cells("CMinima").Value)
                     If _v > 0 And _v < _tope Then
                         e.CellStyle.BackColor = Color.Red
                     End If
