@@ -122,6 +122,8 @@ Partial Public Class frmCarroCompra
             Dim _msg As String = ""
             Dim Regis As New DTO.DTOReserva
 
+            Venta.CalcularLinea(grid, _l)
+
             Regis.Id = NoNulosN(grid.Rows(_l).Cells("ID").Value)
 
             Regis.CantidadV = NoNulosN(grid.Rows(_l).Cells("Cantidad").Value)
@@ -140,11 +142,10 @@ Partial Public Class frmCarroCompra
             Regis.Promo = NoNulos(grid.Rows(_l).Cells("Promo").Value)
             Regis.Total = NoNulosN(grid.Rows(_l).Cells("Importe").Value)
 
-            Venta.CalcularLinea(grid, _l)
-
             _msg = DAO.DAOPedidos.ReservasTMP_UpdateLinea(Regis)
             If Mid(_msg, 1, 2) = "OK" Then
             Else
+                BC.Avisos.Exclamacion(_msg, "ERROR GRABANDO LÍNEA")
             End If
 
         Catch ex As Exception
