@@ -246,6 +246,10 @@ Partial Public Class frmCarroCompra
                         End If
                         m = DAO.DAOPedidos.ReservasTMP_UPSETLinea(d)
                         Progreso.AvanceL(i, String.Format("Cargando ...{0}", d.Articulo))
+                        If Mid(m, 1, 2) <> "OK" Then
+                            MsgBox(m, MsgBoxStyle.Exclamation)
+                            Continue For
+                        End If
 
                         ' Uncheck and zero the row so a second click does not load it again. Which
                         ' columns are reset depends on the grid mode.
@@ -365,10 +369,10 @@ Partial Public Class frmCarroCompra
         ' description is ignored while a code is typed.
         If txtCodigo.Text.Length > 0 Then
             If filtro.Length > 0 Then filtro = filtro & " and "
-            filtro = filtro & String.Format("Artículo like '{0}%'", txtCodigo.Text)
+            filtro = filtro & String.Format("Artículo like '{0}%'", Replace(txtCodigo.Text, "'", "''"))
         ElseIf txtDescripcion.Text <> "" Then
             If filtro.Length > 0 Then filtro = filtro & " and "
-            filtro = filtro & String.Format("Descripción like '%{0}%'", txtDescripcion.Text)
+            filtro = filtro & String.Format("Descripción like '%{0}%'", Replace(txtDescripcion.Text, "'", "''"))
         End If
 
         dv.RowFilter = filtro
@@ -448,10 +452,10 @@ Partial Public Class frmCarroCompra
 
             If txtCodigo.Text.Length > 0 Then
                 If filtro.Length > 0 Then filtro = filtro & " and "
-                filtro = filtro & String.Format("Artículo like '{0}%'", txtCodigo.Text)
+                filtro = filtro & String.Format("Artículo like '{0}%'", Replace(txtCodigo.Text, "'", "''"))
             ElseIf txtDescripcion.Text <> "" Then
                 If filtro.Length > 0 Then filtro = filtro & " and "
-                filtro = filtro & String.Format("Descripción like '%{0}%'", txtDescripcion.Text)
+                filtro = filtro & String.Format("Descripción like '%{0}%'", Replace(txtDescripcion.Text, "'", "''"))
             End If
 
             dv.RowFilter = filtro
@@ -506,10 +510,10 @@ Partial Public Class frmCarroCompra
 
                 If txtCodigo.Text.Length > 0 Then
                     If filtro.Length > 0 Then filtro = filtro & " and "
-                    filtro = filtro & String.Format("Artículo like '{0}%'", txtCodigo.Text)
+                    filtro = filtro & String.Format("Artículo like '{0}%'", Replace(txtCodigo.Text, "'", "''"))
                 ElseIf txtDescripcion.Text <> "" Then
                     If filtro.Length > 0 Then filtro = filtro & " and "
-                    filtro = filtro & String.Format("Descripción like '%{0}%'", txtDescripcion.Text)
+                    filtro = filtro & String.Format("Descripción like '%{0}%'", Replace(txtDescripcion.Text, "'", "''"))
                 End If
 
                 dv.RowFilter = filtro
@@ -531,7 +535,9 @@ Partial Public Class frmCarroCompra
                 CalcularPostLecturaPedido()
                 DimensionarGV()
 
-                GV.CurrentCell = GV.Rows(0).Cells("VENTA_HOY")
+                If GV.Rows.Count > 0 Then
+                    GV.CurrentCell = GV.Rows(0).Cells("VENTA_HOY")
+                End If
                 AvisoEspera("")
 
             Else
@@ -566,10 +572,10 @@ Partial Public Class frmCarroCompra
 
                 If txtCodigo.Text.Length > 0 Then
                     If filtro.Length > 0 Then filtro = filtro & " and "
-                    filtro = filtro & String.Format("Artículo like '{0}%'", txtCodigo.Text)
+                    filtro = filtro & String.Format("Artículo like '{0}%'", Replace(txtCodigo.Text, "'", "''"))
                 ElseIf txtDescripcion.Text <> "" Then
                     If filtro.Length > 0 Then filtro = filtro & " and "
-                    filtro = filtro & String.Format("Descripción like '%{0}%'", txtDescripcion.Text)
+                    filtro = filtro & String.Format("Descripción like '%{0}%'", Replace(txtDescripcion.Text, "'", "''"))
                 End If
 
                 dv.RowFilter = filtro
