@@ -125,7 +125,7 @@ Partial Public Class frmCarroCompra
     End Function
 
     ''' <summary>
-    ''' Proposes today's sale, bonus and total for GV row i from the earlier order's quantities.
+    ''' When _CargaVenta is True, proposes today's sale, bonus and total for GV row i from the earlier order's quantities.
     ''' When opcSTA is checked, it also refreshes the row's stock.
     ''' </summary>
     Private Function ProponeCompraPedido(ByVal i As Long, ByVal _CargaVenta As Boolean) As String
@@ -190,11 +190,13 @@ Partial Public Class frmCarroCompra
 
             PonePrecioCajaUnidad(i)
 
-            GV.Rows(i).Cells("VENTA_HOY").Value = __cantV
-            GV.Rows(i).Cells("C_BONIF").Value = __cantB
+            If _CargaVenta Then
+                GV.Rows(i).Cells("VENTA_HOY").Value = __cantV
+                GV.Rows(i).Cells("C_BONIF").Value = __cantB
 
-            ' Total is sold plus bonus, e.g. 10 sold and 2 bonus give 12.
-            GV.Rows(i).Cells("C_TOTAL").Value = __cantV + __cantB
+                ' Total is sold plus bonus, e.g. 10 sold and 2 bonus give 12.
+                GV.Rows(i).Cells("C_TOTAL").Value = __cantV + __cantB
+            End If
 
             Return Id
         Catch ex As Exception
@@ -380,7 +382,7 @@ Partial Public Class frmCarroCompra
                     Else
                         e.CellStyle.BackColor = Color.Khaki
                     End If
-                Case "VENTA_HOY", "C_BONIF"
+                Case "C_BONIF"
                     If NoNulosN(e.Value) = 0 Then
                         e.CellStyle.BackColor = Color.White
                     Else
@@ -391,6 +393,13 @@ Partial Public Class frmCarroCompra
                 ' TU: TU "C" is compared with STOCK_C and TU "B" with STOCK_U. Zero or negative
                 ' values never turn red.
                 Case "VENTA_HOY", "STOCK_C"
+                    If sender.Columns(e.ColumnIndex).Name.ToUpper = "VENTA_HOY" Then
+                        If NoNulosN(e.Value) = 0 Then
+                            e.CellStyle.BackColor = Color.White
+                        Else
+                            e.CellStyle.BackColor = Color.Khaki
+                        End If
+                    End If
                     If NoNulosBool(sender.Rows(e.RowIndex).Cells("(_)").Value) = True Then
                         If IsNumeric(e.Value) = False Then
                             If vvvShowStockShopingCart Then e.CellStyle.BackColor = System.Drawing.Color.Red
