@@ -12,7 +12,8 @@ Partial Public Class frmCarroCompra
     ' =======================================================================================================
 
     'Borramos los importes de ventarejilla
-    Private Sub LimpiarGV()
+    ' The loaders unbind the grid before binding their new rows; the clear-selection button keeps it bound.
+    Private Sub LimpiarGV(Optional desvincular As Boolean = True)
         Try
             If GV.Rows.Count <= 0 Then Exit Sub
             If HayVentasenGV() Then
@@ -20,7 +21,7 @@ Partial Public Class frmCarroCompra
                           , MsgBoxStyle.Exclamation Or MsgBoxStyle.YesNo, "ATENCIÓN:") = MsgBoxResult.No Then Exit Sub
             End If
 
-            GV.DataSource = Nothing
+            If desvincular Then GV.DataSource = Nothing
             If GV.Rows.Count <= 0 Then Exit Sub
 
             Dim vN As String
@@ -60,7 +61,7 @@ Partial Public Class frmCarroCompra
 
     Private Sub btnUnSelT_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnUnSelT.Click
         If GV.Rows.Count <= 0 Then Exit Sub
-        LimpiarGV()
+        LimpiarGV(False)
     End Sub
 
     Private Sub GV_CellValidating(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellValidatingEventArgs) Handles grid.CellValidating, GV.CellValidating
