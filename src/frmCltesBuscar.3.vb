@@ -71,11 +71,16 @@ Partial Public Class frmCltesBuscar
         If vvvTipoUsuario = vvvPerfilEmpresa Or vvvTipoUsuario = vvvPerfilSupervisor Then
             btnCopiar.Visible = True
         Else
-            If Not vvvFindAllContacts Then cboPropios.SelectedIndex = 0
+            If Not vvvFindAllContacts Then
+                cboPropios.SelectedIndex = 0
+                cboPropios.Enabled = False
+            End If
             btnCopiar.Visible = False
         End If
         vParam = GetSetting(vvvAplicacion, Me.Name, "cboPropios", "Todos")
-        If vParam = "Todos" Then
+        If Not cboPropios.Enabled Then
+            cboPropios.SelectedIndex = 0
+        ElseIf vParam = "Todos" Then
             cboPropios.SelectedIndex = 1
         Else
             cboPropios.SelectedIndex = 0

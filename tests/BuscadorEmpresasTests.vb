@@ -35,6 +35,24 @@ Public Class BuscadorEmpresasTests
     End Sub
 
     <Fact>
+    Public Sub A_user_without_the_find_all_right_searches_only_own_contacts()
+        Preparar()
+        Dim tipo = vvvTipoUsuario, todos = vvvFindAllContacts, previo = GetSetting(vvvAplicacion, "frmCltesBuscar", "cboPropios", "Todos")
+        Try
+            vvvTipoUsuario = "Sin perfil de empresa" : vvvFindAllContacts = False
+            SaveSetting(vvvAplicacion, "frmCltesBuscar", "cboPropios", "Todos")
+            Dim f As New frmCltesBuscar With {.Tag = "Todo"}
+            f.Show() : Application.DoEvents()
+            Assert.Equal("Propios", f.cboPropios.Text)
+            Assert.False(f.cboPropios.Enabled)
+            f.Close()
+        Finally
+            vvvTipoUsuario = tipo : vvvFindAllContacts = todos
+            SaveSetting(vvvAplicacion, "frmCltesBuscar", "cboPropios", previo)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub A_company_and_its_department_contact_are_saved_and_read_back()
         Preparar()
         Dim f As New frmEmpresas
