@@ -18,7 +18,11 @@ Partial Public Class frmColaboradores
             ' The count can shrink after a delete and reload, so the pointer is pulled back to the
             ' last row before a row is read.
             If Puntero >= rcPuntero.Rows.Count Then Puntero = rcPuntero.Rows.Count - 1
-            vColaboradorID = Math.Round(NoNulosN(rcPuntero.Rows(Puntero)("ID")))
+            If Puntero >= 0 Then
+                vColaboradorID = Math.Round(NoNulosN(rcPuntero.Rows(Puntero)("ID")))
+            Else
+                vColaboradorID = 0
+            End If
         End If
         ' Runs only after vColaboradorID has been set for the current row.
         LeerRegistro("ID")
@@ -493,7 +497,7 @@ Partial Public Class frmColaboradores
         Dim Cta As String
 
         Cta = txtIBAN2.Text & txtIBAN3.Text & txtIBAN4.Text & txtIBAN5.Text
-        lblIBAN.Text = txtIBAN1.Text & Cta
+        lblIBAN.Text = txtIBAN1.Text & Cta & txtIBAN6.Text
     End Sub
 
     Private Sub btnGrabar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnGrabar.Click
@@ -518,6 +522,7 @@ Partial Public Class frmColaboradores
         ' A second instance of this form is used to create or pick an inspector. On OK the combo
         ' is reloaded with type "T" so a new entry appears, and then it is selected by code.
         Dim F As New frmColaboradores
+        F.Tag = "."
         If F.ShowDialog(Me) = DialogResult.OK Then
             CargarInspectores("T")
             If Not F.txtCodigo.Text = "" Then
