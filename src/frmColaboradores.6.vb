@@ -62,11 +62,15 @@ Partial Public Class frmColaboradores
         odFichero.InitialDirectory = vPath
         odFichero.FileName = ""
         If odFichero.ShowDialog(Me) = DialogResult.OK Then
-            ' The path prefix is cut by length alone, so the stored value is relative to txtRuta
-            ' only when the chosen file lies under it. Example: with vPath "C:\GD\Colaboradores\"
+            ' The path prefix is cut by length, so a file is stored relative to txtRuta only when it
+            ' lies under it; otherwise it is not stored. Example: with vPath "C:\GD\Colaboradores\"
             ' (20 characters) and file "C:\GD\Colaboradores\a.pdf", Mid from 21 gives "a.pdf". On
             ' cancel, txtDirectorio is left unchanged.
-            txtDirectorio.Text = Mid(odFichero.FileName, Len(vPath) + 1)
+            If LCase(Replace(Mid(odFichero.FileName, 1, Len(vPath)), "/", "")) = LCase(Replace(vPath, "/", "")) Then
+                txtDirectorio.Text = Mid(odFichero.FileName, Len(vPath) + 1)
+            Else
+                MsgBox("El fichero debe estar en " & vPath)
+            End If
         End If
 
         ' This runs even when the dialog was cancelled. Any type containing "LOPD" overwrites
@@ -246,6 +250,7 @@ Partial Public Class frmColaboradores
 
 
         ' A cancelled dialog gives "", which clears both the photo and its stored path.
+        Dim vAnterior As System.Drawing.Image = FoTo.Image
         If (compruebaFichero(vFichero)) Then
             FoTo.Image = System.Drawing.Image.FromFile(vFichero)
             FoTo.Tag = vFichero
@@ -253,6 +258,7 @@ Partial Public Class frmColaboradores
             FoTo.Image = Nothing
             FoTo.Tag = ""
         End If
+        If vAnterior IsNot Nothing Then vAnterior.Dispose()
     End Sub
 
 
