@@ -22,7 +22,7 @@ Public Class frmColaboradoresBuscador
         vSql = vSql & " Telefono1 like '" & vTexto & vcSq & "' or "
         vSql = vSql & " Telefono2 like '" & vTexto & vcSq & "' or "
 
-        vSql = vSql & " Movil like '" & vTexto & "' order by Nombre "
+        vSql = vSql & " Movil like '" & vTexto & vcSq & "' order by Nombre "
 
         ' Grid.Tag set to "." tells Grid_ColumnWidthChanged not to save widths while columns are
         ' being rebuilt and resized here.
