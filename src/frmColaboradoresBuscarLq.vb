@@ -105,15 +105,15 @@ Public Class frmColaboradoresBuscarLq
     Private Sub cboAno_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cboAno.SelectedIndexChanged
         If cboAno.Text <> "" Then
             If IsDate(Desde.Text) Then
-                ' Keeps the first five characters (day and month) of an existing date and appends
-                ' the chosen year.
-                Desde.Text = Mid(Desde.Text, 1, 5) & cboAno.Text
+                ' Keeps the first six characters (day, month and separator) of an existing date and
+                ' appends the chosen year.
+                Desde.Text = Mid(Desde.Text, 1, 6) & cboAno.Text
             Else
                 ' With no valid dates, the range becomes the whole chosen year, 01/01 to 31/12.
                 Desde.Text = "01/01/" & cboAno.Text
             End If
             If IsDate(Hasta.Text) Then
-                Hasta.Text = Mid(Hasta.Text, 1, 5) & cboAno.Text
+                Hasta.Text = Mid(Hasta.Text, 1, 6) & cboAno.Text
             Else
                 Hasta.Text = "31/12/" & cboAno.Text
             End If
