@@ -251,11 +251,13 @@ Partial Public Class frmConfiguracion
     ''' </summary>
     Private Sub LeerLogo()
 
+        Dim Anterior As Image = Logo.Image
         If compruebaFichero(txtRutaLogo.Text) Then
             Logo.Image = Image.FromFile(txtRutaLogo.Text)
         Else
             Logo.Image = Nothing
         End If
+        If Anterior IsNot Nothing Then Anterior.Dispose()
 
     End Sub
 
@@ -490,6 +492,7 @@ Partial Public Class frmConfiguracion
     ''' </summary>
     Private Sub btnCrearR_Click(sender As Object, e As EventArgs) Handles btnCrearR.Click
         btnCrearR.Enabled = False
+        Try
 
         If Not compruebaDirectorio(bdRutaAplicacion.Text) Then
             ' The label is updated for each folder, but it only repaints after the handler
@@ -552,7 +555,9 @@ Partial Public Class frmConfiguracion
         ' Runs the existence test again, so the check boxes show the result of the creation.
         btnProbarR.PerformClick()
 
+        Finally
         btnCrearR.Enabled = True
+        End Try
     End Sub
 
 End Class
