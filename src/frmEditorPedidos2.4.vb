@@ -135,6 +135,9 @@ Partial Public Class frmEditorPedidos2
                         r.Nota = NoNulos(pedido("Nota"))
 
                         sql = DAOPedidos.ReservasTMP_UPSETLinea(r) 'cargamos reservas temporal con valores LINEAS de pedidos actualmente en pantalla o en BD
+                        If sql <> "" AndAlso Mid(sql, 1, 2) <> "OK" Then
+                            Avisos.Exclamacion(sql, "ERROR CARGANDO LÍNEA DE PEDIDO")
+                        End If
                     End With
                 Next
 
