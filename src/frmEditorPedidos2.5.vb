@@ -109,8 +109,10 @@ Partial Public Class frmEditorPedidos2
             End If
         End If
 
-        If IsNumeric(txtNumero.Text) And txtSr.Text <> "" Then
+        If IsNumeric(txtNumero.Text) Then
             sSQL = sSQL & " and  (isnull(pedidonr,0)=" & txtNumero.Text & " " & "and isnull(PedidoSr,'')='" & Replace(txtSr.Text, "'", "''") & "'" & ")"
+        Else
+            sSQL = sSQL & " and  isnull(pedidonr,0)=-1"
         End If
         dt = ObtenerDatos("SELECT * " & sSQL)
 
