@@ -83,7 +83,8 @@ Public Class frmError
             Me.lblDescripcion.Text += "Recomendamos que Pulse [Reintentar] " & vbCrLf
             Me.lblDescripcion.Text += "Si persiste el error, por favor Pulse [Enviar] y solicite Soporte"
 
-        ElseIf Me.Descripcion.Text.IndexOf("Los datos de cadena o binarios se truncarían") >= 0 Then
+        ElseIf Me.Descripcion.Text.IndexOf("Los datos de cadena o binarios se truncarían") >= 0 _
+            Or Me.Descripcion.Text.IndexOf("String or binary data would be truncated") >= 0 Then
 
             Me.lblDescripcion.Text = "Error de tamaño de campo al insertar o actualizar datos " & vbCrLf
             Me.lblDescripcion.Text += "Recomendamos que Pulse [Enviar] para que desde Soporte le indiquen " & vbCrLf
