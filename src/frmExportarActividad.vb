@@ -35,9 +35,9 @@ Public Class frmExportarActividad
     End Sub
 
     Private Sub btnExportar_Click(sender As Object, e As EventArgs) Handles btnExportar.Click
-        If chkClientes.Checked Then ExportarContactos()
-        If chkPotenciales.Checked Then ExportarContactos()
-        If chkContactos.Checked Then ExportarContactos()
+        If chkClientes.Checked Then ExportarContactos("Clientes")
+        If chkPotenciales.Checked Then ExportarContactos("Potenciales")
+        If chkContactos.Checked Then ExportarContactos("Contactos")
         If chkListaT.Checked Then ExportaListaT()
         If chkAcciones.Checked Then ExportaAcciones()
         If chkResultados.Checked Then ExportaResultados()
@@ -52,6 +52,10 @@ Public Class frmExportarActividad
         If chkClientes.Checked Then sTabla = "Clientes"
         If chkPotenciales.Checked Then sTabla = "Potenciales"
         If chkContactos.Checked Then sTabla = "Contactos"
+        ExportarContactos(sTabla)
+    End Sub
+
+    Private Sub ExportarContactos(sTabla As String)
         Dim sRuta = lblRuta.Text & txtFichero.Text & ".xlsx"
         'Borrarlo si ya existe y la respuesta es afirmativa
         If Not SobreescribirFichero(sRuta) Then Return
@@ -68,6 +72,7 @@ Public Class frmExportarActividad
                 CursorNormal()
                 MessageBox.Show("Nº de registros de (" & sTabla & ")  Exportados : " & CStr(nfilas) & vbCrLf & vbCrLf & " En " & lblRuta.Text & txtFichero.Text)
             Catch ex As Exception
+                CursorNormal()
                 MessageBox.Show(Err.Description)
                 MessageBox.Show(ex.Message)
             End Try
@@ -628,7 +633,7 @@ Public Class frmExportarActividad
                 If cboLista.SelectedValue <> "" Then strSelect = strSelect & " and Lista='" & cboLista.SelectedValue & "' "
                 If cboOperador.SelectedValue <> "" Then strSelect = strSelect & " and Operador='" & cboOperador.SelectedValue & "' "
                 If IsDate(Desde.Text) And IsDate(Hasta.Text) Then
-                    strSelect = strSelect & " and Fecha between '" & Desde.Text & "' and '" & Hasta.Text & "'"
+                    strSelect = strSelect & " and Fecha >= '" & CDate(Desde.Text).ToString("yyyyMMdd", CultureInfo.InvariantCulture) & "' and Fecha < '" & CDate(Hasta.Text).AddDays(1).ToString("yyyyMMdd", CultureInfo.InvariantCulture) & "'"
                 ElseIf IsDate(Desde.Text) Then
                     strSelect = strSelect & " and Fecha >= " & preTexto(Desde.Text)
                 ElseIf IsDate(Hasta.Text) Then
@@ -644,51 +649,60 @@ Public Class frmExportarActividad
 
                 ' create an instance of the Excel application. Then create a workbook with a single worksheet.
                 Dim xlsApp As Excel.Application = CreateObject("Excel.Application")
-                Dim xlsWB As Excel.Workbook = xlsApp.Workbooks.Add()
-                Dim xlsWS As Excel.Worksheet = xlsWB.Worksheets(1)
+                Dim xlsWB As Excel.Workbook = Nothing
+                Dim xlsWS As Excel.Worksheet = Nothing
+                Try
+                    xlsWB = xlsApp.Workbooks.Add()
+                    xlsWS = xlsWB.Worksheets(1)
 
-                '/ init counters
-                Dim numCol As Integer = 0
-                Dim numRow As Integer = 0
+                    '/ init counters
+                    Dim numCol As Integer = 0
+                    Dim numRow As Integer = 0
 
-                '/ relleno las cabeceras de Columna
-                If System.IO.File.Exists(lblRuta.Text & txtFichero.Text & ".xlsx") = True Then
-                    System.IO.File.Delete(lblRuta.Text & txtFichero.Text & ".xlsx")
-                End If
-                If tbl.Rows.Count > 0 Then
-                    For Each column As DataColumn In tbl.Columns
-                        numCol += 1
-                        xlsWS.Cells(1, numCol) = column.ColumnName
-                    Next
-                    xlsWS.Name = cboExpediente.Text
-                    For Each row As DataRow In tbl.Rows
-                        numRow += 1
-                        numCol = 0
+                    '/ relleno las cabeceras de Columna
+                    If System.IO.File.Exists(lblRuta.Text & txtFichero.Text & ".xlsx") = True Then
+                        System.IO.File.Delete(lblRuta.Text & txtFichero.Text & ".xlsx")
+                    End If
+                    If tbl.Rows.Count > 0 Then
                         For Each column As DataColumn In tbl.Columns
                             numCol += 1
-                            xlsWS.Cells(numRow + 1, numCol) = row(column.ColumnName)
+                            xlsWS.Cells(1, numCol) = column.ColumnName
                         Next
-                    Next
+                        xlsWS.Name = cboExpediente.Text
+                        For Each row As DataRow In tbl.Rows
+                            numRow += 1
+                            numCol = 0
+                            For Each column As DataColumn In tbl.Columns
+                                numCol += 1
+                                xlsWS.Cells(numRow + 1, numCol) = row(column.ColumnName)
+                            Next
+                        Next
 
-                    xlsWS.Columns.AutoFit()
-                    xlsWB.SaveAs(lblRuta.Text & txtFichero.Text & ".xlsx", Excel.XlFileFormat.xlOpenXMLWorkbook)
-                    ReleaseObject(xlsWS)
+                        xlsWS.Columns.AutoFit()
+                        xlsWB.SaveAs(lblRuta.Text & txtFichero.Text & ".xlsx", Excel.XlFileFormat.xlOpenXMLWorkbook)
+                        MessageBox.Show("Nº de Expedientes Exportados : " & CStr(tbl.Rows.Count) & vbCrLf & vbCrLf & " En " & lblRuta.Text & txtFichero.Text)
+                        tbl.Dispose()
+                    End If
+                Finally
+                    If xlsWS IsNot Nothing Then ReleaseObject(xlsWS)
 
-                    xlsWB.Close(SaveChanges:=False)
-                    ReleaseObject(xlsWB)
+                    If xlsWB IsNot Nothing Then
+                        xlsWB.Close(SaveChanges:=False)
+                        ReleaseObject(xlsWB)
+                    End If
 
                     xlsApp.Quit()
                     ReleaseObject(xlsApp)
-                    MessageBox.Show("Nº de Expedientes Exportados : " & CStr(tbl.Rows.Count) & vbCrLf & vbCrLf & " En " & lblRuta.Text & txtFichero.Text)
-                    tbl.Dispose()
                     GC.Collect()
-                End If
+                End Try
                 ComprobarFichero()
                 CursorNormal()
             End Using
 
             btnExportar.Enabled = True
         Catch ex As Exception
+            CursorNormal()
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
