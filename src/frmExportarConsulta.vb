@@ -60,6 +60,8 @@ Public Class frmExportarConsulta
                     ' Only String columns are quoted in data rows, while every header name is
                     ' quoted.
                     If dc.DataType Is Type.GetType("System.String") And textDelimiter Then
+                        sData &= String.Concat(""""c, dr.Item(nCol).ToString.Replace("""", """"""), """"c, separatorChar)
+                    ElseIf textDelimiter AndAlso dr.Item(nCol).ToString.IndexOf(separatorChar) >= 0 Then
                         sData &= String.Concat(""""c, dr.Item(nCol).ToString, """"c, separatorChar)
                     Else
                         sData &= String.Concat(dr.Item(nCol).ToString, separatorChar)
@@ -77,6 +79,7 @@ Public Class frmExportarConsulta
         Catch ex As Exception
             blnResult = False
         Finally
+            If sw IsNot Nothing Then sw.Dispose()
             sw = Nothing
         End Try
         Return blnResult
@@ -87,11 +90,11 @@ Public Class frmExportarConsulta
 
         OFD.FileName = ""
 
-        OFD.InitialDirectory = MiRutaAplicacion & lblRutaBase.Text
+        OFD.InitialDirectory = lblRutaBase.Text
         OFD.ShowDialog()
         If OFD.SafeFileName.ToString <> "" Then
             ' SafeFileName has no folder, so txtFichero holds a name relative to lblRutaBase.
-            txtFichero.Text = OFD.SafeFileName.ToString
+            txtFichero.Text = Path.GetFileNameWithoutExtension(OFD.SafeFileName.ToString)
         End If
     End Sub
 
@@ -166,7 +169,7 @@ Public Class frmExportarConsulta
         cmd = cmd & vExt & "] "
         ' The ".txt" suffix must match the one in strArchivo, or the query reads a file that was
         ' never written.
-        cmd = cmd & "  FROM " & lblRutaBase.Text & txtFichero.Text & ".txt"
+        cmd = cmd & "  FROM [" & txtFichero.Text & ".txt]"
 
         Try
             Dim CmdExp As New System.Data.OleDb.OleDbCommand(cmd, conn)
@@ -177,6 +180,8 @@ Public Class frmExportarConsulta
             conn.Dispose()
         Catch ex As Exception
             MessageBox.Show(ex.Message)
+        Finally
+            conn.Dispose()
         End Try
 
     End Sub
@@ -244,7 +249,7 @@ Public Class frmExportarConsulta
                 txtFichero.Focus()
                 Exit Sub
             Else
-                ' The file name goes unbracketed into the FROM clause of the OLE DB command, so
+                ' The file name goes into the FROM clause of the OLE DB command, so
                 ' spaces, hyphens, semicolons or parentheses would break that statement.
                 If InStr(txtFichero.Text, " ") <> 0 Or InStr(txtFichero.Text, "-") <> 0 Or InStr(txtFichero.Text, ";") <> 0 Or
                    InStr(txtFichero.Text, "(") <> 0 Or InStr(txtFichero.Text, ")") <> 0 Then

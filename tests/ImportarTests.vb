@@ -132,4 +132,20 @@ Public Class ImportarTests
             Assert.Equal({"Codigo", "L" & M & "Q"}, {CStr(w.Cells(1, 1).Value), CStr(w.Cells(2, 1).Value)})
         End Using
     End Sub
+
+    ' A quote inside a text and a decimal comma under a comma delimiter stay inside their own field.
+    <Fact>
+    Public Sub ExportaConsultaACsvConComillasYComaDecimal()
+        Preparar()
+        Dim cultura = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("es-ES")
+        Dim t = Responder()
+        Dim q As New frmExportarConsulta With {.strConsulta = "select 'P1' as Codigo, 'Pack ""Oro""' as Nombre, 1.5 as Precio"}
+        q.Show() : Application.DoEvents()
+        q.chkCSV.Checked = True : q.chkXLS.Checked = False : q.chkXLSX.Checked = False : q.txtDelimitador.Text = "," : q.txtFichero.Text = "c" & M
+        q.btnExportar.PerformClick()
+        t.Stop()
+        Threading.Thread.CurrentThread.CurrentCulture = cultura
+        Assert.Equal("""P1"",""Pack """"Oro"""""",""1,5""", IO.File.ReadAllLines(MiRutaAplicacion & "Export/c" & M & ".txt").Last())
+    End Sub
 End Class

@@ -1,7 +1,7 @@
 ' Stand-in for System.Data.OleDb with the Microsoft ACE provider (Excel and text files): Mono has no OleDb and ACE is a
 ' Windows program. Sheets are read through EPPlus (.xlsx) or ExcelDataReader (.xls): SELECT * FROM [Sheet$] and the sheet
 ' list (GetOleDbSchemaTable); SELECT ... INTO [sheet] writes a new .xlsx sheet (EPPlus) from SQL Server (IN ''[ODBC;...])
-' or from a delimited text file (IN ''[Excel 12.0;DATABASE=file] FROM file.txt). Other connection strings go to SqlClient.
+' or from a delimited text file (IN ''[Excel 12.0;DATABASE=file] FROM [file.txt], a path or a name in the Data Source folder). Other connection strings go to SqlClient.
 Imports System.Data.Common
 Imports System.Data.SqlClient
 Imports System.Text.RegularExpressions
@@ -81,7 +81,8 @@ Namespace Global.System.Data.OleDb
                 End Using
             Else
                 destino = CStr(ext("DATABASE"))
-                dt = Libro.LeerTexto(Regex.Match(sql, "\bFROM\s+(.+?)\s*$", RegexOptions.IgnoreCase).Groups(1).Value.Trim("["c, "]"c))
+                ' As with ACE's text driver, a file named without a folder lies in the connection's Data Source folder.
+                dt = Libro.LeerTexto(IO.Path.Combine(Connection.Valor("Data Source"), Regex.Match(sql, "\bFROM\s+(.+?)\s*$", RegexOptions.IgnoreCase).Groups(1).Value.Trim("["c, "]"c)))
             End If
             Libro.Escribir(destino, mInto.Groups(1).Value, dt)
             Return dt.Rows.Count
@@ -212,7 +213,7 @@ Namespace Global.System.Data.OleDb
             For Each ch In ";|+"
                 If lineas(0).Contains(ch) Then sep = ch : Exit For
             Next
-            Dim partir = Function(l As String) Regex.Split(l, Regex.Escape(sep.ToString) & "(?=(?:[^""]*""[^""]*"")*[^""]*$)").Select(Function(x) x.Trim(""""c)).ToArray()
+            Dim partir = Function(l As String) Regex.Split(l, Regex.Escape(sep.ToString) & "(?=(?:[^""]*""[^""]*"")*[^""]*$)").Select(Function(x) If(x.Length > 1 AndAlso x.StartsWith("""") AndAlso x.EndsWith(""""), x.Substring(1, x.Length - 2).Replace("""""", """"), x)).ToArray()
             For Each n In partir(lineas(0))
                 dt.Columns.Add(n)
             Next
