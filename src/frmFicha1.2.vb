@@ -30,15 +30,14 @@ Partial Public Class frmFicha1
         End Set
     End Property
     ''' <summary>
-    ''' frmModal reads and writes vBuscadorVisible, the same field as BuscadorVisible, so setting
-    ''' either property also changes the other.
+    ''' frmModal reads and writes its own field, vfrmModal, kept apart from BuscadorVisible.
     ''' </summary>
     Public Property frmModal As Boolean
         Get
-            Return vBuscadorVisible
+            Return vfrmModal
         End Get
         Set(value As Boolean)
-            vBuscadorVisible = value
+            vfrmModal = value
         End Set
     End Property
 

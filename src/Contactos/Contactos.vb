@@ -31,6 +31,7 @@ Namespace Contactos
             If Ficha() = "FRMFICHA1" Then
                 Dim f1 As New frmFicha1
                 f1.frmModal = modal
+                f1.BuscadorVisible = True
                 Return f1.AbrirFicha(id, tipo, modal)
             End If
             Dim f As New frmFicha2
