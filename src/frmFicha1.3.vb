@@ -146,6 +146,8 @@ Partial Public Class frmFicha1
 
     Private Sub NuevoRegistro()
         Dim rsC As New DataTable
+        Dim vIDPrevio = vContactoID
+        Dim vTextoIDPrevio = lblIDClte.Text
         lblIDClte.Text = ""
         ' The new ID is the current maximum plus one, e.g. a highest ID of 57 gives 58.
         Dim sql = "select max(ID) as NCli from " & vTabla
@@ -159,10 +161,12 @@ Partial Public Class frmFicha1
 
         'n Escribir registro
         sql = "INSERT INTO " & vTabla & " (ID,Alta) Values (" & fsqEntero(vContactoID) & "," & FecSql(Date.Now) & ")"
-        ' A zero result shows message e001, but the method still reloads the list and moves to the
-        ' last row.
+        ' A zero result shows message e001 and keeps the record that was open before.
         If EjecutaBD(sql, False) = 0 Then
             MsgBox(LeeMSG("e001"))
+            vContactoID = vIDPrevio
+            lblIDClte.Text = vTextoIDPrevio
+            Exit Sub
         End If
 
         'n Recargar puntero
