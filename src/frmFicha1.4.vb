@@ -276,6 +276,17 @@ Partial Public Class frmFicha1
             Patrimonio.Clear()
             ValorA.Clear()
 
+            txtFax.Clear()
+            cboMandato.Text = ""
+            FechaMandato.Text = ""
+            txtDeudor.Clear()
+            txtFirmaMandato.Clear()
+            txtTarjeta.Clear()
+            txtValidez.Clear()
+            Alta.Text = ""
+            Saldo.Text = ""
+
+            chkRobinson.Checked = False
             chkLOPD.Checked = False
             chkSMS.Checked = False
             chkCorreo.Checked = False
