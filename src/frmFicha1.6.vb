@@ -15,7 +15,7 @@ Partial Public Class frmFicha1
         Try
             If GridGD.Rows.Count > 0 Then
 
-                If GridGD.CurrentCell.RowIndex > -1 Then
+                If GridGD.CurrentCell IsNot Nothing AndAlso GridGD.CurrentCell.RowIndex > -1 Then
                     ' ------------------------------------------
                     ' ------- Traer los datos del registro actual
                     ' ------------------------------------------
@@ -36,7 +36,9 @@ Partial Public Class frmFicha1
             Else
                 LimpiarGD()
             End If
-        Catch
+        Catch ex As Exception
+            LimpiarGD()
+            MsgBox(ex.Message, vbExclamation)
         End Try
 
     End Sub
@@ -205,19 +207,20 @@ Partial Public Class frmFicha1
             fecOp3Sit.Text = fmtFecha(sender.CurrentRow.DataBoundItem("F Situación").ToString())
             cboOp3Stit.SelectedValue = NoNulos(sender.CurrentRow.DataBoundItem("Situacion"))
 
+            Dim vFichero As String
+            vFichero = NoNulos(GridOp3.CurrentRow.DataBoundItem("Archivo"))
+            If Mid(UCase(vFichero), 1, 4) = "HTTP" Or Mid(UCase(vFichero), 1, 3) = "FTP" Then
+                btnPDF3.Enabled = True
+            Else
+                btnPDF3.Enabled = compruebaFichero(vFichero)
+            End If
+            btnPDF3.Tag = vFichero
+
             GridR3.DataSource = TablaRespuestasXCabecera(ContactoID, ContactoTipo, btnOpc3FS.Tag)
             If GridR3.Rows.Count > 0 Then
                 GridR3.Columns("ID").Visible = False
                 GridR3.Columns("Tipo").Visible = False
 
-                Dim vFichero As String
-                vFichero = NoNulos(GridOp3.CurrentRow.DataBoundItem("Archivo"))
-                If Mid(UCase(vFichero), 1, 4) = "HTTP" Or Mid(UCase(vFichero), 1, 3) = "FTP" Then
-                    btnPDF3.Enabled = True
-                Else
-                    btnPDF3.Enabled = compruebaFichero(vFichero)
-                End If
-                btnPDF3.Tag = vFichero
                 GridR3.Visible = True
             Else
                 GridR3.Visible = False
