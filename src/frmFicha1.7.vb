@@ -344,14 +344,16 @@ Partial Public Class frmFicha1
 
     ''' <summary>
     ''' Fields are cleared before any guard, so an empty or cleared selection leaves no status, date
-    ''' or answers from the previous row. Setting the spinner back to 1 raises its ValueChanged
-    ''' handler.
+    ''' or answers from the previous row. The spinner is set back to 1 without raising its
+    ''' ValueChanged handler.
     ''' </summary>
     Private Sub GridOp4_SelectionChanged(sender As Object, e As EventArgs) Handles GridOp4.SelectionChanged
         fecOp4Sit.Text = ""
         cboOp4Stit.SelectedValue = ""
         GridR4.Visible = False
+        RemoveHandler NumFotoOp4.ValueChanged, AddressOf NumFotoOp4_ValueChanged
         Me.NumFotoOp4.Value = "1"
+        AddHandler NumFotoOp4.ValueChanged, AddressOf NumFotoOp4_ValueChanged
 
         If IsNothing(sender) Then Exit Sub
         If IsNothing(sender.CurrentRow) Then Exit Sub
