@@ -31,15 +31,14 @@ Partial Public Class frmFicha2
         End Set
     End Property
     ''' <summary>
-    ''' Shares its backing field with BuscadorVisible, so setting either one also sets the other. It
-    ''' decides both the search button and ShowDialog versus Show.
+    ''' Has its own backing field, independent of BuscadorVisible. It decides ShowDialog versus Show.
     ''' </summary>
     Public Property frmModal As Boolean
         Get
-            Return vBuscadorVisible
+            Return vfrmModal
         End Get
         Set(value As Boolean)
-            vBuscadorVisible = value
+            vfrmModal = value
         End Set
     End Property
     Public Property ContactoID() As Long

@@ -183,4 +183,24 @@ Public Class FichaTests
             EjecutaP("UPDATE Configuracion SET bdRutaGrabaciones=@p0 WHERE ID=1", antes)
         End Try
     End Sub
+
+    <Fact>
+    Public Sub A_card_opened_to_pick_a_contact_returns_only_once_it_is_closed()
+        Preparar()
+        Dim f = Nueva("C", "Ficha como diálogo")
+        Dim id = f.ContactoID
+        f.Close()
+        Dim vista As frmFicha2 = Nothing
+        Dim t As New Timer With {.Interval = 200}
+        AddHandler t.Tick, Sub()
+                               vista = Application.OpenForms.OfType(Of frmFicha2)().FirstOrDefault(Function(x) x.Visible)
+                               If vista IsNot Nothing Then t.Stop() : vista.Close()
+                           End Sub
+        t.Start()
+        Dim r = New NorviNor.CRM.Contactos.Contactos().AbrirContacto(id, "C", "")
+        t.Stop()
+        For Each x In Application.OpenForms.OfType(Of frmFicha2)().ToList() : x.Close() : Next
+        Assert.NotNull(vista)
+        Assert.Equal(id, r.ID)
+    End Sub
 End Class

@@ -36,6 +36,7 @@ Namespace Contactos
             End If
             Dim f As New frmFicha2
             f.BuscadorVisible = True
+            f.frmModal = modal
             Return f.AbrirFichaNotNew(id, tipo, modal, funcion)
         End Function
 
