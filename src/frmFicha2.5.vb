@@ -248,7 +248,6 @@ Partial Public Class frmFicha2
                         txtIBAN4.Focus()
                     Case txtIBAN6.Name
                         txtIBAN5.Focus()
-                        txtContacto.Focus()
                     Case txtContacto.Name
                         txt_Nombre.Focus()
                     Case txtTratamiento.Name
