@@ -68,17 +68,17 @@ Partial Public Class frmFicha2
 			MostrarFotoOP(3)
             Me.fecOp3Sit.Text = fmtFecha(sender.CurrentRow.DataBoundItem("F Situación").ToString)
             cboOp3Stit.SelectedValue = NoNulos(sender.CurrentRow.DataBoundItem("Situacion"))
+			Dim sArch As String = NoNulos(GridOp3.CurrentRow.DataBoundItem("Archivo"))
+            If UCase(Mid(sArch, 1, 4)) = "HTTP" Or UCase(Mid(sArch, 1, 3)) = "FTP" Then
+                Me.btnPDF3.Enabled = True
+            Else
+                Me.btnPDF3.Enabled = compruebaFichero(sArch)
+            End If
+			btnPDF3.Tag = sArch
 			GridR3.DataSource = TablaRespuestasXCabecera(ContactoID, ContactoTipo, btnOpc3FS.Tag)
 			If GridR3.Rows.Count > 0 Then
 				GridR3.Columns("ID").Visible = False
 				GridR3.Columns("Tipo").Visible = False
-				Dim sArch As String = NoNulos(GridOp3.CurrentRow.DataBoundItem("Archivo"))
-                If UCase(Mid(sArch, 1, 4)) = "HTTP" Or UCase(Mid(sArch, 1, 3)) = "FTP" Then
-                    Me.btnPDF3.Enabled = True
-                Else
-                    Me.btnPDF3.Enabled = compruebaFichero(sArch)
-                End If
-				btnPDF3.Tag = sArch
 				GridR3.Visible = True
 			Else
 				GridR3.Visible = False
@@ -196,7 +196,7 @@ Partial Public Class frmFicha2
 			Case Keys.Up
 				Select Case sender.NAME
 					Case txtContenido.Name
-						Me.txtVersion.Focus()
+						Me.txtContenido.Focus()
 					Case txtVersion.Name
 						Me.txtContenido.Focus()
 					Case txtDirectorio.Name
