@@ -205,8 +205,10 @@ Partial Public Class frmFicha2
     fecOp4Sit.Text = ""
     cboOp4Stit.SelectedValue = ""
     GridR4.Visible = False
-    ' Resetting to photo 1 fires NumFotoOp4_ValueChanged when the value actually changes.
+    ' Resetting to photo 1 does not run NumFotoOp4_ValueChanged, as the Tags still hold the previous row.
+    RemoveHandler NumFotoOp4.ValueChanged, AddressOf NumFotoOp4_ValueChanged
     NumFotoOp4.Value = "1"
+    AddHandler NumFotoOp4.ValueChanged, AddressOf NumFotoOp4_ValueChanged
     If IsNothing(sender) Then Exit Sub
     If IsNothing(sender.CurrentRow) Then Exit Sub
     If GridOp4.RowCount > 0 Then
