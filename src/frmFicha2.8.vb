@@ -287,14 +287,14 @@ Partial Public Class frmFicha2
     End Sub
 
     Private Sub btnCoordenadas_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCoordenadas.Click
-        Dim webBrowser1 As New WebBrowser()
+        Using webBrowser1 As New WebBrowser()
         Dim vUrl As String
         If IsNumeric(txtLat.Text) And IsNumeric(txtLong.Text) Then
             vUrl = "https://www.google.es/maps/search//@" & txtLat.Text & "," & txtLong.Text
             Dim vUri As Uri = New Uri(vUrl)
             webBrowser1.Navigate(vUri, True)
-            webBrowser1.Url = vUri
         End If
+        End Using
     End Sub
 
     Private Sub chkBloqueado_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkBloqueado.CheckedChanged
@@ -341,7 +341,7 @@ Partial Public Class frmFicha2
         vSql += " LEFT JOIN VENTAS VE ON t0.PEDIDOSR=VE.PEDIDOSR AND t0.PEDIDONR=VE.PEDIDONR "
         vSql += " Where isnull(t0.PedidoNr,0)<>0 "
         If IsDate(cboFecHV.Text) Then
-            vSql &= " and fecha='" & cboFecHV.Text & "'"
+            vSql &= " and fecha=" & FecSql(cboFecHV.Text)
         End If
         If cboSrHV.Text <> "" Then
             vSql &= " and t0.PedidoSr='" & Replace(cboSrHV.Text, "'", "''") & "'"
