@@ -4,7 +4,7 @@ Module ImportAUT
     Sub Main()
         Application.EnableVisualStyles()
         If Not CompruebaRegistro(False) Then Exit Sub
-        ' With /I /F the import runs and the window closes within Load; Mono then fails to show it, and there's nothing left to run.
+        ' With /I /F the import runs and the window closes once it is first shown (Shown); a form closed by then is not run again.
         Dim f As New frmImportacionAutomatica
         Try
             f.Show()

@@ -63,7 +63,11 @@ Public Class frmImportacionAutomatica
 
         vvvArgServiceImport = BC.Base.LeeCampo("1=1", "Configuracion", "ArgImport")
 
-        ' Load runs before the window is first shown, so with /I the whole import finishes before
+    End Sub
+
+    Private Sub frmImportacionAutomatica_Shown(sender As Object, e As EventArgs) Handles Me.Shown
+
+        ' Shown runs once the window is first visible, so with /I the import starts as soon as
         ' the form appears.
         If InicioAutomatico() Then btnInicio.PerformClick()
 
