@@ -49,7 +49,7 @@ Partial Public Class frmImportar
             vInicio = vInicio + 3
             vBuscar = "</c>"
             vFin = InStr(vInfo, vBuscar)
-            If vInicio <> 0 And vFin <> 0 And vFin > vInicio Then
+            If vInicio > 3 And vFin <> 0 And vFin > vInicio Then
                 vResultado = Mid(vInfo, vInicio, vFin - vInicio)
                 cnnExcel = vResultado
             Else
@@ -63,7 +63,7 @@ Partial Public Class frmImportar
             vInicio = vInicio + 3
             vBuscar = "</s>"
             vFin = InStr(vInfo, vBuscar)
-            If vInicio <> 0 And vFin <> 0 And vFin > vInicio Then
+            If vInicio > 3 And vFin <> 0 And vFin > vInicio Then
                 vResultado = Mid(vInfo, vInicio, vFin - vInicio)
                 vConsulta = vResultado
             Else
@@ -77,7 +77,7 @@ Partial Public Class frmImportar
             vInicio = vInicio + 3
             vBuscar = "</r>"
             vFin = InStr(vInfo, vBuscar)
-            If vInicio <> 0 And vFin <> 0 And vFin > vInicio Then
+            If vInicio > 3 And vFin <> 0 And vFin > vInicio Then
                 vResultado = Mid(vInfo, vInicio, vFin - vInicio)
                 vRuta = vResultado
                 ' Replaces <ruta-aplicacion> in the configured folder with the application path.
@@ -93,7 +93,7 @@ Partial Public Class frmImportar
             vInicio = vInicio + 3
             vBuscar = "</f>"
             vFin = InStr(vInfo, vBuscar)
-            If vInicio <> 0 And vFin <> 0 And vFin > vInicio Then
+            If vInicio > 3 And vFin <> 0 And vFin > vInicio Then
                 vResultado = Mid(vInfo, vInicio, vFin - vInicio)
                 vFiltro = vResultado
             Else
@@ -102,7 +102,7 @@ Partial Public Class frmImportar
                 Return False
             End If
         Else
-            cnnExcel = "provider=Microsoft.ACE.OLEDB.12.0; Data Source='" & MiRutaAplicacion & "Ficheros\" & txtFichero.Text & "'; Extended Properties=Excel 8.0;"
+            cnnExcel = "provider=Microsoft.ACE.OLEDB.12.0; Data Source='" & MiRutaAplicacion & "Ficheros\" & txtFichero.Text & "'; Extended Properties=Excel 12.0;"
             vConsulta = "select * from [" & vNombrePrimeraHoja & "]"
             vRuta = MiRutaAplicacion & "Ficheros\"
             vFiltro = ".xls|.xlsx"
@@ -132,6 +132,7 @@ Partial Public Class frmImportar
             If LeerConfiguracion() = False Then
                 MsgBox("Problema en Leer Configuración")
                 Me.Close()
+                Exit Sub
             End If
             ' Tag holds the full path chosen in the dialog. The fallback connection string has no
             ' placeholder and builds its path from txtFichero.Text instead.
