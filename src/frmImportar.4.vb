@@ -22,15 +22,17 @@ Partial Public Class frmImportar
             Exit Sub
         End If
 
-        For z = 0 To rcD.Rows.Count - 1
-            tipo = NoNulos(rcD(z).Item("TIPO"))
+        For z = 0 To rcP.Rows.Count - 1
+            tipo = NoNulos(rcP.Rows(z).Item("Tipo"))
             If tipo.Length = 1 Then
                 p = "1"
             Else
                 p = tipo.Substring(1)
             End If
             If Not HayEnArray(tipos, p) Then
+                If i > tipos.Length Then ReDim Preserve tipos(i - 1)
                 tipos.SetValue(p, i - 1)
+                i += 1
             End If
         Next
 
@@ -86,7 +88,7 @@ Partial Public Class frmImportar
 
                     Dim cSQ As String = vSqExisteP
 
-                    Dim eP2 As New Personas
+                    Dim eP2 As Personas = Nothing
                     If vSqExisteP.Length > 0 Then
 
                         For k = 0 To ListaP.Items.Count - 1

@@ -88,6 +88,28 @@ Public Class ImportarTests
     End Sub
 
     <Fact>
+    Public Sub ImportaLasPersonasDeCadaTipoDelContacto()
+        Preparar()
+        Dim c = "C" & M & "P", l = "L" & M & "P", pl = "P" & M & "P"
+        CampanaLista(c, l)
+        EjecutaBD("insert into Importaciones (Plantilla, Origen, Destino, Tipo, NoSiExiste) values ('" & pl & "', 'NOMBRE', 'Nombre', 'C', 0), ('" & pl & "', 'NIF', 'CIF', 'C', 1), ('" & pl & "', 'GERENTE', 'Nombre', 'P1', 0), ('" & pl & "', 'CONTABLE', 'Nombre', 'P2', 0)")
+        Hoja(MiRutaAplicacion & "Ficheros\per.xlsx".Replace("\", IO.Path.DirectorySeparatorChar), {
+             New Object() {"NOMBRE", "NIF", "GERENTE", "CONTABLE"},
+             New Object() {"Con personas", M & "P", "Ana Gil", "Luis Paz"}})
+        Dim t = Responder()
+        Dim f As New frmImportar
+        f.Show() : Application.DoEvents()
+        f.cboPlantilla.SelectedValue = pl
+        f.txtFichero.Text = "per.xlsx" : f.txtFichero.Tag = MiRutaAplicacion & "Ficheros\per.xlsx"
+        f.btnVP.PerformClick()
+        f.cboCampana.SelectedValue = c : f.cboLista.SelectedValue = l : f.chkClte.Checked = True
+        f.btnImportar.PerformClick()
+        t.Stop() : f.Close()
+        Dim dt = ObtenerDatos("select p.Nombre from Personas p join Clientes c on p.ContactoID=c.ID and p.ContactoTipo='C' where c.CIF='" & M & "P' order by p.Nombre")
+        Assert.Equal({"Ana Gil", "Luis Paz"}, dt.Rows.Cast(Of DataRow)().Select(Function(r) NoNulos(r(0))).ToArray())
+    End Sub
+
+    <Fact>
     Public Sub ImportaArticulosYTarifasDeTeleventa()
         Preparar()
         Dim c = "C" & M & "T"
