@@ -219,7 +219,7 @@ Public Class frmImprimirGrid
                             sftStringFormat.Alignment = StringAlignment.Center
                             e.Graphics.DrawString(texto1, fontGrid, Brushes.Black, New Rectangle(dftLeft, yPos, Grid.Columns(Column).Width, fontGrid.GetHeight(e.Graphics)), sftStringFormat)
                         Case Else
-                            MsgBox(Grid.Columns(Column).ValueType.ToString)
+                            System.Diagnostics.Debug.WriteLine(Grid.Columns(Column).ValueType.ToString)
                     End Select
                     dftLeft = dftLeft + Grid.Columns(Column).Width + 2
                     ' The pen is created anew on each page, so the header boxes stay solid black.
@@ -249,6 +249,14 @@ Public Class frmImprimirGrid
             e.HasMorePages = False
             i = 0
         End If
+
+        fontTitulo.Dispose()
+        fontSubtitulo.Dispose()
+        fontGrid.Dispose()
+        fontGridBold.Dispose()
+        fontDir.Dispose()
+        p.Dispose()
+        sftStringFormat.Dispose()
     End Sub
     Private Sub btnImprimir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnImprimir.Click
 
