@@ -4,8 +4,8 @@ Public Class frmInformeSAT
     ''' Opens modeless, so the caller keeps running.
     ''' </summary>
     Sub Mostrar()
-        Me.Show()
         Me.StartPosition = FormStartPosition.CenterScreen
+        Me.Show()
         Me.Informe.Zoom(2)
     End Sub
 
