@@ -84,7 +84,7 @@ Partial Public Class frmInformes
         If chkIP3v1.Checked Then CargaInforme(10, 1)
         If chkIP3v2.Checked Then CargaInforme(10, 2)
         If chkIP3v3.Checked Then CargaInforme(10, 3)
-        If chkIP3v3.Checked Then CargaInforme(10, 4)
+        If chkIP3v4.Checked Then CargaInforme(10, 4)
 
         'informe Resumen MesHistórico
         If chkIP4.Checked Then CargaInforme(11, 1)
