@@ -69,18 +69,18 @@ Partial Public Class frmLista
                 vObjetivo = NoNulosN(RegistrosLista(vvvUsuCampana, vvvUsuLista))
                 vNumContactados = NoNulosN(RegistrosCerrados(vvvUsuCampana, vvvUsuLista))
             End If
-            lblNO.Text = fsqEntero(CStr(obd.Rows(0).Item("No Interesa")))
-            lblSIN.Text = fsqEntero(CStr(obd.Rows(0).Item("Sin Respuesta")))
-            lblRobinson.Text = fsqEntero(CStr(obd.Rows(0).Item("Robinson")))
-            lblAgendados.Text = fsqEntero(CStr(obd.Rows(0).Item("Agenda")))
-            lblVentas.Text = fsqEntero(CStr(obd.Rows(0).Item("Ventas")))
-            lblLEDs.Text = fsqEntero(CStr(obd.Rows(0).Item("Leads")))
+            lblNO.Text = fsqEntero(CStr(SumaColumna(obd, "No Interesa")))
+            lblSIN.Text = fsqEntero(CStr(SumaColumna(obd, "Sin Respuesta")))
+            lblRobinson.Text = fsqEntero(CStr(SumaColumna(obd, "Robinson")))
+            lblAgendados.Text = fsqEntero(CStr(SumaColumna(obd, "Agenda")))
+            lblVentas.Text = fsqEntero(CStr(SumaColumna(obd, "Ventas")))
+            lblLEDs.Text = fsqEntero(CStr(SumaColumna(obd, "Leads")))
             If vvvUsuPerfil = vvvPerfilOperador Then
                 lblCerrados.Text = fsqEntero(CStr(RegistrosCerrados(vvvUsuCampana, vvvUsuLista)))
             Else
                 lblCerrados.Text = fsqEntero(RegistrosCerrados(vvvUsuCampana, vvvUsuLista))
             End If
-            lblContactados.Text = fsqEntero(obd.Rows(0).Item("Contactados"))
+            lblContactados.Text = fsqEntero(SumaColumna(obd, "Contactados"))
         Else
             lblNO.Text = ""
             lblSIN.Text = ""
@@ -89,17 +89,28 @@ Partial Public Class frmLista
             lblVentas.Text = ""
             lblLEDs.Text = ""
             lblCerrados.Text = ""
+            lblContactados.Text = ""
         End If
         ' When there is no productivity row for today, vObjetivo stays 0.
         lblNRegistros.Text = fsqEntero(vObjetivo)
         vIntentos = CampanasIntentos(vvvUsuCampana)
         vPendientes = vObjetivo - vNumContactados
         ' Example: a target of 200 with 150 contacted leaves 50 pending, which is 25%. The
-        ' division is floating-point, so a target of 0 yields NaN or infinity rather than an
-        ' exception.
-        vPorcentaje = vPendientes / vObjetivo * 100
+        ' division is floating-point, and a target of 0 shows 0%.
+        If vObjetivo <> 0 Then
+            vPorcentaje = vPendientes / vObjetivo * 100
+        Else
+            vPorcentaje = 0
+        End If
         lblPendientes.Text = fsqEntero(vPendientes) & "(" & fsqEntero(vPorcentaje) & ")%"
     End Sub
+    Private Function SumaColumna(ByVal obd As DataTable, ByVal vColumna As String) As Long
+        Dim vSuma As Long = 0
+        For Each vFila As DataRow In obd.Rows
+            vSuma = vSuma + NoNulosN(vFila.Item(vColumna))
+        Next
+        Return vSuma
+    End Function
     Friend Sub CargarGrid()
         Dim Sql As String
         ' A Tag of "." on the form suppresses reloading, so the grid and counters keep their
