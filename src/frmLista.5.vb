@@ -198,7 +198,7 @@ Partial Public Class frmLista
         CargarGrid()
     End Sub
     Private Sub cboPagina_TextChanged(sender As Object, e As EventArgs) Handles cboPagina.TextChanged
-        If Me.Tag = "." Then Exit Sub
+        If Me.Tag = "." OrElse cboPagina.Tag = "." Then Exit Sub
         cboPagina.Tag = "."
         If IsNumeric(cboPagina.Text) = False Then cboPagina.Text = "1"
         Dim i As Long = CLng(cboPagina.Text)
