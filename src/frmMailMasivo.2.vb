@@ -147,7 +147,7 @@ Partial Public Class frmMailMasivo
                                     End If
 
                                     If IsNothing(vOriginal) = False Then
-                                        If vOriginal.IndexOf("{AXPBJZ}") <> 0 Then
+                                        If vOriginal.IndexOf("{AXPBJZ}") >= 0 Then
                                             ' The marker becomes a trace line naming the
                                             ' recipient, the address and the internal type and id.
                                             vOriginal = Replace(vOriginal, "{AXPBJZ}", String.Format("email enviado a: {0} ({1}) id interno {2}-{3}", vNS, vEmail, vContactoTipo, vContacto))
@@ -254,13 +254,14 @@ Partial Public Class frmMailMasivo
                                         ' The new row's id is read back by matching the same
                                         ' campaign, list, operator, name, email and phone. If no
                                         ' row is found, vTel becomes 0.
-                                        vSQL = "select id from ListaTrabajo where "
+                                        vSQL = "select top 1 id from ListaTrabajo where "
                                         vSQL += "Campana=" & preTexto(Me.cboCampana.SelectedValue)
                                         vSQL += " and Lista=" & preTexto(Me.cboLista.SelectedValue)
                                         vSQL += " and Operador=" & preTexto(vvvUsu)
                                         vSQL += " and Nombre=" & preTexto(Me.Grid.Rows(vcont).Cells("Nombre").Value)
                                         vSQL += " and Email=" & preTexto(Me.Grid.Rows(vcont).Cells("Email").Value)
                                         vSQL += " and Telefono1=" & preTexto(Me.Grid.Rows(vcont).Cells("Teléfono").Value)
+                                        vSQL += " order by id desc"
                                         tabla = ObtenerDatos(vSQL)
                                         If tabla.Rows.Count > 0 Then
                                             vTel = NoNulosN(tabla.Rows(0).Item("ID"))
@@ -304,7 +305,7 @@ Partial Public Class frmMailMasivo
 
                                     ' The address is recorded, and the row counted, only if every
                                     ' step above succeeded.
-                                    vMails(vcont) = Me.Grid.Rows(vcont).Cells("Email").Value
+                                    vMails(vcont) = vEmail
                                     Me.vEnviados += 1
                                 Catch ex As Exception
                                     If vIDX = "1" OrElse vIDX = "2" Then
@@ -354,7 +355,11 @@ Partial Public Class frmMailMasivo
             Me.TiempoEnvio.Text = DateDiff(DateInterval.Second, CDate(Me.FHInicio.Text), CDate(Me.FHFinal.Text))
             ' The average divides the database total by the elapsed seconds, for example 300 sent
             ' in 150 seconds gives 2.00.
-            Me.PromedioEnvio.Text = Format(CLng(Me.lblEnviados.Text) / CLng(Me.TiempoEnvio.Text), "##0.00")
+            If CLng(Me.TiempoEnvio.Text) > 0 Then
+                Me.PromedioEnvio.Text = Format(CLng(Me.lblEnviados.Text) / CLng(Me.TiempoEnvio.Text), "##0.00")
+            Else
+                Me.PromedioEnvio.Text = ""
+            End If
 
             Me.btnGrabar.PerformClick()
             Windows.Forms.MessageBox.Show("Proceso Terminado")
