@@ -145,7 +145,7 @@ Partial Public Class frmMailMasivo
     Private Sub btnSalir_Click_1(sender As Object, e As EventArgs) Handles btnSalir.Click
         On Error Resume Next
 
-        If Not imap.IsConnected Then
+        If imap.IsConnected Then
 
             imap.Disconnect()
         End If
@@ -238,8 +238,10 @@ Partial Public Class frmMailMasivo
         If vOpen.ShowDialog(Me) = DialogResult.OK Then
             If vOpen.FileName <> "" Then
                 ' Attachment paths are joined with the vCo separator.
-                If Adjuntos.Text <> "" Then Adjuntos.Text = Adjuntos.Text + vCo
-                Adjuntos.Text = Adjuntos.Text + vOpen.FileName
+                For Each vFichero As String In vOpen.FileNames
+                    If Adjuntos.Text <> "" Then Adjuntos.Text = Adjuntos.Text + vCo
+                    Adjuntos.Text = Adjuntos.Text + vFichero
+                Next
             End If
         End If
 
@@ -354,7 +356,7 @@ Partial Public Class frmMailMasivo
                     Case EmailPuerto.Name
                         EmailPwd.Focus()
                     Case EmailServidor.Name
-                        EmailCta.Focus()
+                        EmailPuerto.Focus()
                     Case ServidorIMAP.Name
                         EmailServidor.Focus()
                     Case PuertoIMAP.Name
@@ -380,7 +382,7 @@ Partial Public Class frmMailMasivo
 
 
         Texto.Text = "Prueba de Envío de email"
-        If MiEmailPuerto = "OutL" Then
+        If EmailPuerto.Text = "OutL" Then
             OutlookEnviarEmails.Envia.EnviarEmailOutLook(vvvAplicacion, EmailUsu.Text, EmailDireccion.Text, "", "", EmailCta.Text, EmailUsu.Text, "Prueba de envío", "", Texto, "T", "N", False)
         Else
             vResp = NorviNor.CRM.MailSMS.EMAIL.EnviarEmailImap(vvvAplicacion, EmailUsu.Text, EmailDireccion.Text, "", "", EmailCta.Text, EmailUsu.Text, "Prueba de envío", "", Texto, "T", "N", True, True, EmailCta.Text, EmailPwd.Text, EmailPuerto.Text, EmailServidor.Text, EmailSSL.Checked, 0)
@@ -389,7 +391,7 @@ Partial Public Class frmMailMasivo
         If vResp <> "" Then
             MsgBox(vResp)
         Else
-            MsgBox("Envío Correcto, por favor compruebe su correo en la cuenta " + MiEmailDireccion)
+            MsgBox("Envío Correcto, por favor compruebe su correo en la cuenta " + EmailDireccion.Text)
         End If
     End Sub
 
