@@ -19,6 +19,7 @@ Partial Public Class frmMailMasivo
         If btnGrabar.Tag = "" Then
             vSQL = "insert into Emailings (LOcalizador) values (" & preTexto(txtLocalizador.Text) & ")"
             InsertaBD(vSQL)
+            btnGrabar.Tag = txtLocalizador.Text
         End If
 
         vSQL = "UPDATE Emailings SET "
@@ -32,7 +33,7 @@ Partial Public Class frmMailMasivo
         Dim SegEmail As Long = 0
         If IsDate(FHInicio.Text) And IsDate(FHFinal.Text) Then
             Dim vTiempoT As Long = DateDiff(DateInterval.Second, CDate(FHInicio.Text), CDate(FHFinal.Text))
-            If vCEnviados > 0 AndAlso vTiempoT <> 0 Then SegEmail = CLng(vCEnviados / vTiempoT)
+            If vCEnviados > 0 AndAlso vTiempoT <> 0 Then SegEmail = CLng(vTiempoT / vCEnviados)
             vSQL = vSQL & ",Tiempo=" & vTiempoT.ToString
             vSQL = vSQL & ",SegEmail=" & SegEmail.ToString
         Else
@@ -121,6 +122,7 @@ Partial Public Class frmMailMasivo
         chkCLectura.CheckState = CheckState.Unchecked
         chkPlanificador.CheckState = CheckState.Unchecked
         EmailSSL.CheckState = CheckState.Unchecked
+        SSLImap.CheckState = CheckState.Unchecked
         Adjuntos.Text = ""
         vCLista = 0
         vCEnviar = 0
@@ -134,6 +136,8 @@ Partial Public Class frmMailMasivo
         EmailPwd.Text = ""
         EmailPuerto.Text = ""
         EmailServidor.Text = ""
+        PuertoIMAP.Text = ""
+        ServidorIMAP.Text = ""
 
         cbo1NoEnv.SelectedValue = ""
         cbo2Dev.SelectedValue = ""
