@@ -55,8 +55,8 @@ Partial Public Class frmMailMasivo
         LeerParametros()
 
         ' The connection is closed at the end of each run, so every run reconnects and rebuilds
-        ' the grid columns. A failed login is only reported, and the code goes on to
-        ' SelectMailbox.
+        ' the grid columns. A failed login is reported, the connection is closed and the run
+        ' stops.
         If imap.IsConnected = False Then
             Try
                 If SSLImap.Checked = True Then
@@ -67,6 +67,9 @@ Partial Public Class frmMailMasivo
                 imap.Login(EmailCta.Text, EmailPwd.Text)
             Catch ex As Exception
                 MsgBox(ex.Message)
+                If imap.IsConnected = True Then imap.Disconnect()
+                btnDescargar.Enabled = True
+                Exit Sub
             End Try
 
             GridR.Rows.Clear()
@@ -122,6 +125,8 @@ Partial Public Class frmMailMasivo
         Dim iMensajes As Integer = 0
 
         Dim iContador As Integer = 0
+
+        Dim bSalir As Boolean = False
 
         Dim iMuestra As Long = 0
 
@@ -294,10 +299,9 @@ Partial Public Class frmMailMasivo
                             iContador += 1
                             If iContador >= iMensajes Then
                                 iContador = 0
-                                ' This exit runs before UpdateMsg and MoveMessage below. The
-                                ' message that reaches the count gets its grid row but stays in
-                                ' INBOX.
-                                Exit For
+                                ' The loop ends after UpdateMsg and MoveMessage below, so the
+                                ' message that reaches the count is also updated and moved.
+                                bSalir = True
                             End If
                         End If
 
@@ -330,6 +334,8 @@ Partial Public Class frmMailMasivo
                     MostrarProgreso(vv)
 
                     iEmails += 1
+
+                    If bSalir Then Exit For
 
                 Next
 
@@ -594,7 +600,7 @@ Partial Public Class frmMailMasivo
         If Grid.RowCount = 0 Then Exit Sub
         Dim Fila As Long = Grid.CurrentRow.Index
 
-        If Fila <= 0 Then Exit Sub
+        If Fila < 0 Then Exit Sub
 
         Dim vMail As String
 
