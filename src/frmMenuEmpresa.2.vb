@@ -30,13 +30,11 @@ Partial Public Class frmMenuEmpresa
             sqlFiltroTelefonos2 &= " Telefono1 = " & modFunciones.preTexto(vTelefono)
             sqlFiltroTelefonos2 &= " or Telefono2 = " & modFunciones.preTexto(vTelefono)
             sqlFiltroTelefonos2 &= " or Movil = " & modFunciones.preTexto(vTelefono)
-            sqlFiltroTelefonos2 &= " order by Nombre "
 
             Dim sqlcli As String = " where "
             sqlcli = sqlcli & " Telefono1 = " & modFunciones.preTexto(vTelefono)
             sqlcli = sqlcli & " or Telefono2 = " & modFunciones.preTexto(vTelefono)
             sqlcli = sqlcli & " or Movil = " & modFunciones.preTexto(vTelefono)
-            sqlcli = sqlcli & " order by Nombre "
 
             vsq = ""
             ' Every branch must return the same eight columns in the same order for UNION to work.
@@ -63,6 +61,7 @@ Partial Public Class frmMenuEmpresa
             vsq = vsq & " UNION "
             vsq = vsq & " SELECT ID,'Lista'  as Tipo,nombre, " & sqlCamposTelefonos & " from ListaTrabajo "
             vsq = vsq & sqlFiltroTelefonos2
+            vsq = vsq & " order by Nombre "
 
             CargarGrid(vsq)
 
@@ -72,7 +71,7 @@ Partial Public Class frmMenuEmpresa
 
 
     ''' <summary>
-    ''' Rebuilds the grid from the search controls. The button is disabled for the duration and
+    ''' Rebuilds the grid from the given query, or from the search controls when it is empty. The button is disabled for the duration and
     ''' re-enabled in Finally.
     ''' </summary>
     Private Sub CargarGrid(ByVal vsq As String)
@@ -180,7 +179,11 @@ Partial Public Class frmMenuEmpresa
             If modFunciones.vvvTipoUsuario = modFunciones.vvvPerfilComercial And modFunciones.vvvFindAllContacts = False Then
                 UsuForzado = modFunciones.vvvUsu
             End If
-            dt = NorviNor.CRM.BC.BCContactos.FindMulti(vtipobus, vNivel, vBusca, vResultado, UsuForzado)
+            If String.IsNullOrEmpty(vsq) Then
+                dt = NorviNor.CRM.BC.BCContactos.FindMulti(vtipobus, vNivel, vBusca, vResultado, UsuForzado)
+            Else
+                dt = modFunciones.ObtenerDatos(vsq)
+            End If
 
             If dt.Rows.Count > 0 Then
 
@@ -441,7 +444,7 @@ Partial Public Class frmMenuEmpresa
             lblPF.Text = lblPF.Tag + " (No)"
         End If
 
-        SqlA = "select lld,lld/posiciones as llp, md,posiciones from campanas where codigo='" & Replace(cboCampana.SelectedValue.ToString, "'", "''") & "'"
+        SqlA = "select lld,lld/nullif(posiciones,0) as llp, md,posiciones from campanas where codigo='" & Replace(cboCampana.SelectedValue.ToString, "'", "''") & "'"
         dtCampana = modFunciones.ObtenerDatos(SqlA)
 
         ' With no campaign row, targets and md stay 0, and the bars below get a maximum of 0.
@@ -453,7 +456,7 @@ Partial Public Class frmMenuEmpresa
             ' A Double result assigned to Long rounds half to even. For example, md 450 and 4
             ' positions give 112.5, which becomes 112. That figure, multiplied by DiasCampana, is
             ' the maximum for pbMiP.
-            mpendientes = Colaboradores / TotalContactos
+            If TotalContactos <> 0 Then mpendientes = Colaboradores / TotalContactos
         End If
 
         ' A "." Tag means all dates. The per-day targets become whole-campaign targets. For
