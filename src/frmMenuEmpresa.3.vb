@@ -114,7 +114,10 @@ Partial Public Class frmMenuEmpresa
     Private Sub btnEnvianUnSMS_Click(sender As Object, e As EventArgs) Handles btnEnvianUnSMS.Click
 
         ' Sends only when the row's Móvil value is not empty.
-        If Lista.CurrentRow.DataBoundItem("Móvil") <> "" Then
+        If IsNothing(Lista) Then Exit Sub
+        If IsNothing(Lista.CurrentRow) Then Exit Sub
+
+        If NoNulos(Lista.CurrentRow.DataBoundItem("Móvil")) <> "" Then
 
             EnviarSMS(Application.ProductName,
                       Lista.CurrentRow.DataBoundItem("Nombre"),
@@ -393,16 +396,16 @@ Partial Public Class frmMenuEmpresa
                 Sql = "UPDATE LISTATRABAJO SET "
 
                 Sql = Sql & "Contactado=1"
-                Sql = Sql & ",NoInteresa=" & fsqEntero(Convert.ToInt32(D.Rows(i)("NOInteresa")))
-                Sql = Sql & ",SinRespuesta=" & fsqEntero(Convert.ToInt32(D.Rows(i)("SINRespuesta")))
-                Sql = Sql & ",Robinson=" & fsqEntero(Convert.ToInt32(D.Rows(i)("Robinson")))
-                Sql = Sql & ",Agenda=" & fsqEntero(Convert.ToInt32(D.Rows(i)("Agenda")))
-                Sql = Sql & ",Venta=" & fsqEntero(Convert.ToInt32(D.Rows(i)("Venta1")))
-                Sql = Sql & ",Led=" & fsqEntero(Convert.ToInt32(D.Rows(i)("Led1")))
+                Sql = Sql & ",NoInteresa=" & fsqEntero(Convert.ToInt32(NoNulosBool(D.Rows(i)("NOInteresa"))))
+                Sql = Sql & ",SinRespuesta=" & fsqEntero(Convert.ToInt32(NoNulosBool(D.Rows(i)("SINRespuesta"))))
+                Sql = Sql & ",Robinson=" & fsqEntero(Convert.ToInt32(NoNulosBool(D.Rows(i)("Robinson"))))
+                Sql = Sql & ",Agenda=" & fsqEntero(Convert.ToInt32(NoNulosBool(D.Rows(i)("Agenda"))))
+                Sql = Sql & ",Venta=" & fsqEntero(Convert.ToInt32(NoNulosBool(D.Rows(i)("Venta1"))))
+                Sql = Sql & ",Led=" & fsqEntero(Convert.ToInt32(NoNulosBool(D.Rows(i)("Led1"))))
 
-                Sql = Sql & ",ErrorFax=" & fsqEntero(Convert.ToInt32(D.Rows(i)("ErrorFax")))
-                Sql = Sql & ",ErrorNumero=" & fsqEntero(Convert.ToInt32(D.Rows(i)("ErrorNumero")))
-                Sql = Sql & ",Cerrado=" & fsqEntero(Convert.ToInt32(D.Rows(i)("Cierra")))
+                Sql = Sql & ",ErrorFax=" & fsqEntero(Convert.ToInt32(NoNulosBool(D.Rows(i)("ErrorFax"))))
+                Sql = Sql & ",ErrorNumero=" & fsqEntero(Convert.ToInt32(NoNulosBool(D.Rows(i)("ErrorNumero"))))
+                Sql = Sql & ",Cerrado=" & fsqEntero(Convert.ToInt32(NoNulosBool(D.Rows(i)("Cierra"))))
 
                 Sql = Sql & " WHERE "
 
@@ -623,7 +626,7 @@ Partial Public Class frmMenuEmpresa
         Mensaje = String.Format(vbCrLf & "Va a añadir los Contactos seleccionados a la {3}Campaña [{0}]{3}Lista de Trabajo [{1}]{3}Operador [{2}]{3}{3} ¿ Seguro ?",
                                                              cboCampana.Text, cboLista.Text, cboOperador.Text, vbCrLf)
 
-        If MsgBox(Mensaje, vbQuestion + vbCritical + vbYesNo, "AÑADIR CONTACTOS A LISTA DE TRABAJO") = vbNo Then Exit Sub
+        If MsgBox(Mensaje, vbQuestion + vbYesNo, "AÑADIR CONTACTOS A LISTA DE TRABAJO") = vbNo Then Exit Sub
 
         Dim Linea As String
         Dim Reg As Long = 0
