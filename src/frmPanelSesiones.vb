@@ -55,8 +55,8 @@ Public Class frmPanelSesiones
     Private Sub MostrarPausas()
         ' Widens the picked dates to whole days, from 00:00:00 on the first day to 23:59:59 on the
         ' last.
-        Dim desde As Date = CDate(Me.Desde.Value.ToString("dd-MM-yyyy") & " 00:00:00")
-        Dim hasta As Date = CDate(Me.Hasta.Value.ToString("dd-MM-yyyy") & " 23:59:59")
+        Dim desde As Date = Me.Desde.Value.Date
+        Dim hasta As Date = Me.Hasta.Value.Date.Add(New TimeSpan(23, 59, 59))
         Dim cod As String = "%"
         If Not IsNothing(Me.cboColaborador) Then
             If Me.cboColaborador.SelectedIndex >= 0 Then
