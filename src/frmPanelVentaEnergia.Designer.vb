@@ -1160,7 +1160,7 @@ Partial Class frmPanelVentaEnergia
         Me.txtIBAN.Font = New System.Drawing.Font("Segoe UI", 11.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.txtIBAN.Location = New System.Drawing.Point(144, 121)
         Me.txtIBAN.Margin = New System.Windows.Forms.Padding(0)
-        Me.txtIBAN.MaxLength = 15
+        Me.txtIBAN.MaxLength = 24
         Me.txtIBAN.Name = "txtIBAN"
         Me.txtIBAN.Size = New System.Drawing.Size(212, 27)
         Me.txtIBAN.TabIndex = 6
