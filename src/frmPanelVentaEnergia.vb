@@ -520,8 +520,7 @@ Public Class frmPanelVentaEnergia
       c.Email = txtEmail.Text
       c.CampoLibre = txtCampoLibre.Text
       ' The IBAN is stored as 4-character blocks, and a block is written only when complete. For
-      ' example, 10 characters give IBAN1 and IBAN2, and the last 2 are not saved. IBAN6 is never
-      ' written here.
+      ' example, 10 characters give IBAN1 and IBAN2, and the last 2 are not saved.
       If txtIBAN.Text.Length >= 4 Then
         c.IBAN1 = txtIBAN.Text.Substring(0, 4)
       Else
@@ -546,6 +545,11 @@ Public Class frmPanelVentaEnergia
         c.IBAN5 = txtIBAN.Text.Substring(16, 4)
       Else
         c.IBAN5 = ""
+      End If
+      If txtIBAN.Text.Length >= 24 Then
+        c.IBAN6 = txtIBAN.Text.Substring(20, 4)
+      Else
+        c.IBAN6 = ""
       End If
       DAOContactos.UpdatePartialDataByTypeAndID(c)
     End If
