@@ -15,6 +15,7 @@ Public Class frmPersonas
     Private Sub btnNuevoCon_Click(sender As Object, e As EventArgs) Handles btnNuevoCon.Click
         If MsgBox("¿ Seguro ?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "LIMPIAR PANTALLA") = vbNo Then Exit Sub
         LimpiarPersona()
+        PersonaId = 0
         ' The tag marks new-entry mode. The save button is shown again in case it was hidden.
         btnNuevoCon.Tag = "N" : btnGrabarCon.Visible = True
         txtNombreC.Focus()
