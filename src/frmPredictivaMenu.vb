@@ -668,6 +668,7 @@ Public Class frmPredictivaMenu
                                         c.State = "D"
                                         s += $"({CalledID}) Llamando "
                                         NuevaAccionQualify(c)
+                                        Exit For
                                     End If
                                 Next
                             End If
@@ -801,12 +802,11 @@ Public Class frmPredictivaMenu
     ''' <param name="idllamada"></param>
     ''' <remarks></remarks>
     Private Sub EliminarLlamada(ByRef idllamada As Long)
-        ' At most one entry is removed, namely the first whose CallId equals idllamada or is still
-        ' 0.
+        ' At most one entry is removed, namely the first whose CallId equals idllamada.
         Dim p As Short = -1
         If Not IsNothing(CallsList) AndAlso CallsList.Count > 0 Then
             For i As Short = 0 To CallsList.Count - 1
-                If CallsList(i).CallId = idllamada Or CallsList(i).CallId = 0 Then
+                If CallsList(i).CallId = idllamada Then
                     p = i
                     Exit For
                 End If
@@ -852,6 +852,7 @@ Public Class frmPredictivaMenu
         ' ShowDialog blocks until the break form closes. The agent then goes straight back to
         ' active, with no extra click.
         F.ShowDialog()
+        F.Dispose()
         EstadoEsperaActivo() 'Reanuda el ring
 
     End Sub
