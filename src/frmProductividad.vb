@@ -226,7 +226,7 @@ Public Class frmProductividad
                 strSQL += "[Nombre Operador], [Nombre Lista],"
 
             Case "Hora"
-                strSQL += "convert(varchar,Fecha,108) as [Hora],"
+                strSQL += "convert(varchar(2),Fecha,108) as [Hora],"
             Case "Hora, Operador"
                 strSQL += "convert(varchar,Fecha,108) as [Hora],[Nombre Operador],"
             Case "Hora, Campaña"
@@ -316,7 +316,7 @@ Public Class frmProductividad
                 strSQL += "group by [Nombre Operador], [Nombre Lista] order BY [Nombre Operador], [Nombre Lista] "
 
             Case "Hora"
-                strSQL += "group by convert(varchar(30),Fecha,108) order by [Hora]"
+                strSQL += "group by convert(varchar(2),Fecha,108) order by [Hora]"
             Case "Hora, Operador"
                 strSQL += "group by convert(varchar(30),Fecha,108),[Nombre Operador] order by [Hora],[Nombre Operador]"
             Case "Hora, Campaña"
