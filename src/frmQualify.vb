@@ -261,8 +261,8 @@ Public Class frmQualify
         If Not IsNothing(CallsList) Then
             If CallsList.Count > 0 Then
                 For p As Int16 = 0 To CallsList.Count - 1
-                    ' This removes the first entry that matches idllamada or still has CallId 0.
-                    If CallsList(p).CallId = idllamada Or CallsList(p).CallId = 0 Then
+                    ' This removes the first entry that matches idllamada.
+                    If CallsList(p).CallId = idllamada Then
                         pos = p
                         Exit For
                     End If
@@ -892,7 +892,7 @@ Public Class frmQualify
         lstCalls.Items.Clear()
         If Not IsNothing(CallsList) Then
             If CallsList.Count > 0 Then
-                For p As Int16 = CallsList.Count - 1 To 0
+                For p As Int16 = CallsList.Count - 1 To 0 Step -1
                     If NoNulos(CallsList(p).CallId) = 0 Then CallsList.RemoveAt(p)
                 Next
 
