@@ -106,13 +106,6 @@ Public Class frmRecibidos
 
         Try
             LeerParametros()
-
-            If MiEmailSSL = True Then
-                imap.ConnectSsl("imap.1und1.de", 993)
-            Else
-                imap.Connect("imap.1und1.de", 993)
-            End If
-            imap.Login(MiEmailCta, MiEmailPwd)
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try
@@ -150,6 +143,7 @@ Public Class frmRecibidos
             Progreso.Minimum = 0
             Progreso.Visible = True
 
+            btnVer.Enabled = False
             For i As Integer = 0 To ids.Length - 1
 
                 Progreso.Value = i
@@ -158,11 +152,10 @@ Public Class frmRecibidos
                 msg = inbox.Fetch.MessageObject(ids(i))
 
                 Grid.Rows.Add()
+                Grid.Rows(i).Tag = i
                 lblProgreso.Text = "(" + ids.Length.ToString + ")"
                 Grid.Rows(i).Cells("Fecha").Value = FormatDateTime(msg.Date, DateFormat.ShortDate)
                 Grid.Rows(i).Cells("Asunto").Value = msg.Subject
-
-                MsgBox(msg.MessageId)
 
                 ' Plain-text bodies come stripped, while HTML bodies keep their markup.
                 ' ExtraeEmail then searches whichever was chosen.
@@ -239,10 +232,10 @@ Public Class frmRecibidos
                 ' clicks run while the loop is still going.
                 Application.DoEvents()
 
-                If i > 10 Then Exit Sub
             Next
 
             Progreso.Visible = False
+            btnVer.Enabled = True
 
         End If
 
@@ -250,6 +243,17 @@ Public Class frmRecibidos
 
     Private Sub btnSalir_Click(sender As Object, e As EventArgs) Handles btnSalir.Click
         Me.Close()
+    End Sub
+
+    Private Sub frmRecibidos_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
+        Try
+            imap.Disconnect()
+        Catch ex As Exception
+        End Try
+        Try
+            imap.Close()
+        Catch ex As Exception
+        End Try
     End Sub
 
     Private Function ExtraeEmail() As String
@@ -280,9 +284,9 @@ Public Class frmRecibidos
         If IsNothing(Grid.CurrentRow) Then Exit Sub
         If Grid.RowCount <= 0 Then Exit Sub
         Try
-            ' Row index equals the index into ids, because btnVer adds one row per id in the same
-            ' order after clearing the grid.
-            msg = inbox.Fetch.MessageObject(ids(Grid.CurrentRow.Index))
+            ' The row Tag holds the index into ids, because btnVer tags each row it adds with the
+            ' index of its id, so sorting the grid does not change it.
+            msg = inbox.Fetch.MessageObject(ids(CInt(Grid.CurrentRow.Tag)))
             ' This local hides the field cuerpo, so viewing a message does not change the text
             ' ExtraeEmail reads.
             Dim cuerpo As String
@@ -357,7 +361,7 @@ Public Class frmRecibidos
     End Sub
 
     Private Sub Grid_SelectionChanged(sender As Object, e As EventArgs) Handles Grid.SelectionChanged
-        btnEmail.Visible = False
+        btnFicha.Visible = False
         If IsNothing(Grid) Then Exit Sub
         If IsNothing(Grid.CurrentRow) Then Exit Sub
 
@@ -412,7 +416,7 @@ Public Class frmRecibidos
     Private Sub btnExtraeWeb_Click(sender As Object, e As EventArgs) Handles btnExtraeWeb.Click
         If Grid.RowCount <= 0 Then Exit Sub
         Dim CurRow As Long = Grid.CurrentRow.Index
-        If CurRow <= 0 Then Exit Sub
+        If CurRow < 0 Then Exit Sub
         Dim miEmail As String = Grid.Rows(CurRow).Cells("De").Value
         If CompruebaEmail(miEmail) = False Then Exit Sub
         Dim pos As Integer = InStr(miEmail, "@")
