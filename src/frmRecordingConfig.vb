@@ -15,7 +15,7 @@ Public Class frmRecordingConfig
             OFD.FileName = IIf(vficheroLog <> "", vficheroLog, "Anrufe")
 
             OFD.InitialDirectory = IIf(vRutaLog <> "", vRutaLog, VVVRUTAPHONER)
-            OFD.ShowDialog()
+            If OFD.ShowDialog() <> DialogResult.OK Then Exit Sub
             vficheroLog = OFD.SafeFileName.ToString
             ' The trailing backslash is required, because the folder and file name are joined by
             ' plain concatenation elsewhere in this class.
