@@ -4,14 +4,16 @@ Public Class frmRobotAgenda
 
     Private Sub btnAplicar_Click(sender As Object, e As EventArgs) Handles btnAplicar.Click
 
+        Dim ms As Long
+        If Not Long.TryParse(Milisegundos.Text, ms) OrElse ms > Integer.MaxValue Then Exit Sub
+
         SaveSetting(Application.ProductName, "RobotAgenda", "Milisegundos", Milisegundos.Text)
 
         ' Timer.Interval must be positive, so zero or less stops the checks instead of being
         ' assigned.
-        If Long.Parse(Milisegundos.Text) > 0 Then
-            ' CInt throws OverflowException above 2,147,483,647 ms, and Long.Parse throws on empty
-            ' or non-numeric text.
-            Timer1.Interval = CInt(Long.Parse(Milisegundos.Text))
+        If ms > 0 Then
+            ' Empty, non-numeric or above 2,147,483,647 ms text is rejected above and not saved.
+            Timer1.Interval = CInt(ms)
             Timer1.Enabled = True
         Else
             Timer1.Enabled = False
