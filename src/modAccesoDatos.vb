@@ -39,6 +39,8 @@ Module modAccesoDatos
         Dim vvtbl2 As DataTable = modFunciones.ObtenerDatos(vvSql)
 
         vvvAutoClick = False
+        vvvAutoClickEscalados = False
+        vvvCampanaSector = ""
         If vvtbl2.Rows.Count > 0 Then
             vvvAutoClick = modFunciones.NoNulosBool(vvtbl2.Rows(0)("VerArtCampanaC2"))
             vvvAutoClickEscalados = modFunciones.NoNulosBool(vvtbl2.Rows(0)("AutoClickEscalados"))
@@ -74,7 +76,7 @@ Module modAccesoDatos
         vSql = vSql & " WHERE "
         vSql = vSql & " t0.Campana = " & preTexto(vCampana)
         If vvvEntorno = "0" Then
-            vSql = vSql & " and  (t0.Fecha,'dd/MM/YYYY')=" & FecSql(vFecha)
+            vSql = vSql & " and t0.Fecha between " & FecSqlDesde(vFecha) & " and " & FecSqlHasta(vFecha)
         Else
             vSql = vSql & " and convert(varchar(10),t0.Fecha,103)='" & fmtFecha(vFecha) & "' "
         End If
@@ -135,7 +137,7 @@ Module modAccesoDatos
         If vtbl.Rows.Count > 0 Then
             MostrarAcciones = MostrarAcciones & " " & fsqEntero(vtbl.Rows.Count) & " Visitas "
             For vFila = 0 To vtbl.Rows.Count - 1
-                MostrarAcciones = MostrarAcciones & " " & Format(vtbl.Rows(vFila)("Llamada"), "dd-MM hh:mm")
+                MostrarAcciones = MostrarAcciones & " " & Format(vtbl.Rows(vFila)("Llamada"), "dd-MM HH:mm")
             Next
         End If
 
@@ -151,7 +153,7 @@ Module modAccesoDatos
         If vtbl.Rows.Count > 0 Then
             MostrarAcciones = MostrarAcciones & " " & fsqEntero(vtbl.Rows.Count) & " Ventas "
             For vFila = 0 To vtbl.Rows.Count - 1
-                MostrarAcciones = MostrarAcciones & " " & Format(vtbl.Rows(vFila)("Llamada"), "dd-MM hh:mm")
+                MostrarAcciones = MostrarAcciones & " " & Format(vtbl.Rows(vFila)("Llamada"), "dd-MM HH:mm")
             Next
         End If
         vtbl.Dispose()
@@ -183,7 +185,7 @@ Module modAccesoDatos
 
         vSql = "select t0.ID,"
         vSql = vSql & "t0.Nombre, "
-        vSql = vSql & "isnull(t0.Telefono1,'') + ' ' + isnull(t0.telefono1,'') + ' ' + isnull(movil,'') as [Teléfonos], "
+        vSql = vSql & "isnull(t0.Telefono1,'') + ' ' + isnull(t0.telefono2,'') + ' ' + isnull(movil,'') as [Teléfonos], "
         vSql = vSql & "t0.Email as [Email], "
         vSql = vSql & "t0.Direccion as [Dirección],"
         vSql = vSql & "t0.cp as [C Postal], "
@@ -275,7 +277,7 @@ where campana='{0}'", EscaparSql(campana))
             vSql = vSql & " and  Perfil='" & EscaparSql(vPerfil) & "' "
         End If
         If Not vCerrada Then
-            vSql = vSql & " and Cerrada=" & vCerrada
+            vSql = vSql & " and Cerrada<>" & vvvTrue
         End If
 
         vSql = vSql & " order By Orden"
@@ -290,7 +292,7 @@ where campana='{0}'", EscaparSql(campana))
 
         vSql = "select Campanas.* from Campanas WHERE ID=ID "
         If Not vCerrada Then
-            vSql = vSql & " and Cerrada=" & vCerrada
+            vSql = vSql & " and Cerrada<>" & vvvTrue
         End If
 
         vSql = vSql & " order By Desde DESC"
@@ -312,9 +314,13 @@ where campana='{0}'", EscaparSql(campana))
     Public Function LlamadasObjetivoDia(vCampana As String) As Long
         'Calculamos el objetivo en funcion de posiciones y tiempo medio por posicion 
         Dim vvSql As String
-        vvSql = "select llD/posiciones As Objetivo from Campanas where Codigo=" & preTexto(vCampana)
+        vvSql = "select llD/posiciones As Objetivo from Campanas where Codigo=" & preTexto(vCampana) & " and posiciones<>0"
         Dim vvtbl2 As DataTable = ObtenerDatos(vvSql)
-        LlamadasObjetivoDia = vvtbl2.Rows(0)("Objetivo")
+        If vvtbl2.Rows.Count > 0 Then
+            LlamadasObjetivoDia = NoNulosN(vvtbl2.Rows(0)("Objetivo"))
+        Else
+            LlamadasObjetivoDia = 0
+        End If
     End Function
 
     Public Function RegistrosLista(vCampana As String, vLista As String) As Long
@@ -561,7 +567,7 @@ where campana='{0}'", EscaparSql(campana))
                 vSql = vSql & " and fecha between " & FecSqlDesde(vDesde) & " and " & FecSqlHasta(vHasta)
             End If
         End If
-        vSql = vSql & " group by fecha,campana,lista"
+        vSql = vSql & " group by fecha,campana,lista,operador"
 
         Productividad = ObtenerDatos(vSql)
     End Function
@@ -1222,7 +1228,7 @@ FROM CAMPANASLT T0 	INNER JOIN LISTAST T1  ON T0.LISTAT=T1.CODIGO", preTexto(vCa
         vSql = "select AgendaExterna from Colaboradores where codigo='" & EscaparSql(vColaborador) & "'"
         Dim vvtbl2 As DataTable = ObtenerDatos(vSql)
         If vvtbl2.Rows.Count > 0 Then
-            ColaboradorGrabaAgendaExterna = vvtbl2.Rows(0)("AgendaExterna")
+            ColaboradorGrabaAgendaExterna = modFunciones.NoNulosBool(vvtbl2.Rows(0)("AgendaExterna"))
         Else
             ColaboradorGrabaAgendaExterna = False
         End If
