@@ -179,7 +179,7 @@ Module modEmailsCtas
                 comm.Parameters.AddWithValue("@Adjuntos", _ac.Adjuntos)
                 comm.Parameters.AddWithValue("@Origen", _ac.Origen)
                 comm.Parameters.AddWithValue("@IDMail", _ac.IDMail)
-                comm.Parameters.AddWithValue("@Liqs", _ac.LiqsSr)
+                comm.Parameters.AddWithValue("@Liqs", _ac.Liqs)
                 comm.Parameters.AddWithValue("@LiqO", _ac.LiqO)
                 comm.Parameters.AddWithValue("@LiqsSr", _ac.LiqsSr)
                 comm.Parameters.AddWithValue("@LiqOSr", _ac.LiqOSr)
