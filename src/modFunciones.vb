@@ -1506,7 +1506,8 @@ Partial Module modFunciones
         Try
             clientsmtp.Send(msg)
         Catch ex As Exception
-
+            GrabarLog("enviarmailinternogoogle", "Catch", ex.Message)
+            DigoExcepcion("enviarmailinternogoogle", ex.Message)
         End Try
 
         ' Liberamos los objetos
@@ -1972,7 +1973,7 @@ Partial Module modFunciones
         If results.Rows.Count > 0 Then
             Dim vYT As NorviNor.CRM.Mantenimientos.clsCallaRiaWeb = New NorviNor.CRM.Mantenimientos.clsCallaRiaWeb
             vsq = NoNulos(results.Rows(0).Item("Video"))
-            If InStr(vsq.ToUpper, "//youtu.be/".ToUpper) <> 0 Then
+            If InStr(vsq.ToUpper, "//youtu.be/".ToUpper) = 0 Then
                 vsq = "http://youtu.be/" & vsq
             End If
             vYT.Mostrar(vsq, vvvWeb, False, "")
@@ -2050,7 +2051,7 @@ Partial Module modFunciones
         Dim diaSemana As System.DayOfWeek
 
         If IsDate(vFechaI) And IsDate(vFechaF) Then
-            If vFechaF > vFechaI Then
+            If CDate(vFechaF) > CDate(vFechaI) Then
                 Dim vBandera As Long = 1
                 Do While vBandera = 1
                     diaSemana = mTmc.Calendar.GetDayOfWeek(CDate(vFechaI))
@@ -2080,7 +2081,7 @@ Partial Module modFunciones
                         result = result + 1
                     End If
 
-                    If vFechaF = vFechaI Then vBandera = 0
+                    If CDate(vFechaI) >= CDate(vFechaF) Then vBandera = 0
                     vFechaI = DateAdd(DateInterval.Day, 1, CDate(vFechaI))
                 Loop
             End If
@@ -2328,7 +2329,7 @@ Partial Module modFunciones
 
         Select Case vvvEntorno
             Case "0"
-                Return "#" & Format(Mifec, "MM/dd/yyyy") & " HH:mm:ss#"
+                Return "#" & Format(Mifec, "MM/dd/yyyy HH:mm:ss") & "#"
             Case "1", "2"
                 Return "'" & Format(Mifec, "dd-MM-yyyy HH:mm:ss") & "'"
             Case Else
@@ -2494,9 +2495,13 @@ Partial Module modFunciones
     Public Function InsertaBD(ByVal vSql As String) As Long
         'comprueba la búsqueda
         Try
-            vSql = Replace(vSql, "true", "1")
-            vSql = Replace(vSql, "false", "0")
-            vSql = Replace(vSql, "&", "+")
+            Dim vPartes() As String = vSql.Split("'"c)
+            For iP As Integer = 0 To vPartes.Length - 1 Step 2
+                vPartes(iP) = Replace(vPartes(iP), "true", "1")
+                vPartes(iP) = Replace(vPartes(iP), "false", "0")
+                vPartes(iP) = Replace(vPartes(iP), "&", "+")
+            Next
+            vSql = String.Join("'", vPartes)
 
             Using conn As New SqlClient.SqlConnection(strConexion)
                 Dim comm As SqlClient.SqlCommand = conn.CreateCommand()
@@ -2750,7 +2755,7 @@ Partial Module modFunciones
 
     Public Function ConvertirHexaDecimal(ByVal vH As String) As Integer
 
-        Return CInt(vH)
+        Return Convert.ToInt32(vH, 16)
     End Function
 
     Public Function ConvertirDecimalaHex(ByVal vD As Integer) As String
@@ -3171,9 +3176,9 @@ Partial Module modFunciones
 
         'Salida
         Dim strSalida As String = nDias & "d " & nHoras & "h " & nMinutos & "m " & nSegundos & "s"
-        strSalida = strSalida.Replace("0d", "")
-        strSalida = strSalida.Replace("0h", "")
-        strSalida = strSalida.Replace("0m", "")
+        strSalida = strSalida.Replace(" 0d", "")
+        strSalida = strSalida.Replace(" 0h", "")
+        strSalida = strSalida.Replace(" 0m", "")
         strSalida = strSalida.TrimStart()
 
         'Retorno
@@ -3299,7 +3304,7 @@ Partial Module modFunciones
     Public Function FmtMoneda(ByVal MiNumero) As String
         If IsNothing(MiNumero) Then Return ""
         If Not IsNumeric(MiNumero) Then Return ""
-        If MiNumero = Microsoft.VisualBasic.VariantType.Null Then Return ""
+        If IsDBNull(MiNumero) Then Return ""
 
         Return FormatCurrency(CDbl(MiNumero), vvvDecimales)
 
@@ -3403,9 +3408,9 @@ Partial Module modFunciones
         Dim bytesAleatorios(3) As Byte
 
         'Realiza la seleccion aleatoria de las letras
-        For I = 0 To numeroCaracteres
+        For I = 0 To numeroCaracteres - 1
             rdm.GetBytes(bytesAleatorios)
-            Dim letra As Integer = CInt(BitConverter.ToUInt32(bytesAleatorios, 0) Mod 51UI)
+            Dim letra As Integer = CInt(BitConverter.ToUInt32(bytesAleatorios, 0) Mod 52UI)
 
             letras = letras & alfabetoMay(letra)
         Next
@@ -3451,6 +3456,10 @@ Partial Module modFunciones
             equiCampo = Replace(vCampo, "Dirección", "Direccion")
         ElseIf InStr(vCampo, "Población") Then
             equiCampo = Replace(vCampo, "Población", "Poblacion")
+        ElseIf InStr(vCampo, "Teléfono 2") Then
+            equiCampo = Replace(vCampo, "Teléfono 2", "Telefono2")
+        ElseIf InStr(vCampo, "Teléfono 3") Then
+            equiCampo = Replace(vCampo, "Teléfono 3", "Fax")
         ElseIf InStr(vCampo, "Teléfono") Then
             equiCampo = "("              ' Devuelve la asignación en Sql de la Variable Descripción de Campo
             equiCampo = equiCampo & Replace(vCampo, "Teléfono", "Telefono1")
@@ -3459,10 +3468,6 @@ Partial Module modFunciones
             equiCampo = equiCampo & " OR "
             equiCampo = equiCampo & Replace(vCampo, "Teléfono", "Fax")
             equiCampo = equiCampo & ")"
-        ElseIf InStr(vCampo, "Teléfono 2") Then
-            equiCampo = Replace(vCampo, "Teléfono 2", "Telefono2")
-        ElseIf InStr(vCampo, "Teléfono 3") Then
-            equiCampo = Replace(vCampo, "Teléfono 3", "Fax")
         ElseIf InStr(vCampo, "Tipo") Then
             equiCampo = Replace(vCampo, "Tipo", "TipoClte")
         ElseIf InStr(vCampo, "Móvil") Then
@@ -3822,7 +3827,7 @@ Partial Module modFunciones
         Dim auxiliar As Integer
         Dim indice As Integer
 
-        t_letras = "ABCDEFGHKLMPQSX"
+        t_letras = "ABCDEFGHJKLMNPQRSUVWX"
         valor = UCase(valor)
         '
         If Len(valor) < 9 Then Return False
@@ -3850,8 +3855,8 @@ Partial Module modFunciones
         sumals = suma_pares + suma_impares
 
         sumals = (10 - (sumals Mod 10)) Mod 10
-        ' Si la letra inicial es K, P, Q o S, el carácter de control es una letra; si es X, se calcula como un NIF; en cualquier otro caso será un dígito.
-        If (letra_inicial <> "K" And letra_inicial <> "P" And letra_inicial <> "Q" And letra_inicial <> "S") Then
+        ' Si la letra inicial es K, N, P, Q, R, S o W, el carácter de control es una letra; si es X, se calcula como un NIF; en cualquier otro caso será un dígito.
+        If (letra_inicial <> "K" And letra_inicial <> "N" And letra_inicial <> "P" And letra_inicial <> "Q" And letra_inicial <> "R" And letra_inicial <> "S" And letra_inicial <> "W") Then
             If (letra_inicial = "X") Then
                 letra = Mid(CalculaNIF(grupos_dos_cifras), 8, 1)
             Else
