@@ -175,7 +175,7 @@ Public Class BCAcciones
         ' produce the same timestamp text keep only the last one.
         XRuta += vvvUsu & "_" & Format(Now, "yyyyMMdd HHmmss") & ".ics"
 
-        Dim ics As New System.IO.StreamWriter(XRuta)
+        Using ics As New System.IO.StreamWriter(XRuta)
 
         Dim desdeFecha As Date = CDate(FechaP)
         ' The event always lasts one hour. A start at 23:30 ends at 00:30 on the next day, and the
@@ -186,7 +186,7 @@ Public Class BCAcciones
         Dim desdeFechaCadena As String = Format(desdeFecha, "yyyyMMdd") & "T" & Format(desdeFecha, "HHmmss")
         Dim hastaFechaCadena As String = Format(hastaFecha, "yyyyMMdd") & "T" & Format(hastaFecha, "HHmmss")
 
-        Dim FechaCadena As String = Format(Now(), "yyyyMMdd") & "T" & Format(Now(), "HHmmss") & "Z"
+        Dim FechaCadena As String = Format(Date.UtcNow, "yyyyMMdd") & "T" & Format(Date.UtcNow, "HHmmss") & "Z"
 
         Dim vAsunto As String
         Dim vCuerpo As String
@@ -231,8 +231,7 @@ Public Class BCAcciones
         ics.WriteLine("END:VEVENT")
         ics.WriteLine("END:VCALENDAR")
 
-        ics.Close()
-        ics.Dispose()
+        End Using
 
         Return XRuta
 
