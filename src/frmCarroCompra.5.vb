@@ -35,13 +35,13 @@ Partial Public Class frmCarroCompra
                         pFiltro = pFiltro & " and "
                     End If
                     pFiltro = pFiltro & _
-                        String.Format("Artículo like '{0}%'", txtCodigo.Text)
+                        String.Format("Artículo like '{0}%'", Replace(txtCodigo.Text, "'", "''"))
                 ElseIf txtDescripcion.Text <> "" Then
                     If pFiltro.Length > 0 Then
                         pFiltro = pFiltro & " and "
                     End If
                     pFiltro = pFiltro & _
-                        String.Format("Descripción like '%{0}%'", txtDescripcion.Text)
+                        String.Format("Descripción like '%{0}%'", Replace(txtDescripcion.Text, "'", "''"))
                 End If
                 dv.RowFilter = pFiltro
                 LimpiarGV()
@@ -126,13 +126,13 @@ Partial Public Class frmCarroCompra
                     pFiltro = pFiltro & " and "
                 End If
                 pFiltro = pFiltro & _
-                    String.Format("Artículo like '{0}%'", txtCodigo.Text)
+                    String.Format("Artículo like '{0}%'", Replace(txtCodigo.Text, "'", "''"))
             ElseIf txtDescripcion.Text <> "" Then
                 If pFiltro.Length > 0 Then
                     pFiltro = pFiltro & " and "
                 End If
                 pFiltro = pFiltro & _
-                    String.Format("Descripción like '%{0}%'", txtDescripcion.Text)
+                    String.Format("Descripción like '%{0}%'", Replace(txtDescripcion.Text, "'", "''"))
             End If
             ' Filters whatever view dv already holds, and rcWS is read for the column count, so
             ' both must be loaded before this runs. A code filter wins over a description filter:
