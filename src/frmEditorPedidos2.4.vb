@@ -66,7 +66,8 @@ Partial Public Class frmEditorPedidos2
                 Me.txtSr.Text = "-"
             End If
 
-            If Not IsNumeric(Me.txtNumero.Text) Then
+            Dim nPedido As Long
+            If Not Long.TryParse(Me.txtNumero.Text, nPedido) Then
                 Me.txtNumero.Text = "0"
             End If
 
