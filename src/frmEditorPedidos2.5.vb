@@ -63,7 +63,8 @@ Partial Public Class frmEditorPedidos2
         ' PedidoSr.
         sSQL = sSQL & " and isnull(PedidoSr,'')='" & Replace(txtSr.Text, "'", "''") & "'"
 
-        If IsNumeric(txtNumero.Text) Then
+        Dim nPedido As Long
+        If Long.TryParse(txtNumero.Text, nPedido) Then
             sSQL = sSQL & " and  isnull(pedidonr,0)=" & txtNumero.Text
         Else
             ' A non-numeric order number filters on -1 so that no lines load, instead of dropping
@@ -109,7 +110,7 @@ Partial Public Class frmEditorPedidos2
             End If
         End If
 
-        If IsNumeric(txtNumero.Text) Then
+        If Long.TryParse(txtNumero.Text, nPedido) Then
             sSQL = sSQL & " and  (isnull(pedidonr,0)=" & txtNumero.Text & " " & "and isnull(PedidoSr,'')='" & Replace(txtSr.Text, "'", "''") & "'" & ")"
         Else
             sSQL = sSQL & " and  isnull(pedidonr,0)=-1"
