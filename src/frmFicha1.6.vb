@@ -74,9 +74,10 @@ Partial Public Class frmFicha1
         fecOp1Sit.Text = ""
         cboOp1Stit.SelectedValue = ""
         GridR1.Visible = False
-        ' Setting this back to 1 raises NumFotoOp1_ValueChanged when the value differs. That
-        ' handler runs before the new row's Tags are assigned below.
+        ' Set back to 1 without NumFotoOp1_ValueChanged, as the Tags still hold the previous row.
+        RemoveHandler NumFotoOp1.ValueChanged, AddressOf NumFotoOp1_ValueChanged
         NumFotoOp1.Value = "1"
+        AddHandler NumFotoOp1.ValueChanged, AddressOf NumFotoOp1_ValueChanged
         ' Leave before reading the row so the fields cleared above stay empty when there is no
         ' current row.
         If IsNothing(sender) Then Exit Sub
