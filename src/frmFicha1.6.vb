@@ -329,7 +329,7 @@ Partial Public Class frmFicha1
             Case Keys.Up
                 Select Case sender.NAME
                     Case txtContenido.Name
-                        txtVersion.Focus()
+                        txtContenido.Focus()
                     Case txtVersion.Name
                         txtContenido.Focus()
                     Case txtDirectorio.Name
