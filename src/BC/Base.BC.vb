@@ -236,7 +236,7 @@ Public Class Base
     End Function
     Public Shared Function ObtenerNombrePrimeraHoja(vPath As String) As String
         Try
-            Using cn As New OleDb.OleDbConnection("provider=Microsoft.ACE.OLEDB.12.0; Data Source='" & vPath & "'; Extended Properties=Excel 8.0;")
+            Using cn As New OleDb.OleDbConnection("provider=Microsoft.ACE.OLEDB.12.0; Data Source='" & vPath & "'; Extended Properties=Excel 12.0;")
                 cn.Open()
                 Dim dt As DataTable = cn.GetOleDbSchemaTable(OleDb.OleDbSchemaGuid.Tables, Nothing)
                 If dt.Rows.Count > 0 Then Return NoNulos(dt.Rows(0)("TABLE_NAME"))
