@@ -190,7 +190,7 @@ Partial Public Class frmMenuEmpresa
                 ' Above 5000 rows the user may refine the search instead of waiting for the grid
                 ' to load.
                 If dt.Rows.Count > 5000 Then
-                    If MsgBox("La presentación de los datos puede tardar" + vbNewLine + "Se recomienda afinar la búsqueda" + vbNewLine + "¿ Afinar búsqueda ? ", vbYesNo + vbCritical + vbQuestion, String.Format("ENCONTRADOS ({0}) REGISTROS", dt.Rows.Count)) = MsgBoxResult.Yes Then
+                    If MsgBox("La presentación de los datos puede tardar" + vbNewLine + "Se recomienda afinar la búsqueda" + vbNewLine + "¿ Afinar búsqueda ? ", vbYesNo + vbQuestion, String.Format("ENCONTRADOS ({0}) REGISTROS", dt.Rows.Count)) = MsgBoxResult.Yes Then
                         txtBuscar.Focus()
                         ' Return still runs Finally, so the button, cursor and table are restored.
                         ' The grid stays hidden because it was hidden above.
