@@ -2,13 +2,13 @@ Namespace DAO
     ' Collaborator commission liquidations (ColaboradoresLqCab), the sales they pay (Ventas LiqO/LiqS) and the account (ColaboradoresCta).
     Partial Public Class DAOColaboradores
         ''' <summary>Supervisors are paid ComSImp and marked LiqS; the other profiles ComOImp and LiqO.</summary>
-        Private Shared Function K(supervisor As Boolean) As String
+        Private Shared Function LetraPerfil(supervisor As Boolean) As String
             Return If(supervisor, "S", "O")
         End Function
 
         ''' <summary>The collaborator's sales (a supervisor's: those of the operators he supervises) not yet liquidated up to hasta (Nothing: all), or, with sr, those of liquidation sr-numero.</summary>
         Public Shared Function VentasLiquidacion(colaborador As String, supervisor As Boolean, hasta As Date?, Optional sr As String = Nothing, Optional numero As Integer = 0) As DataTable
-            Dim c As String = K(supervisor)
+            Dim c As String = LetraPerfil(supervisor)
             Dim sql As String = "SELECT t0.Id, ta.Fecha, t1.Descripcion as [Campaña], t2.Nombre as Cliente, t0.Importe as Vendido, t0.Com" & c & "Imp as [Comisión]" &
                 " FROM Ventas as t0 LEFT JOIN Acciones as ta ON t0.IDAccion=ta.ID LEFT JOIN Campanas as t1 ON ta.Campana=t1.Codigo" &
                 " LEFT JOIN Clientes as t2 ON ta.ContactoID=t2.ID WHERE " & If(supervisor, "ta.Operador IN (SELECT Codigo FROM Colaboradores WHERE Inspector=@c)", "ta.Operador=@c") & " AND "
@@ -26,7 +26,7 @@ Namespace DAO
 
         ''' <summary>Saves the liquidation (a new one takes the next number of its series), marks its sales and books it in the account; returns its Id.</summary>
         Public Shared Function GrabarLiquidacion(lq As ColaboradoresLqCab, ventas As IEnumerable(Of Long), supervisor As Boolean) As Integer
-            Dim c As String = K(supervisor)
+            Dim c As String = LetraPerfil(supervisor)
             If lq.Id = 0 Then
                 If lq.Numero.GetValueOrDefault = 0 Then lq.Numero = CInt(NoNulosN(SqlEscalar("SELECT MAX(Numero) FROM ColaboradoresLqCab WHERE Sr=@s", Prm("@s", lq.Sr)))) + 1
                 lq.Id = CInt(SqlInsert("ColaboradoresLqCab", lq, "Id"))
@@ -49,7 +49,7 @@ Namespace DAO
         End Sub
 
         Public Shared Sub BorrarLiquidacion(lq As ColaboradoresLqCab, supervisor As Boolean)
-            Dim c As String = K(supervisor)
+            Dim c As String = LetraPerfil(supervisor)
             SqlEjecuta("UPDATE Ventas SET Liq" & c & "=0, Liq" & c & "Sr=NULL, Liq" & c & "Nr=NULL WHERE Liq" & c & "Sr=@s AND Liq" & c & "Nr=@n", Prm("@s", lq.Sr), Prm("@n", lq.Numero))
             SqlEjecuta("DELETE FROM ColaboradoresCta WHERE Tipo='LQ' AND IDDocumento=@i", Prm("@i", lq.Id))
             SqlEjecuta("DELETE FROM ColaboradoresLqCab WHERE Id=@i", Prm("@i", lq.Id))
