@@ -1,5 +1,0 @@
-Partial Public Class frmEmpresas
-
-    Inherits System.Windows.Forms.Form
-
-End Class
