@@ -1,4 +1,0 @@
-Partial Class frmAccionesDetalle
-    Inherits System.Windows.Forms.Form
-
-End Class
