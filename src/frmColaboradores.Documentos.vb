@@ -66,7 +66,7 @@ Partial Public Class frmColaboradores
             ' lies under it; otherwise it is not stored. Example: with vPath "C:\GD\Colaboradores\"
             ' (20 characters) and file "C:\GD\Colaboradores\a.pdf", Mid from 21 gives "a.pdf". On
             ' cancel, txtDirectorio is left unchanged.
-            If LCase(Replace(Mid(odFichero.FileName, 1, Len(vPath)), "/", "")) = LCase(Replace(vPath, "/", "")) Then
+            If LCase(Replace(Mid(odFichero.FileName, 1, Len(vPath)), "\", "/")) = LCase(Replace(vPath, "\", "/")) Then
                 txtDirectorio.Text = Mid(odFichero.FileName, Len(vPath) + 1)
             Else
                 MsgBox("El fichero debe estar en " & vPath)
