@@ -182,8 +182,8 @@ Partial Public Class frmCarroCompra
                 GV.Rows(i).Cells("STOCK_U").Value = U_stock
             End If
 
-            ' Any sold or bonus quantity marks the row as a sale and restores TU from TUA.
-            If __cantV <> 0 Or __cantB <> 0 Then
+            ' When proposing, any sold or bonus quantity marks the row as a sale and restores TU from TUA.
+            If _CargaVenta AndAlso (__cantV <> 0 Or __cantB <> 0) Then
                 GV.Rows(i).Cells("(_)").Value = True
                 GV.Rows(i).Cells("TU").Value = GV.Rows(i).Cells("TUA").Value
             End If
