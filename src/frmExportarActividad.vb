@@ -47,14 +47,6 @@ Public Class frmExportarActividad
         If chkCuestionarios.Checked Then ExportaCuestionariosTabulados()
     End Sub
 
-    Private Sub ExportarContactos()
-        Dim sTabla As String = "Clientes"
-        If chkClientes.Checked Then sTabla = "Clientes"
-        If chkPotenciales.Checked Then sTabla = "Potenciales"
-        If chkContactos.Checked Then sTabla = "Contactos"
-        ExportarContactos(sTabla)
-    End Sub
-
     Private Sub ExportarContactos(sTabla As String)
         Dim sRuta = lblRuta.Text & txtFichero.Text & ".xlsx"
         'Borrarlo si ya existe y la respuesta es afirmativa
