@@ -58,4 +58,13 @@ Public Class DaoTests
         Dim l = DAOPersonas.FindPersona("WHERE Nombre='" & n & "'")
         Assert.Equal({"12345678Z", "Mujer", "91 555 12 12"}, {l.NIF, l.SEXO, l.Fax})
     End Sub
+
+    <Fact>
+    Public Sub A_campaign_found_by_its_code_carries_its_stored_fields()
+        Db.Conectar()
+        Dim c As String = "K" & DateTime.Now.Ticks.ToString().Substring(10)
+        EjecutaBD(String.Format("INSERT INTO Campanas (Codigo,Descripcion,Cerrada,Intentos) VALUES ('{0}','D{0}',1,4)", c), False)
+        Dim k = DAOCampanas.GetByCodigo(c, False)
+        Assert.Equal({c, "D" & c, "True", "4"}, {k.Codigo, k.Descripcion, k.Cerrada.ToString, k.Intentos.ToString})
+    End Sub
 End Class
