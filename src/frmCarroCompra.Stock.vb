@@ -174,6 +174,8 @@ Partial Public Class frmCarroCompra
                 End If
 
                 'importe de stock
+                Dim _udCaja As Double = NoNulosN(GV.Rows(i).Cells("UD_CAJA").Value)
+                UD_precio = NoNulosN(GV.Rows(i).Cells("PRECIO_CAJA").Value) / If(_udCaja = 0, 1, _udCaja)
                 If IsNumeric(Stock) And IsNumeric(UD_precio) Then
                     U_stock = Fmt2D(CDbl(Stock) * UD_precio)
                 Else
@@ -263,6 +265,7 @@ Partial Public Class frmCarroCompra
                     End If
 
                     'importe de stock
+                    UD_precio = NoNulosN(GV.Rows(i).Cells("PRECIO").Value)
                     If IsNumeric(Stock) And IsNumeric(UD_precio) Then
                         U_stock = Fmt2D(CDbl(Stock) * UD_precio)
                     Else

@@ -131,6 +131,27 @@ Public Class PedidosTests
         f.Dispose()
     End Sub
 
+    <Fact>
+    Public Sub The_cart_order_proposal_with_stock_values_the_stock_at_the_unit_price()
+        Dim s As New ErpStandIn(18574, IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "stubs", "ERP", "erp-data.json"))
+        s.Start()
+        Dim conStock = vvvShowStockShopingCart
+        vvvWSemp = "BGR" : vvvWSpwd = "" : vvvURIWSCS = Erp("stock/{codArticulo}") : vvvURIWSCH = Erp("historico/{codCliente}") : vvvShowStockShopingCart = True
+        EjecutaBD("INSERT INTO Articulos (Codigo, Descripcion, Venta, TipoUni, UniCaja) VALUES ('A001', 'Crema solar', 2, 'C', 12)", False)
+        EjecutaBD("INSERT INTO Tarifas (Campana, Cliente, Articulo, Precio) VALUES ('" & vvvUsuCampana & "', 'C001', 'A001', 24)", False)
+        Dim f As New frmCarroCompra With {.IDLista = lista, .ContactoID = cliente, .ContactoTipo = "C", .Nemonico = "C001", .NombreCliente = "Cliente", .Accion = "C", .OrigenAcceso = "A"}
+        Try
+            ' The ERP's last order of C001 (A001) is loaded, stock is switched on and the order proposed.
+            f.Show() : f.btnVerHistorico.PerformClick()
+            f.opcSTA.Checked = True : f.btnComprarCU.PerformClick()
+            ' 144 units in stock at 24 a box of 12, 2 a unit
+            Assert.Equal(Fmt2D(144), f.GV.Rows(0).Cells("STOCK_C").Value)
+            Assert.Equal(Fmt2D(288), f.GV.Rows(0).Cells("STOCK_U").Value)
+        Finally
+            f.Dispose() : vvvWSemp = "" : vvvShowStockShopingCart = conStock : s.Stop()
+        End Try
+    End Sub
+
     ' The order editor on this client's orders (the newest shown), a cell of line fila typed and left by moving to the other line, as a user does.
     Private Function Editor(fila As Integer, columna As String, texto As String) As frmEditorPedidos
         Dim f As New frmEditorPedidos
