@@ -102,12 +102,6 @@ Partial Public Class frmFicha2
         Dim Resultado As New NorviNor.CRM.DTO.IDTipoContacto
 
         Resultado = AbrirFichaCompartido(vConID, vConTipo, vModal)
-        ' The new record is created only after the shared open has loaded the lists and the form.
-        ' With ShowDialog this runs only once the dialog closes.
-        If vCrearNuevo Then
-            Me.Tag = "."
-            btnNuevo.PerformClick()
-        End If
         Return Resultado
     End Function
     Private Function AbrirFichaCompartido(ByRef vConID As Long, ByRef vConTipo As String, ByRef vModal As Boolean, Optional ByVal funcion As String = "") As NorviNor.CRM.DTO.IDTipoContacto
@@ -138,6 +132,12 @@ Partial Public Class frmFicha2
         End If
         If Not vBuscadorVisible Then
             btnBuscar.Enabled = False
+        End If
+        ' With CrearNuevo the new record is created once the lists and the form are loaded and
+        ' before the form is shown, so a dialog shows it and returns its ID.
+        If vCrearNuevo Then
+            Me.Tag = "."
+            btnNuevo.PerformClick()
         End If
         txt_Nombre.Focus()
         ' If the form is already visible it is not shown again. ShowDialog blocks until the form

@@ -203,4 +203,23 @@ Public Class FichaTests
         Assert.NotNull(vista)
         Assert.Equal(id, r.ID)
     End Sub
+
+    <Fact>
+    Public Sub A_card_opened_as_a_dialog_to_create_a_contact_returns_the_new_one()
+        Preparar()
+        Dim antes = NoNulosN(ObtenerDatos("select max(ID) from Clientes").Rows(0)(0))
+        Dim f As New frmFicha2 With {.BuscadorVisible = True, .CrearNuevo = True, .frmModal = True}
+        Dim vista As Long = -1
+        Dim t As New Timer With {.Interval = 200}
+        AddHandler t.Tick, Sub()
+                               If Not f.Visible Then Return
+                               t.Stop() : vista = f.ContactoID : f.Close()
+                           End Sub
+        t.Start()
+        Dim r = f.AbrirFicha(0, "C", True)
+        t.Stop() : f.Dispose()
+        Assert.True(r.ID > antes)
+        Assert.Equal(r.ID, vista)
+        Assert.Equal(1, ObtenerDatos("select ID from Clientes where ID=" & r.ID).Rows.Count)
+    End Sub
 End Class
