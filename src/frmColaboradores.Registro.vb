@@ -343,7 +343,7 @@ Partial Public Class frmColaboradores
 
             Dim cmdLoad As New SqlClient.SqlCommand("SELECT foto  FROM FotosC where id=" & fsqEntero(vColaboradorID), cnn)
             cnn.Open()
-            Dim data() As Byte = cmdLoad.ExecuteScalar
+            Dim data() As Byte = TryCast(cmdLoad.ExecuteScalar, Byte())
 
             cnn.Close()
             cnn.Dispose()

@@ -388,9 +388,11 @@ cboInspector.SelectionChangeCommitted, cboTratamiento.SelectionChangeCommitted, 
     End Sub
 
     Private Sub txtNuevoCColor_TextChanged(sender As Object, e As EventArgs) Handles txtNuevoCColor.TextChanged
-        If txtNuevoCColor.Text <> "" Then
-            ' The text is expected to hold that integer, which is converted back into a colour.
-            txtNuevoCColor.BackColor = Color.FromArgb(CInt(txtNuevoCColor.Text))
+        Dim argb As Integer
+        If Integer.TryParse(txtNuevoCColor.Text, argb) Then
+            ' The text holds that integer, which is converted back into a colour; text that is no
+            ' integer (a lone "-" while typing one) leaves the box white, as an empty one.
+            txtNuevoCColor.BackColor = Color.FromArgb(argb)
         Else
             txtNuevoCColor.BackColor = Color.White
         End If

@@ -198,4 +198,27 @@ Public Class ColaboradoresTests
         Assert.Equal({"1", Fmt2D(100), "2", Fmt2D(30.5)}, {F.numPLqEn.Text, F.numPLqEI.Text, F.numPLqN.Text, F.numPLiqI.Text})
         F.Close()
     End Sub
+
+    <Fact>
+    Public Sub Typing_a_minus_sign_in_the_colour_box_leaves_it_white_until_it_holds_a_colour_number()
+        Preparar()
+        Dim F = Ficha("admin")
+        F.txtNuevoCColor.Text = "-"
+        Assert.Equal(Color.White, F.txtNuevoCColor.BackColor)
+        F.txtNuevoCColor.Text = "-65536"
+        Assert.Equal(Color.Red.ToArgb, F.txtNuevoCColor.BackColor.ToArgb)
+        F.Close()
+    End Sub
+
+    <Fact>
+    Public Sub A_card_whose_photo_row_has_no_photo_opens_without_a_photo()
+        Preparar()
+        Dim c As String = Marca()
+        EjecutaBD("insert into Colaboradores (ID, Codigo, Nombre) values (" & c.Substring(1) & ", '" & c & "', 'Sin foto " & c & "')")
+        EjecutaBD("insert into FotosC (ID, FOTO) values (" & c.Substring(1) & ", NULL)")
+        Dim F = Ficha(c)
+        Assert.Equal("Sin foto " & c, F.txtNombre.Text)
+        Assert.Null(F.FoTo.Image)
+        F.Close()
+    End Sub
 End Class
