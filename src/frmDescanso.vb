@@ -19,11 +19,11 @@ Public Class frmDescanso
     Private Sub frmDescanso_Load(sender As Object, e As EventArgs) Handles Me.Load
         Try
 
-            ' LeerImagen rethrows, so a failed photo lookup is shown here and the timer is never
-            ' started.
-            LeerImagen()
+            ' The timer starts before LeerImagen, which rethrows: a failed photo lookup is shown
+            ' here and the pause is still timed.
             inicio = Now
             Timer1.Start()
+            LeerImagen()
 
         Catch ex As Exception
             MsgBox(ex.Message)
@@ -77,11 +77,11 @@ Public Class frmDescanso
 
             Dim arrImagen() As Byte
 
-            arrImagen = cmd.ExecuteScalar
+            arrImagen = TryCast(cmd.ExecuteScalar, Byte())
             cn.Close()
             cn.Dispose()
 
-            ' No photo row gives Nothing, and the default picture is used.
+            ' No photo row, or a row whose photo is null, gives Nothing, and the default picture is used.
             If Not IsNothing(arrImagen) Then
 
                 ' The stream is left open because Image.FromStream needs it for as long as the

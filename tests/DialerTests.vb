@@ -155,6 +155,46 @@ Public Class DialerTests
         Assert.InRange(CDbl(r("Duracion")), real - 0.01, real + 0.01)
     End Sub
 
+    ' A photo row without a photo, or with one that is no picture, still lets the pause count its time.
+    Private Shared Function PausaConFoto(foto As Object, ByRef imagen As Drawing.Image) As Double
+        Dim m = Numero(), u = "F" & m
+        EjecutaBD("insert into Colaboradores (ID, Codigo, Nombre) values (" & m & ", '" & u & "', 'Foto " & u & "')")
+        Using cn As New SqlClient.SqlConnection(strConexion), cmd As New SqlClient.SqlCommand("insert into FotosC (ID, FOTO) values (" & m & ", @foto)", cn)
+            cmd.Parameters.Add("@foto", SqlDbType.VarBinary, -1).Value = foto
+            cn.Open() : cmd.ExecuteNonQuery()
+        End Using
+        EjecutaBD("insert into MotivosNA (Codigo, Descripcion, Orden) values ('F" & m & "', 'Foto " & m & "', '0')")
+        vvvUsu = u : vvvUsuCampana = "C" : vvvUsuLista = "L" : vvvUsuExt = "303"
+        Dim t As New Timer With {.Interval = 100}
+        AddHandler t.Tick, Sub()
+                               For Each b In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Visible AndAlso x.GetType().Name.Contains("MessageBox")).ToList()
+                                   b.Close()
+                               Next
+                           End Sub
+        t.Start()
+        Dim F As New frmDescanso
+        F.Show()
+        t.Stop()
+        imagen = F.Foto.Image
+        Assert.True(Esperar(Function() F.cboMotivo.Items.Count > 0))
+        F.cboMotivo.Text = "Foto " & m
+        Esperar(Function() False, 1.5)
+        F.btnFinPausa.PerformClick()
+        Return CDbl(ObtenerDatos("select Duracion from Acciones where Operador='" & u & "'").Rows(0)("Duracion"))
+    End Function
+
+    <Fact>
+    Public Sub A_pause_whose_photo_row_has_no_photo_shows_the_default_picture_and_records_its_time()
+        Dim imagen As Drawing.Image = Nothing
+        Assert.InRange(PausaConFoto(DBNull.Value, imagen), 0.02, 0.1)
+        Assert.NotNull(imagen)
+    End Sub
+
+    <Fact>
+    Public Sub A_pause_whose_photo_is_no_picture_still_records_its_time()
+        Assert.InRange(PausaConFoto(New Byte() {1, 2, 3}, Nothing), 0.02, 0.1)
+    End Sub
+
     <Fact>
     Public Sub Sessions_panel_shows_a_days_login_and_logout_with_its_pause_apart_from_calls()
         Dim k = Numero(), u = "S" & k
