@@ -390,9 +390,10 @@ cboInspector.SelectionChangeCommitted, cboTratamiento.SelectionChangeCommitted, 
     Private Sub txtNuevoCColor_TextChanged(sender As Object, e As EventArgs) Handles txtNuevoCColor.TextChanged
         Dim argb As Integer
         If Integer.TryParse(txtNuevoCColor.Text, argb) Then
-            ' The text holds that integer, which is converted back into a colour; text that is no
+            ' The text holds that integer, which is converted back into a colour, shown opaque as a
+            ' text box takes no transparency (typing "1" gives an alpha of 0); text that is no
             ' integer (a lone "-" while typing one) leaves the box white, as an empty one.
-            txtNuevoCColor.BackColor = Color.FromArgb(argb)
+            txtNuevoCColor.BackColor = Color.FromArgb(255, Color.FromArgb(argb))
         Else
             txtNuevoCColor.BackColor = Color.White
         End If

@@ -200,11 +200,13 @@ Public Class ColaboradoresTests
     End Sub
 
     <Fact>
-    Public Sub Typing_a_minus_sign_in_the_colour_box_leaves_it_white_until_it_holds_a_colour_number()
+    Public Sub Typing_in_the_colour_box_shows_white_for_no_number_and_any_number_as_an_opaque_colour()
         Preparar()
         Dim F = Ficha("admin")
         F.txtNuevoCColor.Text = "-"
         Assert.Equal(Color.White, F.txtNuevoCColor.BackColor)
+        F.txtNuevoCColor.Text = "1"
+        Assert.Equal(Color.FromArgb(0, 0, 1).ToArgb, F.txtNuevoCColor.BackColor.ToArgb)
         F.txtNuevoCColor.Text = "-65536"
         Assert.Equal(Color.Red.ToArgb, F.txtNuevoCColor.BackColor.ToArgb)
         F.Close()
