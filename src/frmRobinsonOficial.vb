@@ -97,7 +97,7 @@ Public Class frmRobinsonOficial
     Dim tipo As String = ""
     ''' <summary>
     ''' Starts the client without waiting for it. Timer1 polls it every 1000 ms, and it is started
-    ''' before the process so the first tick comes one second after launch.
+    ''' only once the process has started, so a launch that fails leaves nothing to poll.
     ''' </summary>
     Private Sub Ejecutar(app As String, ars As String)
         Dim command As String = ars
@@ -110,8 +110,8 @@ Public Class frmRobinsonOficial
         info.RedirectStandardOutput = True
         Try
             Timer1.Interval = 1000
-            Timer1.Start()
             p = Process.Start(info)
+            Timer1.Start()
         Catch ex As Exception
             txtAPI.Text = ex.Message
         End Try
@@ -195,8 +195,8 @@ Public Class frmRobinsonOficial
     End Sub
 
     Private Sub txtRutaDestino_TextChanged(sender As Object, e As EventArgs) Handles txtRutaDestino.TextChanged
-        ' This runs first. It creates the result folder under the destination, and the destination
-        ' folder with it, so the existence check below passes whenever that creation succeeded.
+        ' This runs first. It only looks for results and creates no folder, so a path still being
+        ' typed leaves nothing on disk; txtRutaDestino_Leave creates the destination.
         Dim existe As String = comprobarSiHayResultados()
         If existe <> "" Then
             btnLRActualizar.Enabled = True
@@ -218,6 +218,13 @@ Public Class frmRobinsonOficial
         End If
     End Sub
 
+
+    Private Sub txtRutaDestino_Leave(sender As Object, e As EventArgs) Handles txtRutaDestino.Leave
+        ' The destination is created once the user leaves the box, not on every keystroke, and checked
+        ' again. A path that cannot be created stays marked as not created.
+        On Error Resume Next
+        If txtRutaDestino.Text <> "" AndAlso Not compruebaDirectorio(txtRutaDestino.Text) Then Directory.CreateDirectory(txtRutaDestino.Text) : txtRutaDestino_TextChanged(sender, e)
+    End Sub
 
     Private Sub BotonesLRLock()
         btnLRPrepararFichero.Enabled = False
@@ -494,9 +501,10 @@ Public Class frmRobinsonOficial
                 telefono = "Email"
         End Select
 
-        ' Arguments are space-separated key=value pairs with no quoting, so paths must not contain
-        ' spaces.
-        Dim ars As String = String.Format("inputCsv={0} outputFolder={1} channel={2} key={3} secret={4}", infichero, rutaout, telefono, txtAPI.Text, txtSecret.Text)
+        ' Arguments are space-separated key=value pairs; each path is quoted so a space in it does not
+        ' split it. On Windows a backslash before a quote escapes it, so the folder's closing
+        ' backslash is doubled.
+        Dim ars As String = String.Format("inputCsv=""{0}"" outputFolder=""{1}"" channel={2} key={3} secret={4}", infichero, If(rutaout.EndsWith("\"), rutaout + "\", rutaout), telefono, txtAPI.Text, txtSecret.Text)
 
         Ejecutar(app, ars)
 
@@ -525,9 +533,9 @@ Public Class frmRobinsonOficial
         Dim infichero As String = rutao + txtFicheroO.Text
 
         Dim rutaout As String = RutaFinalDestino(infichero)
-        If Not compruebaDirectorio(rutaout) Then Directory.CreateDirectory(rutaout)
         btnVerGenerado.Visible = False
         btnVerGenerado.Tag = ""
+        If Not compruebaDirectorio(rutaout) Then Return ""
         For Each f As String In My.Computer.FileSystem.GetFiles(rutaout)
             ' Returns the first file whose path contains "success", or "" when there is none.
             If f.Contains("success") Then
