@@ -289,7 +289,7 @@ Public Class frmRobinsonOficial
             idlista = NoNulosN(dt.Rows(r).Item("ID"))
 
 
-            Select Case cboTipo.Text.Substring(0, 1)
+            Select Case Mid(cboTipo.Text, 1, 1)
                 Case "T", "S" 'Teléfono , SMS
                     ' Each of the four phone columns is checked on its own. One contact can give
                     ' up to four lines, all with the same list ID.
@@ -490,7 +490,7 @@ Public Class frmRobinsonOficial
 
         ' The four items of cboTipo begin with different letters, so the first letter is enough to
         ' pick the channel.
-        Select Case cboTipo.Text.Substring(0, 1)
+        Select Case Mid(cboTipo.Text, 1, 1)
             Case "T" 'Teléfono
                 telefono = "PhoneSimple"
             Case "S" 'SMS

@@ -54,4 +54,22 @@ Public Class RobinsonTests
         f.Close()
         Directory.Delete(dir, True)
     End Sub
+
+    <Fact>
+    Public Sub Preparing_with_no_query_type_chosen_prepares_no_file()
+        Db.Conectar()
+        Dim c As String = "R" & DateTime.Now.Ticks.ToString().Substring(10)
+        Dim dir As String = Path.Combine(Path.GetTempPath(), c) & "/"
+        Directory.CreateDirectory(dir & "destino")
+        MiRutaAplicacion = dir
+        EjecutaBD("DELETE FROM Parametrica WHERE Clave='LRConfig'", False)
+        EjecutaBD(String.Format("INSERT INTO ListaTrabajo (Campana,Lista,ContactoTipo,ContactoID,Telefono1) VALUES ('{0}','L1','C',1,'6{1}1')", c, c.Substring(1)), False)
+        Dim f As New frmRobinsonOficial With {.Campana = c, .Lista = "L1"}
+        f.Show()
+        f.txtRutaDestino.Text = dir & "destino"
+        f.btnLRPrepararFichero.PerformClick()
+        Assert.False(f.btnLRIniciarComprobacion.Enabled)
+        f.Close()
+        Directory.Delete(dir, True)
+    End Sub
 End Class
